@@ -1,0 +1,91 @@
+Imports BrimeLin
+
+Module VERSION1143
+    Dim Resultados As New Text.StringBuilder
+    ''' <summary>
+    ''' Data changes run first; if any of them throws, the version history lines below are never
+    ''' reached and version 1143 stays unrecorded.
+    ''' </summary>
+    Public Sub ACTUALIZA1143(ByVal trs As SqlClient.SqlTransaction)
+        Dim IdVersion As Integer = 1143
+        Dim Fecha As Date = #9/25/2024#
+        Dim Descripcion As String = "Nueva tabla de trampos de imposición 2024."
+        TABLAS_GANANCIAS(trs)
+
+        Resultados.Append(Descripcion & vbNewLine & vbNewLine)
+
+        oVERSION.INSERT_NOVEDAD_VERSION(trs, IdVersion, Application.ProductVersion, Fecha, Descripcion)
+        oVERSION.UPDATE_VERSION(trs, IdVersion, Fecha)
+    End Sub
+
+    Private Sub TABLAS_GANANCIAS(ByVal trs As SqlClient.SqlTransaction)
+
+        oGANANCIAS_TOPES_ANUALES.INSERT("2024", 5.0F)
+
+        ' Clearing every 2024 period first lets the loops below reload the year without
+        ' duplicating rows already there.
+        Using cmd As New SqlClient.SqlCommand("DELETE FROM GANANCIAS_DEDUCCIONES WHERE LEFT(PERIODO, 4) = '2024'", trs.Connection, trs)
+            cmd.ExecuteNonQuery()
+        End Using
+
+        Using cmd As New SqlClient.SqlCommand("DELETE FROM GANANCIAS_ESCALA90 WHERE LEFT(PERIODO, 4) = '2024'", trs.Connection, trs)
+            cmd.ExecuteNonQuery()
+        End Using
+
+        Using cmd As New SqlClient.SqlCommand("DELETE FROM GANANCIAS_TOPES_DEDUCCIONES WHERE LEFT(PERIODO, 4) = '2024'", trs.Connection, trs)
+            cmd.ExecuteNonQuery()
+        End Using
+
+
+        '2024
+
+        'DEDUCCIONES
+        '*****************************************************************************************
+        For MES As Integer = 1 To 12
+            ' Each figure is the annual amount times MES/12, so month 3 holds 3091035 / 12 * 3 =
+            ' 772758.75.
+            oGANANCIAS_DEDUCCIONES.INSERT(trs, "2024/" & Format(MES, "00"), 1, ((3091035D / 12) * MES), ((2911135D / 12) * MES), ((1468096D / 12) * MES), ((2936192D / 12) * MES), 0, ((14836968D / 12) * MES))
+        Next
+
+        'TOPES DEDUCCIONES
+        '*****************************************************************************************
+        For MES As Integer = 1 To 12
+            ' The 20000 argument is not scaled by MES and is the same in all twelve months.
+            oGANANCIAS_TOPES_DEDUCCIONES.INSERT(trs, "2024/" & Format(MES, "00"), 5, 5, ((24000D / 12) * MES), ((996.12D / 12) * MES), 20000, ((252564.84D / 12) * MES))
+        Next
+
+        'Escala ART. 90 LCT Anual
+        '*****************************************************************************************
+
+
+        For MES As Integer = 1 To 12
+            ' Each fixed amount is the tax on all lower brackets: month 1, bracket 3 is 100000 ×
+            ' 5% + 100000 × 9% = 14000.
+            Dim TOPE_DEDUCCION_PCT_1 As Decimal = 0
+            Dim TOPE_DEDUCCION_PCT_2 As Decimal = (60000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_3 As Decimal = (168000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_4 As Decimal = (312000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_5 As Decimal = (582000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_6 As Decimal = (1608000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_7 As Decimal = (2850000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_8 As Decimal = (5037000D / 12) * MES
+            Dim TOPE_DEDUCCION_PCT_9 As Decimal = (8803500D / 12) * MES
+            ' The last argument is the bracket's lower limit, equal to the previous bracket's
+            ' upper: month 1, bracket 2 gets 1200000 / 12 = 100000.
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 1, 100000 * MES, TOPE_DEDUCCION_PCT_1, 5, 0)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 2, 200000 * MES, TOPE_DEDUCCION_PCT_2, 9, (1200000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 3, 300000 * MES, TOPE_DEDUCCION_PCT_3, 12, (2400000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 4, 450000 * MES, TOPE_DEDUCCION_PCT_4, 15, (3600000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 5, 900000 * MES, TOPE_DEDUCCION_PCT_5, 19, (5400000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 6, 1350000 * MES, TOPE_DEDUCCION_PCT_6, 23, (10800000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 7, 2025000 * MES, TOPE_DEDUCCION_PCT_7, 27, (16200000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 8, 3037500 * MES, TOPE_DEDUCCION_PCT_8, 31, (24300000D / 12) * MES)
+            ' 999999999 is not scaled by MES and leaves the top bracket open-ended.
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 9, 999999999, TOPE_DEDUCCION_PCT_9, 35, (36450000D / 12) * MES)
+        Next
+
+
+    End Sub
+
+
+End Module

@@ -1,0 +1,67 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Partial Class frmArchivosConceptos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label10 As Label
+    Friend WithEvents GroupBox12 As GroupBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents txtIncluir As ComboBox
+    Friend WithEvents cmdValida_inclusion As Button
+    Friend WithEvents txtFormula_incluir As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents GroupBox14 As GroupBox
+    Friend WithEvents chkSICOSS_Tiporem9 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem8 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem7 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem6 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem5 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem4 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem3 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem2 As CheckBox
+    Friend WithEvents chkSICOSS_Tiporem1 As CheckBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents chkSICOSS_tiporemt As CheckBox
+    Friend WithEvents txtTipo_sicoss As ComboBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents GroupBox16 As GroupBox
+    Friend WithEvents txtComentario As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtResolucion As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents cmdExportar As Button
+    Friend WithEvents cmdImportar As Button
+    Friend WithEvents cmdCopiar As Button
+    Friend WithEvents dg As DataGridView
+    Friend WithEvents TabPageDejos As TabPage
+    Friend WithEvents GroupBox17 As GroupBox
+    Friend WithEvents txtTipo_dejos As ComboBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents lbxTipos_liquidacion As CheckedListBox
+    Friend WithEvents ProcesoStatusStrip As StatusStrip
+    Friend WithEvents Proceso As ToolStripStatusLabel
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtCuenta As ComboBox
+    Friend WithEvents cmdValidar As Button
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents lbxConvenios As CheckedListBox
+    Friend WithEvents txtFormula_monto As TextBox
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents TabPage20 As TabPage
+    Friend WithEvents GroupBox18 As GroupBox
+    Friend WithEvents txtTipo_ganancias As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents chkProrratear_ganacias As CheckBox
+    Friend WithEvents cmdValida_peso As Button
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents FuncionesToolStripButton As ToolStripButton
+    Friend WithEvents CodigoFuenteToolStripButton As ToolStripButton
+    Friend WithEvents BackupToolStripButton As ToolStripButton
+End Class

@@ -1,0 +1,3 @@
+Public Class frmEsperaRespuestaConsulta
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmLegajosConceptosFijosPorConcepto
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdImprimirVigencia As Button
+    Friend WithEvents cmdImprimirImporte As Button
+    Friend WithEvents cmdImprimirPorcentaje As Button
+    Friend WithEvents cmdImprimirPrecio As Button
+    Friend WithEvents cmdImprimirCantidad As Button
+    Friend WithEvents cmdImprimirMonto As Button
+    Friend WithEvents cmdImprimirIncluir As Button
+    Friend WithEvents cmdImprimirValido As Button
+    Friend WithEvents txtVigenciaOrderBy As ComboBox
+    Friend WithEvents txtImporteOrderBy As ComboBox
+    Friend WithEvents txtPorcentajeOrderBy As ComboBox
+    Friend WithEvents txtPrecioOrderBy As ComboBox
+    Friend WithEvents txtCantidadOrderBy As ComboBox
+    Friend WithEvents txtMontoOrderBy As ComboBox
+    Friend WithEvents txtIncluirOrderBy As ComboBox
+    Friend WithEvents txtValidoOrderBy As ComboBox
+    Friend WithEvents txtImporte_total As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtPorcentaje_total As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtPrecio_total As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtCantidad_total As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents txtMonto_total As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtValido_cantidad As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents cmdBuscarConcepto As Button
+    Friend WithEvents cmdExportarExcelVigencia As Button
+    Friend WithEvents SaveDlg As SaveFileDialog
+    Friend WithEvents cmdExportarExcelImporte As Button
+    Friend WithEvents cmdExportarExcelPorcentaje As Button
+    Friend WithEvents cmdExportarExcelPrecio As Button
+    Friend WithEvents cmdExportarExcelCantidad As Button
+    Friend WithEvents cmdExportarExcelMonto As Button
+    Friend WithEvents cmdExportarExcelIncluir As Button
+    Friend WithEvents cmdExportarExcelValido As Button
+    Friend WithEvents cmdAgregarGrupoVigencia As Button
+    Friend WithEvents cmdAgregarGrupoImporte As Button
+    Friend WithEvents cmdAgregarGrupoPorcentaje As Button
+    Friend WithEvents cmdAgregarGrupoPrecio As Button
+    Friend WithEvents cmdAgregarGrupoCantidad As Button
+    Friend WithEvents cmdAgregarGrupoMonto As Button
+    Friend WithEvents cmdAgregarGrupoIncluir As Button
+    Friend WithEvents cmdAgregarGrupoValido As Button
+End Class

@@ -1,0 +1,62 @@
+Partial Class frmLegajosConceptosFijosPorConcepto
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdImportarExcelVigencia As System.Windows.Forms.Button
+    Friend WithEvents OpenDlg As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents ToolStripProgressBar As ToolStripProgressBar
+    Friend WithEvents cmdCopiarVigencia As Button
+
+    Friend WithEvents cmdImportarExcelImporte As Button
+    Friend WithEvents cmdImportarExcelPorcentaje As Button
+    Friend WithEvents cmdImportarExcelPrecio As Button
+    Friend WithEvents cmdImportarExcelCantidad As Button
+    Friend WithEvents cmdImportarExcelMonto As Button
+    Friend WithEvents cmdImportarExcelIncluir As Button
+    Friend WithEvents cmdImportarExcelValido As Button
+    Friend WithEvents cmdCopiarImporte As Button
+    Friend WithEvents cmdCopiarPorcentaje As Button
+    Friend WithEvents cmdCopiarPrecio As Button
+    Friend WithEvents cmdCopiarCantidad As Button
+    Friend WithEvents cmdCopiarMonto As Button
+    Friend WithEvents cmdCopiarIncluir As Button
+    Friend WithEvents cmdCopiarValido As Button
+    Friend WithEvents dgcPorcentajeLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajeNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajePorcentaje As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajeComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaPorcentaje As DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionPorcentaje As DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaPorcentaje As DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioPrecio As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaPrecio As DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionPrecio As DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaPrecio As DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadCantidad As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaCantidad As DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionCantidad As DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaCantidad As DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoMonto As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaMonto As DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionMonto As DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaMonto As DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirNombre As DataGridViewTextBoxColumn
+End Class

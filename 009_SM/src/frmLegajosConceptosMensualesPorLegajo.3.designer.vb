@@ -1,0 +1,4 @@
+Partial Class frmLegajosConceptosMensualesPorLegajo
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,746 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmListadosMovimientosLiquidacionRecibosRDLC
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmListadosMovimientosLiquidacionRecibos))
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.BuscarToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ImprimirSeleccionToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ImprimirTodoToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ImprimirGananciasToolStripButton2 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.MailToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.InsertarPeríodoActualToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BorrarPeríodoActualToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.CargarRecibosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BorrarTodosLosRecibosDelPeríodoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SalirToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.dg = New System.Windows.Forms.DataGridView()
+        Me.dgcAnio = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcMes = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcPeriodo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcLiquidacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcLegajo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_alta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column19 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column20 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column21 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column22 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column23 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column24 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column26 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column27 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column25 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column15 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column13 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column14 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column18 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column28 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column16 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column29 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column30 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column32 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column33 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcUsuario = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ToolStripStatusLabel3 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TotalNetoToolStripStatusLabel4 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ToolStripStatusLabel4 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TotalCompromisoToolStripStatusLabel5 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.PBToolStripProgressBar1 = New System.Windows.Forms.ToolStripProgressBar()
+        Me.ToolStrip1.SuspendLayout()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.AutoSize = False
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BuscarToolStripButton1, Me.ToolStripSeparator3, Me.ImprimirSeleccionToolStripButton, Me.ToolStripSeparator5, Me.ImprimirTodoToolStripButton, Me.ToolStripSeparator2, Me.ImprimirGananciasToolStripButton2, Me.ToolStripSeparator7, Me.MailToolStripButton, Me.ToolStripSeparator1, Me.ToolStripDropDownButton1, Me.ToolStripSeparator4, Me.SalirToolStripButton})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.Size = New System.Drawing.Size(984, 25)
+        Me.ToolStrip1.TabIndex = 8
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'BuscarToolStripButton1
+        '
+        Me.BuscarToolStripButton1.Image = My.Resources.Resources.CP_09
+        Me.BuscarToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.BuscarToolStripButton1.Name = "BuscarToolStripButton1"
+        Me.BuscarToolStripButton1.Size = New System.Drawing.Size(62, 22)
+        Me.BuscarToolStripButton1.Text = "&Buscar"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        '
+        'ImprimirSeleccionToolStripButton
+        '
+        Me.ImprimirSeleccionToolStripButton.Image = CType(resources.GetObject("ImprimirSeleccionToolStripButton.Image"), System.Drawing.Image)
+        Me.ImprimirSeleccionToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ImprimirSeleccionToolStripButton.Name = "ImprimirSeleccionToolStripButton"
+        Me.ImprimirSeleccionToolStripButton.Size = New System.Drawing.Size(125, 22)
+        Me.ImprimirSeleccionToolStripButton.Text = "&Imprimir selección"
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(6, 25)
+        '
+        'ImprimirTodoToolStripButton
+        '
+        Me.ImprimirTodoToolStripButton.Image = CType(resources.GetObject("ImprimirTodoToolStripButton.Image"), System.Drawing.Image)
+        Me.ImprimirTodoToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ImprimirTodoToolStripButton.Name = "ImprimirTodoToolStripButton"
+        Me.ImprimirTodoToolStripButton.Size = New System.Drawing.Size(101, 22)
+        Me.ImprimirTodoToolStripButton.Text = "&Imprimir todo"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'ImprimirGananciasToolStripButton2
+        '
+        Me.ImprimirGananciasToolStripButton2.Image = CType(resources.GetObject("ImprimirGananciasToolStripButton2.Image"), System.Drawing.Image)
+        Me.ImprimirGananciasToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ImprimirGananciasToolStripButton2.Name = "ImprimirGananciasToolStripButton2"
+        Me.ImprimirGananciasToolStripButton2.Size = New System.Drawing.Size(152, 22)
+        Me.ImprimirGananciasToolStripButton2.Text = "&Retención de ganancias"
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(6, 25)
+        '
+        'MailToolStripButton
+        '
+        Me.MailToolStripButton.Image = My.Resources.Resources.mail2
+        Me.MailToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.MailToolStripButton.Name = "MailToolStripButton"
+        Me.MailToolStripButton.Size = New System.Drawing.Size(106, 22)
+        Me.MailToolStripButton.Text = "&Enviar por mail"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripDropDownButton1
+        '
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InsertarPeríodoActualToolStripMenuItem, Me.BorrarPeríodoActualToolStripMenuItem, Me.ToolStripSeparator6, Me.CargarRecibosToolStripMenuItem, Me.BorrarTodosLosRecibosDelPeríodoToolStripMenuItem})
+        Me.ToolStripDropDownButton1.Image = My.Resources.Resources.Net_08
+        Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
+        Me.ToolStripDropDownButton1.Size = New System.Drawing.Size(137, 22)
+        Me.ToolStripDropDownButton1.Text = "Web Service WSSM"
+        '
+        'InsertarPeríodoActualToolStripMenuItem
+        '
+        Me.InsertarPeríodoActualToolStripMenuItem.Name = "InsertarPeríodoActualToolStripMenuItem"
+        Me.InsertarPeríodoActualToolStripMenuItem.Size = New System.Drawing.Size(261, 22)
+        Me.InsertarPeríodoActualToolStripMenuItem.Text = "&Insertar período actual"
+        '
+        'BorrarPeríodoActualToolStripMenuItem
+        '
+        Me.BorrarPeríodoActualToolStripMenuItem.Name = "BorrarPeríodoActualToolStripMenuItem"
+        Me.BorrarPeríodoActualToolStripMenuItem.Size = New System.Drawing.Size(261, 22)
+        Me.BorrarPeríodoActualToolStripMenuItem.Text = "&Borrar período actual"
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(258, 6)
+        '
+        'CargarRecibosToolStripMenuItem
+        '
+        Me.CargarRecibosToolStripMenuItem.Name = "CargarRecibosToolStripMenuItem"
+        Me.CargarRecibosToolStripMenuItem.Size = New System.Drawing.Size(261, 22)
+        Me.CargarRecibosToolStripMenuItem.Text = "Cargar recibos del período"
+        '
+        'BorrarTodosLosRecibosDelPeríodoToolStripMenuItem
+        '
+        Me.BorrarTodosLosRecibosDelPeríodoToolStripMenuItem.Name = "BorrarTodosLosRecibosDelPeríodoToolStripMenuItem"
+        Me.BorrarTodosLosRecibosDelPeríodoToolStripMenuItem.Size = New System.Drawing.Size(261, 22)
+        Me.BorrarTodosLosRecibosDelPeríodoToolStripMenuItem.Text = "Borrar todos los recibos del período"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'SalirToolStripButton
+        '
+        Me.SalirToolStripButton.Image = My.Resources.Resources.shell32_2211
+        Me.SalirToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SalirToolStripButton.Name = "SalirToolStripButton"
+        Me.SalirToolStripButton.Size = New System.Drawing.Size(49, 22)
+        Me.SalirToolStripButton.Text = "&Salir"
+        '
+        'dg
+        '
+        Me.dg.AllowUserToAddRows = False
+        Me.dg.AllowUserToDeleteRows = False
+        DataGridViewCellStyle4.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.dg.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.dg.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg.BackgroundColor = System.Drawing.Color.White
+        Me.dg.BorderStyle = System.Windows.Forms.BorderStyle.None
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle5.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
+        Me.dg.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcAnio, Me.dgcMes, Me.dgcPeriodo, Me.dgcLiquidacion, Me.dgcLegajo, Me.Column2, Me.Column1, Me.Column6, Me.dgcF_alta, Me.Column7, Me.Column9, Me.Column8, Me.Column3, Me.Column4, Me.Column19, Me.Column20, Me.Column21, Me.Column22, Me.Column23, Me.Column24, Me.Column26, Me.Column27, Me.Column25, Me.Column10, Me.Column11, Me.Column15, Me.Column13, Me.Column14, Me.Column12, Me.Column18, Me.Column28, Me.Column5, Me.Column16, Me.Column29, Me.Column30, Me.Column32, Me.Column33, Me.dgcUsuario})
+        Me.dg.Location = New System.Drawing.Point(0, 28)
+        Me.dg.Name = "dg"
+        Me.dg.ReadOnly = True
+        Me.dg.RowTemplate.Height = 44
+        Me.dg.Size = New System.Drawing.Size(984, 508)
+        Me.dg.TabIndex = 11
+        '
+        'dgcAnio
+        '
+        Me.dgcAnio.DataPropertyName = "ANIO"
+        Me.dgcAnio.HeaderText = "ANIO"
+        Me.dgcAnio.Name = "dgcAnio"
+        Me.dgcAnio.ReadOnly = True
+        Me.dgcAnio.Visible = False
+        '
+        'dgcMes
+        '
+        Me.dgcMes.DataPropertyName = "MES"
+        Me.dgcMes.HeaderText = "MES"
+        Me.dgcMes.Name = "dgcMes"
+        Me.dgcMes.ReadOnly = True
+        Me.dgcMes.Visible = False
+        '
+        'dgcPeriodo
+        '
+        Me.dgcPeriodo.DataPropertyName = "PERIODO"
+        Me.dgcPeriodo.HeaderText = "PERIODO"
+        Me.dgcPeriodo.Name = "dgcPeriodo"
+        Me.dgcPeriodo.ReadOnly = True
+        Me.dgcPeriodo.Width = 80
+        '
+        'dgcLiquidacion
+        '
+        Me.dgcLiquidacion.DataPropertyName = "LIQUIDACION"
+        Me.dgcLiquidacion.HeaderText = "Nº DE LIQ."
+        Me.dgcLiquidacion.Name = "dgcLiquidacion"
+        Me.dgcLiquidacion.ReadOnly = True
+        Me.dgcLiquidacion.Width = 80
+        '
+        'dgcLegajo
+        '
+        Me.dgcLegajo.DataPropertyName = "LEGAJO"
+        Me.dgcLegajo.HeaderText = "LEGAJO"
+        Me.dgcLegajo.Name = "dgcLegajo"
+        Me.dgcLegajo.ReadOnly = True
+        '
+        'Column2
+        '
+        Me.Column2.DataPropertyName = "NOMBRE"
+        Me.Column2.HeaderText = "NOMBRE"
+        Me.Column2.Name = "Column2"
+        Me.Column2.ReadOnly = True
+        Me.Column2.Width = 200
+        '
+        'Column1
+        '
+        Me.Column1.DataPropertyName = "TIPO_DOCUMENTO"
+        Me.Column1.HeaderText = "TIPO DOCUMENTO"
+        Me.Column1.Name = "Column1"
+        Me.Column1.ReadOnly = True
+        Me.Column1.Width = 130
+        '
+        'Column6
+        '
+        Me.Column6.DataPropertyName = "NUMERO_DOCUMENTO"
+        Me.Column6.HeaderText = "Nº DOCUMENTO"
+        Me.Column6.Name = "Column6"
+        Me.Column6.ReadOnly = True
+        '
+        'dgcF_alta
+        '
+        Me.dgcF_alta.DataPropertyName = "FECHA"
+        DataGridViewCellStyle1.Format = "d"
+        Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgcF_alta.HeaderText = "FECHA"
+        Me.dgcF_alta.Name = "dgcF_alta"
+        Me.dgcF_alta.ReadOnly = True
+        '
+        'Column7
+        '
+        Me.Column7.DataPropertyName = "CUIL"
+        Me.Column7.HeaderText = "CUIL"
+        Me.Column7.Name = "Column7"
+        Me.Column7.ReadOnly = True
+        '
+        'Column9
+        '
+        Me.Column9.DataPropertyName = "ESTADO_CIVIL"
+        Me.Column9.HeaderText = "ESTADO CIVIL"
+        Me.Column9.Name = "Column9"
+        Me.Column9.ReadOnly = True
+        Me.Column9.Width = 150
+        '
+        'Column8
+        '
+        Me.Column8.DataPropertyName = "SEXO"
+        Me.Column8.HeaderText = "SEXO"
+        Me.Column8.Name = "Column8"
+        Me.Column8.ReadOnly = True
+        '
+        'Column3
+        '
+        Me.Column3.DataPropertyName = "INGRESO"
+        DataGridViewCellStyle2.Format = "d"
+        Me.Column3.DefaultCellStyle = DataGridViewCellStyle2
+        Me.Column3.HeaderText = "INGRESO"
+        Me.Column3.Name = "Column3"
+        Me.Column3.ReadOnly = True
+        '
+        'Column4
+        '
+        Me.Column4.DataPropertyName = "EGRESO"
+        DataGridViewCellStyle3.Format = "d"
+        Me.Column4.DefaultCellStyle = DataGridViewCellStyle3
+        Me.Column4.HeaderText = "EGRESO"
+        Me.Column4.Name = "Column4"
+        Me.Column4.ReadOnly = True
+        '
+        'Column19
+        '
+        Me.Column19.DataPropertyName = "DESCRIPCION_CATEGORIA"
+        Me.Column19.HeaderText = "CATEGORIA"
+        Me.Column19.Name = "Column19"
+        Me.Column19.ReadOnly = True
+        '
+        'Column20
+        '
+        Me.Column20.DataPropertyName = "FECHA_CATEGORIA"
+        DataGridViewCellStyle6.Format = "d"
+        Me.Column20.DefaultCellStyle = DataGridViewCellStyle6
+        Me.Column20.HeaderText = "FECHA CATEGORIA"
+        Me.Column20.Name = "Column20"
+        Me.Column20.ReadOnly = True
+        Me.Column20.Width = 140
+        '
+        'Column21
+        '
+        Me.Column21.DataPropertyName = "DESCRIPCION_CONVENIO"
+        Me.Column21.HeaderText = "CONVENIO"
+        Me.Column21.Name = "Column21"
+        Me.Column21.ReadOnly = True
+        '
+        'Column22
+        '
+        Me.Column22.DataPropertyName = "FUNCION"
+        Me.Column22.HeaderText = "FUNCION"
+        Me.Column22.Name = "Column22"
+        Me.Column22.ReadOnly = True
+        '
+        'Column23
+        '
+        Me.Column23.DataPropertyName = "DESCRIPCION_AREA"
+        Me.Column23.HeaderText = "AREA"
+        Me.Column23.Name = "Column23"
+        Me.Column23.ReadOnly = True
+        Me.Column23.Width = 200
+        '
+        'Column24
+        '
+        Me.Column24.DataPropertyName = "DESCRIPCION_PARTICION"
+        Me.Column24.HeaderText = "PARTICION"
+        Me.Column24.Name = "Column24"
+        Me.Column24.ReadOnly = True
+        Me.Column24.Width = 200
+        '
+        'Column26
+        '
+        Me.Column26.DataPropertyName = "NUMERO_PLANILLA"
+        DataGridViewCellStyle7.Format = "000000"
+        Me.Column26.DefaultCellStyle = DataGridViewCellStyle7
+        Me.Column26.HeaderText = "NUMERO PLANILLA"
+        Me.Column26.Name = "Column26"
+        Me.Column26.ReadOnly = True
+        Me.Column26.Width = 140
+        '
+        'Column27
+        '
+        Me.Column27.DataPropertyName = "NUMERO_RECIBO"
+        DataGridViewCellStyle8.Format = "000000"
+        Me.Column27.DefaultCellStyle = DataGridViewCellStyle8
+        Me.Column27.HeaderText = "NUMERO RECIBO"
+        Me.Column27.Name = "Column27"
+        Me.Column27.ReadOnly = True
+        Me.Column27.Width = 130
+        '
+        'Column25
+        '
+        Me.Column25.DataPropertyName = "CORTE_CONTROL"
+        Me.Column25.HeaderText = "CORTE CONTROL"
+        Me.Column25.Name = "Column25"
+        Me.Column25.ReadOnly = True
+        Me.Column25.Width = 130
+        '
+        'Column10
+        '
+        Me.Column10.DataPropertyName = "TITULO"
+        Me.Column10.HeaderText = "TITULO"
+        Me.Column10.Name = "Column10"
+        Me.Column10.ReadOnly = True
+        '
+        'Column11
+        '
+        Me.Column11.DataPropertyName = "ANTIGUEDAD_ACUMULADA"
+        Me.Column11.HeaderText = "ANTI. RECONOCIDA"
+        Me.Column11.Name = "Column11"
+        Me.Column11.ReadOnly = True
+        Me.Column11.Width = 150
+        '
+        'Column15
+        '
+        Me.Column15.DataPropertyName = "ANTIGUEDAD"
+        Me.Column15.HeaderText = "ANTI."
+        Me.Column15.Name = "Column15"
+        Me.Column15.ReadOnly = True
+        '
+        'Column13
+        '
+        Me.Column13.DataPropertyName = "DESCRIPCION_SITUACION"
+        Me.Column13.HeaderText = "SITUACION DE REVISTA"
+        Me.Column13.Name = "Column13"
+        Me.Column13.ReadOnly = True
+        Me.Column13.Width = 160
+        '
+        'Column14
+        '
+        Me.Column14.DataPropertyName = "DESCRIPCION_TIPO_TABLA_DEDUCCION_GANANCIAS"
+        Me.Column14.HeaderText = "GANANCIAS"
+        Me.Column14.Name = "Column14"
+        Me.Column14.ReadOnly = True
+        Me.Column14.Width = 250
+        '
+        'Column12
+        '
+        Me.Column12.DataPropertyName = "DESCRIPCION_TIPO_CONDICION"
+        Me.Column12.HeaderText = "CONDICION"
+        Me.Column12.Name = "Column12"
+        Me.Column12.ReadOnly = True
+        Me.Column12.Width = 120
+        '
+        'Column18
+        '
+        Me.Column18.DataPropertyName = "DESCRIPCION_DEJO_TIPO_PORCENTAJE_DEJOS"
+        Me.Column18.HeaderText = "REGIMEN IPS"
+        Me.Column18.Name = "Column18"
+        Me.Column18.ReadOnly = True
+        Me.Column18.Width = 140
+        '
+        'Column28
+        '
+        Me.Column28.DataPropertyName = "BASICO"
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle9.Format = "N2"
+        DataGridViewCellStyle9.NullValue = Nothing
+        Me.Column28.DefaultCellStyle = DataGridViewCellStyle9
+        Me.Column28.HeaderText = "BASICO"
+        Me.Column28.Name = "Column28"
+        Me.Column28.ReadOnly = True
+        '
+        'Column5
+        '
+        Me.Column5.DataPropertyName = "TOTAL_BRUTO"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle10.Format = "N2"
+        Me.Column5.DefaultCellStyle = DataGridViewCellStyle10
+        Me.Column5.HeaderText = "SUELDO BRUTO"
+        Me.Column5.Name = "Column5"
+        Me.Column5.ReadOnly = True
+        Me.Column5.Width = 120
+        '
+        'Column16
+        '
+        Me.Column16.DataPropertyName = "TOTAL_ASIGNACION_FAMILIAR"
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle11.Format = "N2"
+        Me.Column16.DefaultCellStyle = DataGridViewCellStyle11
+        Me.Column16.HeaderText = "TOTAL AS. FAMILIAR"
+        Me.Column16.Name = "Column16"
+        Me.Column16.ReadOnly = True
+        Me.Column16.Width = 150
+        '
+        'Column29
+        '
+        Me.Column29.DataPropertyName = "NETO"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle12.Format = "N2"
+        Me.Column29.DefaultCellStyle = DataGridViewCellStyle12
+        Me.Column29.HeaderText = "SUELDO NETO"
+        Me.Column29.Name = "Column29"
+        Me.Column29.ReadOnly = True
+        '
+        'Column30
+        '
+        Me.Column30.DataPropertyName = "COMPROMISO"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle13.Format = "N2"
+        Me.Column30.DefaultCellStyle = DataGridViewCellStyle13
+        Me.Column30.HeaderText = "COMPROMISO"
+        Me.Column30.Name = "Column30"
+        Me.Column30.ReadOnly = True
+        Me.Column30.Width = 120
+        '
+        'Column32
+        '
+        Me.Column32.DataPropertyName = "DESCRIPCION_LIQUIDACION"
+        Me.Column32.HeaderText = "DESCRIPCION LIQ."
+        Me.Column32.Name = "Column32"
+        Me.Column32.ReadOnly = True
+        Me.Column32.Width = 200
+        '
+        'Column33
+        '
+        Me.Column33.DataPropertyName = "F_ALTA"
+        Me.Column33.HeaderText = "F_ALTA"
+        Me.Column33.Name = "Column33"
+        Me.Column33.ReadOnly = True
+        '
+        'dgcUsuario
+        '
+        Me.dgcUsuario.DataPropertyName = "USUARIO"
+        Me.dgcUsuario.HeaderText = "USUARIO"
+        Me.dgcUsuario.Name = "dgcUsuario"
+        Me.dgcUsuario.ReadOnly = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel2, Me.ToolStripStatusLabel1, Me.RegistrosToolStripStatusLabel1, Me.ToolStripStatusLabel3, Me.TotalNetoToolStripStatusLabel4, Me.ToolStripStatusLabel4, Me.TotalCompromisoToolStripStatusLabel5, Me.PBToolStripProgressBar1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 537)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 12
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel2
+        '
+        Me.ToolStripStatusLabel2.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel2.Name = "ToolStripStatusLabel2"
+        Me.ToolStripStatusLabel2.Size = New System.Drawing.Size(68, 19)
+        Me.ToolStripStatusLabel2.Text = "ESC -> Salir"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(62, 19)
+        Me.ToolStripStatusLabel1.Text = "REGISTRO:"
+        '
+        'RegistrosToolStripStatusLabel1
+        '
+        Me.RegistrosToolStripStatusLabel1.AutoSize = False
+        Me.RegistrosToolStripStatusLabel1.BackColor = System.Drawing.Color.White
+        Me.RegistrosToolStripStatusLabel1.Name = "RegistrosToolStripStatusLabel1"
+        Me.RegistrosToolStripStatusLabel1.Size = New System.Drawing.Size(100, 19)
+        Me.RegistrosToolStripStatusLabel1.Text = "0"
+        Me.RegistrosToolStripStatusLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'ToolStripStatusLabel3
+        '
+        Me.ToolStripStatusLabel3.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel3.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.ToolStripStatusLabel3.Name = "ToolStripStatusLabel3"
+        Me.ToolStripStatusLabel3.Size = New System.Drawing.Size(81, 19)
+        Me.ToolStripStatusLabel3.Text = "TOTAL NETO: "
+        '
+        'TotalNetoToolStripStatusLabel4
+        '
+        Me.TotalNetoToolStripStatusLabel4.AutoSize = False
+        Me.TotalNetoToolStripStatusLabel4.BackColor = System.Drawing.SystemColors.InactiveCaption
+        Me.TotalNetoToolStripStatusLabel4.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TotalNetoToolStripStatusLabel4.ForeColor = System.Drawing.Color.Black
+        Me.TotalNetoToolStripStatusLabel4.Name = "TotalNetoToolStripStatusLabel4"
+        Me.TotalNetoToolStripStatusLabel4.Size = New System.Drawing.Size(100, 19)
+        Me.TotalNetoToolStripStatusLabel4.Text = "0"
+        Me.TotalNetoToolStripStatusLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'ToolStripStatusLabel4
+        '
+        Me.ToolStripStatusLabel4.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel4.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.ToolStripStatusLabel4.Name = "ToolStripStatusLabel4"
+        Me.ToolStripStatusLabel4.Size = New System.Drawing.Size(132, 19)
+        Me.ToolStripStatusLabel4.Text = "TOTAL COMPROMISO: "
+        '
+        'TotalCompromisoToolStripStatusLabel5
+        '
+        Me.TotalCompromisoToolStripStatusLabel5.AutoSize = False
+        Me.TotalCompromisoToolStripStatusLabel5.BackColor = System.Drawing.SystemColors.InactiveCaption
+        Me.TotalCompromisoToolStripStatusLabel5.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TotalCompromisoToolStripStatusLabel5.ForeColor = System.Drawing.Color.Black
+        Me.TotalCompromisoToolStripStatusLabel5.Name = "TotalCompromisoToolStripStatusLabel5"
+        Me.TotalCompromisoToolStripStatusLabel5.Size = New System.Drawing.Size(100, 19)
+        Me.TotalCompromisoToolStripStatusLabel5.Text = "0"
+        Me.TotalCompromisoToolStripStatusLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'PBToolStripProgressBar1
+        '
+        Me.PBToolStripProgressBar1.Name = "PBToolStripProgressBar1"
+        Me.PBToolStripProgressBar1.Size = New System.Drawing.Size(200, 18)
+        Me.PBToolStripProgressBar1.Visible = False
+        '
+        'frmListadosMovimientosLiquidacionRecibos
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(984, 561)
+        Me.Controls.Add(Me.dg)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.KeyPreview = True
+        Me.Name = "frmListadosMovimientosLiquidacionRecibos"
+        Me.Text = "Recibos"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents SalirToolStripButton As ToolStripButton
+    Friend WithEvents BuscarToolStripButton1 As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents dg As DataGridView
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents ImprimirSeleccionToolStripButton As ToolStripButton
+    Friend WithEvents ImprimirTodoToolStripButton As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents MailToolStripButton As ToolStripButton
+    Friend WithEvents PBToolStripProgressBar1 As ToolStripProgressBar
+    Friend WithEvents ToolStripStatusLabel3 As ToolStripStatusLabel
+    Friend WithEvents TotalNetoToolStripStatusLabel4 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As ToolStripStatusLabel
+    Friend WithEvents TotalCompromisoToolStripStatusLabel5 As ToolStripStatusLabel
+    Friend WithEvents dgcAnio As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMes As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPeriodo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcLiquidacion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_alta As DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As DataGridViewTextBoxColumn
+    Friend WithEvents Column19 As DataGridViewTextBoxColumn
+    Friend WithEvents Column20 As DataGridViewTextBoxColumn
+    Friend WithEvents Column21 As DataGridViewTextBoxColumn
+    Friend WithEvents Column22 As DataGridViewTextBoxColumn
+    Friend WithEvents Column23 As DataGridViewTextBoxColumn
+    Friend WithEvents Column24 As DataGridViewTextBoxColumn
+    Friend WithEvents Column26 As DataGridViewTextBoxColumn
+    Friend WithEvents Column27 As DataGridViewTextBoxColumn
+    Friend WithEvents Column25 As DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As DataGridViewTextBoxColumn
+    Friend WithEvents Column18 As DataGridViewTextBoxColumn
+    Friend WithEvents Column28 As DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As DataGridViewTextBoxColumn
+    Friend WithEvents Column29 As DataGridViewTextBoxColumn
+    Friend WithEvents Column30 As DataGridViewTextBoxColumn
+    Friend WithEvents Column32 As DataGridViewTextBoxColumn
+    Friend WithEvents Column33 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario As DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripDropDownButton1 As ToolStripDropDownButton
+    Friend WithEvents InsertarPeríodoActualToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BorrarPeríodoActualToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents CargarRecibosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BorrarTodosLosRecibosDelPeríodoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ImprimirGananciasToolStripButton2 As ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+End Class

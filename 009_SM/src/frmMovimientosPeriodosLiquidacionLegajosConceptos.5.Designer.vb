@@ -1,0 +1,67 @@
+Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgcCantidadComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoMonto As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMonto_condicion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMonto_codigo_categoria As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMonto_codigo_area As DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoValido As DataGridViewCheckBoxColumn
+    Friend WithEvents dgcValido_condicion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteImporte As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_condicion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_codigo_categoria As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_codigo_area As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioPrecio As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecio_condicion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecio_codigo_categoria As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecio_codigo_area As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirIncluir As DataGridViewCheckBoxColumn
+    Friend WithEvents dgcIncluir_condicion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluir_codigo_categoria As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluir_codigo_area As DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajeLegajo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajeNombre As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajePorcentaje As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentaje_condicion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentaje_codigo_categoria As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentaje_codigo_area As DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajeComentarios As DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As DataGridViewTextBoxColumn
+    Friend WithEvents cmdImportarPeriodoTodo As Button
+    Friend WithEvents cmdImportarPeriodoImporteTodo As Button
+    Friend WithEvents cmdImportarPeriodoPorcentajeTodo As Button
+    Friend WithEvents cmdImportarPeriodoPrecioTodo As Button
+    Friend WithEvents cmdImportarPeriodoCantidadTodo As Button
+    Friend WithEvents cmdImportarPeriodoMontoTodo As Button
+    Friend WithEvents cmdImportarPeriodoIncluirTodo As Button
+
+End Class

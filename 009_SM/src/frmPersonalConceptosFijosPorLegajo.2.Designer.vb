@@ -1,0 +1,56 @@
+Partial Class frmPersonalConceptosFijosPorLegajo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents txtNombre As Label
+    Friend WithEvents txtLegajo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageVigencia As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageImporte As System.Windows.Forms.TabPage
+    Friend WithEvents TabPagePorcentaje As System.Windows.Forms.TabPage
+    Friend WithEvents TabPagePrecio As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageCantidad As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageMonto As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageIncluir As System.Windows.Forms.TabPage
+    Friend WithEvents dgVigencia As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents cmdCopiarDesde As System.Windows.Forms.Button
+    Friend WithEvents dgImporte As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdBorrarPorcentaje As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoPorcentaje As System.Windows.Forms.Button
+    Friend WithEvents dgPorcentaje As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdBorrarPrecio As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoPrecio As System.Windows.Forms.Button
+    Friend WithEvents dgPrecio As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdBorrarCantidad As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoCantidad As System.Windows.Forms.Button
+    Friend WithEvents dgCantidad As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdBorrarMonto As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoMonto As System.Windows.Forms.Button
+    Friend WithEvents dgMonto As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdBorrarIncluir As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoIncluir As System.Windows.Forms.Button
+    Friend WithEvents cmdBorrarImporte As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoImporte As System.Windows.Forms.Button
+    Friend WithEvents cmdBorrarVigencia As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoVigencia As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmdModificarImporte As System.Windows.Forms.Button
+    Friend WithEvents cmdModificarPorcentaje As System.Windows.Forms.Button
+    Friend WithEvents cmdModificarPrecio As System.Windows.Forms.Button
+    Friend WithEvents cmdModificarCantidad As System.Windows.Forms.Button
+    Friend WithEvents cmdModificarMonto As System.Windows.Forms.Button
+    Friend WithEvents cmdModificarIncluir As System.Windows.Forms.Button
+    Friend WithEvents cmdModificarVigencia As System.Windows.Forms.Button
+    Friend WithEvents dgIncluir As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageValido As System.Windows.Forms.TabPage
+    Friend WithEvents cmdModificarValido As System.Windows.Forms.Button
+    Friend WithEvents cmdBorrarValido As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevoValido As System.Windows.Forms.Button
+    Friend WithEvents dgValido As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdBuscarLegajo As System.Windows.Forms.Button
+    Friend WithEvents dgcImporteCodigo As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteDescripcion As DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteImporte As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmPersonalLegajos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label45 As Label
+    Friend WithEvents txtArea As ComboBox
+    Friend WithEvents Label38 As Label
+    Friend WithEvents txtTipo_cuil As ComboBox
+    Friend WithEvents txtResolucion_situacion As TextBox
+    Friend WithEvents Label44 As Label
+    Friend WithEvents txtFecha_situacion As MaskedTextBox
+    Friend WithEvents Label43 As Label
+    Friend WithEvents txtAntiguedad_acumulada As TextBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents txtCondicion As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents txtCodigo_situacion As ComboBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtEgreso As MaskedTextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents txtIngreso As MaskedTextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents txtCuil As MaskedTextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents txtFecha_categoria As MaskedTextBox
+    Friend WithEvents Label51 As Label
+    Friend WithEvents txtDescripcion_categoria As Label
+    Friend WithEvents txtCodigo_categoria As TextBox
+    Friend WithEvents txtResolucion_categoria As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents TabSICOSS2 As TabPage
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents txtSICOSS_porc_aporte_adicional_ss As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents GroupBox9 As GroupBox
+    Friend WithEvents txtSICOSS_porc_td As TextBox
+    Friend WithEvents Label37 As Label
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents GroupBox14 As GroupBox
+    Friend WithEvents lbxGrupos As CheckedListBox
+    Friend WithEvents GroupBox19 As GroupBox
+    Friend WithEvents GroupBox18 As GroupBox
+    Friend WithEvents GroupBox17 As GroupBox
+    Friend WithEvents chkSICOSS_scvo As CheckBox
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents txtCorte_control As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents txtDEJOS_Descripcion_funcion As Label
+    Friend WithEvents txtDejos_regjub As ComboBox
+    Friend WithEvents cmdBuscarCategoria As Button
+    Friend WithEvents cmdBuscarFuncionDejos As Button
+    Friend WithEvents cmdBuscarLugarPagoDejos As Button
+End Class

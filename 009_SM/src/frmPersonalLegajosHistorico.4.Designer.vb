@@ -1,0 +1,4 @@
+Partial Class frmPersonalLegajosHistorico
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,43 @@
+Imports BrimeLin
+
+Public Class frmListadosMovimientosMensualListadoConceptos_pantalla_liquidacion
+
+    ''' <summary>
+    ''' Set by the caller before the form is shown: the month (year and month) and the concept
+    ''' whose receipt lines are listed.
+    ''' </summary>
+    Public anio As Short
+    Public mes As Short
+    Public codigo As Integer
+
+    Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the receipt lines of the concept for the liquidación picked in the list, with the totals
+    ''' of quantity and amount.
+    ''' </summary>
+    Private Sub lv_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lv.SelectedIndexChanged
+
+        dg.DataSource = Nothing
+        If lv.SelectedItems.Count = 0 Then
+            txtTotal_cantidad.Text = Format(0, "#,###,##0.00")
+            txtTotal_monto.Text = Format(0, "#,###,##0.00")
+            Exit Sub
+        End If
+
+        Dim filtro As cFiltroRecibos = FiltroMes(anio, mes)
+        filtro.AgregarCodigo("LIQUIDACION", lv.SelectedItems(0).SubItems(1).Text)
+
+        Dim dt As DataTable = RecibosConConcepto(filtro, codigo)
+        dg.AutoGenerateColumns = False
+        dg.DataSource = dt
+
+        txtTotal_cantidad.Text = Format(Sumar(dt, "CANTIDAD"), "#,###,##0.00")
+        txtTotal_monto.Text = Format(Sumar(dt, "MONTO"), "#,###,##0.00")
+        RegistrosToolStripStatusLabel.Text = "Registros: " & dt.Rows.Count.ToString
+
+    End Sub
+
+End Class

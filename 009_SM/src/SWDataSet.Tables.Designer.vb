@@ -1,0 +1,1854 @@
+' Typed DataSet SWDataSet: the tables, columns and rows its callers use (no .xsd ships with the code).
+Option Strict Off
+Option Explicit On
+
+Partial Class SWDataSet
+    Private tableLIQUIDACIONES As LIQUIDACIONESDataTable
+
+    Private tableLIQUIDACIONES_RECIBOS As LIQUIDACIONES_RECIBOSDataTable
+
+    Private tableLIQUIDACIONES_RECIBOS_CONCEPTOS As LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable
+
+    Public Sub New()
+        MyBase.New
+        Me.BeginInit
+        Me.InitClass
+        Me.EndInit
+    End Sub
+
+    Public ReadOnly Property LIQUIDACIONES() As LIQUIDACIONESDataTable
+        Get
+            Return Me.tableLIQUIDACIONES
+        End Get
+    End Property
+
+    Public ReadOnly Property LIQUIDACIONES_RECIBOS() As LIQUIDACIONES_RECIBOSDataTable
+        Get
+            Return Me.tableLIQUIDACIONES_RECIBOS
+        End Get
+    End Property
+
+    Public ReadOnly Property LIQUIDACIONES_RECIBOS_CONCEPTOS() As LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable
+        Get
+            Return Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS
+        End Get
+    End Property
+
+    Public Overrides Function Clone() As Global.System.Data.DataSet
+        Dim cln As SWDataSet = CType(MyBase.Clone, SWDataSet)
+        cln.InitVars
+        Return cln
+    End Function
+
+    Friend Sub InitVars()
+        Me.tableLIQUIDACIONES = CType(MyBase.Tables("LIQUIDACIONES"), LIQUIDACIONESDataTable)
+        If (Not (Me.tableLIQUIDACIONES) Is Nothing) Then
+            Me.tableLIQUIDACIONES.InitVars
+        End If
+        Me.tableLIQUIDACIONES_RECIBOS = CType(MyBase.Tables("LIQUIDACIONES_RECIBOS"), LIQUIDACIONES_RECIBOSDataTable)
+        If (Not (Me.tableLIQUIDACIONES_RECIBOS) Is Nothing) Then
+            Me.tableLIQUIDACIONES_RECIBOS.InitVars
+        End If
+        Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS = CType(MyBase.Tables("LIQUIDACIONES_RECIBOS_CONCEPTOS"), LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable)
+        If (Not (Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS) Is Nothing) Then
+            Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.InitVars
+        End If
+    End Sub
+
+    Private Sub InitClass()
+        Me.DataSetName = "SWDataSet"
+        Me.tableLIQUIDACIONES = New LIQUIDACIONESDataTable()
+        MyBase.Tables.Add(Me.tableLIQUIDACIONES)
+        Me.tableLIQUIDACIONES_RECIBOS = New LIQUIDACIONES_RECIBOSDataTable()
+        MyBase.Tables.Add(Me.tableLIQUIDACIONES_RECIBOS)
+        Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS = New LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable()
+        MyBase.Tables.Add(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS)
+    End Sub
+
+    Partial Public Class LIQUIDACIONESDataTable
+        Inherits Global.System.Data.TypedTableBase(Of LIQUIDACIONESRow)
+
+        Private columnANIO As Global.System.Data.DataColumn
+
+        Private columnMES As Global.System.Data.DataColumn
+
+        Private columnLIQUIDACION As Global.System.Data.DataColumn
+
+        Private columnTIPO As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION As Global.System.Data.DataColumn
+
+        Private columnGRUPO As Global.System.Data.DataColumn
+
+        Private columnCOMENTARIOS As Global.System.Data.DataColumn
+
+        Private columnCERRADO As Global.System.Data.DataColumn
+
+        Private columnFECHA_RETENCION As Global.System.Data.DataColumn
+
+        Private columnLUGAR_RETENCION As Global.System.Data.DataColumn
+
+        Private columnCLASE As Global.System.Data.DataColumn
+
+        Private columnDESDE As Global.System.Data.DataColumn
+
+        Private columnHASTA As Global.System.Data.DataColumn
+
+        Private columnFECHA_LIQUIDACION As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "LIQUIDACIONES"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+
+        Public ReadOnly Property ANIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnANIO
+            End Get
+        End Property
+
+        Public ReadOnly Property MESColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMES
+            End Get
+        End Property
+
+        Public ReadOnly Property LIQUIDACIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLIQUIDACION
+            End Get
+        End Property
+
+        Public ReadOnly Property TIPOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTIPO
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION
+            End Get
+        End Property
+
+        Public ReadOnly Property GRUPOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnGRUPO
+            End Get
+        End Property
+
+        Public ReadOnly Property COMENTARIOSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCOMENTARIOS
+            End Get
+        End Property
+
+        Public ReadOnly Property CERRADOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCERRADO
+            End Get
+        End Property
+
+        Public ReadOnly Property FECHA_RETENCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFECHA_RETENCION
+            End Get
+        End Property
+
+        Public ReadOnly Property LUGAR_RETENCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLUGAR_RETENCION
+            End Get
+        End Property
+
+        Public ReadOnly Property CLASEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCLASE
+            End Get
+        End Property
+
+        Public ReadOnly Property DESDEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESDE
+            End Get
+        End Property
+
+        Public ReadOnly Property HASTAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnHASTA
+            End Get
+        End Property
+
+        Public ReadOnly Property FECHA_LIQUIDACIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFECHA_LIQUIDACION
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As LIQUIDACIONESRow
+            Get
+                Return CType(Me.Rows(index), LIQUIDACIONESRow)
+            End Get
+        End Property
+
+        Public Event LIQUIDACIONESRowChanging As LIQUIDACIONESRowChangeEventHandler
+
+        Public Event LIQUIDACIONESRowChanged As LIQUIDACIONESRowChangeEventHandler
+
+        Public Event LIQUIDACIONESRowDeleting As LIQUIDACIONESRowChangeEventHandler
+
+        Public Event LIQUIDACIONESRowDeleted As LIQUIDACIONESRowChangeEventHandler
+
+        Public Overloads Sub AddLIQUIDACIONESRow(ByVal row As LIQUIDACIONESRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As LIQUIDACIONESDataTable = CType(MyBase.Clone, LIQUIDACIONESDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New LIQUIDACIONESDataTable()
+        End Function
+
+        Friend Sub InitVars()
+            Me.columnANIO = MyBase.Columns("ANIO")
+            Me.columnMES = MyBase.Columns("MES")
+            Me.columnLIQUIDACION = MyBase.Columns("LIQUIDACION")
+            Me.columnTIPO = MyBase.Columns("TIPO")
+            Me.columnDESCRIPCION = MyBase.Columns("DESCRIPCION")
+            Me.columnGRUPO = MyBase.Columns("GRUPO")
+            Me.columnCOMENTARIOS = MyBase.Columns("COMENTARIOS")
+            Me.columnCERRADO = MyBase.Columns("CERRADO")
+            Me.columnFECHA_RETENCION = MyBase.Columns("FECHA_RETENCION")
+            Me.columnLUGAR_RETENCION = MyBase.Columns("LUGAR_RETENCION")
+            Me.columnCLASE = MyBase.Columns("CLASE")
+            Me.columnDESDE = MyBase.Columns("DESDE")
+            Me.columnHASTA = MyBase.Columns("HASTA")
+            Me.columnFECHA_LIQUIDACION = MyBase.Columns("FECHA_LIQUIDACION")
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnANIO = New Global.System.Data.DataColumn("ANIO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnANIO)
+            Me.columnMES = New Global.System.Data.DataColumn("MES", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMES)
+            Me.columnLIQUIDACION = New Global.System.Data.DataColumn("LIQUIDACION", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLIQUIDACION)
+            Me.columnTIPO = New Global.System.Data.DataColumn("TIPO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTIPO)
+            Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION)
+            Me.columnGRUPO = New Global.System.Data.DataColumn("GRUPO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnGRUPO)
+            Me.columnCOMENTARIOS = New Global.System.Data.DataColumn("COMENTARIOS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCOMENTARIOS)
+            Me.columnCERRADO = New Global.System.Data.DataColumn("CERRADO", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCERRADO)
+            Me.columnFECHA_RETENCION = New Global.System.Data.DataColumn("FECHA_RETENCION", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_RETENCION)
+            Me.columnLUGAR_RETENCION = New Global.System.Data.DataColumn("LUGAR_RETENCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLUGAR_RETENCION)
+            Me.columnCLASE = New Global.System.Data.DataColumn("CLASE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCLASE)
+            Me.columnDESDE = New Global.System.Data.DataColumn("DESDE", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESDE)
+            Me.columnHASTA = New Global.System.Data.DataColumn("HASTA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnHASTA)
+            Me.columnFECHA_LIQUIDACION = New Global.System.Data.DataColumn("FECHA_LIQUIDACION", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_LIQUIDACION)
+            Me.columnANIO.AllowDBNull = False
+            Me.columnMES.AllowDBNull = False
+            Me.columnLIQUIDACION.AllowDBNull = False
+            Me.columnTIPO.AllowDBNull = False
+            Me.columnDESCRIPCION.AllowDBNull = False
+            Me.columnGRUPO.AllowDBNull = False
+            Me.columnCOMENTARIOS.AllowDBNull = False
+            Me.columnCERRADO.AllowDBNull = False
+            Me.columnFECHA_RETENCION.AllowDBNull = False
+            Me.columnLUGAR_RETENCION.AllowDBNull = False
+            Me.columnCLASE.AllowDBNull = False
+        End Sub
+
+        Public Function NewLIQUIDACIONESRow() As LIQUIDACIONESRow
+            Return CType(Me.NewRow, LIQUIDACIONESRow)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New LIQUIDACIONESRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(LIQUIDACIONESRow)
+        End Function
+
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent LIQUIDACIONESRowChanged(Me, New LIQUIDACIONESRowChangeEvent(CType(e.Row, LIQUIDACIONESRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent LIQUIDACIONESRowChanging(Me, New LIQUIDACIONESRowChangeEvent(CType(e.Row, LIQUIDACIONESRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent LIQUIDACIONESRowDeleted(Me, New LIQUIDACIONESRowChangeEvent(CType(e.Row, LIQUIDACIONESRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent LIQUIDACIONESRowDeleting(Me, New LIQUIDACIONESRowChangeEvent(CType(e.Row, LIQUIDACIONESRow), e.Action))
+        End Sub
+
+        Public Sub RemoveLIQUIDACIONESRow(ByVal row As LIQUIDACIONESRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+    End Class
+
+    Partial Public Class LIQUIDACIONESRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableLIQUIDACIONES As LIQUIDACIONESDataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableLIQUIDACIONES = CType(Me.Table, LIQUIDACIONESDataTable)
+        End Sub
+
+        Public Property ANIO() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.ANIOColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.ANIOColumn) = value
+            End Set
+        End Property
+
+        Public Property MES() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.MESColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.MESColumn) = value
+            End Set
+        End Property
+
+        Public Property LIQUIDACION() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.LIQUIDACIONColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.LIQUIDACIONColumn) = value
+            End Set
+        End Property
+
+        Public Property TIPO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.TIPOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.TIPOColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.DESCRIPCIONColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.DESCRIPCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property GRUPO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.GRUPOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.GRUPOColumn) = value
+            End Set
+        End Property
+
+        Public Property COMENTARIOS() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.COMENTARIOSColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.COMENTARIOSColumn) = value
+            End Set
+        End Property
+
+        Public Property CERRADO() As Boolean
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.CERRADOColumn), Boolean)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.CERRADOColumn) = value
+            End Set
+        End Property
+
+        Public Property FECHA_RETENCION() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.FECHA_RETENCIONColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.FECHA_RETENCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property LUGAR_RETENCION() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.LUGAR_RETENCIONColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.LUGAR_RETENCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property CLASE() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.CLASEColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.CLASEColumn) = value
+            End Set
+        End Property
+
+        Public Property DESDE() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.DESDEColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.DESDEColumn) = value
+            End Set
+        End Property
+
+        Public Property HASTA() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.HASTAColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.HASTAColumn) = value
+            End Set
+        End Property
+
+        Public Property FECHA_LIQUIDACION() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES.FECHA_LIQUIDACIONColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES.FECHA_LIQUIDACIONColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Class LIQUIDACIONESRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As LIQUIDACIONESRow
+
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As LIQUIDACIONESRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As LIQUIDACIONESRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Public Delegate Sub LIQUIDACIONESRowChangeEventHandler(ByVal sender As Object, ByVal e As LIQUIDACIONESRowChangeEvent)
+
+    Partial Public Class LIQUIDACIONES_RECIBOSDataTable
+        Inherits Global.System.Data.TypedTableBase(Of LIQUIDACIONES_RECIBOSRow)
+
+        Private columnANIO As Global.System.Data.DataColumn
+
+        Private columnMES As Global.System.Data.DataColumn
+
+        Private columnLIQUIDACION As Global.System.Data.DataColumn
+
+        Private columnLEGAJO As Global.System.Data.DataColumn
+
+        Private columnNOMBRE As Global.System.Data.DataColumn
+
+        Private columnFECHA As Global.System.Data.DataColumn
+
+        Private columnTIPO_DOCUMENTO As Global.System.Data.DataColumn
+
+        Private columnNUMERO_DOCUMENTO As Global.System.Data.DataColumn
+
+        Private columnCUIL As Global.System.Data.DataColumn
+
+        Private columnSEXO As Global.System.Data.DataColumn
+
+        Private columnESTADO_CIVIL As Global.System.Data.DataColumn
+
+        Private columnTITULO As Global.System.Data.DataColumn
+
+        Private columnINGRESO As Global.System.Data.DataColumn
+
+        Private columnEGRESO As Global.System.Data.DataColumn
+
+        Private columnANTIGUEDAD_ACUMULADA As Global.System.Data.DataColumn
+
+        Private columnCONDICION As Global.System.Data.DataColumn
+
+        Private columnCODIGO_SITUACION As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION_SITUACION As Global.System.Data.DataColumn
+
+        Private columnANTIGUEDAD As Global.System.Data.DataColumn
+
+        Private columnADHERENTES_OS As Global.System.Data.DataColumn
+
+        Private columnADHERENTES_SF As Global.System.Data.DataColumn
+
+        Private columnDEJOS_REGJUB As Global.System.Data.DataColumn
+
+        Private columnCODIGO_CATEGORIA As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
+
+        Private columnFECHA_CATEGORIA As Global.System.Data.DataColumn
+
+        Private columnCODIGO_CONVENIO As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION_CONVENIO As Global.System.Data.DataColumn
+
+        Private columnCODIGO_FUNCION As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION_FUNCION As Global.System.Data.DataColumn
+
+        Private columnCODIGO_AREA As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
+
+        Private columnCODIGO_PARTICION As Global.System.Data.DataColumn
+
+        Private columnDESCRIPCION_PARTICION As Global.System.Data.DataColumn
+
+        Private columnCORTE_CONTROL As Global.System.Data.DataColumn
+
+        Private columnNUMERO_PLANILLA As Global.System.Data.DataColumn
+
+        Private columnNUMERO_RECIBO As Global.System.Data.DataColumn
+
+        Private columnBASICO As Global.System.Data.DataColumn
+
+        Private columnNETO As Global.System.Data.DataColumn
+
+        Private columnCOMPROMISO As Global.System.Data.DataColumn
+
+        Private columnTIPO_TABLA_DEDUCCION_GANANCIAS As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "LIQUIDACIONES_RECIBOS"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+
+        Public ReadOnly Property ANIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnANIO
+            End Get
+        End Property
+
+        Public ReadOnly Property MESColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMES
+            End Get
+        End Property
+
+        Public ReadOnly Property LIQUIDACIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLIQUIDACION
+            End Get
+        End Property
+
+        Public ReadOnly Property LEGAJOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLEGAJO
+            End Get
+        End Property
+
+        Public ReadOnly Property NOMBREColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNOMBRE
+            End Get
+        End Property
+
+        Public ReadOnly Property FECHAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFECHA
+            End Get
+        End Property
+
+        Public ReadOnly Property TIPO_DOCUMENTOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTIPO_DOCUMENTO
+            End Get
+        End Property
+
+        Public ReadOnly Property NUMERO_DOCUMENTOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNUMERO_DOCUMENTO
+            End Get
+        End Property
+
+        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCUIL
+            End Get
+        End Property
+
+        Public ReadOnly Property SEXOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSEXO
+            End Get
+        End Property
+
+        Public ReadOnly Property ESTADO_CIVILColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnESTADO_CIVIL
+            End Get
+        End Property
+
+        Public ReadOnly Property TITULOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTITULO
+            End Get
+        End Property
+
+        Public ReadOnly Property INGRESOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnINGRESO
+            End Get
+        End Property
+
+        Public ReadOnly Property EGRESOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnEGRESO
+            End Get
+        End Property
+
+        Public ReadOnly Property ANTIGUEDAD_ACUMULADAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnANTIGUEDAD_ACUMULADA
+            End Get
+        End Property
+
+        Public ReadOnly Property CONDICIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCONDICION
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGO_SITUACIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO_SITUACION
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_SITUACIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_SITUACION
+            End Get
+        End Property
+
+        Public ReadOnly Property ANTIGUEDADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnANTIGUEDAD
+            End Get
+        End Property
+
+        Public ReadOnly Property ADHERENTES_OSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADHERENTES_OS
+            End Get
+        End Property
+
+        Public ReadOnly Property ADHERENTES_SFColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnADHERENTES_SF
+            End Get
+        End Property
+
+        Public ReadOnly Property DEJOS_REGJUBColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDEJOS_REGJUB
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGO_CATEGORIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO_CATEGORIA
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_CATEGORIA
+            End Get
+        End Property
+
+        Public ReadOnly Property FECHA_CATEGORIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFECHA_CATEGORIA
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGO_CONVENIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO_CONVENIO
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_CONVENIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_CONVENIO
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGO_FUNCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO_FUNCION
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_FUNCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_FUNCION
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGO_AREAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO_AREA
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_AREA
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGO_PARTICIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO_PARTICION
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_PARTICIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_PARTICION
+            End Get
+        End Property
+
+        Public ReadOnly Property CORTE_CONTROLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCORTE_CONTROL
+            End Get
+        End Property
+
+        Public ReadOnly Property NUMERO_PLANILLAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNUMERO_PLANILLA
+            End Get
+        End Property
+
+        Public ReadOnly Property NUMERO_RECIBOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNUMERO_RECIBO
+            End Get
+        End Property
+
+        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBASICO
+            End Get
+        End Property
+
+        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNETO
+            End Get
+        End Property
+
+        Public ReadOnly Property COMPROMISOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCOMPROMISO
+            End Get
+        End Property
+
+        Public ReadOnly Property TIPO_TABLA_DEDUCCION_GANANCIASColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTIPO_TABLA_DEDUCCION_GANANCIAS
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As LIQUIDACIONES_RECIBOSRow
+            Get
+                Return CType(Me.Rows(index), LIQUIDACIONES_RECIBOSRow)
+            End Get
+        End Property
+
+        Public Event LIQUIDACIONES_RECIBOSRowChanging As LIQUIDACIONES_RECIBOSRowChangeEventHandler
+
+        Public Event LIQUIDACIONES_RECIBOSRowChanged As LIQUIDACIONES_RECIBOSRowChangeEventHandler
+
+        Public Event LIQUIDACIONES_RECIBOSRowDeleting As LIQUIDACIONES_RECIBOSRowChangeEventHandler
+
+        Public Event LIQUIDACIONES_RECIBOSRowDeleted As LIQUIDACIONES_RECIBOSRowChangeEventHandler
+
+        Public Overloads Sub AddLIQUIDACIONES_RECIBOSRow(ByVal row As LIQUIDACIONES_RECIBOSRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As LIQUIDACIONES_RECIBOSDataTable = CType(MyBase.Clone, LIQUIDACIONES_RECIBOSDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New LIQUIDACIONES_RECIBOSDataTable()
+        End Function
+
+        Friend Sub InitVars()
+            Me.columnANIO = MyBase.Columns("ANIO")
+            Me.columnMES = MyBase.Columns("MES")
+            Me.columnLIQUIDACION = MyBase.Columns("LIQUIDACION")
+            Me.columnLEGAJO = MyBase.Columns("LEGAJO")
+            Me.columnNOMBRE = MyBase.Columns("NOMBRE")
+            Me.columnFECHA = MyBase.Columns("FECHA")
+            Me.columnTIPO_DOCUMENTO = MyBase.Columns("TIPO_DOCUMENTO")
+            Me.columnNUMERO_DOCUMENTO = MyBase.Columns("NUMERO_DOCUMENTO")
+            Me.columnCUIL = MyBase.Columns("CUIL")
+            Me.columnSEXO = MyBase.Columns("SEXO")
+            Me.columnESTADO_CIVIL = MyBase.Columns("ESTADO_CIVIL")
+            Me.columnTITULO = MyBase.Columns("TITULO")
+            Me.columnINGRESO = MyBase.Columns("INGRESO")
+            Me.columnEGRESO = MyBase.Columns("EGRESO")
+            Me.columnANTIGUEDAD_ACUMULADA = MyBase.Columns("ANTIGUEDAD_ACUMULADA")
+            Me.columnCONDICION = MyBase.Columns("CONDICION")
+            Me.columnCODIGO_SITUACION = MyBase.Columns("CODIGO_SITUACION")
+            Me.columnDESCRIPCION_SITUACION = MyBase.Columns("DESCRIPCION_SITUACION")
+            Me.columnANTIGUEDAD = MyBase.Columns("ANTIGUEDAD")
+            Me.columnADHERENTES_OS = MyBase.Columns("ADHERENTES_OS")
+            Me.columnADHERENTES_SF = MyBase.Columns("ADHERENTES_SF")
+            Me.columnDEJOS_REGJUB = MyBase.Columns("DEJOS_REGJUB")
+            Me.columnCODIGO_CATEGORIA = MyBase.Columns("CODIGO_CATEGORIA")
+            Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
+            Me.columnFECHA_CATEGORIA = MyBase.Columns("FECHA_CATEGORIA")
+            Me.columnCODIGO_CONVENIO = MyBase.Columns("CODIGO_CONVENIO")
+            Me.columnDESCRIPCION_CONVENIO = MyBase.Columns("DESCRIPCION_CONVENIO")
+            Me.columnCODIGO_FUNCION = MyBase.Columns("CODIGO_FUNCION")
+            Me.columnDESCRIPCION_FUNCION = MyBase.Columns("DESCRIPCION_FUNCION")
+            Me.columnCODIGO_AREA = MyBase.Columns("CODIGO_AREA")
+            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
+            Me.columnCODIGO_PARTICION = MyBase.Columns("CODIGO_PARTICION")
+            Me.columnDESCRIPCION_PARTICION = MyBase.Columns("DESCRIPCION_PARTICION")
+            Me.columnCORTE_CONTROL = MyBase.Columns("CORTE_CONTROL")
+            Me.columnNUMERO_PLANILLA = MyBase.Columns("NUMERO_PLANILLA")
+            Me.columnNUMERO_RECIBO = MyBase.Columns("NUMERO_RECIBO")
+            Me.columnBASICO = MyBase.Columns("BASICO")
+            Me.columnNETO = MyBase.Columns("NETO")
+            Me.columnCOMPROMISO = MyBase.Columns("COMPROMISO")
+            Me.columnTIPO_TABLA_DEDUCCION_GANANCIAS = MyBase.Columns("TIPO_TABLA_DEDUCCION_GANANCIAS")
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnANIO = New Global.System.Data.DataColumn("ANIO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnANIO)
+            Me.columnMES = New Global.System.Data.DataColumn("MES", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMES)
+            Me.columnLIQUIDACION = New Global.System.Data.DataColumn("LIQUIDACION", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLIQUIDACION)
+            Me.columnLEGAJO = New Global.System.Data.DataColumn("LEGAJO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLEGAJO)
+            Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNOMBRE)
+            Me.columnFECHA = New Global.System.Data.DataColumn("FECHA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA)
+            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTIPO_DOCUMENTO)
+            Me.columnNUMERO_DOCUMENTO = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUMERO_DOCUMENTO)
+            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCUIL)
+            Me.columnSEXO = New Global.System.Data.DataColumn("SEXO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSEXO)
+            Me.columnESTADO_CIVIL = New Global.System.Data.DataColumn("ESTADO_CIVIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnESTADO_CIVIL)
+            Me.columnTITULO = New Global.System.Data.DataColumn("TITULO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTITULO)
+            Me.columnINGRESO = New Global.System.Data.DataColumn("INGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnINGRESO)
+            Me.columnEGRESO = New Global.System.Data.DataColumn("EGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnEGRESO)
+            Me.columnANTIGUEDAD_ACUMULADA = New Global.System.Data.DataColumn("ANTIGUEDAD_ACUMULADA", GetType(Single), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnANTIGUEDAD_ACUMULADA)
+            Me.columnCONDICION = New Global.System.Data.DataColumn("CONDICION", GetType(Byte), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCONDICION)
+            Me.columnCODIGO_SITUACION = New Global.System.Data.DataColumn("CODIGO_SITUACION", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO_SITUACION)
+            Me.columnDESCRIPCION_SITUACION = New Global.System.Data.DataColumn("DESCRIPCION_SITUACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_SITUACION)
+            Me.columnANTIGUEDAD = New Global.System.Data.DataColumn("ANTIGUEDAD", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnANTIGUEDAD)
+            Me.columnADHERENTES_OS = New Global.System.Data.DataColumn("ADHERENTES_OS", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnADHERENTES_OS)
+            Me.columnADHERENTES_SF = New Global.System.Data.DataColumn("ADHERENTES_SF", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnADHERENTES_SF)
+            Me.columnDEJOS_REGJUB = New Global.System.Data.DataColumn("DEJOS_REGJUB", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDEJOS_REGJUB)
+            Me.columnCODIGO_CATEGORIA = New Global.System.Data.DataColumn("CODIGO_CATEGORIA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO_CATEGORIA)
+            Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
+            Me.columnFECHA_CATEGORIA = New Global.System.Data.DataColumn("FECHA_CATEGORIA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_CATEGORIA)
+            Me.columnCODIGO_CONVENIO = New Global.System.Data.DataColumn("CODIGO_CONVENIO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO_CONVENIO)
+            Me.columnDESCRIPCION_CONVENIO = New Global.System.Data.DataColumn("DESCRIPCION_CONVENIO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_CONVENIO)
+            Me.columnCODIGO_FUNCION = New Global.System.Data.DataColumn("CODIGO_FUNCION", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO_FUNCION)
+            Me.columnDESCRIPCION_FUNCION = New Global.System.Data.DataColumn("DESCRIPCION_FUNCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_FUNCION)
+            Me.columnCODIGO_AREA = New Global.System.Data.DataColumn("CODIGO_AREA", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO_AREA)
+            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
+            Me.columnCODIGO_PARTICION = New Global.System.Data.DataColumn("CODIGO_PARTICION", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCODIGO_PARTICION)
+            Me.columnDESCRIPCION_PARTICION = New Global.System.Data.DataColumn("DESCRIPCION_PARTICION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_PARTICION)
+            Me.columnCORTE_CONTROL = New Global.System.Data.DataColumn("CORTE_CONTROL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCORTE_CONTROL)
+            Me.columnNUMERO_PLANILLA = New Global.System.Data.DataColumn("NUMERO_PLANILLA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUMERO_PLANILLA)
+            Me.columnNUMERO_RECIBO = New Global.System.Data.DataColumn("NUMERO_RECIBO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUMERO_RECIBO)
+            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBASICO)
+            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNETO)
+            Me.columnCOMPROMISO = New Global.System.Data.DataColumn("COMPROMISO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCOMPROMISO)
+            Me.columnTIPO_TABLA_DEDUCCION_GANANCIAS = New Global.System.Data.DataColumn("TIPO_TABLA_DEDUCCION_GANANCIAS", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTIPO_TABLA_DEDUCCION_GANANCIAS)
+            Me.columnANIO.AllowDBNull = False
+            Me.columnMES.AllowDBNull = False
+            Me.columnLIQUIDACION.AllowDBNull = False
+            Me.columnLEGAJO.AllowDBNull = False
+            Me.columnNOMBRE.AllowDBNull = False
+            Me.columnFECHA.AllowDBNull = False
+            Me.columnTIPO_DOCUMENTO.AllowDBNull = False
+            Me.columnNUMERO_DOCUMENTO.AllowDBNull = False
+            Me.columnESTADO_CIVIL.AllowDBNull = False
+            Me.columnINGRESO.AllowDBNull = False
+            Me.columnANTIGUEDAD_ACUMULADA.AllowDBNull = False
+            Me.columnCONDICION.AllowDBNull = False
+            Me.columnCODIGO_SITUACION.AllowDBNull = False
+            Me.columnDESCRIPCION_SITUACION.AllowDBNull = False
+            Me.columnANTIGUEDAD.AllowDBNull = False
+            Me.columnADHERENTES_OS.AllowDBNull = False
+            Me.columnADHERENTES_SF.AllowDBNull = False
+            Me.columnDEJOS_REGJUB.AllowDBNull = False
+            Me.columnCODIGO_CATEGORIA.AllowDBNull = False
+            Me.columnDESCRIPCION_CATEGORIA.AllowDBNull = False
+            Me.columnCODIGO_CONVENIO.AllowDBNull = False
+            Me.columnDESCRIPCION_CONVENIO.AllowDBNull = False
+            Me.columnCODIGO_AREA.AllowDBNull = False
+            Me.columnDESCRIPCION_AREA.AllowDBNull = False
+            Me.columnCODIGO_PARTICION.AllowDBNull = False
+            Me.columnDESCRIPCION_PARTICION.AllowDBNull = False
+            Me.columnCORTE_CONTROL.AllowDBNull = False
+            Me.columnNUMERO_PLANILLA.AllowDBNull = False
+            Me.columnBASICO.AllowDBNull = False
+            Me.columnNETO.AllowDBNull = False
+            Me.columnCOMPROMISO.AllowDBNull = False
+        End Sub
+
+        Public Function NewLIQUIDACIONES_RECIBOSRow() As LIQUIDACIONES_RECIBOSRow
+            Return CType(Me.NewRow, LIQUIDACIONES_RECIBOSRow)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New LIQUIDACIONES_RECIBOSRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(LIQUIDACIONES_RECIBOSRow)
+        End Function
+
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent LIQUIDACIONES_RECIBOSRowChanged(Me, New LIQUIDACIONES_RECIBOSRowChangeEvent(CType(e.Row, LIQUIDACIONES_RECIBOSRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent LIQUIDACIONES_RECIBOSRowChanging(Me, New LIQUIDACIONES_RECIBOSRowChangeEvent(CType(e.Row, LIQUIDACIONES_RECIBOSRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent LIQUIDACIONES_RECIBOSRowDeleted(Me, New LIQUIDACIONES_RECIBOSRowChangeEvent(CType(e.Row, LIQUIDACIONES_RECIBOSRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent LIQUIDACIONES_RECIBOSRowDeleting(Me, New LIQUIDACIONES_RECIBOSRowChangeEvent(CType(e.Row, LIQUIDACIONES_RECIBOSRow), e.Action))
+        End Sub
+
+        Public Sub RemoveLIQUIDACIONES_RECIBOSRow(ByVal row As LIQUIDACIONES_RECIBOSRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+    End Class
+
+    Partial Public Class LIQUIDACIONES_RECIBOSRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableLIQUIDACIONES_RECIBOS As LIQUIDACIONES_RECIBOSDataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableLIQUIDACIONES_RECIBOS = CType(Me.Table, LIQUIDACIONES_RECIBOSDataTable)
+        End Sub
+
+        Public Property ANIO() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.ANIOColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.ANIOColumn) = value
+            End Set
+        End Property
+
+        Public Property MES() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.MESColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.MESColumn) = value
+            End Set
+        End Property
+
+        Public Property LIQUIDACION() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.LIQUIDACIONColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.LIQUIDACIONColumn) = value
+            End Set
+        End Property
+
+        Public Property LEGAJO() As Long
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.LEGAJOColumn), Long)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.LEGAJOColumn) = value
+            End Set
+        End Property
+
+        Public Property NOMBRE() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.NOMBREColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.NOMBREColumn) = value
+            End Set
+        End Property
+
+        Public Property FECHA() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.FECHAColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.FECHAColumn) = value
+            End Set
+        End Property
+
+        Public Property TIPO_DOCUMENTO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.TIPO_DOCUMENTOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.TIPO_DOCUMENTOColumn) = value
+            End Set
+        End Property
+
+        Public Property NUMERO_DOCUMENTO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.NUMERO_DOCUMENTOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.NUMERO_DOCUMENTOColumn) = value
+            End Set
+        End Property
+
+        Public Property CUIL() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CUILColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CUILColumn) = value
+            End Set
+        End Property
+
+        Public Property SEXO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.SEXOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.SEXOColumn) = value
+            End Set
+        End Property
+
+        Public Property ESTADO_CIVIL() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.ESTADO_CIVILColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.ESTADO_CIVILColumn) = value
+            End Set
+        End Property
+
+        Public Property TITULO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.TITULOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.TITULOColumn) = value
+            End Set
+        End Property
+
+        Public Property INGRESO() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.INGRESOColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.INGRESOColumn) = value
+            End Set
+        End Property
+
+        Public Property EGRESO() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.EGRESOColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.EGRESOColumn) = value
+            End Set
+        End Property
+
+        Public Property ANTIGUEDAD_ACUMULADA() As Single
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.ANTIGUEDAD_ACUMULADAColumn), Single)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.ANTIGUEDAD_ACUMULADAColumn) = value
+            End Set
+        End Property
+
+        Public Property CONDICION() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CONDICIONColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CONDICIONColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO_SITUACION() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_SITUACIONColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_SITUACIONColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_SITUACION() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_SITUACIONColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_SITUACIONColumn) = value
+            End Set
+        End Property
+
+        Public Property ANTIGUEDAD() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.ANTIGUEDADColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.ANTIGUEDADColumn) = value
+            End Set
+        End Property
+
+        Public Property ADHERENTES_OS() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.ADHERENTES_OSColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.ADHERENTES_OSColumn) = value
+            End Set
+        End Property
+
+        Public Property ADHERENTES_SF() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.ADHERENTES_SFColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.ADHERENTES_SFColumn) = value
+            End Set
+        End Property
+
+        Public Property DEJOS_REGJUB() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DEJOS_REGJUBColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DEJOS_REGJUBColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO_CATEGORIA() As Integer
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_CATEGORIAColumn), Integer)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_CATEGORIAColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_CATEGORIA() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_CATEGORIAColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_CATEGORIAColumn) = value
+            End Set
+        End Property
+
+        Public Property FECHA_CATEGORIA() As Date
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.FECHA_CATEGORIAColumn), Date)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.FECHA_CATEGORIAColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO_CONVENIO() As Integer
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_CONVENIOColumn), Integer)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_CONVENIOColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_CONVENIO() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_CONVENIOColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_CONVENIOColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO_FUNCION() As Integer
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_FUNCIONColumn), Integer)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_FUNCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_FUNCION() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_FUNCIONColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_FUNCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO_AREA() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_AREAColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_AREAColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_AREA() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_AREAColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_AREAColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO_PARTICION() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_PARTICIONColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CODIGO_PARTICIONColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_PARTICION() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_PARTICIONColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.DESCRIPCION_PARTICIONColumn) = value
+            End Set
+        End Property
+
+        Public Property CORTE_CONTROL() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.CORTE_CONTROLColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.CORTE_CONTROLColumn) = value
+            End Set
+        End Property
+
+        Public Property NUMERO_PLANILLA() As Integer
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.NUMERO_PLANILLAColumn), Integer)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.NUMERO_PLANILLAColumn) = value
+            End Set
+        End Property
+
+        Public Property NUMERO_RECIBO() As Long
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.NUMERO_RECIBOColumn), Long)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.NUMERO_RECIBOColumn) = value
+            End Set
+        End Property
+
+        Public Property BASICO() As Decimal
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.BASICOColumn), Decimal)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.BASICOColumn) = value
+            End Set
+        End Property
+
+        Public Property NETO() As Decimal
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.NETOColumn), Decimal)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.NETOColumn) = value
+            End Set
+        End Property
+
+        Public Property COMPROMISO() As Decimal
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.COMPROMISOColumn), Decimal)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.COMPROMISOColumn) = value
+            End Set
+        End Property
+
+        Public Property TIPO_TABLA_DEDUCCION_GANANCIAS() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS.TIPO_TABLA_DEDUCCION_GANANCIASColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS.TIPO_TABLA_DEDUCCION_GANANCIASColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Class LIQUIDACIONES_RECIBOSRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As LIQUIDACIONES_RECIBOSRow
+
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As LIQUIDACIONES_RECIBOSRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As LIQUIDACIONES_RECIBOSRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Public Delegate Sub LIQUIDACIONES_RECIBOSRowChangeEventHandler(ByVal sender As Object, ByVal e As LIQUIDACIONES_RECIBOSRowChangeEvent)
+
+    Partial Public Class LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable
+
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "LIQUIDACIONES_RECIBOS_CONCEPTOS"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+
+        Public ReadOnly Property ANIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnANIO
+            End Get
+        End Property
+
+        Public ReadOnly Property MESColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMES
+            End Get
+        End Property
+
+        Public ReadOnly Property LIQUIDACIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLIQUIDACION
+            End Get
+        End Property
+
+        Public ReadOnly Property LEGAJOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLEGAJO
+            End Get
+        End Property
+
+        Public ReadOnly Property CODIGOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCODIGO
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCIONColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION
+            End Get
+        End Property
+
+        Public ReadOnly Property TIPOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTIPO
+            End Get
+        End Property
+
+        Public ReadOnly Property IMPORTEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnIMPORTE
+            End Get
+        End Property
+
+        Public ReadOnly Property PORCENTAJEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPORCENTAJE
+            End Get
+        End Property
+
+        Public ReadOnly Property PRECIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRECIO
+            End Get
+        End Property
+
+        Public ReadOnly Property CANTIDADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCANTIDAD
+            End Get
+        End Property
+
+        Public ReadOnly Property MONTOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMONTO
+            End Get
+        End Property
+
+        Public ReadOnly Property PRINT_PORCENTAJEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRINT_PORCENTAJE
+            End Get
+        End Property
+
+        Public ReadOnly Property PRINT_PRECIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRINT_PRECIO
+            End Get
+        End Property
+
+        Public ReadOnly Property PRINT_CANTIDADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRINT_CANTIDAD
+            End Get
+        End Property
+
+        Public ReadOnly Property TIPO_GANANCIASColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTIPO_GANANCIAS
+            End Get
+        End Property
+
+        Public ReadOnly Property PRORRATEAR_GANANCIASColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPRORRATEAR_GANANCIAS
+            End Get
+        End Property
+
+        Public ReadOnly Property CALCULO_ACTIVOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCALCULO_ACTIVO
+            End Get
+        End Property
+
+        Public ReadOnly Property CALCULO_MONTOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCALCULO_MONTO
+            End Get
+        End Property
+
+        Public ReadOnly Property CALCULO_IMPORTEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCALCULO_IMPORTE
+            End Get
+        End Property
+
+        Public ReadOnly Property CALCULO_PORCENTAJEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCALCULO_PORCENTAJE
+            End Get
+        End Property
+
+        Public ReadOnly Property CALCULO_PRECIOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCALCULO_PRECIO
+            End Get
+        End Property
+
+        Public ReadOnly Property CALCULO_CANTIDADColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCALCULO_CANTIDAD
+            End Get
+        End Property
+
+    End Class
+
+    Partial Public Class LIQUIDACIONES_RECIBOS_CONCEPTOSRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableLIQUIDACIONES_RECIBOS_CONCEPTOS As LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS = CType(Me.Table, LIQUIDACIONES_RECIBOS_CONCEPTOSDataTable)
+        End Sub
+
+        Public Property ANIO() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.ANIOColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.ANIOColumn) = value
+            End Set
+        End Property
+
+        Public Property MES() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.MESColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.MESColumn) = value
+            End Set
+        End Property
+
+        Public Property LIQUIDACION() As Short
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACIONColumn), Short)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACIONColumn) = value
+            End Set
+        End Property
+
+        Public Property LEGAJO() As Long
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJOColumn), Long)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJOColumn) = value
+            End Set
+        End Property
+
+        Public Property CODIGO() As Integer
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGOColumn), Integer)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGOColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION() As String
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.DESCRIPCIONColumn), String)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.DESCRIPCIONColumn) = value
+            End Set
+        End Property
+
+        Public Property TIPO() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.TIPOColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.TIPOColumn) = value
+            End Set
+        End Property
+
+        Public Property IMPORTE() As Double
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.IMPORTEColumn), Double)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.IMPORTEColumn) = value
+            End Set
+        End Property
+
+        Public Property PORCENTAJE() As Double
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PORCENTAJEColumn), Double)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PORCENTAJEColumn) = value
+            End Set
+        End Property
+
+        Public Property PRECIO() As Double
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRECIOColumn), Double)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRECIOColumn) = value
+            End Set
+        End Property
+
+        Public Property CANTIDAD() As Double
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDADColumn), Double)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDADColumn) = value
+            End Set
+        End Property
+
+        Public Property MONTO() As Double
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.MONTOColumn), Double)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.MONTOColumn) = value
+            End Set
+        End Property
+
+        Public Property PRINT_PORCENTAJE() As Boolean
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRINT_PORCENTAJEColumn), Boolean)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRINT_PORCENTAJEColumn) = value
+            End Set
+        End Property
+
+        Public Property PRINT_PRECIO() As Boolean
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRINT_PRECIOColumn), Boolean)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRINT_PRECIOColumn) = value
+            End Set
+        End Property
+
+        Public Property PRINT_CANTIDAD() As Boolean
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRINT_CANTIDADColumn), Boolean)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRINT_CANTIDADColumn) = value
+            End Set
+        End Property
+
+        Public Property TIPO_GANANCIAS() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO_GANANCIASColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO_GANANCIASColumn) = value
+            End Set
+        End Property
+
+        Public Property PRORRATEAR_GANANCIAS() As Boolean
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRORRATEAR_GANANCIASColumn), Boolean)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.PRORRATEAR_GANANCIASColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_ACTIVO() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_ACTIVOColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_ACTIVOColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_MONTO() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_MONTOColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_MONTOColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_IMPORTE() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_IMPORTEColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_IMPORTEColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_PORCENTAJE() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_PORCENTAJEColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_PORCENTAJEColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_PRECIO() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_PRECIOColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_PRECIOColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_CANTIDAD() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_CANTIDADColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_CANTIDADColumn) = value
+            End Set
+        End Property
+
+        Public Property CALCULO_VALIDO() As Byte
+            Get
+                Return CType(Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_VALIDOColumn), Byte)
+            End Get
+            Set
+                Me(Me.tableLIQUIDACIONES_RECIBOS_CONCEPTOS.CALCULO_VALIDOColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Class LIQUIDACIONES_RECIBOS_CONCEPTOSRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As LIQUIDACIONES_RECIBOS_CONCEPTOSRow
+
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As LIQUIDACIONES_RECIBOS_CONCEPTOSRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As LIQUIDACIONES_RECIBOS_CONCEPTOSRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Public Delegate Sub LIQUIDACIONES_RECIBOS_CONCEPTOSRowChangeEventHandler(ByVal sender As Object, ByVal e As LIQUIDACIONES_RECIBOS_CONCEPTOSRowChangeEvent)
+
+End Class

@@ -177,6 +177,10 @@ Partial Public Class DSComparacionLiquidacion
         MyBase.Tables.Add(Me.tableMODIFICACIONES_PADRON1)
         Me.tableMODIFICACIONES_PADRON2 = New MODIFICACIONES_PADRON2DataTable()
         MyBase.Tables.Add(Me.tableMODIFICACIONES_PADRON2)
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("ALTAS_CONCEPTOS1_ALTAS_CONCEPTOS2", New Global.System.Data.DataColumn() {Me.tableALTAS_CONCEPTOS1.CODIGOColumn}, New Global.System.Data.DataColumn() {Me.tableALTAS_CONCEPTOS2.CODIGOColumn}, False))
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("BAJAS_CONCEPTOS1_BAJAS_CONCEPTOS2", New Global.System.Data.DataColumn() {Me.tableBAJAS_CONCEPTOS1.CODIGOColumn}, New Global.System.Data.DataColumn() {Me.tableBAJAS_CONCEPTOS2.CODIGOColumn}, False))
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("MODIFICACIONES_CONCEPTOS1_MODIFICACIONES_CONCEPTOS2", New Global.System.Data.DataColumn() {Me.tableMODIFICACIONES_CONCEPTOS1.CODIGOColumn}, New Global.System.Data.DataColumn() {Me.tableMODIFICACIONES_CONCEPTOS2.CODIGOColumn}, False))
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("MODIFICACIONES_PADRON1_MODIFICACIONES_PADRON2", New Global.System.Data.DataColumn() {Me.tableMODIFICACIONES_PADRON1.LEGAJOColumn}, New Global.System.Data.DataColumn() {Me.tableMODIFICACIONES_PADRON2.LEGAJOColumn}, False))
     End Sub
 
     Partial Public Class BAJAS_CONCEPTOS1DataTable

@@ -4,19 +4,6 @@
 ''' </summary>
 Public Module Module1
 
-    Public Function Redondeo5(ByVal importe As Decimal, ByVal decimales As Integer) As Decimal
-        ' Scales to an integer, adds 0.5 and truncates the magnitude, so halves round away from
-        ' zero for either sign. With 2 decimals, 2.345 gives 234.5 + 0.5 = 235, so 2.35, and
-        ' -2.345 gives -2.35.
-        Redondeo5 = Math.Sign(importe) * Int(Math.Abs(importe) * (10 ^ decimales) + 0.5) / (10 ^ decimales)
-    End Function
-
-    Public Function Redondeo51(ByVal importe As Decimal, ByVal decimales As Integer) As Decimal
-        ' Adding 0.499 instead of 0.5 makes an exact half round toward zero. With 2 decimals,
-        ' 2.345 gives 234.999, so 2.34, while 2.3451 gives 235.009, so 2.35.
-        Redondeo51 = Math.Sign(importe) * Int(Math.Abs(importe) * (10 ^ decimales) + 0.499) / (10 ^ decimales)
-    End Function
-
     Public Function TotalConceptoLegajoPeriodo(ByVal legajo As Long, ByVal codigo As Integer, ByVal anio_desde As Short, ByVal mes_desde As Short, ByVal anio_hasta As Short, ByVal mes_hasta As Short) As Decimal
         TotalConceptoLegajoPeriodo = 0
 
@@ -432,22 +419,6 @@ Public Module Module1
                 Faltas = oComando.ExecuteScalar
             End Using
         End Using
-    End Function
-
-    Public Function Anios(ByVal desde As Date, ByVal hasta As Date) As Integer
-        ' An end date of Nothing returns -1 rather than a year count.
-        If hasta = Nothing Then
-            Anios = -1
-            Exit Function
-        End If
-
-        ' Counts completed years only, using the same month-day rule as CalculaEdad: 10 Jun 2000
-        ' to 9 Jun 2024 gives 23.
-        If Format(hasta, "MMdd") < Format(desde, "MMdd") Then
-            Anios = DateDiff(DateInterval.Year, desde, hasta) - 1
-        Else
-            Anios = DateDiff(DateInterval.Year, desde, hasta)
-        End If
     End Function
 
 

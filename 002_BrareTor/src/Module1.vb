@@ -1,5 +1,5 @@
 ''' <summary>
-''' Payroll rounding and date helpers. Each database function opens and closes its own connection on
+''' Payroll date and attendance helpers (the rounding and Anios are in Module2). Each database function opens and closes its own connection on
 ''' every call.
 ''' </summary>
 Public Module Module1

@@ -4,7 +4,7 @@ Public Class frmListadosMovimientosLiquidacionRecibosErrores
     ''' Set by the caller before the form is shown: its data set, whose ERRORES table holds one row
     ''' per receipt that could not be issued.
     ''' </summary>
-    Public dsListadosMovimientosRecibos As DataSetListadosMovimientosImprimirRecibos
+    Friend dsListadosMovimientosRecibos As DataSetListadosMovimientosImprimirRecibos
 
     Private Sub frmListadosMovimientosLiquidacionRecibosErrores_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dg.AutoGenerateColumns = False

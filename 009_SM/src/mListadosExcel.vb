@@ -1,0 +1,88 @@
+Imports BrimeLin
+
+''' <summary>
+''' Writes the rows of a listing grid to a workbook, in the layout the listings of the Archivos
+''' tables use: company name, address and tax number on rows 1 to 3, the title on row 5, an
+''' optional subtitle on row 6, the column headers on row 7 and the data from row 8 on.
+''' </summary>
+Friend Module mListadosExcel
+
+    ''' <summary>
+    ''' Asks for the file with SaveDlg (suggesting nombreArchivo in the documents folder), writes
+    ''' every visible column of dg and opens the saved workbook. Returns False when the user
+    ''' cancels or the file cannot be saved.
+    ''' </summary>
+    Friend Function ExportarGrilla(dg As DataGridView, SaveDlg As SaveFileDialog, nombreArchivo As String, titulo As String, subtitulo As String) As Boolean
+
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
+        SaveDlg.DefaultExt = "XLSX"
+        SaveDlg.FileName = nombreArchivo
+        SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        If SaveDlg.ShowDialog() = DialogResult.Cancel Then Return False
+
+        Dim sArch As String = SaveDlg.FileName
+        Dim columnas As New List(Of DataGridViewColumn)
+        For Each c As DataGridViewColumn In dg.Columns
+            If c.Visible Then columnas.Add(c)
+        Next
+        columnas.Sort(Function(a, b) a.DisplayIndex.CompareTo(b.DisplayIndex))
+
+        Dim oExcel As New Microsoft.Office.Interop.Excel.Application
+        Dim oBook As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add
+        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = oBook.Worksheets(1)
+
+        oSheet.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
+        oSheet.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION
+        ' The leading apostrophe keeps the tax number as text.
+        oSheet.Cells(3, 1) = "'" & oORGANIZACION.SELECT_PARAMETROS_CUIT
+        oSheet.Cells(5, 1) = titulo
+        oSheet.Range(oSheet.Cells(5, 1), oSheet.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
+        If subtitulo <> "" Then oSheet.Cells(6, 1) = subtitulo
+
+        For i As Integer = 0 To columnas.Count - 1
+            oSheet.Cells(7, i + 1) = columnas(i).HeaderText
+        Next
+        If columnas.Count > 0 Then
+            With oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7, columnas.Count))
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
+                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
+                End With
+                With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
+                End With
+            End With
+        End If
+
+        For j As Integer = 0 To dg.Rows.Count - 1
+            For i As Integer = 0 To columnas.Count - 1
+                oSheet.Cells(8 + j, i + 1) = dg.Rows(j).Cells(columnas(i).Index).Value
+            Next
+        Next
+
+        If columnas.Count > 0 Then
+            oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7 + dg.Rows.Count, columnas.Count)).Columns.AutoFit()
+        End If
+
+        Dim bExportOK As Boolean
+        Try
+            oBook.SaveAs(sArch)
+            bExportOK = True
+        Catch ex As Exception
+            bExportOK = False
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        oBook.Close()
+        oExcel.Quit()
+
+        If bExportOK Then
+            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Process.Start(sArch)
+        End If
+        Return bExportOK
+
+    End Function
+
+End Module

@@ -1,0 +1,466 @@
+Imports System.Data.SqlClient
+Imports BrimeLin
+Imports QuaneVan
+
+''' <summary>
+''' Exports a range of periods to a workbook laid out by a user template (cPlantillaSumarizadoXLSX), one row per employee with his amounts added up over the range.
+''' Templates are kept as XML in PLANTILLAS_XLSX, one row per name. The columns are added with
+''' the frmListadosMovimientosExportarSumarizadoXLSX_* dialogs and edited in the grid; the page, format and data options are on the
+''' Propiedades tab.
+''' </summary>
+Public Class frmListadosMovimientosExportarSumarizadoXLSX
+
+    ''' <summary>
+    ''' The template being edited; its dtColumnas is what the grid shows.
+    ''' </summary>
+    Private WithEvents plantilla As cPlantillaSumarizadoXLSX
+    ''' <summary>
+    ''' Name under which the template is stored, empty for a new one.
+    ''' </summary>
+    Private nombre_plantilla As String = ""
+
+    Private Sub frmListadosMovimientosExportarSumarizadoXLSX_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Top = 0
+        Me.Left = 0
+        ' Both ends of the range start at the active period.
+        If ANIO_ACTIVADO <> 0 Then
+            txtDesde.Text = PERIODO_ACTIVO()
+            txtHasta.Text = PERIODO_ACTIVO()
+        End If
+        ' The captions are changed through the Personalizar columna dialog.
+        dgcLeyenda.ReadOnly = True
+        CargarPlantillas()
+        NuevaPlantilla()
+    End Sub
+
+#Region "Plantillas"
+
+    Private Sub CargarPlantillas()
+        lvPlantillas.Items.Clear()
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using da As New SqlDataAdapter("SELECT NOMBRE FROM PLANTILLAS_XLSX ORDER BY NOMBRE", cn)
+                da.Fill(dt)
+            End Using
+        End Using
+        For Each dr As DataRow In dt.Rows
+            lvPlantillas.Items.Add(dr("NOMBRE").ToString, dr("NOMBRE").ToString, 0)
+        Next
+    End Sub
+
+    Private Sub NuevaPlantilla()
+        plantilla = New cPlantillaSumarizadoXLSX
+        nombre_plantilla = ""
+        MostrarPlantilla()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the stored template of that name.
+    ''' </summary>
+    Private Sub AbrirPlantilla(nombre As String)
+        Dim xml As String = ""
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlCommand("SELECT PLANTILLA FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cn)
+                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
+                xml = cmd.ExecuteScalar().ToString
+            End Using
+        End Using
+        Dim nueva As New cPlantillaSumarizadoXLSX
+        Try
+            nueva.LoadCadenaXML(xml)
+        Catch ex As Exception
+            MessageBox.Show("La plantilla " & nombre & " no se puede leer: " & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        plantilla = nueva
+        nombre_plantilla = nombre
+        MostrarPlantilla()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the template's columns in the grid and its options on the Propiedades tab.
+    ''' </summary>
+    Private Sub MostrarPlantilla()
+        dgColumnas.AutoGenerateColumns = False
+        dgColumnas.DataSource = plantilla.dtColumnas
+        txtTitulo1.Text = plantilla.titulo1
+        txtTitulo2.Text = plantilla.titulo2
+        txtTitulo3.Text = plantilla.titulo3
+        cboOrientacion.SelectedIndex = If(plantilla.orientacion = 0, 0, 1)
+        cboTamanoPapel.SelectedIndex = If(plantilla.tamano_papel >= 0 AndAlso plantilla.tamano_papel <= 2, plantilla.tamano_papel, 0)
+        optAjustePorcentaje.Checked = (plantilla.tipo_ajuste = 0)
+        optAjustePaginas.Checked = (plantilla.tipo_ajuste <> 0)
+        txtAjustarPorcentaje.Value = Math.Min(Math.Max(plantilla.ajustar_porcentaje, txtAjustarPorcentaje.Minimum), txtAjustarPorcentaje.Maximum)
+        txtAjustarAncho.Value = Math.Min(Math.Max(plantilla.ajustar_ancho, txtAjustarAncho.Minimum), txtAjustarAncho.Maximum)
+        txtAjustarLargo.Value = Math.Min(Math.Max(plantilla.ajustar_largo, txtAjustarLargo.Minimum), txtAjustarLargo.Maximum)
+        cboFuente.Text = plantilla.fuente
+        txtTamanoFuente.Value = Math.Min(Math.Max(plantilla.tamano_fuente, txtTamanoFuente.Minimum), txtTamanoFuente.Maximum)
+        chkSombrearTitulos.Checked = plantilla.sombrear_titulos_columna
+        chkSombrearIntercalado.Checked = plantilla.sombrear_intercalado
+        chkSombrearTotales.Checked = plantilla.sombrear_totales_columna
+        chkSepararColumnas.Checked = plantilla.separar_columnas_lineas
+        chkSepararFilas.Checked = plantilla.separar_filas_lineas
+        cboOrden.SelectedIndex = Math.Max(cboOrden.Items.IndexOf(If(plantilla.CampoOrderBy, "")), 0)
+        cboGrupo.SelectedIndex = Math.Max(cboGrupo.Items.IndexOf(If(plantilla.CampoGroupBy, "")), 0)
+        txtFiltro.Text = plantilla.filtro
+        chkTotalesFila.Checked = plantilla.totales_fila
+        PlantillaToolStripStatusLabel.Text = If(nombre_plantilla = "", "Plantilla nueva", "Plantilla: " & nombre_plantilla)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the Propiedades tab back into the template.
+    ''' </summary>
+    Private Sub LeerPropiedades()
+        dgColumnas.EndEdit()
+        plantilla.titulo1 = txtTitulo1.Text
+        plantilla.titulo2 = txtTitulo2.Text
+        plantilla.titulo3 = txtTitulo3.Text
+        plantilla.orientacion = CShort(cboOrientacion.SelectedIndex)
+        plantilla.tamano_papel = cboTamanoPapel.SelectedIndex
+        plantilla.tipo_ajuste = If(optAjustePorcentaje.Checked, 0, 1)
+        plantilla.ajustar_porcentaje = txtAjustarPorcentaje.Value
+        plantilla.ajustar_ancho = CInt(txtAjustarAncho.Value)
+        plantilla.ajustar_largo = CInt(txtAjustarLargo.Value)
+        plantilla.fuente = cboFuente.Text
+        plantilla.tamano_fuente = txtTamanoFuente.Value
+        plantilla.sombrear_titulos_columna = chkSombrearTitulos.Checked
+        plantilla.sombrear_intercalado = chkSombrearIntercalado.Checked
+        plantilla.sombrear_totales_columna = chkSombrearTotales.Checked
+        plantilla.separar_columnas_lineas = chkSepararColumnas.Checked
+        plantilla.separar_filas_lineas = chkSepararFilas.Checked
+        plantilla.CampoOrderBy = cboOrden.Text
+        plantilla.CampoGroupBy = cboGrupo.Text
+        plantilla.filtro = txtFiltro.Text
+        plantilla.totales_fila = chkTotalesFila.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Stores the template under nombre, replacing a stored one of the same name.
+    ''' </summary>
+    Private Sub GrabarPlantilla(nombre As String)
+        LeerPropiedades()
+        Dim xml As String = plantilla.CodigoXML.OuterXml
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Dim existe As Boolean
+            Using cmd As New SqlCommand("SELECT COUNT(*) FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cn)
+                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
+                existe = CInt(cmd.ExecuteScalar()) > 0
+            End Using
+            Using cmd As New SqlCommand(If(existe, "UPDATE PLANTILLAS_XLSX SET PLANTILLA = @PLANTILLA WHERE NOMBRE = @NOMBRE", "INSERT INTO PLANTILLAS_XLSX (NOMBRE, PLANTILLA) VALUES (@NOMBRE, @PLANTILLA)"), cn)
+                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
+                cmd.Parameters.AddWithValue("@PLANTILLA", xml)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        nombre_plantilla = nombre
+        PlantillaToolStripStatusLabel.Text = "Plantilla: " & nombre_plantilla
+        CargarPlantillas()
+    End Sub
+
+    Private Sub lvPlantillas_DoubleClick(sender As Object, e As EventArgs) Handles lvPlantillas.DoubleClick
+        If lvPlantillas.SelectedItems.Count = 0 Then Exit Sub
+        AbrirPlantilla(lvPlantillas.SelectedItems(0).Text)
+    End Sub
+
+    Private Sub lvPlantillas_KeyDown(sender As Object, e As KeyEventArgs) Handles lvPlantillas.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso lvPlantillas.SelectedItems.Count > 0 Then
+            AbrirPlantilla(lvPlantillas.SelectedItems(0).Text)
+        End If
+    End Sub
+
+    Private Sub NuevaToolStripButton_Click(sender As Object, e As EventArgs) Handles NuevaToolStripButton.Click
+        NuevaPlantilla()
+    End Sub
+
+    Private Sub GuardarToolStripButton_Click(sender As Object, e As EventArgs) Handles GuardarToolStripButton.Click
+        If nombre_plantilla = "" Then
+            GuardarComoToolStripButton_Click(sender, e)
+        Else
+            GrabarPlantilla(nombre_plantilla)
+        End If
+    End Sub
+
+    Private Sub GuardarComoToolStripButton_Click(sender As Object, e As EventArgs) Handles GuardarComoToolStripButton.Click
+        Dim nombre As String = ""
+        With frmListadosMovimientosExportarLiquidacionXLSX_Nombre
+            .txtNombre.Text = nombre_plantilla
+            .ShowDialog()
+            If Not .cancelado Then nombre = .txtNombre.Text
+            .Dispose()
+        End With
+        If nombre = "" Then Exit Sub
+        If nombre <> nombre_plantilla AndAlso lvPlantillas.Items.ContainsKey(nombre) Then
+            If MessageBox.Show("Ya existe una plantilla con ese nombre. ¿Desea reemplazarla?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+        End If
+        GrabarPlantilla(nombre)
+    End Sub
+
+    Private Sub EliminarToolStripButton_Click(sender As Object, e As EventArgs) Handles EliminarToolStripButton.Click
+        If lvPlantillas.SelectedItems.Count = 0 Then Exit Sub
+        Dim nombre As String = lvPlantillas.SelectedItems(0).Text
+        If MessageBox.Show("¿Elimina la plantilla " & nombre & "?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cmd As New SqlCommand("DELETE FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cn)
+                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        If nombre = nombre_plantilla Then NuevaPlantilla()
+        CargarPlantillas()
+    End Sub
+
+#End Region
+
+#Region "Columnas"
+
+    ''' <summary>
+    ''' Adds a template column unless its CAMPO is already there (the table keys on CAMPO).
+    ''' </summary>
+    Private Function AgregarColumna(campo As String, leyenda As String, tipo As String, totaliza As Boolean) As DataRow
+        If plantilla.dtColumnas.Rows.Find(campo) IsNot Nothing Then Return Nothing
+        Dim r As DataRow = plantilla.dtColumnas.NewRow
+        r("CAMPO") = campo
+        r("LEYENDA") = leyenda
+        r("TIPO") = tipo
+        r("TOTALIZA") = totaliza
+        plantilla.dtColumnas.Rows.Add(r)
+        Return r
+    End Function
+
+    ''' <summary>
+    ''' The dialog lists employee fields and concepts; each checked item becomes a column keyed by
+    ''' SubItems(1), captioned by SubItems(2), of the kind in SubItems(3). Columns already in the
+    ''' template are left out of the dialog's list.
+    ''' </summary>
+    Private Sub cmdAgregarCampos_Click(sender As Object, e As EventArgs) Handles cmdAgregarCampos.Click
+        Dim seleccion As New ListView
+        For Each r As DataRow In plantilla.dtColumnas.Rows
+            seleccion.Items.Add(r("CAMPO").ToString, r("CAMPO").ToString, 0)
+        Next
+        With frmListadosMovimientosExportarSumarizadoXLSX_agregar_campos
+            .lvSeleccion = seleccion
+            .ShowDialog()
+            If Not .cancelado Then
+                ' "1 - Totaliza la columna" is the first entry of the combo.
+                Dim totaliza As Boolean = (.TotalizaToolStripButton.SelectedIndex = 0)
+                For Each lvi As ListViewItem In .lv.CheckedItems
+                    AgregarColumna(lvi.SubItems(1).Text, lvi.SubItems(2).Text, lvi.SubItems(3).Text, totaliza)
+                Next
+            End If
+            .Dispose()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The column names the TIPO_CONCEPTO handler knows, by concept type (oCONCEPTOS.TIPO_*).
+    ''' </summary>
+    Private Function CampoTipoConcepto(tipo As Integer) As String
+        Select Case tipo
+            Case oCONCEPTOS.TIPO_REMUNERATIVO : Return "TIPO_REMUNERATIVO"
+            Case oCONCEPTOS.TIPO_DESCUENTO : Return "TIPO_DESCUENTO"
+            Case oCONCEPTOS.TIPO_SAC : Return "TIPO_SAC"
+            Case oCONCEPTOS.TIPO_NO_REMUNERATIVO : Return "TIPO_NO_REMUNERATIVO"
+            Case oCONCEPTOS.TIPO_REDONDEO : Return "TIPO_REDONDEO"
+            Case oCONCEPTOS.TIPO_ASIGNACION_FAMILIAR : Return "TIPO_ASIGNACION_FAMILIAR"
+            Case oCONCEPTOS.TIPO_RETENCION : Return "TIPO_RETENCION"
+            Case oCONCEPTOS.TIPO_CONTRIBUCION : Return "TIPO_CONTRIBUCION"
+            Case oCONCEPTOS.TIPO_PROVISION_SAC : Return "TIPO_PROVISION_SAC"
+            Case oCONCEPTOS.TIPO_NETO : Return "TIPO_NETO"
+        End Select
+        Return "TIPO_OTRO"
+    End Function
+
+    ''' <summary>
+    ''' One column per concept of the chosen type, with the values ticked in the dialog.
+    ''' </summary>
+    Private Sub cmdAgregarTipoConceptos_Click(sender As Object, e As EventArgs) Handles cmdAgregarTipoConceptos.Click
+        With frmListadosMovimientosExportarSumarizadoXLSX_AgregarTipoConceptos
+            .ShowDialog()
+            If Not .cancelado Then
+                If Not (.chkMonto.Checked Or .chkImporte.Checked Or .chkPorcentaje.Checked Or .chkPrecio.Checked Or .chkCantidad.Checked) Then
+                    MessageBox.Show("Seleccione al menos un valor de los conceptos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Else
+                    Dim r As DataRow = AgregarColumna(CampoTipoConcepto(CInt(.txtTipo.SelectedValue)), .txtTipo.Text, "TIPO_CONCEPTO", False)
+                    If r IsNot Nothing Then
+                        r("MONTO") = .chkMonto.Checked
+                        r("IMPORTE") = .chkImporte.Checked
+                        r("PORCENTAJE") = .chkPorcentaje.Checked
+                        r("PRECIO") = .chkPrecio.Checked
+                        r("CANTIDAD") = .chkCantidad.Checked
+                        r("TOTALIZA_MONTO") = .chkTotalizaMonto.Checked
+                        r("TOTALIZA_IMPORTE") = .chkTotalizaImporte.Checked
+                        r("TOTALIZA_PORCENTAJE") = .chkTotalizaPorcentaje.Checked
+                        r("TOTALIZA_PRECIO") = .chkTotalizaPrecio.Checked
+                        r("TOTALIZA_CANTIDAD") = .chkTotalizaCantidad.Checked
+                    End If
+                End If
+            End If
+            .Dispose()
+        End With
+    End Sub
+
+    Private Sub cmdAgregarTotalTipo_Click(sender As Object, e As EventArgs) Handles cmdAgregarTotalTipo.Click
+        With frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampoTotalTipo
+            .ShowDialog()
+            If Not .cancelado Then
+                AgregarColumna(.txtTipo.SelectedValue.ToString, .txtTipo.Text, "TOTAL_TIPO", .chkTotaliza.Checked)
+            End If
+            .Dispose()
+        End With
+    End Sub
+
+    Private Sub cmdAgregarCampoCalculado_Click(sender As Object, e As EventArgs) Handles cmdAgregarCampoCalculado.Click
+        With frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampoCalculado
+            .ShowDialog()
+            If Not .cancelado Then
+                AgregarColumna(.txtTipo.SelectedValue.ToString, .txtTipo.Text, "CAMPO_CALCULADO", .chkTotaliza.Checked)
+            End If
+            .Dispose()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The autosum adds up the numeric columns placed right before it, so it goes at the end and
+    ''' the user moves it where it belongs.
+    ''' </summary>
+    Private Sub cmdAgregarAutosuma_Click(sender As Object, e As EventArgs) Handles cmdAgregarAutosuma.Click
+        Dim n As Integer = 1
+        While plantilla.dtColumnas.Rows.Find("AUTOSUMA_" & n.ToString) IsNot Nothing
+            n += 1
+        End While
+        AgregarColumna("AUTOSUMA_" & n.ToString, "SUMA", "TIPO_AUTOSUMA", True)
+    End Sub
+
+    Private Sub cmdQuitar_Click(sender As Object, e As EventArgs) Handles cmdQuitar.Click
+        If dgColumnas.CurrentRow Is Nothing Then Exit Sub
+        plantilla.dtColumnas.Rows.RemoveAt(dgColumnas.CurrentRow.Index)
+    End Sub
+
+    ''' <summary>
+    ''' Moves a template column one place; the column order is the order of the sheet.
+    ''' </summary>
+    Private Sub MoverColumna(desplazamiento As Integer)
+        If dgColumnas.CurrentRow Is Nothing Then Exit Sub
+        dgColumnas.EndEdit()
+        Dim i As Integer = dgColumnas.CurrentRow.Index
+        Dim j As Integer = i + desplazamiento
+        If j < 0 OrElse j >= plantilla.dtColumnas.Rows.Count Then Exit Sub
+        Dim r As DataRow = plantilla.dtColumnas.Rows(i)
+        Dim copia As DataRow = plantilla.dtColumnas.NewRow
+        copia.ItemArray = r.ItemArray
+        plantilla.dtColumnas.Rows.Remove(r)
+        plantilla.dtColumnas.Rows.InsertAt(copia, j)
+        dgColumnas.CurrentCell = dgColumnas.Rows(j).Cells(0)
+    End Sub
+
+    Private Sub cmdSubir_Click(sender As Object, e As EventArgs) Handles cmdSubir.Click
+        MoverColumna(-1)
+    End Sub
+
+    Private Sub cmdBajar_Click(sender As Object, e As EventArgs) Handles cmdBajar.Click
+        MoverColumna(1)
+    End Sub
+
+    ''' <summary>
+    ''' Changes the caption of the column under the cursor.
+    ''' </summary>
+    Private Sub cmdPersonalizar_Click(sender As Object, e As EventArgs) Handles cmdPersonalizar.Click
+        If dgColumnas.CurrentRow Is Nothing Then Exit Sub
+        Dim r As DataRow = plantilla.dtColumnas.Rows(dgColumnas.CurrentRow.Index)
+        With frmListadosMovimientosExportarSumarizadoXLSX_PersonalizarColumna
+            .txtCampo.Text = r("CAMPO").ToString
+            .txtLeyenda.Text = r("LEYENDA").ToString
+            .ShowDialog()
+            If Not .cancelado Then r("LEYENDA") = .txtLeyenda.Text
+            .Dispose()
+        End With
+    End Sub
+
+    Private Sub dgColumnas_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgColumnas.CellDoubleClick
+        If e.RowIndex >= 0 Then cmdPersonalizar_Click(sender, e)
+    End Sub
+    ''' <summary>
+    ''' The filter is a DataTable.Select expression over the template columns; the dialog lists
+    ''' them to build it.
+    ''' </summary>
+    Private Sub cmdFiltro_Click(sender As Object, e As EventArgs) Handles cmdFiltro.Click
+        With frmListadosmovimientosExportarSumarizadoXLSX_Propiedades_EditarFiltro
+            .arowsCamposSeleccionados = plantilla.dtColumnas.Select()
+            .txtCondicion.Text = txtFiltro.Text
+            .ShowDialog()
+            If Not .cancelado Then txtFiltro.Text = .txtCondicion.Text
+            .Dispose()
+        End With
+    End Sub
+
+#End Region
+
+#Region "Generación"
+
+    Private Sub txtPeriodos_GotFocus(sender As Object, e As EventArgs) Handles txtDesde.GotFocus, txtHasta.GotFocus
+        CType(sender, MaskedTextBox).SelectAll()
+    End Sub
+
+    Private Sub txtPeriodos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDesde.KeyPress, txtHasta.KeyPress
+        KeyPressed(e, KeyPressedEnum.Entero)
+    End Sub
+    ''' <summary>
+    ''' Builds the workbook with the template as shown, whether stored or not.
+    ''' </summary>
+    Private Sub GenerarToolStripButton_Click(sender As Object, e As EventArgs) Handles GenerarToolStripButton.Click
+        If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - EXPORTAR A MICROSOFT EXCEL") Then Exit Sub
+        If Not PeriodoOk(txtDesde.Text) Then
+            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtDesde.Focus()
+            Exit Sub
+        End If
+        If Not PeriodoOk(txtHasta.Text) Then
+            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtHasta.Focus()
+            Exit Sub
+        End If
+        If plantilla.dtColumnas.Rows.Count = 0 Then
+            MessageBox.Show("La plantilla no tiene columnas.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        LeerPropiedades()
+
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
+        SaveDlg.DefaultExt = "XLSX"
+        SaveDlg.FileName = If(nombre_plantilla = "", "SUMARIZADO", nombre_plantilla) & " " & txtDesde.Text.Replace("/", "-") & " A " & txtHasta.Text.Replace("/", "-")
+        SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        If SaveDlg.ShowDialog() = DialogResult.Cancel Then Exit Sub
+
+        Cursor = Cursors.WaitCursor
+        ToolStripProgressBar.Value = 0
+        ToolStripProgressBar.Visible = True
+        Try
+            plantilla.GenerarXLSX(txtDesde.Text, txtHasta.Text, SaveDlg.FileName)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        ToolStripProgressBar.Visible = False
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub plantilla_Progreso(n As Integer, registros As Integer) Handles plantilla.Progreso
+        ToolStripProgressBar.Maximum = Math.Max(registros, 1)
+        ToolStripProgressBar.Value = Math.Min(Math.Max(n, 0), ToolStripProgressBar.Maximum)
+        Application.DoEvents()
+    End Sub
+
+#End Region
+
+    Private Sub SalirToolStripButton_Click(sender As Object, e As EventArgs) Handles SalirToolStripButton.Click
+        Me.Close()
+    End Sub
+
+    Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,6 +1,6 @@
-' Draft (issue 4): not in SM.Tests.vbproj yet. It needs the libraries (BrimeLin, QuaneVan,
-' Melrilia_Tipos_SM, Fenix_Encripta_Lib) referenced by the test project and the SQL Server stand-in
-' (stubs/SqlServer) listening on 127.0.0.1.
+' Draft (issue 4), kept out of SM.Tests.vbproj by a Compile Remove until the SQL Server stand-in
+' (stubs/SqlServer, listening on 127.0.0.1:1433) is part of the run; it builds once the project
+' references 008_QuaneVan/src/QuaneVan.vbproj.
 '
 ' Each run names a database that does not exist yet, so the stand-in creates it from
 ' 009_SM/database/*.sql; then every main area is read and written through the program's own classes,

@@ -5,6 +5,5 @@
 Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
-        ReportViewer1.RefreshReport()
     End Sub
 End Class

@@ -38,7 +38,7 @@ Public Class frmMovimientosF572DeduccionesGeneralesEditar
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' The period must be a month of the exercise being loaded.
-        If Not txtPeriodo.MaskCompleted OrElse Not PeriodoOk(txtPeriodo.Text) OrElse Left(txtPeriodo.Text, 4) <> ejercicio Then
+        If Not txtPeriodo.MaskCompleted OrElse Not PeriodoOk(txtPeriodo.Text) OrElse Mid(txtPeriodo.Text, 1, 4) <> ejercicio Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtPeriodo.Focus()
             Exit Sub

@@ -1,6 +1,7 @@
 ' frmArchivosConceptos declares its controls in frmArchivosConceptos.designer.vb,
 ' frmArchivosConceptos.2.designer.vb, frmArchivosConceptos.vb and frmArchivosConceptos.2.vb; this part
 ' creates them and lays them out (InitializeComponent is called from Sub New in frmArchivosConceptos.2.vb).
+' The status label is named "proceso", the key the code looks it up by.
 Partial Class frmArchivosConceptos
     Inherits System.Windows.Forms.Form
 
@@ -268,7 +269,7 @@ Partial Class frmArchivosConceptos
         '
         'Proceso
         '
-        Me.Proceso.Name = "Proceso"
+        Me.Proceso.Name = "proceso"
         Me.Proceso.Size = New System.Drawing.Size(1249, 17)
         Me.Proceso.Spring = True
         Me.Proceso.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

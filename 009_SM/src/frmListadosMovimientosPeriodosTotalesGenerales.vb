@@ -496,13 +496,4 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
     ''' </summary>
     Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
 
-    ''' <summary>
-    ''' Dim at class level makes these Private. The Public fields below can be read and set from
-    ''' outside the form.
-    ''' </summary>
-    Dim periodo_desde_mostrado As String, _
-        periodo_hasta_mostrado As String, _
-        dtPlanillas As DataTable
-    Public periodo_mostrado As String, _
-        dtColumnasXLSX As DataTable
 End Class

@@ -4,7 +4,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 
-Namespace Global.BRITEVEX
 <System.Drawing.ToolboxBitmapAttribute(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
 Public Class CachedcrTotalesGeneralesPeriodosLegajo
     Inherits Component
@@ -59,4 +58,3 @@ Public Class CachedcrTotalesGeneralesPeriodosLegajo
         Return Nothing
     End Function
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmBuscarFuncionDejos2
     Inherits System.Windows.Forms.Form
@@ -108,4 +107,3 @@ Partial Class frmBuscarFuncionDejos2
     Friend WithEvents cmdCancelar As System.Windows.Forms.Button
     Friend WithEvents cmdAceptar As System.Windows.Forms.Button
 End Class
-End Namespace

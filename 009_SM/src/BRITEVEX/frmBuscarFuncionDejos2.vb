@@ -3,7 +3,6 @@ Imports BrimeLin.Module1
 Imports QuaneVan.oSeguridad
 Imports System.Data.SqlClient
 Imports System.Windows.Forms.DataGridViewCellStyle
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Caller reads Cancelado and Codigo after ShowDialog; Hide ends the dialog but keeps the fields
 ''' readable.
@@ -51,4 +50,3 @@ Public Class frmBuscarFuncionDejos2
 #End Region
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmBuscarRangosSituacion
     Inherits System.Windows.Forms.Form
@@ -182,4 +181,3 @@ Partial Class frmBuscarRangosSituacion
     Friend WithEvents cmdCancelar As System.Windows.Forms.Button
     Friend WithEvents cmdAceptar As System.Windows.Forms.Button
 End Class
-End Namespace

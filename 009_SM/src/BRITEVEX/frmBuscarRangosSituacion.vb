@@ -1,7 +1,6 @@
 Imports SM
 Imports BrimeLin
 
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Dialog that is hidden, not closed, on Aceptar or Cancelar, so the caller can still read
 ''' cancelado and both code boxes.
@@ -127,4 +126,3 @@ Public Class frmBuscarRangosSituacion
 
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmBuscar_legajo
     Inherits System.Windows.Forms.Form
@@ -703,4 +702,3 @@ Partial Class frmBuscar_legajo
     Friend WithEvents dgcDescripcion_area As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dgcAntiguedad_reconocida As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

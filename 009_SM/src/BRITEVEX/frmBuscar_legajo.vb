@@ -3,7 +3,6 @@ Imports BrimeLin.Module1
 Imports System.Data.SqlClient
 Imports Fenix_Mensajes_Pantalla
 
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Search dialog over employee files. After it hides, the caller reads CANCELADO, and LEGAJO when
 ''' not cancelled.
@@ -307,4 +306,3 @@ Public Class frmBuscar_legajo
         Filtro()
     End Sub
 End Class
-End Namespace

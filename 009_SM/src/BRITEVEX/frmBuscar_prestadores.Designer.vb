@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmBuscar_prestadores
     Inherits System.Windows.Forms.Form
@@ -199,4 +198,3 @@ Partial Class frmBuscar_prestadores
     Friend WithEvents dgcArchivo As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

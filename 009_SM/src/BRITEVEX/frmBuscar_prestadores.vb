@@ -1,7 +1,6 @@
 Imports SM
 Imports System.Data.SqlClient
 
-Namespace Global.BRITEVEX
 
 Public Class frmBuscar_prestadores
 
@@ -210,4 +209,3 @@ Public Class frmBuscar_prestadores
 
 End Class
 
-End Namespace

@@ -7,35 +7,11 @@ Imports CrystalDecisions.Windows.Forms
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 
-Namespace Global.BRITEVEX
 Partial Public Class frmLegajosConceptosMensualesPorCodigo
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
-    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents TabPageIncluir As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageImporte As System.Windows.Forms.TabPage
-    Friend WithEvents TabPagePorcentaje As System.Windows.Forms.TabPage
-    Friend WithEvents TabPagePrecio As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageCantidad As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageMonto As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageValido As System.Windows.Forms.TabPage
-    Friend WithEvents txtPeriodo As System.Windows.Forms.MaskedTextBox
-    Friend WithEvents TabPageActivo As System.Windows.Forms.TabPage
-    Friend WithEvents dgActivo As System.Windows.Forms.DataGridView
-    Friend WithEvents dgcActivoLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcActivoActivo As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents dgcActivoComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Private bsActivo As BindingSource
 
-    Private dtActivo As DataTable
-    Private dtImporte As DataTable
-    Private dtPorcentaje As DataTable
-    Private dtPrecio As DataTable
-    Private dtCantidad As DataTable
-    Private dtIncluir As DataTable
-    Private dtValido As DataTable
 
     Private Sub cmdImprimirValido_Click(sender As Object, e As EventArgs) Handles cmdImprimirValido.Click
 
@@ -372,4 +348,3 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
     End Sub
 
 End Class
-End Namespace

@@ -2,36 +2,10 @@ Imports SM
 Imports BrimeLin
 Imports QuaneVan
 
-Namespace Global.BRITEVEX
 Partial Public Class frmLegajosConceptosMensualesPorLegajo
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' One table per tab. Each is searched with Rows.Find by its period text in "yyyy/MM" form.
-    ''' </summary>
-    Private dtImporte As DataTable
-    Private dtCantidad As DataTable
-    Private dtMonto As DataTable
-    Private dtIncluir As DataTable
-    Private dtValido As DataTable
 
-    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
-    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents TabPageIncluir As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageCantidad As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageMonto As System.Windows.Forms.TabPage
-    Friend WithEvents dgImporte As System.Windows.Forms.DataGridView
-    Friend WithEvents dgCantidad As System.Windows.Forms.DataGridView
-    Friend WithEvents dgMonto As System.Windows.Forms.DataGridView
-    Friend WithEvents TabPageValido As System.Windows.Forms.TabPage
-    Friend WithEvents dgValido As System.Windows.Forms.DataGridView
-    Friend WithEvents dgIncluir As System.Windows.Forms.DataGridView
-    Friend WithEvents txtLegajo As System.Windows.Forms.TextBox
-    Friend WithEvents dgcImportePeriodo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcCantidadPeriodo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcMontoPeriodo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcIncluirPeriodo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcValidoPeriodo As System.Windows.Forms.DataGridViewTextBoxColumn
 
 #Region "Incluir"
     Private Sub cmdBorrarIncluir_Click(sender As Object, e As EventArgs) Handles cmdBorrarIncluir.Click
@@ -449,4 +423,3 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 #End Region
 
 End Class
-End Namespace

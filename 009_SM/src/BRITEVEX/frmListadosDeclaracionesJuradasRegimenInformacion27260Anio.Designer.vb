@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
     Inherits System.Windows.Forms.Form
@@ -219,4 +218,3 @@ Partial Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
     Friend WithEvents txtPeriodo_hasta As System.Windows.Forms.MaskedTextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
 End Class
-End Namespace

@@ -5,7 +5,6 @@ Imports BrimeLin
 Imports VelreNex
 Imports Fenix_Mensajes_Pantalla
 
-Namespace Global.BRITEVEX
 Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
 
     Private cancelado As Boolean = False
@@ -427,4 +426,3 @@ Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
     End Sub
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmListadosMovimientosArchivosLiquidacion
     Inherits System.Windows.Forms.Form
@@ -268,4 +267,3 @@ Partial Class frmListadosMovimientosArchivosLiquidacion
     Friend WithEvents txtPeriodo As System.Windows.Forms.MaskedTextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
 End Class
-End Namespace

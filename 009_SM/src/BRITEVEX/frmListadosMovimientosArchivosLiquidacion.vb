@@ -9,7 +9,6 @@ Imports BrimeLin
 Imports VelreNex
 Imports Fenix_Mensajes_Pantalla
 
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Screen that writes every file for one pay period into a user-chosen folder and can mail them all
 ''' as attachments. The period comes from txtPeriodo, masked "0000/00-00" as year/month-liquidation.
@@ -586,4 +585,3 @@ Public Class frmListadosMovimientosArchivosLiquidacion
   End Sub
 
 End Class
-End Namespace

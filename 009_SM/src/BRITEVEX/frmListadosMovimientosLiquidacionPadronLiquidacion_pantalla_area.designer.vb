@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_area
     Inherits System.Windows.Forms.Form
@@ -230,4 +229,3 @@ Partial Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_area
     Friend WithEvents lvcDescripcion_area As System.Windows.Forms.ColumnHeader
     Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 Public Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_area
     Public anio As Int16
     Public mes As Int16
@@ -36,4 +35,3 @@ Public Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_area
         RegistrosToolStripStatusLabel.Text = "Registros: " & dt.Rows.Count.ToString
     End Sub
 End Class
-End Namespace

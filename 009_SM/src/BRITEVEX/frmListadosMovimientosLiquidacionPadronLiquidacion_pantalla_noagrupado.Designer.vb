@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_noagrupado
     Inherits System.Windows.Forms.Form
@@ -191,4 +190,3 @@ Partial Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_noagru
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
 End Class
-End Namespace

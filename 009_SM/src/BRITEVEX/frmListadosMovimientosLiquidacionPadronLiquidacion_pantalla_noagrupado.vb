@@ -2,7 +2,6 @@ Imports SM
 Imports System.Data.SqlClient
 
 
-Namespace Global.BRITEVEX
 Public Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_noagrupado
 
     ''' <summary>
@@ -56,4 +55,3 @@ Public Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_noagrup
         Me.Close()
     End Sub
 End Class
-End Namespace

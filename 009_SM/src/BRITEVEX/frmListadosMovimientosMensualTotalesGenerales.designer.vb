@@ -1,11 +1,9 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmListadosMovimientosMensualTotalesGenerales
     Inherits System.Windows.Forms.Form
 
     Dim dtPlanillas As DataTable
-    Public periodo_mostrado As String
     Public dtColumnasXLSX As DataTable 'columnas del xlsx
 
     'Form overrides dispose to clean up the component list.
@@ -462,48 +460,4 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
     End Sub
     Friend WithEvents cmdSalir As System.Windows.Forms.Button
-    Friend WithEvents SaveDlg As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
-    Friend WithEvents txtPeriodo As System.Windows.Forms.MaskedTextBox
-    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
-    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
-    Friend WithEvents PantallaToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ImpresoraToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ExcelToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents lvPlanillas As System.Windows.Forms.ListView
-    Friend WithEvents lvc As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lvcDescripcion_area As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lvcPlanilla As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lvcCodigo_area As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SeleccionarTodoToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tc As System.Windows.Forms.TabControl
-    Friend WithEvents TabPagePlanilla As System.Windows.Forms.TabPage
-    Friend WithEvents TabPageArea As System.Windows.Forms.TabPage
-    Friend WithEvents lvAreas As System.Windows.Forms.ListView
-    Friend WithEvents lvcAreas As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lvcAreas_codigo As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lvcAreas_descripcion As System.Windows.Forms.ColumnHeader
-    Friend WithEvents TabPageCategoria As System.Windows.Forms.TabPage
-    Friend WithEvents lvCategorias As System.Windows.Forms.ListView
-    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents TabPageSituacion As System.Windows.Forms.TabPage
-    Friend WithEvents lvSituacion As System.Windows.Forms.ListView
-    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DeseleccionarTodoToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents lvcLiquidacion As System.Windows.Forms.ColumnHeader
 End Class
-End Namespace

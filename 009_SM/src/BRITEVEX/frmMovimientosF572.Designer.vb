@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMovimientosF572
     Inherits System.Windows.Forms.Form
@@ -255,4 +254,3 @@ Partial Class frmMovimientosF572
     Friend WithEvents cmdSalir As System.Windows.Forms.Button
     Friend WithEvents cmdBuscarLegajo As System.Windows.Forms.Button
 End Class
-End Namespace

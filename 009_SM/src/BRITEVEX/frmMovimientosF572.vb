@@ -2,7 +2,6 @@ Imports SM
 Imports System.Data.SqlClient
 Imports BrimeLin
 
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Menu of the F.572 categories for one employee and fiscal year. It marks which ones already hold
 ''' records and opens the editor for the chosen one.
@@ -305,4 +304,3 @@ Public Class frmMovimientosF572
         txtLegajo_LostFocus(sender, e)
     End Sub
 End Class
-End Namespace

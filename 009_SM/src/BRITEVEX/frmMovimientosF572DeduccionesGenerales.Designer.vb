@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frmMovimientosF572DeduccionesGenerales
     Inherits System.Windows.Forms.Form
@@ -248,4 +247,3 @@ Partial Class frmMovimientosF572DeduccionesGenerales
     Friend WithEvents txtInstructivo As Label
     Friend WithEvents StatusStrip1 As StatusStrip
 End Class
-End Namespace

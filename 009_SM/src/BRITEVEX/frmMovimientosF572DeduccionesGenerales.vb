@@ -8,7 +8,6 @@ Imports System.Data.SqlClient
 Imports BrimeLin
 Imports QuaneVan
 
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Lists and edits one file's F.572 deductions for one exercise and concept; the caller sets the
 ''' public fields before Show.
@@ -140,4 +139,3 @@ Public Class frmMovimientosF572DeduccionesGenerales
         End If
     End Sub
 End Class
-End Namespace

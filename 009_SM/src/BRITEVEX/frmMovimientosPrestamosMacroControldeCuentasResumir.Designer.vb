@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMovimientosPrestamosMacroControldeCuentasResumir
     Inherits System.Windows.Forms.Form
@@ -263,4 +262,3 @@ Partial Class frmMovimientosPrestamosMacroControldeCuentasResumir
     Friend WithEvents Panel1 As Panel
     Friend WithEvents Panel2 As Panel
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMovimientosPrestamosMacroNuevoRenglon
     Inherits System.Windows.Forms.Form
@@ -337,4 +336,3 @@ Partial Class frmMovimientosPrestamosMacroNuevoRenglon
     Friend WithEvents txtLegajo_deudor1 As System.Windows.Forms.Label
     Friend WithEvents cmdBuscarLegajoPagador As System.Windows.Forms.Button
 End Class
-End Namespace

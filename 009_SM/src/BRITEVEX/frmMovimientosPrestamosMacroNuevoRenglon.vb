@@ -1,7 +1,6 @@
 Imports SM
 Imports BrimeLin
 
-Namespace Global.BRITEVEX
 Public Class frmMovimientosPrestamosMacroNuevoRenglon
 
 #Region "Declaraciones"
@@ -186,4 +185,3 @@ Public Class frmMovimientosPrestamosMacroNuevoRenglon
 #End Region
 
 End Class
-End Namespace

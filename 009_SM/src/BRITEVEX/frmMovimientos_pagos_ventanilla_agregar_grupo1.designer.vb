@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMovimientos_pagos_ventanilla_agregar_grupo1
     Inherits System.Windows.Forms.Form
@@ -430,4 +429,3 @@ Partial Class frmMovimientos_pagos_ventanilla_agregar_grupo1
     Friend WithEvents cmdBuscarAreaHasta As Button
     Friend WithEvents cmdBuscarAreaDesde As Button
 End Class
-End Namespace

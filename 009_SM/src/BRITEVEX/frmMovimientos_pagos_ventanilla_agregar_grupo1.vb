@@ -2,7 +2,6 @@ Imports SM
 Imports System.Data.SqlClient
 Imports BrimeLin
 
-Namespace Global.BRITEVEX
 Public Class frmMovimientos_pagos_ventanilla_agregar_grupo1
 
     Public anio As Short
@@ -444,4 +443,3 @@ Public Class frmMovimientos_pagos_ventanilla_agregar_grupo1
 
     End Sub
 End Class
-End Namespace

@@ -1,35 +1,10 @@
 Imports SM
 Imports System.Data.SqlClient
 
-Namespace Global.BRITEVEX
 Partial Public Class frmPersonalConceptosFijosPorLegajo
     Inherits System.Windows.Forms.Form
 
-    Private bsVigencia As BindingSource
-    Private bsImporte As BindingSource
-    Private bsPorcentaje As BindingSource
-    Private bsPrecio As BindingSource
-    Private bsCantidad As BindingSource
-    Private bsMonto As BindingSource
-    Private dtVigencia As DataTable
-    Private dtImporte As DataTable
-    Private dtPorcentaje As DataTable
-    Private dtPrecio As DataTable
-    Private dtCantidad As DataTable
-    Private dtMonto As DataTable
-    Private dtIncluir As DataTable
-    Private dtValido As DataTable
 
-    Friend WithEvents txtLegajo As TextBox
-    Friend WithEvents TabControl1 As TabControl
-    Friend WithEvents TabPageVigencia As TabPage
-    Friend WithEvents TabPageImporte As TabPage
-    Friend WithEvents TabPagePorcentaje As TabPage
-    Friend WithEvents TabPagePrecio As TabPage
-    Friend WithEvents TabPageCantidad As TabPage
-    Friend WithEvents TabPageMonto As TabPage
-    Friend WithEvents TabPageIncluir As TabPage
-    Friend WithEvents TabPageValido As TabPage
 
     ''' <summary>
     ''' Adds one validity entry for the legajo in txtLegajo. Permission comes first, then
@@ -486,4 +461,3 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
         End With
     End Sub
 End Class
-End Namespace

@@ -1,57 +1,9 @@
 Option Explicit On
 
 Imports SM
-Namespace Global.BRITEVEX
 Partial Public Class frmPersonalConceptosFijosPorLegajo
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents dgcImporteComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPorcentajeCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPorcentajeDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPorcentajePorcentaje As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPorcentajeComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPrecioCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPrecioDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPrecioPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcPrecioComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcCantidadCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcCantidadDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcCantidadCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcCantidadComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcMontoCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcMontoDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcMontoMonto As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcMontoComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcIncluirCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcIncluirDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcIncluirIncluir As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents dgcIncluirComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcValidoCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcValidoDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcValidoValido As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents dgcValidoComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcVigenciaCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcVigenciaDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcVigenciaDesde As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcVigenciaHasta As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dgcVigenciaMensaje As DataGridViewTextBoxColumn
-    Friend WithEvents dgcVigenciaComentarios As DataGridViewTextBoxColumn
-    Friend WithEvents Column1 As DataGridViewTextBoxColumn
-    Friend WithEvents Column2 As DataGridViewTextBoxColumn
 
     ''' <summary>
     ''' Builds the eight in-memory tables and binds each one to its grid through its BindingSource.
@@ -513,4 +465,3 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
     End Function
 
 End Class
-End Namespace

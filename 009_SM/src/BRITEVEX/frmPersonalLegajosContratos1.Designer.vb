@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPersonalLegajosContratos1
     Inherits System.Windows.Forms.Form
@@ -179,4 +178,3 @@ Partial Class frmPersonalLegajosContratos1
     Friend WithEvents dgcHasta As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dgcComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

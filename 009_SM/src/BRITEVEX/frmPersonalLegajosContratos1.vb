@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports SM
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Lists the contracts of the employee in legajo, newest first, and lets users with modify
 ''' permission on SUELDOS / PERSONAL / LEGAJOS add, edit or delete them.
@@ -162,4 +161,3 @@ Public Class frmPersonalLegajosContratos1
     End Sub
 
 End Class
-End Namespace

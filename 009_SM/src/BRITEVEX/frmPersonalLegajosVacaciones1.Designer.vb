@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPersonalLegajosVacaciones1
     Inherits System.Windows.Forms.Form
@@ -169,4 +168,3 @@ Partial Class frmPersonalLegajosVacaciones1
     Friend WithEvents dgcResolucion As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dgcComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

@@ -3,7 +3,6 @@ Imports BrimeLin.Module1
 Imports QuaneVan.oSeguridad
 Imports System.Data.SqlClient
 Imports System.Windows.Forms.DataGridViewCellStyle
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Lists one employee's vacation periods; legajo must be set before showing, because the load query
 ''' filters on it.
@@ -112,4 +111,3 @@ Public Class frmPersonalLegajosVacaciones1
         Me.Close()
     End Sub
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmReportesViewerTotalesGenerales
     Inherits System.Windows.Forms.Form
@@ -118,4 +117,3 @@ Partial Class frmReportesViewerTotalesGenerales
     Friend WithEvents TabPageTotal As System.Windows.Forms.TabPage
     Friend WithEvents crv2 As CrystalDecisions.Windows.Forms.CrystalReportViewer
 End Class
-End Namespace

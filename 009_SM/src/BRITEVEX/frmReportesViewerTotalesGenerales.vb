@@ -1,9 +1,7 @@
 Imports SM
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' crv1 sits on the Agrupado tab and crv2 on the Total tab.
 ''' </summary>
 Public Class frmReportesViewerTotalesGenerales
 
 End Class
-End Namespace

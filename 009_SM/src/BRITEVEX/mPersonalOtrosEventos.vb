@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 Module mPersonalOtrosEventos
     Public Sub INSERT_LEGAJOS_EVENTOS(ByVal legajo As Long, ByVal fecha As Date, ByVal detalle As String)
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -42,4 +41,3 @@ Module mPersonalOtrosEventos
         End Using
     End Sub
 End Module
-End Namespace

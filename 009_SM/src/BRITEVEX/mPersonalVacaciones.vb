@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 Module mPersonalVacaciones
     ''' <summary>
     ''' F_ALTA and USUARIO are stamped here from the local clock and the current user rather than
@@ -56,4 +55,3 @@ Module mPersonalVacaciones
         End Using
     End Sub
 End Module
-End Namespace

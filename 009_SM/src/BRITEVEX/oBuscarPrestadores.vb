@@ -1,5 +1,4 @@
 Imports SM
-Namespace Global.BRITEVEX
 
 Public Class oBuscarPrestadores
     Public Shared CUIT As String
@@ -20,4 +19,3 @@ Public Class oBuscarPrestadores
     End Function
 End Class
 
-End Namespace

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports SM.BrimeLin.oVERSION
-Imports SM.BrimeLin.oTIPOS_FORMATO_RECIBOS
+Imports BrimeLin.oVERSION
+Imports BrimeLin.oTIPOS_FORMATO_RECIBOS
 
 Module VERSION001152
 

@@ -1,10 +1,10 @@
 Imports System.Data.SqlClient
-Imports SM.BrimeLin.oVERSION
+Imports BrimeLin.oVERSION
 
-Imports SM.BrimeLin.oGANANCIAS_DEDUCCIONES
-Imports SM.BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES
-Imports SM.BrimeLin.oGANANCIAS_ESCALA90
-Imports SM.BrimeLin.oGANANCIAS_TOPES_ANUALES
+Imports BrimeLin.oGANANCIAS_DEDUCCIONES
+Imports BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES
+Imports BrimeLin.oGANANCIAS_ESCALA90
+Imports BrimeLin.oGANANCIAS_TOPES_ANUALES
 Module VERSION1145
 
     Dim Resultados As New System.Text.StringBuilder

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports SM.BrimeLin.oVERSION
+Imports BrimeLin.oVERSION
 
 Module VERSION1147
 

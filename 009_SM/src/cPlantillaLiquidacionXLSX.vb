@@ -132,7 +132,7 @@ Public Class cPlantillaLiquidacionXLSX
         ' too short.
         select_group_order = Microsoft.VisualBasic.Left(select_group_order, select_group_order.Length - 2)
 
-        Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conexion.Open()
             Using adaptador As New SqlClient.SqlDataAdapter("SELECT " + select_group_order + " FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
                 adaptador.Fill(dtOutput) ' aun sin los datos primera columna clave (legajo) y ultima columna group y/o order 
@@ -587,7 +587,7 @@ Public Class cPlantillaLiquidacionXLSX
         ' output column takes that name.
         consulta = "SELECT LEGAJO AS CLAVE, " + Me.IdentificadorSQL(drowCampo.Item("campo").ToString) + " FROM (" + subconsulta + ") AS SUB_CONSULTA WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion
 
-        Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conexion.Open()
             Using adaptador As New SqlClient.SqlDataAdapter(consulta, conexion)
                 adaptador.Fill(dtCampo)
@@ -649,7 +649,7 @@ Public Class cPlantillaLiquidacionXLSX
         dtDatosColumna.Rows.Add(drowDatoColumna)
 
         consultaCampoInput = "SELECT LIQUIDACIONES_RECIBOS.LEGAJO AS CLAVE, " + campos + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion & " GROUP BY LIQUIDACIONES_RECIBOS.LEGAJO"
-        Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conexion.Open()
             Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
                 adaptador.Fill(dtCampoOutput)
@@ -734,7 +734,7 @@ Public Class cPlantillaLiquidacionXLSX
         'consulta que resume pero no totaliza con group by
         consultaCampoInput = "SELECT LEGAJO AS CLAVE, " + campos + " FROM (" + subconsulta + ") AS SUB_CONSULTA"
 
-        Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conexion.Open()
             Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
                 adaptador.Fill(dtCampoOutput)
@@ -775,7 +775,7 @@ Public Class cPlantillaLiquidacionXLSX
         drowDatoColumna.Item("totaliza") = drowCampo.Item("totaliza")
         dtDatosColumna.Rows.Add(drowDatoColumna)
 
-        Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conexion.Open()
             Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
                 adaptador.Fill(dtCampo)
@@ -829,7 +829,7 @@ Public Class cPlantillaLiquidacionXLSX
             ' for "IMPORTE_", "PORCENTAJE_", "PRECIO_" and "CANTIDAD_".
             subconsulta = "SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO AS CLAVE, MONTO AS " + Me.IdentificadorSQL("MONTO_" + Mid(drowCampo.Item("campo").ToString, 7)) + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO = @codigo AND LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion
 
-            Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conexion.Open()
 
                 Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
@@ -883,7 +883,7 @@ Public Class cPlantillaLiquidacionXLSX
             'consulta que trae los campos del codigo
             subConsulta = "SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO AS CLAVE, IMPORTE * (CASE WHEN TIPO <> 2 THEN 1 ELSE -1 END) AS " + Me.IdentificadorSQL("IMPORTE_" + Mid(drowCampo.Item("campo").ToString, 9)) + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO = @codigo AND LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion
 
-            Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conexion.Open()
 
                 Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
@@ -930,7 +930,7 @@ Public Class cPlantillaLiquidacionXLSX
             Dim dtPorcentaje As DataTable = New DataTable
             subConsulta = "SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO AS CLAVE, PORCENTAJE AS " + Me.IdentificadorSQL("PORCENTAJE_" + Mid(drowCampo.Item("campo").ToString, 12)) + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO = @codigo AND LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion
 
-            Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conexion.Open()
 
                 Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
@@ -978,7 +978,7 @@ Public Class cPlantillaLiquidacionXLSX
             Dim dtPrecio As DataTable = New DataTable
             subConsulta = "SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO AS CLAVE, PRECIO AS " + Me.IdentificadorSQL("PRECIO_" + Mid(drowCampo.Item("campo").ToString, 8)) + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO = @codigo AND LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion
 
-            Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conexion.Open()
 
                 Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
@@ -1026,7 +1026,7 @@ Public Class cPlantillaLiquidacionXLSX
             Dim dtCantidad As DataTable = New DataTable
             subConsulta = "SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO AS CLAVE, CANTIDAD AS " + Me.IdentificadorSQL("CANTIDAD_" + Mid(drowCampo.Item("campo").ToString, 10)) + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO = @codigo AND LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion
 
-            Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conexion.Open()
 
                 Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
@@ -1070,7 +1070,7 @@ Public Class cPlantillaLiquidacionXLSX
         Dim dtCampo As DataTable = New DataTable
         Dim campos As String = ""
 
-        Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             conexion.Open()
             Using adaptador As New SqlClient.SqlDataAdapter("SELECT LEGAJO AS CLAVE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion, conexion)
                 adaptador.Fill(dtCampo)
@@ -1097,77 +1097,77 @@ Public Class cPlantillaLiquidacionXLSX
         ' columns.
         Select Case drowCampo.Item("campo").ToString
             Case "TIPO_REMUNERATIVO"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_REMUNERATIVO, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_DESCUENTO"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_DESCUENTO, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_SAC"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_SAC, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_NO_REMUNERATIVO"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_NO_REMUNERATIVO, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_REDONDEO"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_REDONDEO, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_ASIGNACION_FAMILIAR"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_ASIGNACION_FAMILIAR, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_RETENCION"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_RETENCION, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_CONTRIBUCION"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_CONTRIBUCION, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_PROVISION_SAC"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_PROVISION_SAC, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_NETO"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_NETO, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
                     End Using
                 End Using
             Case "TIPO_OTRO"
-                Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     conexion.Open()
                     Using adaptador As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE TIPO = " + CType(oCONCEPTOS.TIPO_OTRO, Byte).ToString + " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " GROUP BY CODIGO ORDER BY CODIGO", conexion)
                         adaptador.Fill(dtItems)
@@ -1179,7 +1179,7 @@ Public Class cPlantillaLiquidacionXLSX
             ' CODIGO is inserted as a number literal.
             Dim consulta As String = "SELECT LIQUIDACIONES_RECIBOS.LEGAJO AS CLAVE, " + campos + " FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE CODIGO = " + drowItem.Item("codigo").ToString + " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & anio & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & mes & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & liquidacion
             Dim dtCampoTmp As DataTable = New DataTable
-            Using conexion As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using conexion As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conexion.Open()
                 Using adaptador As New SqlClient.SqlDataAdapter(consulta, conexion)
                     adaptador.Fill(dtCampoTmp)

@@ -5,7 +5,6 @@ Imports GarvoTia
 Imports GarvoTia.TablasTemporales
 Imports BrimeLin
 Imports BrimeLin.Module1
-Imports LansaLin
 Imports QuaneVan
 Imports Melrilia_Tipos_SM
 Imports Melrilia_Tipos_SM.mTipos

@@ -227,14 +227,14 @@ Partial Public Class frmArchivosConceptos
     ''' compiler is set up, then the source is generated, then it is compiled.
     ''' </summary>
     Public Function ValidaTodo() As Boolean
-        IniciaCompilador()
+        oCompiladorLiquidacion.IniciaCompilador()
 
-        GenerarCodigoDinamico()
-        CompilarCodigoDinamico()
+        oCompiladorLiquidacion.GenerarCodigoDinamico()
+        oCompiladorLiquidacion.CompilarCodigoDinamico()
         ' Compiles the generated source with the compiler and parameters set up by
         ' IniciaCompilador, and keeps the results in cres.
-        cres = cp.CompileAssemblyFromSource(cpar, sbCodigoDinamico.ToString)
-        Return CompilarCodigoDinamico()
+        oCompiladorLiquidacion.cres = oCompiladorLiquidacion.cp.CompileAssemblyFromSource(oCompiladorLiquidacion.cpar, oCompiladorLiquidacion.sbCodigoDinamico.ToString)
+        Return oCompiladorLiquidacion.CompilarCodigoDinamico()
     End Function
 
 End Class

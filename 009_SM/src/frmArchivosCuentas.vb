@@ -241,7 +241,7 @@ Public Class frmArchivosCuentas
 
                 ' The old code is passed together with the new one so the row can still be found
                 ' when its code is being renamed.
-                UPDATE(codigo, cod, txtDescripcion.Text, tipo_imputacion)
+                oCUENTAS.UPDATE(codigo, cod, txtDescripcion.Text, tipo_imputacion)
 
                 codigo = cod
                 Habilita(False)

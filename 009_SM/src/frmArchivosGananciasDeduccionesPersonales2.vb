@@ -17,7 +17,7 @@ Public Class frmArchivosGananciasDeduccionesPersonales2
     Private Sub frmArchivosGananciasDeduccionesPersonales2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
-        Using cn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER())
+        Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
 
             cn.Open()
 
@@ -109,7 +109,7 @@ Public Class frmArchivosGananciasDeduccionesPersonales2
 
         End If
 
-        Using cn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER())
+        Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
 
             cn.Open()
 

@@ -24,11 +24,11 @@ Public Class frmBuscar_categoria
     End Sub
 
     Private Sub txtDescripcion_item_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescripcion.KeyPress
-        SM.Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Mayusculas)
+        Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Mayusculas)
     End Sub
 
     Private Sub txtDescripcion_convenio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        SM.Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Mayusculas)
+        Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Mayusculas)
     End Sub
 
     Private Sub dg_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dg.KeyDown

@@ -783,7 +783,7 @@ Public Class frmContabilidadExportar
     ''' </summary>
     Private Sub MailToolStripButton1_Click(sender As Object, e As EventArgs) Handles MailToolStripButton1.Click
         ' Integer.MinValue marks an SMTP port that has not been configured.
-        If PARAMETROS_SMTP_PORT = Integer.MinValue Then
+        If oPARAMETROS.SELECT_SMTP_PORT = Integer.MinValue Then
             MessageBox.Show("No se puede enviar por mail porque aún no se realizaó la configuración SMTP. Para completarla diríjase a Archivos y luego Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

@@ -10,8 +10,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") Then Exit Sub
         If Not ValidaDatos() Then Exit Sub
         With frmLegajosConceptosMensualesPorCodigoPorcentaje
-            .anio = Module1.GetAnioPeriodo(txtPeriodo.Text)
-            .mes = Module1.GetMesPeriodo(txtPeriodo.Text)
+            .anio = BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text)
+            .mes = BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text)
             ' Integer.Parse runs outside the Try, so txtCodigo must already hold an integer when
             ' this line is reached.
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -70,8 +70,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") Then Exit Sub
         If Not ValidaDatos() Then Exit Sub
         With frmLegajosConceptosMensualesPorCodigoIncluir
-            .anio = Module1.GetAnioPeriodo(txtPeriodo.Text)
-            .mes = Module1.GetMesPeriodo(txtPeriodo.Text)
+            .anio = BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text)
+            .mes = BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
             .txtLegajo.Text = dgIncluir.CurrentRow.Cells("dgcIncluirLegajo").Value.ToString
             .txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(dgIncluir.CurrentRow.Cells("dgcIncluirLegajo").Value)
@@ -120,8 +120,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") Then Exit Sub
         If Not ValidaDatos() Then Exit Sub
         With frmLegajosConceptosMensualesPorCodigoValido
-            .anio = Module1.GetAnioPeriodo(txtPeriodo.Text)
-            .mes = Module1.GetMesPeriodo(txtPeriodo.Text)
+            .anio = BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text)
+            .mes = BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
             .txtLegajo.Text = dgValido.CurrentRow.Cells("dgcValidoLegajo").Value.ToString
             .txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(dgValido.CurrentRow.Cells("dgcValidoLegajo").Value)
@@ -249,8 +249,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         _r.Refresh()
         _r.VerifyDatabase()
         _r.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
-        _r.SetParameterValue("ANIO", Module1.GetAnioPeriodo(txtPeriodo.Text))
-        _r.SetParameterValue("MES", Module1.GetMesPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("ANIO", BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("MES", BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text))
         ' CODIGO is passed as the raw text of txtCodigo. The report parameter must accept that
         ' form.
         _r.SetParameterValue("CODIGO", txtCodigo.Text)
@@ -273,8 +273,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         _r.Refresh()
         _r.VerifyDatabase()
         _r.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
-        _r.SetParameterValue("ANIO", Module1.GetAnioPeriodo(txtPeriodo.Text))
-        _r.SetParameterValue("MES", Module1.GetMesPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("ANIO", BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("MES", BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text))
         _r.SetParameterValue("CODIGO", txtCodigo.Text)
         frmReportesViewer.crv.ReportSource = _r
         frmReportesViewer.WindowState = FormWindowState.Maximized
@@ -292,8 +292,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         _r.Refresh()
         _r.VerifyDatabase()
         _r.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
-        _r.SetParameterValue("ANIO", Module1.GetAnioPeriodo(txtPeriodo.Text))
-        _r.SetParameterValue("MES", Module1.GetMesPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("ANIO", BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("MES", BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text))
         _r.SetParameterValue("CODIGO", txtCodigo.Text)
         frmReportesViewer.crv.ReportSource = _r
         frmReportesViewer.WindowState = FormWindowState.Maximized
@@ -311,8 +311,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         _r.Refresh()
         _r.VerifyDatabase()
         _r.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
-        _r.SetParameterValue("ANIO", Module1.GetAnioPeriodo(txtPeriodo.Text))
-        _r.SetParameterValue("MES", Module1.GetMesPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("ANIO", BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("MES", BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text))
         _r.SetParameterValue("CODIGO", txtCodigo.Text)
         frmReportesViewer.crv.ReportSource = _r
         frmReportesViewer.WindowState = FormWindowState.Maximized
@@ -330,8 +330,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         _r.Refresh()
         _r.VerifyDatabase()
         _r.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
-        _r.SetParameterValue("ANIO", Module1.GetAnioPeriodo(txtPeriodo.Text))
-        _r.SetParameterValue("MES", Module1.GetMesPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("ANIO", BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("MES", BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text))
         _r.SetParameterValue("CODIGO", txtCodigo.Text)
         frmReportesViewer.crv.ReportSource = _r
         frmReportesViewer.WindowState = FormWindowState.Maximized
@@ -349,8 +349,8 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         _r.Refresh()
         _r.VerifyDatabase()
         _r.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
-        _r.SetParameterValue("ANIO", Module1.GetAnioPeriodo(txtPeriodo.Text))
-        _r.SetParameterValue("MES", Module1.GetMesPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("ANIO", BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text))
+        _r.SetParameterValue("MES", BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text))
         _r.SetParameterValue("CODIGO", txtCodigo.Text)
         frmReportesViewer.crv.ReportSource = _r
         frmReportesViewer.WindowState = FormWindowState.Maximized

@@ -66,7 +66,7 @@ Public Class frmLiquidacionWeb
                 ' The cancellation is sent with the same token the form was given, so it applies
                 ' to that sign-in.
                 client.DefaultRequestHeaders.Authorization = New System.Net.Http.Headers.AuthenticationHeaderValue("Bearer", Me.token)
-                Dim response = Await client.GetAsync($"http://{Module1.CONFIG_WEBAPP_URL}:{Module1.CONFIG_WEBAPP_PORT}/MovimientosRecibos/LiquidacionGlobalCancelar")
+                Dim response = Await client.GetAsync($"http://{BrimeLin.Module1.CONFIG_WEBAPP_URL}:{BrimeLin.Module1.CONFIG_WEBAPP_PORT}/MovimientosRecibos/LiquidacionGlobalCancelar")
 
                 If response.IsSuccessStatusCode Then
                     Console.WriteLine("Cancelacion enviada")

@@ -1,13 +1,13 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports System.Data.SqlClient
-Imports SM.BrimeLin.Module1
-Imports SM.LansaLin
-Imports SM.GarvoTia
-Imports SM.BrareTor.Module1
-Imports SM.QuaneVan
-Imports SM.QuaneVan.Module1
-Imports SM.BrimeLin
+Imports BrimeLin.Module1
+Imports LansaLin
+Imports GarvoTia
+Imports BrareTor.Module1
+Imports QuaneVan
+Imports QuaneVan.Module1
+Imports BrimeLin
 
 Partial Public Class frmListadosDeclaracionesJuradas931v42
     Inherits System.Windows.Forms.Form

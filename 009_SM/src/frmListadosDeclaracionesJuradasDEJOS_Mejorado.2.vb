@@ -54,17 +54,17 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
             Dim d As Integer = dgTrab.Columns.Add("dgcIncluir_con" & l.ToString, "CON" & l.ToString)
             dgTrab.Columns(d).DataPropertyName = "CON" & l.ToString
             dgTrab.Columns(d).DefaultCellStyle.Format = "0000"
-            dgTrab.Columns(d).DefaultCellStyle.Alignment = BrareTor.MiddleRight
+            dgTrab.Columns(d).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
             dgTrab.Columns.Add("dgcIncluir_can" & l.ToString, "CAN" & l.ToString)
             dgTrab.Columns(d + 1).DataPropertyName = "CAN" & l.ToString
             dgTrab.Columns(d + 1).DefaultCellStyle.Format = "#,###,##0.00"
-            dgTrab.Columns(d + 1).DefaultCellStyle.Alignment = BrareTor.MiddleRight
+            dgTrab.Columns(d + 1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
             dgTrab.Columns.Add("dgcIncluir_imp" & l.ToString, "IMP" & l.ToString)
             dgTrab.Columns(d + 2).DataPropertyName = "IMP" & l.ToString
             dgTrab.Columns(d + 2).DefaultCellStyle.Format = "#,###,##0.00"
-            dgTrab.Columns(d + 2).DefaultCellStyle.Alignment = BrareTor.MiddleRight
+            dgTrab.Columns(d + 2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Next
         dtErrores = New DataTable
         dtErrores.Columns.Add("LEGAJO", GetType(Long))

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports SM.BrimeLin.Module1
-Imports SM.BrareTor.Module2
-Imports SM.Melrilia_Tipos_SM.mTipos
+Imports BrimeLin.Module1
+Imports BrareTor.Module2
+Imports Melrilia_Tipos_SM.mTipos
 Imports System.Globalization
 
 Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
@@ -34,7 +34,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
         Dim baseEsperadaRemunerativa_SAC As Decimal = 0
 
-        Using connSQLServer = New SqlConnection(SM.BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using connSQLServer = New SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             connSQLServer.Open()
             Dim sql = "
           SELECT ISNULL(SUM(MONTO), 0)
@@ -311,7 +311,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         ' Checks run in order and stop at the first mismatch, so an employee gets at most one
         ' error.
         If chkControl.Checked = True Then
-            Using connSQLServer = New SqlConnection(SM.BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            Using connSQLServer = New SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 connSQLServer.Open()
 
                 ' Groups amounts by the TIPO column of LIQUIDACIONES_RECIBOS_CONCEPTOS without

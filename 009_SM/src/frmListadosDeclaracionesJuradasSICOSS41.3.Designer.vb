@@ -79,7 +79,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         Dim DataGridViewCellStyle159 As DataGridViewCellStyle = New DataGridViewCellStyle()
         Dim DataGridViewCellStyle160 As DataGridViewCellStyle = New DataGridViewCellStyle()
         Dim DataGridViewCellStyle161 As DataGridViewCellStyle = New DataGridViewCellStyle()
-        DataGridViewCellStyle69.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle69.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle69.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn69.DefaultCellStyle = DataGridViewCellStyle69
         Me.DataGridViewTextBoxColumn69.HeaderText = "REMUNERACION T5"
@@ -90,7 +90,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn70
         '
         Me.DataGridViewTextBoxColumn70.DataPropertyName = "REMUNERACION_TIPO6"
-        DataGridViewCellStyle70.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle70.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle70.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn70.DefaultCellStyle = DataGridViewCellStyle70
         Me.DataGridViewTextBoxColumn70.HeaderText = "REMUNERACION T6"
@@ -101,7 +101,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn71
         '
         Me.DataGridViewTextBoxColumn71.DataPropertyName = "REMUNERACION_TIPO7"
-        DataGridViewCellStyle71.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle71.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle71.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn71.DefaultCellStyle = DataGridViewCellStyle71
         Me.DataGridViewTextBoxColumn71.HeaderText = "REMUNERACION T7"
@@ -112,7 +112,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn72
         '
         Me.DataGridViewTextBoxColumn72.DataPropertyName = "REMUNERACION_TIPO8"
-        DataGridViewCellStyle72.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle72.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle72.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn72.DefaultCellStyle = DataGridViewCellStyle72
         Me.DataGridViewTextBoxColumn72.HeaderText = "REMUNERACION T8"
@@ -123,7 +123,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn73
         '
         Me.DataGridViewTextBoxColumn73.DataPropertyName = "REMUNERACION_TIPO9"
-        DataGridViewCellStyle73.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle73.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle73.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn73.DefaultCellStyle = DataGridViewCellStyle73
         Me.DataGridViewTextBoxColumn73.HeaderText = "REMUNERACION T9"
@@ -134,7 +134,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn74
         '
         Me.DataGridViewTextBoxColumn74.DataPropertyName = "REMUNERACION_TIPO10"
-        DataGridViewCellStyle74.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle74.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle74.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn74.DefaultCellStyle = DataGridViewCellStyle74
         Me.DataGridViewTextBoxColumn74.HeaderText = "REMUNERACION T10"
@@ -145,7 +145,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn75
         '
         Me.DataGridViewTextBoxColumn75.DataPropertyName = "REMUNERACION_TIPO11"
-        DataGridViewCellStyle75.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle75.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle75.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn75.DefaultCellStyle = DataGridViewCellStyle75
         Me.DataGridViewTextBoxColumn75.HeaderText = "REMUNERACION T11"
@@ -156,7 +156,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn76
         '
         Me.DataGridViewTextBoxColumn76.DataPropertyName = "REMUNERACION_TIPO12"
-        DataGridViewCellStyle76.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle76.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle76.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn76.DefaultCellStyle = DataGridViewCellStyle76
         Me.DataGridViewTextBoxColumn76.HeaderText = "REMUNERACION T12"
@@ -167,7 +167,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn77
         '
         Me.DataGridViewTextBoxColumn77.DataPropertyName = "REMUNERACION_TIPO13"
-        DataGridViewCellStyle77.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle77.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle77.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn77.DefaultCellStyle = DataGridViewCellStyle77
         Me.DataGridViewTextBoxColumn77.HeaderText = "REMUNERACION T13"
@@ -177,7 +177,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn78
         '
         Me.DataGridViewTextBoxColumn78.DataPropertyName = "REMUNERACION_TIPO14"
-        DataGridViewCellStyle78.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle78.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle78.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn78.DefaultCellStyle = DataGridViewCellStyle78
         Me.DataGridViewTextBoxColumn78.HeaderText = "REMUNERACION T14"
@@ -188,7 +188,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn79
         '
         Me.DataGridViewTextBoxColumn79.DataPropertyName = "REMUNERACION_TIPO15"
-        DataGridViewCellStyle79.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle79.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle79.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn79.DefaultCellStyle = DataGridViewCellStyle79
         Me.DataGridViewTextBoxColumn79.HeaderText = "REMUNERACION T15"
@@ -199,7 +199,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn80
         '
         Me.DataGridViewTextBoxColumn80.DataPropertyName = "REMUNERACION_TIPO16"
-        DataGridViewCellStyle80.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle80.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle80.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn80.DefaultCellStyle = DataGridViewCellStyle80
         Me.DataGridViewTextBoxColumn80.HeaderText = "REMUNERACION T16"
@@ -210,7 +210,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn81
         '
         Me.DataGridViewTextBoxColumn81.DataPropertyName = "REMUNERACION_TIPO17"
-        DataGridViewCellStyle81.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle81.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle81.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn81.DefaultCellStyle = DataGridViewCellStyle81
         Me.DataGridViewTextBoxColumn81.HeaderText = "REMUNERACION T17"
@@ -221,7 +221,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn82
         '
         Me.DataGridViewTextBoxColumn82.DataPropertyName = "REMUNERACION_TIPO18"
-        DataGridViewCellStyle82.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle82.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle82.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn82.DefaultCellStyle = DataGridViewCellStyle82
         Me.DataGridViewTextBoxColumn82.HeaderText = "REMUNERACION T18"
@@ -232,7 +232,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn83
         '
         Me.DataGridViewTextBoxColumn83.DataPropertyName = "REMUNERACION_TIPO19"
-        DataGridViewCellStyle83.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle83.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle83.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn83.DefaultCellStyle = DataGridViewCellStyle83
         Me.DataGridViewTextBoxColumn83.HeaderText = "REMUNERACION T19"
@@ -243,7 +243,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn84
         '
         Me.DataGridViewTextBoxColumn84.DataPropertyName = "REMUNERACION_TIPO20"
-        DataGridViewCellStyle84.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle84.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle84.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn84.DefaultCellStyle = DataGridViewCellStyle84
         Me.DataGridViewTextBoxColumn84.HeaderText = "REMUNERACION T20"
@@ -254,7 +254,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn85
         '
         Me.DataGridViewTextBoxColumn85.DataPropertyName = "REMUNERACION_TIPO21"
-        DataGridViewCellStyle85.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle85.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle85.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn85.DefaultCellStyle = DataGridViewCellStyle85
         Me.DataGridViewTextBoxColumn85.HeaderText = "REMUNERACION T21"
@@ -265,7 +265,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn86
         '
         Me.DataGridViewTextBoxColumn86.DataPropertyName = "REMUNERACION_TIPO22"
-        DataGridViewCellStyle86.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle86.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle86.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn86.DefaultCellStyle = DataGridViewCellStyle86
         Me.DataGridViewTextBoxColumn86.HeaderText = "REMUNERACION T22"
@@ -276,7 +276,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn87
         '
         Me.DataGridViewTextBoxColumn87.DataPropertyName = "REMUNERACION_TIPO23"
-        DataGridViewCellStyle87.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle87.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle87.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn87.DefaultCellStyle = DataGridViewCellStyle87
         Me.DataGridViewTextBoxColumn87.HeaderText = "REMUNERACION T23"
@@ -287,7 +287,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn88
         '
         Me.DataGridViewTextBoxColumn88.DataPropertyName = "REMUNERACION_TOTAL"
-        DataGridViewCellStyle88.Alignment = BrareTor.MiddleLeft
+        DataGridViewCellStyle88.Alignment = DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle88.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn88.DefaultCellStyle = DataGridViewCellStyle88
         Me.DataGridViewTextBoxColumn88.HeaderText = "REMUN. TOTAL"
@@ -298,7 +298,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn89
         '
         Me.DataGridViewTextBoxColumn89.DataPropertyName = "REMUNERACION1"
-        DataGridViewCellStyle89.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle89.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle89.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn89.DefaultCellStyle = DataGridViewCellStyle89
         Me.DataGridViewTextBoxColumn89.HeaderText = "REMUNERACION 1"
@@ -309,7 +309,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn90
         '
         Me.DataGridViewTextBoxColumn90.DataPropertyName = "REMUNERACION2"
-        DataGridViewCellStyle90.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle90.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle90.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn90.DefaultCellStyle = DataGridViewCellStyle90
         Me.DataGridViewTextBoxColumn90.HeaderText = "REMUNERACION 2"
@@ -320,7 +320,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn91
         '
         Me.DataGridViewTextBoxColumn91.DataPropertyName = "REMUNERACION3"
-        DataGridViewCellStyle91.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle91.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle91.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn91.DefaultCellStyle = DataGridViewCellStyle91
         Me.DataGridViewTextBoxColumn91.HeaderText = "REMUNERACION 3"
@@ -331,7 +331,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn92
         '
         Me.DataGridViewTextBoxColumn92.DataPropertyName = "REMUNERACION4"
-        DataGridViewCellStyle92.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle92.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle92.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn92.DefaultCellStyle = DataGridViewCellStyle92
         Me.DataGridViewTextBoxColumn92.HeaderText = "REMUNERACION 4"
@@ -342,7 +342,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn93
         '
         Me.DataGridViewTextBoxColumn93.DataPropertyName = "REMUNERACION5"
-        DataGridViewCellStyle93.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle93.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle93.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn93.DefaultCellStyle = DataGridViewCellStyle93
         Me.DataGridViewTextBoxColumn93.HeaderText = "REMUNERACION 5"
@@ -353,7 +353,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn94
         '
         Me.DataGridViewTextBoxColumn94.DataPropertyName = "REMUNERACION6"
-        DataGridViewCellStyle94.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle94.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle94.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn94.DefaultCellStyle = DataGridViewCellStyle94
         Me.DataGridViewTextBoxColumn94.HeaderText = "REMUNERACION 6"
@@ -364,7 +364,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn95
         '
         Me.DataGridViewTextBoxColumn95.DataPropertyName = "REMUNERACION7"
-        DataGridViewCellStyle95.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle95.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle95.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn95.DefaultCellStyle = DataGridViewCellStyle95
         Me.DataGridViewTextBoxColumn95.HeaderText = "REMUNERACION 7"
@@ -375,7 +375,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn96
         '
         Me.DataGridViewTextBoxColumn96.DataPropertyName = "REMUNERACION8"
-        DataGridViewCellStyle96.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle96.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle96.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn96.DefaultCellStyle = DataGridViewCellStyle96
         Me.DataGridViewTextBoxColumn96.HeaderText = "REMUNERACION 8"
@@ -386,7 +386,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn97
         '
         Me.DataGridViewTextBoxColumn97.DataPropertyName = "REMUNERACION9"
-        DataGridViewCellStyle97.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle97.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle97.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn97.DefaultCellStyle = DataGridViewCellStyle97
         Me.DataGridViewTextBoxColumn97.HeaderText = "REMUNERACION 9"
@@ -397,7 +397,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn98
         '
         Me.DataGridViewTextBoxColumn98.DataPropertyName = "LRT_FIJO_PAGADO"
-        DataGridViewCellStyle98.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle98.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle98.Format = "#,###,##0.00##"
         Me.DataGridViewTextBoxColumn98.DefaultCellStyle = DataGridViewCellStyle98
         Me.DataGridViewTextBoxColumn98.HeaderText = "LRT-FIJO"
@@ -407,7 +407,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn99
         '
         Me.DataGridViewTextBoxColumn99.DataPropertyName = "LRT_VARIABLE_PAGADO"
-        DataGridViewCellStyle99.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle99.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle99.Format = "#,###,##0.00##"
         Me.DataGridViewTextBoxColumn99.DefaultCellStyle = DataGridViewCellStyle99
         Me.DataGridViewTextBoxColumn99.HeaderText = "LRT - VARIABLE"
@@ -418,7 +418,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn100
         '
         Me.DataGridViewTextBoxColumn100.DataPropertyName = "LRT_TOTAL_PAGADO"
-        DataGridViewCellStyle100.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle100.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle100.Format = "#,###,##0.00##"
         Me.DataGridViewTextBoxColumn100.DefaultCellStyle = DataGridViewCellStyle100
         Me.DataGridViewTextBoxColumn100.HeaderText = "LRT-TOTAL"
@@ -438,7 +438,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn101
         '
         Me.DataGridViewTextBoxColumn101.DataPropertyName = "SCVO_PAGADO"
-        DataGridViewCellStyle101.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle101.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle101.Format = "#,###,##0.00##"
         Me.DataGridViewTextBoxColumn101.DefaultCellStyle = DataGridViewCellStyle101
         Me.DataGridViewTextBoxColumn101.HeaderText = "IMPORTE SCVO"
@@ -494,7 +494,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgExportados.BackgroundColor = System.Drawing.Color.White
         Me.dgExportados.BorderStyle = System.Windows.Forms.BorderStyle.None
-        DataGridViewCellStyle122.Alignment = BrareTor.TopLeft
+        DataGridViewCellStyle122.Alignment = DataGridViewContentAlignment.TopLeft
         DataGridViewCellStyle122.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle122.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle122.ForeColor = System.Drawing.SystemColors.WindowText
@@ -720,7 +720,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn124
         '
         Me.DataGridViewTextBoxColumn124.DataPropertyName = "DIAS_TRABAJADOS_MES"
-        DataGridViewCellStyle125.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle125.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle125.Format = "0.00"
         DataGridViewCellStyle125.NullValue = Nothing
         Me.DataGridViewTextBoxColumn124.DefaultCellStyle = DataGridViewCellStyle125
@@ -732,7 +732,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn125
         '
         Me.DataGridViewTextBoxColumn125.DataPropertyName = "HORAS_TRABAJADAS_MES"
-        DataGridViewCellStyle126.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle126.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle126.Format = "0.00"
         Me.DataGridViewTextBoxColumn125.DefaultCellStyle = DataGridViewCellStyle126
         Me.DataGridViewTextBoxColumn125.HeaderText = "HORAS TRAB."
@@ -743,7 +743,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn126
         '
         Me.DataGridViewTextBoxColumn126.DataPropertyName = "CANTIDAD_HORAS_EXTRAS"
-        DataGridViewCellStyle127.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle127.Alignment = DataGridViewContentAlignment.MiddleRight
         Me.DataGridViewTextBoxColumn126.DefaultCellStyle = DataGridViewCellStyle127
         Me.DataGridViewTextBoxColumn126.HeaderText = "HS. EXTRAS"
         Me.DataGridViewTextBoxColumn126.Name = "DataGridViewTextBoxColumn126"
@@ -753,7 +753,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn127
         '
         Me.DataGridViewTextBoxColumn127.DataPropertyName = "PORCENTAJE_TAREA_DIFERENCIAL"
-        DataGridViewCellStyle128.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle128.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle128.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn127.DefaultCellStyle = DataGridViewCellStyle128
         Me.DataGridViewTextBoxColumn127.HeaderText = "% TAREA DIF."
@@ -764,7 +764,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn128
         '
         Me.DataGridViewTextBoxColumn128.DataPropertyName = "REMUNERACION_TOTAL"
-        DataGridViewCellStyle129.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle129.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle129.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn128.DefaultCellStyle = DataGridViewCellStyle129
         Me.DataGridViewTextBoxColumn128.HeaderText = "REMUNERACION TOTAL"
@@ -775,7 +775,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn129
         '
         Me.DataGridViewTextBoxColumn129.DataPropertyName = "REMUNERACION_TIPO1"
-        DataGridViewCellStyle130.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle130.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle130.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn129.DefaultCellStyle = DataGridViewCellStyle130
         Me.DataGridViewTextBoxColumn129.HeaderText = "REMUNERACION T1"
@@ -786,7 +786,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn130
         '
         Me.DataGridViewTextBoxColumn130.DataPropertyName = "REMUNERACION_TIPO2"
-        DataGridViewCellStyle131.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle131.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle131.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn130.DefaultCellStyle = DataGridViewCellStyle131
         Me.DataGridViewTextBoxColumn130.HeaderText = "REMUNERACION T2"
@@ -797,7 +797,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn131
         '
         Me.DataGridViewTextBoxColumn131.DataPropertyName = "REMUNERACION_TIPO3"
-        DataGridViewCellStyle132.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle132.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle132.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn131.DefaultCellStyle = DataGridViewCellStyle132
         Me.DataGridViewTextBoxColumn131.HeaderText = "REMUNERACION T3"
@@ -808,7 +808,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn132
         '
         Me.DataGridViewTextBoxColumn132.DataPropertyName = "REMUNERACION_TIPO4"
-        DataGridViewCellStyle133.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle133.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle133.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn132.DefaultCellStyle = DataGridViewCellStyle133
         Me.DataGridViewTextBoxColumn132.HeaderText = "REMUNERACION T4"
@@ -819,7 +819,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn133
         '
         Me.DataGridViewTextBoxColumn133.DataPropertyName = "REMUNERACION_TIPO5"
-        DataGridViewCellStyle134.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle134.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle134.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn133.DefaultCellStyle = DataGridViewCellStyle134
         Me.DataGridViewTextBoxColumn133.HeaderText = "REMUNERACION T5"
@@ -830,7 +830,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn134
         '
         Me.DataGridViewTextBoxColumn134.DataPropertyName = "REMUNERACION_TIPO6"
-        DataGridViewCellStyle135.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle135.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle135.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn134.DefaultCellStyle = DataGridViewCellStyle135
         Me.DataGridViewTextBoxColumn134.HeaderText = "REMUNERACION T6"
@@ -841,7 +841,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn135
         '
         Me.DataGridViewTextBoxColumn135.DataPropertyName = "REMUNERACION_TIPO7"
-        DataGridViewCellStyle136.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle136.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle136.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn135.DefaultCellStyle = DataGridViewCellStyle136
         Me.DataGridViewTextBoxColumn135.HeaderText = "REMUNERACION T7"
@@ -852,7 +852,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn136
         '
         Me.DataGridViewTextBoxColumn136.DataPropertyName = "REMUNERACION_TIPO8"
-        DataGridViewCellStyle137.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle137.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle137.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn136.DefaultCellStyle = DataGridViewCellStyle137
         Me.DataGridViewTextBoxColumn136.HeaderText = "REMUNERACION T8"
@@ -863,7 +863,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn137
         '
         Me.DataGridViewTextBoxColumn137.DataPropertyName = "REMUNERACION_TIPO9"
-        DataGridViewCellStyle138.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle138.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle138.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn137.DefaultCellStyle = DataGridViewCellStyle138
         Me.DataGridViewTextBoxColumn137.HeaderText = "REMUNERACION T9"
@@ -874,7 +874,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn138
         '
         Me.DataGridViewTextBoxColumn138.DataPropertyName = "REMUNERACION_TIPO10"
-        DataGridViewCellStyle139.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle139.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle139.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn138.DefaultCellStyle = DataGridViewCellStyle139
         Me.DataGridViewTextBoxColumn138.HeaderText = "REMUNERACION T10"
@@ -885,7 +885,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn139
         '
         Me.DataGridViewTextBoxColumn139.DataPropertyName = "REMUNERACION_TIPO11"
-        DataGridViewCellStyle140.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle140.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle140.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn139.DefaultCellStyle = DataGridViewCellStyle140
         Me.DataGridViewTextBoxColumn139.HeaderText = "REMUNERACION T11"
@@ -896,7 +896,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn140
         '
         Me.DataGridViewTextBoxColumn140.DataPropertyName = "REMUNERACION_TIPO12"
-        DataGridViewCellStyle141.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle141.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle141.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn140.DefaultCellStyle = DataGridViewCellStyle141
         Me.DataGridViewTextBoxColumn140.HeaderText = "REMUNERACION T12"
@@ -907,7 +907,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn141
         '
         Me.DataGridViewTextBoxColumn141.DataPropertyName = "REMUNERACION_TIPO13"
-        DataGridViewCellStyle142.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle142.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle142.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn141.DefaultCellStyle = DataGridViewCellStyle142
         Me.DataGridViewTextBoxColumn141.HeaderText = "REMUNERACION T13"
@@ -917,7 +917,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn142
         '
         Me.DataGridViewTextBoxColumn142.DataPropertyName = "REMUNERACION_TIPO14"
-        DataGridViewCellStyle143.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle143.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle143.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn142.DefaultCellStyle = DataGridViewCellStyle143
         Me.DataGridViewTextBoxColumn142.HeaderText = "REMUNERACION T14"
@@ -928,7 +928,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn143
         '
         Me.DataGridViewTextBoxColumn143.DataPropertyName = "REMUNERACION_TIPO15"
-        DataGridViewCellStyle144.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle144.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle144.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn143.DefaultCellStyle = DataGridViewCellStyle144
         Me.DataGridViewTextBoxColumn143.HeaderText = "REMUNERACION T15"
@@ -939,7 +939,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn144
         '
         Me.DataGridViewTextBoxColumn144.DataPropertyName = "REMUNERACION_TIPO16"
-        DataGridViewCellStyle145.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle145.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle145.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn144.DefaultCellStyle = DataGridViewCellStyle145
         Me.DataGridViewTextBoxColumn144.HeaderText = "REMUNERACION T16"
@@ -950,7 +950,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn145
         '
         Me.DataGridViewTextBoxColumn145.DataPropertyName = "REMUNERACION_TIPO17"
-        DataGridViewCellStyle146.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle146.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle146.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn145.DefaultCellStyle = DataGridViewCellStyle146
         Me.DataGridViewTextBoxColumn145.HeaderText = "REMUNERACION T17"
@@ -961,7 +961,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn146
         '
         Me.DataGridViewTextBoxColumn146.DataPropertyName = "REMUNERACION_TIPO18"
-        DataGridViewCellStyle147.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle147.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle147.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn146.DefaultCellStyle = DataGridViewCellStyle147
         Me.DataGridViewTextBoxColumn146.HeaderText = "REMUNERACION T18"
@@ -972,7 +972,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn147
         '
         Me.DataGridViewTextBoxColumn147.DataPropertyName = "REMUNERACION_TIPO19"
-        DataGridViewCellStyle148.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle148.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle148.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn147.DefaultCellStyle = DataGridViewCellStyle148
         Me.DataGridViewTextBoxColumn147.HeaderText = "REMUNERACION T19"
@@ -983,7 +983,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn148
         '
         Me.DataGridViewTextBoxColumn148.DataPropertyName = "REMUNERACION_TIPO20"
-        DataGridViewCellStyle149.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle149.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle149.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn148.DefaultCellStyle = DataGridViewCellStyle149
         Me.DataGridViewTextBoxColumn148.HeaderText = "REMUNERACION T20"
@@ -994,7 +994,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn149
         '
         Me.DataGridViewTextBoxColumn149.DataPropertyName = "REMUNERACION_TIPO21"
-        DataGridViewCellStyle150.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle150.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle150.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn149.DefaultCellStyle = DataGridViewCellStyle150
         Me.DataGridViewTextBoxColumn149.HeaderText = "REMUNERACION T21"
@@ -1005,7 +1005,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn150
         '
         Me.DataGridViewTextBoxColumn150.DataPropertyName = "REMUNERACION_TIPO22"
-        DataGridViewCellStyle151.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle151.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle151.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn150.DefaultCellStyle = DataGridViewCellStyle151
         Me.DataGridViewTextBoxColumn150.HeaderText = "REMUNERACION T22"
@@ -1016,7 +1016,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn151
         '
         Me.DataGridViewTextBoxColumn151.DataPropertyName = "REMUNERACION_TIPO23"
-        DataGridViewCellStyle152.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle152.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle152.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn151.DefaultCellStyle = DataGridViewCellStyle152
         Me.DataGridViewTextBoxColumn151.HeaderText = "REMUNERACION T23"
@@ -1027,7 +1027,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn152
         '
         Me.DataGridViewTextBoxColumn152.DataPropertyName = "REMUNERACION_TOTAL"
-        DataGridViewCellStyle153.Alignment = BrareTor.MiddleLeft
+        DataGridViewCellStyle153.Alignment = DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle153.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn152.DefaultCellStyle = DataGridViewCellStyle153
         Me.DataGridViewTextBoxColumn152.HeaderText = "REMUN. TOTAL"
@@ -1038,7 +1038,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn153
         '
         Me.DataGridViewTextBoxColumn153.DataPropertyName = "REMUNERACION1"
-        DataGridViewCellStyle154.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle154.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle154.Format = "###,###,##0.00"
         Me.DataGridViewTextBoxColumn153.DefaultCellStyle = DataGridViewCellStyle154
         Me.DataGridViewTextBoxColumn153.HeaderText = "REMUNERACION 1"
@@ -1049,7 +1049,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn154
         '
         Me.DataGridViewTextBoxColumn154.DataPropertyName = "REMUNERACION2"
-        DataGridViewCellStyle155.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle155.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle155.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn154.DefaultCellStyle = DataGridViewCellStyle155
         Me.DataGridViewTextBoxColumn154.HeaderText = "REMUNERACION 2"
@@ -1060,7 +1060,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn155
         '
         Me.DataGridViewTextBoxColumn155.DataPropertyName = "REMUNERACION3"
-        DataGridViewCellStyle156.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle156.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle156.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn155.DefaultCellStyle = DataGridViewCellStyle156
         Me.DataGridViewTextBoxColumn155.HeaderText = "REMUNERACION 3"
@@ -1071,7 +1071,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn156
         '
         Me.DataGridViewTextBoxColumn156.DataPropertyName = "REMUNERACION4"
-        DataGridViewCellStyle157.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle157.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle157.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn156.DefaultCellStyle = DataGridViewCellStyle157
         Me.DataGridViewTextBoxColumn156.HeaderText = "REMUNERACION 4"
@@ -1082,7 +1082,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn157
         '
         Me.DataGridViewTextBoxColumn157.DataPropertyName = "REMUNERACION5"
-        DataGridViewCellStyle158.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle158.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle158.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn157.DefaultCellStyle = DataGridViewCellStyle158
         Me.DataGridViewTextBoxColumn157.HeaderText = "REMUNERACION 5"
@@ -1093,7 +1093,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn158
         '
         Me.DataGridViewTextBoxColumn158.DataPropertyName = "REMUNERACION6"
-        DataGridViewCellStyle159.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle159.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle159.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn158.DefaultCellStyle = DataGridViewCellStyle159
         Me.DataGridViewTextBoxColumn158.HeaderText = "REMUNERACION 6"
@@ -1104,7 +1104,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn159
         '
         Me.DataGridViewTextBoxColumn159.DataPropertyName = "REMUNERACION7"
-        DataGridViewCellStyle160.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle160.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle160.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn159.DefaultCellStyle = DataGridViewCellStyle160
         Me.DataGridViewTextBoxColumn159.HeaderText = "REMUNERACION 7"
@@ -1115,7 +1115,7 @@ Partial Class frmListadosDeclaracionesJuradasSICOSS41
         'DataGridViewTextBoxColumn160
         '
         Me.DataGridViewTextBoxColumn160.DataPropertyName = "REMUNERACION8"
-        DataGridViewCellStyle161.Alignment = BrareTor.MiddleRight
+        DataGridViewCellStyle161.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle161.Format = "#,###,##0.00"
         Me.DataGridViewTextBoxColumn160.DefaultCellStyle = DataGridViewCellStyle161
         Me.DataGridViewTextBoxColumn160.HeaderText = "REMUNERACION 8"

@@ -293,7 +293,7 @@ Public Class frmListadosMovimientosEmitirEnviarMes
         Dim cancelado As Boolean
 
         ' Integer.MinValue in the SMTP port marks that the SMTP settings have not been configured.
-        If PARAMETROS_SMTP_PORT = Integer.MinValue Then
+        If oPARAMETROS.SELECT_SMTP_PORT = Integer.MinValue Then
             MessageBox.Show("No se puede enviar por mail porque aún no se realizaó la configuración SMTP. Para completarla diríjase a Archivos y luego Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

@@ -160,7 +160,7 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
           Dim RUTA_ARCHIVO As String = New IO.DirectoryInfo(My.Computer.FileSystem.SpecialDirectories.Temp).FullName & "\" & Path.GetRandomFileName() & ".PDF"
 
           oListadosMovimientosRecibos.ReciboPDF(oListadosMovimientosRecibos.RecibosRPT(ANIO, MES, LIQUIDACION, LEGAJO, TiposFormatoRecibo.FORMULARIO_CONTINUO, False), RUTA_ARCHIVO)
-          oMail.Send(EMAIL, "", "ADJUNTO RECIBO DE SUELDOS MES DE " & oLIQUIDACIONES.SELECT_DESCRIPCION(ANIO, MES, LIQUIDACION), "Se adjunto liquidación de sueldos conforme al asunto.", RUTA_ARCHIVO)
+          oMail.Send(EMAIL, "", "ADJUNTO RECIBO DE SUELDOS MES DE " & oLIQUIDACIONES.SELECT_DESCRIPCION(ANIO, MES, LIQUIDACION), "Se adjunto liquidación de sueldos conforme al asunto.", {RUTA_ARCHIVO})
 
         Catch ex As Exception
           Dim rowERRORES As DataSetListadosMovimientosImprimirRecibos.ERRORESRow = dsListadosMovimientosImprimirRecibos.ERRORES.NewERRORESRow

@@ -53,7 +53,7 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
     End Sub
 
     Private Sub txtLegajo1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLegajo.KeyPress
-        Call BrareTor.Comunes.KeyPressed(e, BrareTor.Comunes.KeyPressedEnum.Entero)
+        Call Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
 
     Private Sub txtLegajo1_LostFocus(sender As Object, e As EventArgs) Handles txtLegajo.LostFocus
@@ -82,14 +82,14 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
     End Sub
 
     Private Sub txtPeriodo1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDesde.KeyPress
-        Call BrareTor.Comunes.KeyPressed(e, BrareTor.Comunes.KeyPressedEnum.Entero)
+        Call Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
     Private Sub txtPeriodo2_GotFocus(sender As Object, e As EventArgs) Handles txtHasta.GotFocus
         txtHasta.SelectAll()
     End Sub
 
     Private Sub txtPeriodo2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtHasta.KeyPress
-        Call BrareTor.Comunes.KeyPressed(e, BrareTor.Comunes.KeyPressedEnum.Entero)
+        Call Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
 
     Private Sub MostrarToolStripButton_Click(sender As Object, e As EventArgs) Handles MostrarToolStripButton.Click

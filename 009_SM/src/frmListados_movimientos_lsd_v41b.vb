@@ -56,7 +56,7 @@ Public Class frmListados_movimientos_lsd_v41b
     Private Sub frmSJ_ListadosMovimientosLSD_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
 
-        Using cn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             cn.Open()
 

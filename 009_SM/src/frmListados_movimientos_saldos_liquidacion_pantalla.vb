@@ -34,9 +34,9 @@ Public Class frmListados_movimientos_saldos_liquidacion_pantalla
             totalSaldo = totalSaldo + R.IMPORTE_SALDO
         Next
 
-        txtTotal_neto.Text = Format(totalNeto, SM.CONST_FORMATO_DOS_DECIMALES)
-        txtTotal_pagado.Text = Format(totalPagado, SM.CONST_FORMATO_DOS_DECIMALES)
-        txtTotal_saldo.Text = Format(totalSaldo, SM.CONST_FORMATO_DOS_DECIMALES)
+        txtTotal_neto.Text = Format(totalNeto, CONST_FORMATO_DOS_DECIMALES)
+        txtTotal_pagado.Text = Format(totalPagado, CONST_FORMATO_DOS_DECIMALES)
+        txtTotal_saldo.Text = Format(totalSaldo, CONST_FORMATO_DOS_DECIMALES)
 
     End Sub
 #End Region

@@ -294,7 +294,7 @@ Public Class frmMoimientosF1357A
         Me.Cursor = Cursors.Default
 
         If LEGAJOS.Count = 0 Then
-            oMessageBox.MostrarError("No se hallaron legajos.", "MOVIMIENTOS > F1357 Anual", "", Nothing)
+            Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("No se hallaron legajos.", "MOVIMIENTOS > F1357 Anual", "", Nothing)
 
             Exit Sub
         End If

@@ -562,7 +562,7 @@ Public Class frmMoimientosF649Anual
             Exit Sub
         End If
 
-        If MessageBox.Show("Ha seleccionado eliminar los items." & vbNewLine & vbNewLine & "Está seguro que desea eliminarlos?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+        If MessageBox.Show("Ha seleccionado eliminar los items." & vbNewLine & vbNewLine & "Está seguro que desea eliminarlos?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
 

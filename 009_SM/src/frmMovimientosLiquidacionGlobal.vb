@@ -204,7 +204,7 @@ Public Class frmMovimientosLiquidacionGlobal
             oCompiladorLiquidacion.TerminaCompilador()
             Exit Sub
         End If
-        oCompiladorLiquidacion.IniciaParametrosGenerales()
+        oCompiladorLiquidacion.IniciaParametrosGenerales(Long.MinValue)
         oCompiladorLiquidacion.IniciarColeccionConceptosLiquidacion()
 
         ' Errors accumulate only for this run; the grid is rebound after the loop.

@@ -292,7 +292,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         Next
 
         For i = 0 To dg.Columns.Count - 1
-            If dg.Columns(i).DefaultCellStyle.Alignment = BrareTor.MiddleRight Then
+            If dg.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then
                 ' The range starts at c, so the header cell is right-aligned along with the
                 ' values.
                 DirectCast(DirectCast(Hoja.Range(Hoja.Cells(c, i + 1),

@@ -760,7 +760,7 @@ Public Class frmMovimientosPagosVentanilla
                         Next
 
                         For NCOL As Integer = 0 To dg.Columns.Count - 1
-                            If dg.Columns(NCOL).DefaultCellStyle.Alignment = BrareTor.MiddleRight Then
+                            If dg.Columns(NCOL).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then
                                 ' The range starts at REN, so the header of a right-aligned column
                                 ' is right-aligned too.
                                 xlS.Range(xlS.Cells(REN, NCOL + 1), xlS.Cells(REN + dg.Rows.Count, NCOL + 1)).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight

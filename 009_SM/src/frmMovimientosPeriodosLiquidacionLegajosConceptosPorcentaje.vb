@@ -101,6 +101,6 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosPorcentaje
     End Sub
 
     Private Sub txtComentarios_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtComentarios.KeyPress
-        BrareTor.KeyPressed(e, KeyPressedEnum.Otros)
+        KeyPressed(e, KeyPressedEnum.Otros)
     End Sub
 End Class

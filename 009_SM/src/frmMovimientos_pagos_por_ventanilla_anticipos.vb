@@ -29,7 +29,7 @@ Public Class frmMovimientos_pagos_por_ventanilla_anticipos
     End Sub
 
     Private Sub txtLegajo1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLegajo.KeyPress
-        Melrilia_Codigo_Compartido.Comunes.KeyPressed(e, Melrilia_Codigo_Compartido.Comunes.KeyPressedEnum.Entero)
+        Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
 
     Private Sub txtLegajo1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLegajo.LostFocus
@@ -70,7 +70,7 @@ Public Class frmMovimientos_pagos_por_ventanilla_anticipos
     End Sub
 
     Private Sub txtImporte_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtImporte.KeyPress
-        Melrilia_Codigo_Compartido.Comunes.KeyPressed(e, Melrilia_Codigo_Compartido.Comunes.KeyPressedEnum.Dec)
+        Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Dec)
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click

@@ -446,7 +446,7 @@ Partial Public Class frmPersonalLegajos
                 Using cmd As New SqlCommand("SELECT * FROM AREAS_PARTICIONES WHERE CODIGO = @CODIGO", cn)
                     ' Area items begin with a two-character code, and only that code is used to
                     ' filter.
-                    cmd.Parameters.AddWithValue("@CODIGO", Left(txtArea.Text, 2))
+                    cmd.Parameters.AddWithValue("@CODIGO", Strings.Left(txtArea.Text, 2))
                     Dim dr As SqlDataReader = cmd.ExecuteReader
                     Do While dr.Read
                         ' Each partition shows as a two-digit code, a dash and its description,

@@ -45,7 +45,7 @@ Public Class frmPersonalLegajosFaltas
                         ' DateSerial carries an overflowing day into the next month, so a range
                         ' that crosses a month end still gives real dates. For example, January 30
                         ' plus 3 days becomes February 2.
-                        fecha = DateSerial(Year(CDate(.txtDesde.Text)), Month(CDate(.txtDesde.Text)), Day(CDate(.txtDesde.Text)) + i)
+                        fecha = DateSerial(Year(CDate(.txtDesde.Text)), Month(CDate(.txtDesde.Text)), Microsoft.VisualBasic.Day(CDate(.txtDesde.Text)) + i)
                         mPersonalLegajosFaltas.INSERT_LEGAJOS_FALTAS(legajo, fecha, CShort(.txtTipo.SelectedValue), .chkPresentismo.Checked, GetAnioPeriodo(.txtPeriodo.Text), GetMesPeriodo(.txtPeriodo.Text), .txtComentarios.Text)
                     Next
                     ' If any insert throws, this refresh is skipped and the list stays as it was

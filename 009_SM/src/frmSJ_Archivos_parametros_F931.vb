@@ -18,50 +18,50 @@ Public Class frmSJ_Archivos_parametros_F931
 
         'Del 1 al 5, del 8 y el 9 son los que pueden tener rangos de remuneraciones
 
-        If get_SICOSS_REMUNERACION_MINIMO(1) <> Decimal.MinValue Then
+        If SICOSS_REMUNERACION_MINIMO(1) <> Decimal.MinValue Then
             ' Decimal.MinValue from the getter means the cap was saved blank. The box is then left
             ' empty instead of showing that value.
-            txtRemuneracion_minimo1.Text = Format(get_SICOSS_REMUNERACION_MINIMO(1), CONST_FORMATO_DOS_DECIMALES)
+            txtRemuneracion_minimo1.Text = Format(SICOSS_REMUNERACION_MINIMO(1), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MINIMO(2) <> Decimal.MinValue Then
-            txtRemuneracion_minimo2.Text = Format(get_SICOSS_REMUNERACION_MINIMO(2), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MINIMO(2) <> Decimal.MinValue Then
+            txtRemuneracion_minimo2.Text = Format(SICOSS_REMUNERACION_MINIMO(2), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MINIMO(3) <> Decimal.MinValue Then
-            txtRemuneracion_minimo3.Text = Format(get_SICOSS_REMUNERACION_MINIMO(3), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MINIMO(3) <> Decimal.MinValue Then
+            txtRemuneracion_minimo3.Text = Format(SICOSS_REMUNERACION_MINIMO(3), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MINIMO(4) <> Decimal.MinValue Then
-            txtRemuneracion_minimo4.Text = Format(get_SICOSS_REMUNERACION_MINIMO(4), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MINIMO(4) <> Decimal.MinValue Then
+            txtRemuneracion_minimo4.Text = Format(SICOSS_REMUNERACION_MINIMO(4), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MINIMO(5) <> Decimal.MinValue Then
-            txtRemuneracion_minimo5.Text = Format(get_SICOSS_REMUNERACION_MINIMO(5), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MINIMO(5) <> Decimal.MinValue Then
+            txtRemuneracion_minimo5.Text = Format(SICOSS_REMUNERACION_MINIMO(5), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MINIMO(8) <> Decimal.MinValue Then
-            txtRemuneracion_minimo8.Text = Format(get_SICOSS_REMUNERACION_MINIMO(8), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MINIMO(8) <> Decimal.MinValue Then
+            txtRemuneracion_minimo8.Text = Format(SICOSS_REMUNERACION_MINIMO(8), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MINIMO(9) <> Decimal.MinValue Then
-            txtRemuneracion_minimo9.Text = Format(get_SICOSS_REMUNERACION_MINIMO(9), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MINIMO(9) <> Decimal.MinValue Then
+            txtRemuneracion_minimo9.Text = Format(SICOSS_REMUNERACION_MINIMO(9), CONST_FORMATO_DOS_DECIMALES)
         End If
 
-        If get_SICOSS_REMUNERACION_MAXIMO(1) <> Decimal.MinValue Then
-            txtRemuneracion_maximo1.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(1), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(1) <> Decimal.MinValue Then
+            txtRemuneracion_maximo1.Text = Format(SICOSS_REMUNERACION_MAXIMO(1), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MAXIMO(2) <> Decimal.MinValue Then
-            txtRemuneracion_maximo2.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(2), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(2) <> Decimal.MinValue Then
+            txtRemuneracion_maximo2.Text = Format(SICOSS_REMUNERACION_MAXIMO(2), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MAXIMO(3) <> Decimal.MinValue Then
-            txtRemuneracion_maximo3.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(3), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(3) <> Decimal.MinValue Then
+            txtRemuneracion_maximo3.Text = Format(SICOSS_REMUNERACION_MAXIMO(3), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MAXIMO(4) <> Decimal.MinValue Then
-            txtRemuneracion_maximo4.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(4), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(4) <> Decimal.MinValue Then
+            txtRemuneracion_maximo4.Text = Format(SICOSS_REMUNERACION_MAXIMO(4), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MAXIMO(5) <> Decimal.MinValue Then
-            txtRemuneracion_maximo5.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(5), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(5) <> Decimal.MinValue Then
+            txtRemuneracion_maximo5.Text = Format(SICOSS_REMUNERACION_MAXIMO(5), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MAXIMO(8) <> Decimal.MinValue Then
-            txtRemuneracion_maximo8.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(8), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(8) <> Decimal.MinValue Then
+            txtRemuneracion_maximo8.Text = Format(SICOSS_REMUNERACION_MAXIMO(8), CONST_FORMATO_DOS_DECIMALES)
         End If
-        If get_SICOSS_REMUNERACION_MAXIMO(9) <> Decimal.MinValue Then
-            txtRemuneracion_maximo9.Text = Format(get_SICOSS_REMUNERACION_MAXIMO(9), CONST_FORMATO_DOS_DECIMALES)
+        If SICOSS_REMUNERACION_MAXIMO(9) <> Decimal.MinValue Then
+            txtRemuneracion_maximo9.Text = Format(SICOSS_REMUNERACION_MAXIMO(9), CONST_FORMATO_DOS_DECIMALES)
         End If
 
 

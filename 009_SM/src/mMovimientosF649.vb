@@ -6,7 +6,7 @@ Module mMovimientosF649
     ''' period. Opens its own connection outside any caller transaction.
     ''' </summary>
     Public Function EXISTE_F649_ANUAL(ejercicio As String, legajo As Long) As Boolean
-        Using cnn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cnn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             Dim cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM F649 WHERE EJERCICIO = @EJERCICIO AND LEGAJO = @LEGAJO AND TIPO = 1", cnn)
             ' Nothing becomes an empty string because SqlClient does not send a parameter whose
@@ -22,7 +22,7 @@ Module mMovimientosF649
     ''' The final form is TIPO = 2 and is matched on period as well as year.
     ''' </summary>
     Public Function EXISTE_F649_FINAL_EJERCICIO_PERIODO(ejercicio As String, periodo As String, legajo As Long) As Boolean
-        Using cnn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cnn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             Dim cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM F649 WHERE EJERCICIO = @EJERCICIO AND PERIODO = @PERIODO AND LEGAJO = @LEGAJO AND TIPO = 2", cnn)
             cmd.Parameters.AddWithValue("@ejercicio", If(ejercicio, String.Empty))
@@ -36,7 +36,7 @@ Module mMovimientosF649
     ''' No TIPO filter, so this is True if any form of any type exists for that year and period.
     ''' </summary>
     Public Function EXISTE_F649_PERIODO(ejercicio As String, periodo As String, legajo As Long) As Boolean
-        Using cnn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cnn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn.Open()
             Dim cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM F649 WHERE EJERCICIO = @EJERCICIO AND PERIODO = @PERIODO AND LEGAJO = @LEGAJO", cnn)
             cmd.Parameters.AddWithValue("@ejercicio", If(ejercicio, String.Empty))

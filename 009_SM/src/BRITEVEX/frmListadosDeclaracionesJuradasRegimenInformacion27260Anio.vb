@@ -401,12 +401,12 @@ Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
             sw.Write(oROW.CUIL)
             ' Right keeps the last 16 characters after left-padding with spaces, so a value that
             ' is too long loses its leading digits instead of failing.
-            sw.Write(Right(Space(16) & SinSeparadorDecimal(Format(oROW.MASA_SALARIAL_TOTAL, "0.00")), 16))
-            sw.Write(Right(Space(16) & SinSeparadorDecimal(Format(oROW.MASA_SALARIAL_REMUNERATIVA, "0.00")), 16))
-            sw.Write(Right(Space(16) & SinSeparadorDecimal(Format(oROW.MASA_SALARIAL_NO_REMUNERATIVA, "0.00")), 16))
+            sw.Write(Strings.Right(Space(16) & SinSeparadorDecimal(Format(oROW.MASA_SALARIAL_TOTAL, "0.00")), 16))
+            sw.Write(Strings.Right(Space(16) & SinSeparadorDecimal(Format(oROW.MASA_SALARIAL_REMUNERATIVA, "0.00")), 16))
+            sw.Write(Strings.Right(Space(16) & SinSeparadorDecimal(Format(oROW.MASA_SALARIAL_NO_REMUNERATIVA, "0.00")), 16))
             ' Rates occupy 4 columns and are padded the same way as the amounts.
-            sw.Write(Right(Space(4) & SinSeparadorDecimal(Format(oROW.ALICUOTA_APORTES, "0.00")), 4))
-            sw.Write(Right(Space(4) & SinSeparadorDecimal(Format(oROW.ALICUOTA_CONTRIBUCIONES, "0.00")), 4))
+            sw.Write(Strings.Right(Space(4) & SinSeparadorDecimal(Format(oROW.ALICUOTA_APORTES, "0.00")), 4))
+            sw.Write(Strings.Right(Space(4) & SinSeparadorDecimal(Format(oROW.ALICUOTA_CONTRIBUCIONES, "0.00")), 4))
             ' Trailing filler, followed by a CRLF line end for each record.
             sw.Write(Space(56))
             sw.Write(vbCrLf)

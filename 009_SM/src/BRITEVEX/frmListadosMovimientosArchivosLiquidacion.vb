@@ -319,7 +319,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     End If
 
     ' A port of Integer.MinValue marks SMTP as not yet configured.
-    If PARAMETROS_SMTP_PORT = Integer.MinValue Then
+    If oPARAMETROS.SELECT_SMTP_PORT = Integer.MinValue Then
       MessageBox.Show("No se puede enviar por mail porque aún no se realizaó la configuración SMTP. Para completarla diríjase a Archivos y luego Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
     End If

@@ -24,7 +24,7 @@ Public Class frmListadosArchivosConvenios
     Private Sub MostrarToolStripButton_Click(sender As Object, e As EventArgs) Handles MostrarToolStripButton.Click
 
         ' Only the print permission is checked, even for simply showing the grid.
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "CONVENIOS") Then
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "CONVENIOS") Then
 
             Using con As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 con.Open()
@@ -43,7 +43,7 @@ Public Class frmListadosArchivosConvenios
 
     Private Sub ExportarExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExportarExcelToolStripButton.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "CONVENIOS") Then
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "CONVENIOS") Then
 
             ' Reloads the grid first, because the sheet is filled from the grid and not from the
             ' table.
@@ -168,7 +168,7 @@ Public Class frmListadosArchivosConvenios
 
     Private Sub ImprimirToolStripButton_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripButton.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "CONVENIOS") Then
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "CONVENIOS") Then
 
             Dim cr As New crArchivosConvenios
             '======================================================================

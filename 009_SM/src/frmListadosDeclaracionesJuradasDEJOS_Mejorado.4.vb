@@ -335,7 +335,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
         ACTUALIZA_LUGPA()
         ACTUALIZA_CONCPA()
         INSERT_EMPL()
-        INSERT_TRAB()
+        INSERT_TRAB(dtTrab, txtPeriodo, lv, ProgressToolStripProgressBar)
     End Sub
 
     ''' <summary>

@@ -273,7 +273,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         ACTUALIZA_LUGPA()
         ACTUALIZA_CONCPA()
         INSERT_EMPL()
-        INSERT_TRAB()
+        INSERT_TRAB(dtTrab, txtPeriodo, lv, ProgressToolStripProgressBar)
 
     End Sub
 

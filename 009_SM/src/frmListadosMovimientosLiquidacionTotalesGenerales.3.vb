@@ -16,7 +16,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
     Private Sub PantallaToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PantallaToolStripButton.Click
         ' All three outputs (screen, spreadsheet and printer) check the same print permission.
         ' When it is not True, the handler does nothing further.
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR LIQUIDACION - TOTALES GENERALES") = True Then
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "POR LIQUIDACION - TOTALES GENERALES") = True Then
             If PeriodoOk(txtPeriodo.Text) = False Then
                 MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtPeriodo.Focus()
@@ -101,7 +101,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
         End If
     End Sub
     Private Sub ExcelToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR LIQUIDACION - TOTALES GENERALES") = True Then
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "POR LIQUIDACION - TOTALES GENERALES") = True Then
             If PeriodoOk(txtPeriodo.Text) = False Then
                 MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtPeriodo.Focus()
@@ -159,7 +159,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
     End Sub
 
     Private Sub ImpresoraToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImpresoraToolStripButton.Click
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR LIQUIDACION - TOTALES GENERALES") = True Then
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "POR LIQUIDACION - TOTALES GENERALES") = True Then
             If PeriodoOk(txtPeriodo.Text) = False Then
                 MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtPeriodo.Focus()

@@ -9,7 +9,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
         ' The permission check runs before any validation. Without print permission the handler
         ' returns before the periods are checked.
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - TOTALES GENERALES") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - TOTALES GENERALES") = False Then Exit Sub
 
         'Validar
         If PeriodoOk(txtDesde.Text) = False Then
@@ -89,7 +89,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
     Private Sub ExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - TOTALES GENERALES") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - TOTALES GENERALES") = False Then Exit Sub
 
         'Validar
         If PeriodoOk(txtDesde.Text) = False Then
@@ -116,7 +116,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
     Private Sub ImpresoraToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImpresoraToolStripButton.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - TOTALES GENERALES") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.USUARIO, "SUELDOS", "LISTADOS", "POR PERIODOS - TOTALES GENERALES") = False Then Exit Sub
 
         'Validar
         If PeriodoOk(txtDesde.Text) = False Then

@@ -1061,7 +1061,7 @@ Public Class frmListados_movimientos_lsd_v41b
                 If EGRESO <> #12:00:00 AM# Then
                     obj1.FECHA_EGRESO = EGRESO
                 Else
-                    obj1.FECHA_EGRESO = DBNull.Value
+                    obj1("FECHA_EGRESO") = DBNull.Value
                 End If
                 ' A full month of 30 days is reported as 0 days operating in the tope.
                 If CANTIDAD_DIAS_TOPES_TRABAJADOS = 30 Then

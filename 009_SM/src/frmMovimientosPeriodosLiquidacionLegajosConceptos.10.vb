@@ -23,7 +23,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     Private Sub cmdImportarExcelMonto_Click(sender As Object, e As System.EventArgs) Handles cmdImportarExcelMonto.Click
         ' Without add permission for fixed concepts the routine ends here. No message is shown
         ' from this code.
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 
@@ -238,7 +238,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         End If
     End Sub
     Private Sub cmdImportarExcelIncluir_Click(sender As Object, e As System.EventArgs) Handles cmdImportarExcelIncluir.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 

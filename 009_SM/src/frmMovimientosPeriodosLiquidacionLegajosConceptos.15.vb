@@ -398,7 +398,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     Private Sub cmdImportarPeriodoTodo_Click(sender As Object, e As EventArgs) Handles cmdImportarPeriodoTodo.Click
         ' The permission to add is required because this only inserts rows. Without it the click
         ' does nothing, and no message is shown here.
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(BrimeLin.USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
         If oLIQUIDACIONES.SELECT_CERRADO(BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text), BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text), BrimeLin.Module1.GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -513,7 +513,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' target period stay, because their legajos are skipped.
     ''' </summary>
     Private Sub cmdImportarPeriodoImporteTodo_Click(sender As Object, e As EventArgs) Handles cmdImportarPeriodoImporteTodo.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(BrimeLin.USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
         If oLIQUIDACIONES.SELECT_CERRADO(BrimeLin.Module1.GetAnioPeriodo(txtPeriodo.Text), BrimeLin.Module1.GetMesPeriodo(txtPeriodo.Text), BrimeLin.Module1.GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

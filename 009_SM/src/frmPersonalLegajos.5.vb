@@ -10,7 +10,7 @@ Partial Public Class frmPersonalLegajos
 
     Private Sub PromicionCategoriaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PromicionCategoriaToolStripMenuItem.Click
         ' Users without modify permission leave with no message.
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "LEGAJOS") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "LEGAJOS") = False Then Exit Sub
 
         ' While Panel2 is visible an employee record is being edited, and promotion is refused.
         If Panel2.Visible = True Then
@@ -130,7 +130,7 @@ Partial Public Class frmPersonalLegajos
 
 
     Private Sub ContratosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContratosToolStripMenuItem.Click
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "LEGAJOS") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "LEGAJOS") = False Then Exit Sub
 
         If Panel2.Visible = True Then
             MessageBox.Show("No puede realizar esta operación mientras está editando un Legajo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -18,7 +18,7 @@ Public Class frmPersonalLegajosVacaciones1
 
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "REGISTRO DE EVENTOS") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "REGISTRO DE EVENTOS") = False Then Exit Sub
 
         ' Default instance of the edit form; disposing it at the end means the next use gets a new
         ' form with empty fields.
@@ -62,7 +62,7 @@ Public Class frmPersonalLegajosVacaciones1
 
     Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModificar.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "REGISTRO DE EVENTOS") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "REGISTRO DE EVENTOS") = False Then Exit Sub
         If IsNothing(dg.CurrentRow) Then Exit Sub
 
         With frmPersonalLegajosVacaciones2
@@ -90,7 +90,7 @@ Public Class frmPersonalLegajosVacaciones1
 
     Private Sub cmdBorrar_Click(sender As Object, e As EventArgs) Handles cmdBorrar.Click
 
-        If SELECT_SEGURIDAD_PERMISOS_USUARIO_BORRAR(USUARIO, "SUELDOS", "PERSONAL", "REGISTRO DE EVENTOS") = False Then Exit Sub
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_BORRAR(BrimeLin.USUARIO, "SUELDOS", "PERSONAL", "REGISTRO DE EVENTOS") = False Then Exit Sub
         If IsNothing(dg.CurrentRow) Then Exit Sub
 
         ' No is the default button, so Enter does not delete.

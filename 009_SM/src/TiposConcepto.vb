@@ -1,18 +1,16 @@
 ''' <summary>
-''' Codes of CONCEPTOS.TIPO (and LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO) as the receipt queries use
-''' them: 1 remunerative, 2 deduction, 3 SAC, 4 and 5 non-remunerative (5 the rounding), 6 family
-''' allowance, 7 withholding, 8 employer contribution, 9 SAC provision. Each enum below is the set of
-''' names one group of screens uses for them.
+''' The codes of CONCEPTOS.TIPO (BrimeLin.oCONCEPTOS.TIPO_*) under the names each group of screens
+''' uses for them.
 ''' </summary>
 Public Enum TipoConcepto
-    Remuneracion = 1
-    Deduccion = 2
-    RemuneracionDeducciones = 3
-    NoRemunerativo = 4
-    Noremunerativo4 = 4
-    Redondeo = 5
-    DeduccionyNoRemunerativo = 6
-    DescuentoAFIPFontanado = 7
+    Remuneracion = oCONCEPTOS.TIPO_REMUNERATIVO
+    Deduccion = oCONCEPTOS.TIPO_DESCUENTO
+    RemuneracionDeducciones = oCONCEPTOS.TIPO_SAC
+    NoRemunerativo = oCONCEPTOS.TIPO_NO_REMUNERATIVO
+    Noremunerativo4 = oCONCEPTOS.TIPO_NO_REMUNERATIVO
+    Redondeo = oCONCEPTOS.TIPO_REDONDEO
+    DeduccionyNoRemunerativo = oCONCEPTOS.TIPO_ASIGNACION_FAMILIAR
+    DescuentoAFIPFontanado = oCONCEPTOS.TIPO_RETENCION
 End Enum
 
 ''' <summary>
@@ -20,9 +18,9 @@ End Enum
 ''' Puestos, FALTAS and Adelanto are the municipal types that follow the eleven of oCONCEPTOS.
 ''' </summary>
 Public Enum TIPOS_CONCEPTO
-    Remunerativo = 1
-    Deduccion = 2
-    NoRemunerativo = 4
+    Remunerativo = oCONCEPTOS.TIPO_REMUNERATIVO
+    Deduccion = oCONCEPTOS.TIPO_DESCUENTO
+    NoRemunerativo = oCONCEPTOS.TIPO_NO_REMUNERATIVO
     Automovil = 12
     Puestos = 13
     FALTAS = 14
@@ -33,15 +31,15 @@ End Enum
 ''' CONCEPTOS.TIPO as the monthly general totals pivot it into columns.
 ''' </summary>
 Public Enum enumTIPO_CONCEPTO
-    REMUNERATIVOS_CANTIDAD = 1
-    DESCUENTOS = 2
-    SAC = 3
-    NO_REMUNERATIVOS = 4
-    NO_REMUNERATIVOS_CANTIDAD = 5
-    ASIGNACIONES_FAMILIARES = 6
-    RETENCIONES = 7
-    CONTRIBUCIONES = 8
-    PROVISION_SAC = 9
+    REMUNERATIVOS_CANTIDAD = oCONCEPTOS.TIPO_REMUNERATIVO
+    DESCUENTOS = oCONCEPTOS.TIPO_DESCUENTO
+    SAC = oCONCEPTOS.TIPO_SAC
+    NO_REMUNERATIVOS = oCONCEPTOS.TIPO_NO_REMUNERATIVO
+    NO_REMUNERATIVOS_CANTIDAD = oCONCEPTOS.TIPO_REDONDEO
+    ASIGNACIONES_FAMILIARES = oCONCEPTOS.TIPO_ASIGNACION_FAMILIAR
+    RETENCIONES = oCONCEPTOS.TIPO_RETENCION
+    CONTRIBUCIONES = oCONCEPTOS.TIPO_CONTRIBUCION
+    PROVISION_SAC = oCONCEPTOS.TIPO_PROVISION_SAC
 End Enum
 
 ''' <summary>
@@ -59,15 +57,15 @@ Namespace Datos
         ''' CONCEPTOS.TIPO as the totals of a range of periods add them up.
         ''' </summary>
         Public Enum enumTipoConcepto
-            TOTAL_HABERES_REMUNERATIVOS = 1
-            TOTAL_DESCUENTOS = 2
-            TOTAL_SAC = 3
-            TOTAL_NO_REMUNERATIVOS_1 = 4
-            TOTAL_NO_REMUNERATIVOS_2 = 5
-            TOTAL_ASIGNACION_FAMILIAR = 6
-            TOTAL_RETENCIONES = 7
-            TOTAL_CONTRIBUCIONES = 8
-            TOTAL_PROVISION_SAC = 9
+            TOTAL_HABERES_REMUNERATIVOS = oCONCEPTOS.TIPO_REMUNERATIVO
+            TOTAL_DESCUENTOS = oCONCEPTOS.TIPO_DESCUENTO
+            TOTAL_SAC = oCONCEPTOS.TIPO_SAC
+            TOTAL_NO_REMUNERATIVOS_1 = oCONCEPTOS.TIPO_NO_REMUNERATIVO
+            TOTAL_NO_REMUNERATIVOS_2 = oCONCEPTOS.TIPO_REDONDEO
+            TOTAL_ASIGNACION_FAMILIAR = oCONCEPTOS.TIPO_ASIGNACION_FAMILIAR
+            TOTAL_RETENCIONES = oCONCEPTOS.TIPO_RETENCION
+            TOTAL_CONTRIBUCIONES = oCONCEPTOS.TIPO_CONTRIBUCION
+            TOTAL_PROVISION_SAC = oCONCEPTOS.TIPO_PROVISION_SAC
         End Enum
 
     End Module

@@ -1,0 +1,35 @@
+' Report class of the layout crLlibro_sueldos_sumarizado_subreporte_familiares.rpt (generated-class form; the layout itself is not in the tree).
+Public Class crLlibro_sueldos_sumarizado_subreporte_familiares
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "crLlibro_sueldos_sumarizado_subreporte_familiares.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "SM.crLlibro_sueldos_sumarizado_subreporte_familiares.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+End Class

@@ -48,6 +48,7 @@ Public Class Channel
 End Class
 
 Public Class TdsConnection
+    Public Shared ReadOnly Trace As Boolean = Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") = "1"
     Private Const ServerName As String = "SMSTANDIN"
     Private ReadOnly client As TcpClient
     Private ReadOnly stream As NetworkStream
@@ -60,6 +61,7 @@ Public Class TdsConnection
     Private packetSize As Integer = 4096
     Private session As Session
     Private ReadOnly channels As New Dictionary(Of Integer, Channel)
+    Private peeked As Integer = -1
 
     Public Sub New(client As TcpClient, host As DatabaseHost, user As String, password As String, spid As Integer)
         Me.client = client
@@ -80,18 +82,21 @@ Public Class TdsConnection
             Dim clientMars = ParsePreLoginMars(first)
             mars = clientMars
             SendMessage(plain, PreLoginResponse(clientMars))
-            If mars Then
-                RunMars()
-            Else
-                Do
+            ' login (and without MARS everything) comes as plain TDS; with MARS the client then switches to SMP
+            Do
+                Dim b = ReadExact(1)
+                If b Is Nothing Then Exit Do
+                peeked = b(0)
+                If b(0) = &H53 AndAlso mars AndAlso session IsNot Nothing Then
+                    If Not ReadSmp() Then Exit Do
+                Else
                     Dim msg = ReadPlainMessage(plain)
                     If msg Is Nothing Then Exit Do
                     If Not Handle(plain, plain.MessageType, plain.MessageStatus, msg) Then Exit Do
-                Loop
-            End If
-        Catch ex As IOException
-        Catch ex As SocketException
-        Catch ex As ObjectDisposedException
+                End If
+            Loop
+        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is SocketException OrElse TypeOf ex Is ObjectDisposedException
+            If Trace Then Console.Error.WriteLine("connection " & spid & " closed: " & ex.Message)
         Catch ex As Exception
             Console.Error.WriteLine("connection " & spid & ": " & ex.ToString())
         Finally
@@ -106,6 +111,11 @@ Public Class TdsConnection
     Private Function ReadExact(n As Integer) As Byte()
         Dim buf(n - 1) As Byte
         Dim got = 0
+        If peeked >= 0 AndAlso n > 0 Then
+            buf(0) = CByte(peeked)
+            peeked = -1
+            got = 1
+        End If
         While got < n
             Dim k = stream.Read(buf, got, n - got)
             If k <= 0 Then Return Nothing
@@ -134,17 +144,16 @@ Public Class TdsConnection
         Loop
     End Function
 
-    Private Sub RunMars()
+    Private Function ReadSmp() As Boolean
         Do
             Dim h = ReadExact(16)
-            If h Is Nothing Then Return
-            If h(0) <> &H53 Then Throw New IOException("bad SMP header")
+            If h Is Nothing Then Return False
             Dim flags = h(1)
             Dim sid = CInt(BitConverter.ToUInt16(h, 2))
             Dim length = CInt(BitConverter.ToUInt32(h, 4))
             Dim seq = BitConverter.ToUInt32(h, 8)
             Dim payload = If(length > 16, ReadExact(length - 16), Array.Empty(Of Byte)())
-            If payload Is Nothing Then Return
+            If payload Is Nothing Then Return False
             Select Case flags
                 Case &H1 ' SYN
                     channels(sid) = New Channel() With {.Id = sid, .Smp = True}
@@ -160,10 +169,11 @@ Public Class TdsConnection
                     ch.ReceivedSeq = seq
                     SendSmp(ch, &H2, Nothing)
                     ch.Pending.Write(payload, 0, payload.Length)
-                    If Not DrainPackets(ch) Then Return
+                    Return DrainPackets(ch)
             End Select
+            Return True
         Loop
-    End Sub
+    End Function
 
     ''' <summary>Takes whole TDS packets out of a MARS channel's bytes and handles complete messages.</summary>
     Private Function DrainPackets(ch As Channel) As Boolean
@@ -266,6 +276,7 @@ Public Class TdsConnection
 
     ''' <summary>Handles one request message; False ends the connection.</summary>
     Private Function Handle(ch As Channel, type As Byte, status As Byte, data As Byte()) As Boolean
+        If Trace Then Console.Error.WriteLine("spid " & spid & " channel " & ch.Id & " message " & type & " (" & data.Length & " bytes)")
         Dim w As New TokenWriter()
         If session Is Nothing Then
             If type <> &H10 Then Return False

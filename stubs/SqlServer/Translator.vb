@@ -733,7 +733,7 @@ Public Class Translator
     ''' <summary>The datepart argument of DATEDIFF / DATEPART, written as a bare word.</summary>
     Private Shared Function DatePartName(e As ScalarExpression) As String
         If TypeOf e Is ColumnReferenceExpression Then Return NormalizePart(DirectCast(e, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value)
-        If TypeOf e Is StringLiteral Then Return NormalizePart(DirectCast(e, StringLiteral).Value)
+        If TypeOf e Is Literal Then Return NormalizePart(DirectCast(e, Literal).Value)
         Throw Fail(155, "Invalid datepart.")
     End Function
 

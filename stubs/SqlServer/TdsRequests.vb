@@ -170,7 +170,7 @@ Public Module TdsRequests
         Select Case tdsType
             Case &H30 : p.Type = New SqlType(TKind.TinyInt) : p.Value = CLng(r.B())
             Case &H32 : p.Type = SqlType.Bit : p.Value = CLng(r.B())
-            Case &H34 : p.Type = SqlType.SmallInt : p.Value = CLng(CShort(r.U16()))
+            Case &H34 : p.Type = SqlType.SmallInt : p.Value = CLng(ToShort(r.U16()))
             Case &H38 : p.Type = SqlType.Int : p.Value = CLng(r.I32())
             Case &H7F : p.Type = SqlType.BigInt : p.Value = r.I64()
             Case &H3E : p.Type = SqlType.Float : p.Value = BitConverter.ToDouble(r.Take(8), 0)
@@ -186,7 +186,7 @@ Public Module TdsRequests
                 Select Case len
                     Case 0 : p.Value = DBNull.Value
                     Case 1 : p.Value = CLng(r.B())
-                    Case 2 : p.Value = CLng(CShort(r.U16()))
+                    Case 2 : p.Value = CLng(ToShort(r.U16()))
                     Case 4 : p.Value = CLng(r.I32())
                     Case Else : p.Value = r.I64()
                 End Select
@@ -309,6 +309,10 @@ Public Module TdsRequests
                 Throw New TsqlException(8009, 16, "The incoming tabular data stream (TDS) remote procedure call (RPC) protocol stream is incorrect. Type 0x" & tdsType.ToString("X2") & " is not supported by the stand-in.")
         End Select
     End Sub
+
+    Private Function ToShort(v As Integer) As Short
+        Return CShort(If(v > 32767, v - 65536, v))
+    End Function
 
     Private Function ReadMoney(r As ByteReader, len As Integer) As Double
         If len = 4 Then Return r.I32() / 10000.0

@@ -347,8 +347,9 @@ Public Class TdsConnection
         Dim req As RpcRequest
         Try
             req = ReadRpc(data)
-        Catch ex As TsqlException
-            w.Error(ex, ServerName)
+        Catch ex As Exception
+            Dim err = If(TryCast(ex, TsqlException), New TsqlException(8009, 16, "The incoming RPC request could not be read by the stand-in: " & ex.Message))
+            w.Error(err, ServerName)
             w.Done(&HFE, TokenWriter.DoneError, 0, 0)
             Return
         End Try

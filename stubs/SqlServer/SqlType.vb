@@ -272,6 +272,7 @@ Public Module Values
     ''' <summary>Text to a number as T-SQL's implicit conversion does (blanks allowed, error 245 otherwise).</summary>
     Public Function TextToNumber(s As String) As Object
         Dim t = s.Trim()
+        If t.Length = 0 Then Return 0L
         Dim l As Long
         If Long.TryParse(t, NumberStyles.AllowLeadingSign, Inv, l) Then Return l
         Dim d As Double
@@ -310,6 +311,9 @@ Public Module Values
         If t Is Nothing OrElse t.IsOpen() Then Return v
         If t.IsInteger() Then
             Dim n As Object = v
+            If t.Kind = TKind.Bit AndAlso TypeOf n Is String AndAlso (String.Equals(CStr(n), "true", StringComparison.OrdinalIgnoreCase) OrElse String.Equals(CStr(n), "false", StringComparison.OrdinalIgnoreCase)) Then
+                Return If(String.Equals(CStr(n), "true", StringComparison.OrdinalIgnoreCase), 1L, 0L)
+            End If
             If TypeOf n Is String Then n = TextToNumber(CStr(n))
             If TypeOf n Is Byte() Then Throw New TsqlException(206, 16, "Operand type clash: varbinary is incompatible with " & t.TypeName())
             Dim l As Long

@@ -154,7 +154,7 @@ Public Class SqlServerTests
     End Sub
 
     <Test>
-    Public Sub Parameters_DecimalDateBooleanBytesAndNullRoundTrip()
+    Public Sub Parameters_DecimalDateBooleanBytesAndNullRoundTrip_NothingIsNotSupplied()
         Using cn = Open()
             Exec(cn, "CREATE TABLE VALORES (IMPORTE MONEY, PORC DECIMAL(5,2), FECHA DATETIME, ACTIVO BIT, FOTO IMAGE, NOTA NVARCHAR(20))")
             Using c As New SqlCommand("INSERT VALORES (IMPORTE, PORC, FECHA, ACTIVO, FOTO, NOTA) VALUES (@IMPORTE, @PORC, @FECHA, @ACTIVO, @FOTO, @NOTA)", cn)
@@ -174,6 +174,10 @@ Public Class SqlServerTests
                 Assert.AreEqual(True, r("ACTIVO"))
                 Assert.AreEqual(New Byte() {0, 255, 7}, r("FOTO"))
                 Assert.AreEqual(DBNull.Value, r("NOTA"))
+            End Using
+            Using c As New SqlCommand("INSERT VALORES (NOTA) VALUES (@NOTA)", cn)
+                c.Parameters.AddWithValue("@NOTA", Nothing)
+                Assert.AreEqual(8178, Assert.Throws(Of SqlException)(Sub() c.ExecuteNonQuery()).Number)
             End Using
         End Using
     End Sub

@@ -6,6 +6,8 @@ Public Class RpcParam
     Public Name As String
     Public Type As SqlType
     Public Value As Object
+    ''' <summary>fByRefValue 0x01, fDefaultValue 0x02 (the client sent no value).</summary>
+    Public Status As Byte
 End Class
 
 Public Class RpcRequest
@@ -145,7 +147,7 @@ Public Module TdsRequests
             r.Pos -= 1
             Dim p As New RpcParam()
             p.Name = r.BVarChar()
-            r.B()
+            p.Status = r.B()
             ReadTypedValue(r, p)
             req.Params.Add(p)
         End While

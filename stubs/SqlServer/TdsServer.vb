@@ -363,6 +363,7 @@ Public Class TdsConnection
         Dim params As New List(Of RpcParam)
         For i = 2 To req.Params.Count - 1
             params.Add(req.Params(i))
+            If Trace Then Console.Error.WriteLine("  param " & req.Params(i).Name & " status " & req.Params(i).Status & " type " & req.Params(i).Type.ToString())
         Next
         session.RunBatch(If(sql, ""), params, w, True)
     End Sub

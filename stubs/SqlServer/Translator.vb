@@ -587,6 +587,7 @@ Public Class Translator
     Private Function Variable(name As String) As Ex
         Dim p As RpcParam = Nothing
         If Not params.TryGetValue(name, p) Then Throw Fail(137, "Must declare the scalar variable """ & name & """.", 15)
+        If (p.Status And 2) <> 0 Then Throw Fail(8178, "The parameterized query expects the parameter '" & p.Name & "', which was not supplied.")
         Dim sqlName = "@P_" & New String(name.Substring(1).ToUpperInvariant().Select(Function(ch) If(Char.IsLetterOrDigit(ch) AndAlso ch < ChrW(128), ch, "_"c)).ToArray()) & "_" & (Math.Abs(name.ToUpperInvariant().GetHashCode()) Mod 1000)
         used(sqlName) = p.Value
         Return New Ex(sqlName, p.Type)

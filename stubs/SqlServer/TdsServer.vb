@@ -388,8 +388,9 @@ Public Class TdsConnection
                     Throw New TsqlException(8525, 16, "Distributed transactions are not supported by the stand-in.")
             End Select
             w.Done(&HFD, 0, 0, 0)
-        Catch ex As TsqlException
-            w.Error(ex, ServerName)
+        Catch ex As Exception
+            Console.Error.WriteLine("transaction request: " & ex.Message)
+            w.Error(If(TryCast(ex, TsqlException), New TsqlException(50000, 16, "Internal error of the SQL Server stand-in: " & ex.Message)), ServerName)
             w.Done(&HFD, TokenWriter.DoneError, 0, 0)
         End Try
     End Sub

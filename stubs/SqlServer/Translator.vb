@@ -678,11 +678,11 @@ Public Class Translator
         If t.Kind = TKind.Bit OrElse t.Kind = TKind.TinyInt OrElse t.Kind = TKind.SmallInt Then t = SqlType.Int
         If tx.Kind = TKind.Decimal AndAlso ty.Kind = TKind.Decimal Then
             Select Case op
-                Case "*" : t = New SqlType(TKind.Decimal, 0, 38, Math.Min(38, tx.Scale + ty.Scale))
-                Case "/" : t = New SqlType(TKind.Decimal, 0, 38, Math.Max(6, tx.Scale + ty.Precision + 1))
+                Case "*" : t = New SqlType(TKind.Decimal, 0, 38, Math.Min(12, tx.Scale + ty.Scale))
+                Case "/" : t = New SqlType(TKind.Decimal, 0, 38, Math.Min(12, Math.Max(6, tx.Scale + ty.Precision + 1)))
             End Select
         ElseIf t.Kind = TKind.Decimal AndAlso op = "/" Then
-            t = New SqlType(TKind.Decimal, 0, 38, Math.Max(6, t.Scale))
+            t = New SqlType(TKind.Decimal, 0, 38, Math.Min(12, Math.Max(6, t.Scale)))
         End If
         Dim l = Numeric(x), r = Numeric(y)
         If op = "/" AndAlso t.IsInteger() Then

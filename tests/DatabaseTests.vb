@@ -1,7 +1,3 @@
-' Draft (issue 4), kept out of SM.Tests.vbproj by a Compile Remove until the SQL Server stand-in
-' (stubs/SqlServer, listening on 127.0.0.1:1433) is part of the run; it builds once the project
-' references 008_QuaneVan/src/QuaneVan.vbproj.
-'
 ' Each run names a database that does not exist yet, so the stand-in creates it from
 ' 009_SM/database/*.sql; then every main area is read and written through the program's own classes,
 ' and a missing table or column makes the statement, and the test, fail.
@@ -10,6 +6,7 @@ Public Class DatabaseTests
 
     <OneTimeSetUp>
     Public Sub Conectar()
+        StandIn.EnsureRunning()
         BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = "127.0.0.1"
         BrimeLin.Module1.CONFIG_BASE_SUELDOS = "SUELDOS_" & Guid.NewGuid().ToString("N")
         BrimeLin.Module1.CONFIG_USUARIO = "sa"

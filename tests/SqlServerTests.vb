@@ -91,11 +91,11 @@ Public Class SqlServerTests
     <Test>
     Public Sub Top_DeleteWithoutFrom_InsertWithoutInto()
         Using cn = Open()
-            Exec(cn, "CREATE TABLE AREAS (CODIGO INT NOT NULL, DESCRIPCION NVARCHAR(50), CONSTRAINT PK_AREAS PRIMARY KEY CLUSTERED (CODIGO ASC))")
-            Assert.AreEqual(3, Exec(cn, "INSERT AREAS (CODIGO, DESCRIPCION) VALUES (1, 'A'), (2, 'B'), (3, 'C')"))
-            Assert.AreEqual(1, Exec(cn, "DELETE AREAS WHERE CODIGO = '2'"))
-            Assert.AreEqual(3, Scalar(cn, "SELECT TOP 1 CODIGO FROM AREAS ORDER BY CODIGO DESC"))
-            Assert.AreEqual(2, Scalar(cn, "SELECT COUNT(*) FROM AREAS"))
+            Exec(cn, "CREATE TABLE ZONAS (CODIGO INT NOT NULL, DESCRIPCION NVARCHAR(50), CONSTRAINT PK_AREAS PRIMARY KEY CLUSTERED (CODIGO ASC))")
+            Assert.AreEqual(3, Exec(cn, "INSERT ZONAS (CODIGO, DESCRIPCION) VALUES (1, 'A'), (2, 'B'), (3, 'C')"))
+            Assert.AreEqual(1, Exec(cn, "DELETE ZONAS WHERE CODIGO = '2'"))
+            Assert.AreEqual(3, Scalar(cn, "SELECT TOP 1 CODIGO FROM ZONAS ORDER BY CODIGO DESC"))
+            Assert.AreEqual(2, Scalar(cn, "SELECT COUNT(*) FROM ZONAS"))
         End Using
     End Sub
 
@@ -123,16 +123,16 @@ Public Class SqlServerTests
     <Test>
     Public Sub Transaction_RollbackUndoesDdlAndAFailedStatementDoesNotEndIt()
         Using cn = Open()
-            Exec(cn, "CREATE TABLE VERSION (VERSION INT)")
+            Exec(cn, "CREATE TABLE VERSIONES (VERSION INT)")
             Dim trs = cn.BeginTransaction()
             Exec(cn, "CREATE TABLE NUEVA (X INT)", trs)
-            Exec(cn, "ALTER TABLE VERSION ADD FECHA DATETIME", trs)
-            Assert.Throws(Of SqlException)(Sub() Exec(cn, "ALTER TABLE VERSION ADD FECHA DATETIME", trs))
-            Exec(cn, "INSERT VERSION (VERSION, FECHA) VALUES (1152, '20240101')", trs)
+            Exec(cn, "ALTER TABLE VERSIONES ADD FECHA DATETIME", trs)
+            Assert.Throws(Of SqlException)(Sub() Exec(cn, "ALTER TABLE VERSIONES ADD FECHA DATETIME", trs))
+            Exec(cn, "INSERT VERSIONES (VERSION, FECHA) VALUES (1152, '20240101')", trs)
             trs.Rollback()
             Assert.AreEqual(DBNull.Value, Scalar(cn, "SELECT OBJECT_ID('NUEVA')"))
-            Assert.AreEqual(0, Scalar(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'VERSION' AND COLUMN_NAME = 'FECHA'"))
-            Assert.AreEqual(0, Scalar(cn, "SELECT COUNT(*) FROM VERSION"))
+            Assert.AreEqual(0, Scalar(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'VERSIONES' AND COLUMN_NAME = 'FECHA'"))
+            Assert.AreEqual(0, Scalar(cn, "SELECT COUNT(*) FROM VERSIONES"))
         End Using
     End Sub
 
@@ -190,8 +190,8 @@ Public Class SqlServerTests
         BrimeLin.Module1.CONFIG_CONTRASENIA = StandIn.Password
         Using cn As New SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
             cn.Open()
-            Exec(cn, "CREATE TABLE LEGAJOS (LEGAJO INT NOT NULL, NOMBRE NVARCHAR(50), INGRESO DATETIME, CODIGO_SITUACION TINYINT, ANIO SMALLINT, BASICO MONEY, CONSTRAINT PK_LEGAJOS PRIMARY KEY (LEGAJO))")
-            Using c As New SqlCommand("INSERT INTO LEGAJOS (LEGAJO, NOMBRE, INGRESO, CODIGO_SITUACION, ANIO, BASICO) VALUES (@LEGAJO, @NOMBRE, @INGRESO, @CODIGO_SITUACION, @ANIO, @BASICO)", cn)
+            Exec(cn, "CREATE TABLE EMPLEADOS (LEGAJO INT NOT NULL, NOMBRE NVARCHAR(50), INGRESO DATETIME, CODIGO_SITUACION TINYINT, ANIO SMALLINT, BASICO MONEY, CONSTRAINT PK_EMPLEADOS PRIMARY KEY (LEGAJO))")
+            Using c As New SqlCommand("INSERT INTO EMPLEADOS (LEGAJO, NOMBRE, INGRESO, CODIGO_SITUACION, ANIO, BASICO) VALUES (@LEGAJO, @NOMBRE, @INGRESO, @CODIGO_SITUACION, @ANIO, @BASICO)", cn)
                 c.Parameters.AddWithValue("@legajo", 7L)
                 c.Parameters.AddWithValue("@nombre", "PÉREZ, ANA")
                 c.Parameters.AddWithValue("@ingreso", New Date(2020, 3, 1))
@@ -200,7 +200,7 @@ Public Class SqlServerTests
                 c.Parameters.AddWithValue("@basico", 150000.5D)
                 Assert.AreEqual(1, c.ExecuteNonQuery())
             End Using
-            Dim da As New SqlDataAdapter("SELECT * FROM LEGAJOS WHERE LEGAJO = @LEGAJO", cn)
+            Dim da As New SqlDataAdapter("SELECT * FROM EMPLEADOS WHERE LEGAJO = @LEGAJO", cn)
             da.SelectCommand.Parameters.AddWithValue("@LEGAJO", "7")
             Dim dt As New DataTable()
             da.Fill(dt)

@@ -9,7 +9,6 @@ Imports BrimeLin
 Imports VelreNex
 Imports Fenix_Mensajes_Pantalla
 
-Namespace Global.BRITEVEX
 ''' <summary>
 ''' Screen that writes every file for one pay period into a user-chosen folder and can mail them all
 ''' as attachments. The period comes from txtPeriodo, masked "0000/00-00" as year/month-liquidation.
@@ -320,7 +319,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     End If
 
     ' A port of Integer.MinValue marks SMTP as not yet configured.
-    If PARAMETROS_SMTP_PORT = Integer.MinValue Then
+    If oPARAMETROS.SELECT_SMTP_PORT = Integer.MinValue Then
       MessageBox.Show("No se puede enviar por mail porque aún no se realizaó la configuración SMTP. Para completarla diríjase a Archivos y luego Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
     End If
@@ -586,4 +585,3 @@ Public Class frmListadosMovimientosArchivosLiquidacion
   End Sub
 
 End Class
-End Namespace

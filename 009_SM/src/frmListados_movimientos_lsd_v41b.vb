@@ -56,7 +56,7 @@ Public Class frmListados_movimientos_lsd_v41b
     Private Sub frmSJ_ListadosMovimientosLSD_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
 
-        Using cn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 
             cn.Open()
 
@@ -1061,7 +1061,7 @@ Public Class frmListados_movimientos_lsd_v41b
                 If EGRESO <> #12:00:00 AM# Then
                     obj1.FECHA_EGRESO = EGRESO
                 Else
-                    obj1.FECHA_EGRESO = DBNull.Value
+                    obj1("FECHA_EGRESO") = DBNull.Value
                 End If
                 ' A full month of 30 days is reported as 0 days operating in the tope.
                 If CANTIDAD_DIAS_TOPES_TRABAJADOS = 30 Then

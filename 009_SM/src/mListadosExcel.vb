@@ -105,7 +105,12 @@ Friend Module mListadosExcel
 
         If bExportOK Then
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Process.Start(sArch)
+            Try
+                Process.Start(sArch)
+            Catch ex As System.ComponentModel.Win32Exception
+                ' No program is associated with workbooks here; the file is saved all the same.
+                MessageBox.Show("El archivo se grabó en " & sArch & ".", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Try
         End If
         Return bExportOK
 

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 Imports System.IO
 Imports BrimeLin
 Imports VelreNex
@@ -157,9 +157,12 @@ Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260
         SaveDlg.InitialDirectory = If(Directory.Exists(CONFIG_PATH_DOCUMENTOS), CONFIG_PATH_DOCUMENTOS, Environment.GetFolderPath(Environment.SpecialFolder.Personal))
         If SaveDlg.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
-        Dim CUIT As String = oORGANIZACION.SELECT_PARAMETROS_CUIT
         ' The company CUIT is kept as "99-99999999-9"; the file wants the eleven digits.
-        Dim CUIT_ORGANIZACION As String = CUIT.Substring(0, 2) & CUIT.Substring(3, 8) & CUIT.Substring(12, 1)
+        Dim CUIT_ORGANIZACION As String = New String(CStr(oORGANIZACION.SELECT_PARAMETROS_CUIT & "").Where(AddressOf Char.IsDigit).ToArray())
+        If CUIT_ORGANIZACION.Length <> 11 Then
+            MessageBox.Show("El CUIT de la organización no es válido. Revise los parámetros de la organización.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim NOMBRE As String = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
 
         Using sw As New StreamWriter(SaveDlg.FileName, False, System.Text.Encoding.ASCII)

@@ -13,6 +13,11 @@ Public Class frmListadosMovimientosLiquidacionTotalesGenerales_pantalla_categori
         Me.Close()
     End Sub
 
+    Private Sub frmListadosMovimientosLiquidacionTotalesGenerales_pantalla_categoria_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Nothing is picked yet: the totals start at zero in the user's number format.
+        lv_SelectedIndexChanged(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Lists the totals per concept of the categoría picked in the list, each amount in the column
     ''' of its type, and the totals of every column below the grid.

@@ -14,6 +14,11 @@ Public Class frmListadosMovimientosMensualListadoConceptos_pantalla_planilla
         Me.Close()
     End Sub
 
+    Private Sub frmListadosMovimientosMensualListadoConceptos_pantalla_planilla_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Nothing is picked yet: the totals start at zero in the user's number format.
+        lv_SelectedIndexChanged(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Lists the receipt lines of the concept for the planilla picked in the list, with the totals
     ''' of quantity and amount.

@@ -12,6 +12,11 @@ Public Class frmListadosMovimientosMensualTotalesGenerales_pantalla_planilla
         Me.Close()
     End Sub
 
+    Private Sub frmListadosMovimientosMensualTotalesGenerales_pantalla_planilla_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Nothing is picked yet: the totals start at zero in the user's number format.
+        lv_SelectedIndexChanged(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Lists the totals per concept of the planilla picked in the list, each amount in the column
     ''' of its type, and the totals of every column below the grid.

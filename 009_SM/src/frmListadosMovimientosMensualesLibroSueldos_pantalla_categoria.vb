@@ -12,6 +12,11 @@ Public Class frmListadosMovimientosMensualesLibroSueldos_pantalla_categoria
         Me.Close()
     End Sub
 
+    Private Sub frmListadosMovimientosMensualesLibroSueldos_pantalla_categoria_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Nothing is picked yet: the totals start at zero in the user's number format.
+        lv_SelectedIndexChanged(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Lists the receipts of the categoría picked in the list, with their amounts by type, and the totals.
     ''' </summary>

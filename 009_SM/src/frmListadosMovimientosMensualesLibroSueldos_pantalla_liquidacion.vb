@@ -58,6 +58,8 @@ Public Class frmListadosMovimientosMensualesLibroSueldos_pantalla_liquidacion
         If PARAMETRO_LIST IsNot Nothing Then
             Me.Text = Me.Text & " (" & lv.Items.Count.ToString & " de " & PARAMETRO_LIST.Items.Count.ToString & " liquidaciones)"
         End If
+        ' Nothing is picked yet: the totals start at zero in the user's number format.
+        lv_SelectedIndexChanged(sender, e)
     End Sub
 
     ''' <summary>

@@ -12,6 +12,11 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos_pantalla_situacion
         Me.Close()
     End Sub
 
+    Private Sub frmListadosMovimientosPeriodosLibroSueldos_pantalla_situacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Nothing is picked yet: the totals start at zero in the user's number format.
+        lv_SelectedIndexChanged(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Lists the employees of the situación de revista picked in the list, with their amounts by type, and the totals.
     ''' </summary>

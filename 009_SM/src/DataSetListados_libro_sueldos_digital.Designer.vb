@@ -667,6 +667,72 @@ Partial Public Class DataSetListados_libro_sueldos_digital
 
         Private columnREMUNERACION9 As Global.System.Data.DataColumn
 
+        Private columnREMUNERACION10 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION11 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO1 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO2 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO3 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO4 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO5 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO6 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO7 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO8 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO9 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO10 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO11 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO12 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO13 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO14 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO15 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO16 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO17 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO18 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO19 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO20 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO21 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO22 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO23 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO24 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO25 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO26 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO27 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO28 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO29 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO30 As Global.System.Data.DataColumn
+
+        Private columnREMUNERACION_TIPO31 As Global.System.Data.DataColumn
+
         Private columnLRT_FIJO_PAGADO As Global.System.Data.DataColumn
 
         Private columnLRT_VARIABLE_PAGADO As Global.System.Data.DataColumn
@@ -965,6 +1031,60 @@ Partial Public Class DataSetListados_libro_sueldos_digital
             End Get
         End Property
 
+        Public ReadOnly Property REMUNERACION_TIPO8Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO8
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO9Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO9
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO20Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO20
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO24Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO24
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO25Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO25
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO26Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO26
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO27Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO27
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO28Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO28
+            End Get
+        End Property
+
+        Public ReadOnly Property REMUNERACION_TIPO29Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREMUNERACION_TIPO29
+            End Get
+        End Property
+
         Public ReadOnly Property LRT_FIJO_PAGADOColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnLRT_FIJO_PAGADO
@@ -1173,6 +1293,39 @@ Partial Public Class DataSetListados_libro_sueldos_digital
             Me.columnREMUNERACION7 = MyBase.Columns("REMUNERACION7")
             Me.columnREMUNERACION8 = MyBase.Columns("REMUNERACION8")
             Me.columnREMUNERACION9 = MyBase.Columns("REMUNERACION9")
+            Me.columnREMUNERACION10 = MyBase.Columns("REMUNERACION10")
+            Me.columnREMUNERACION11 = MyBase.Columns("REMUNERACION11")
+            Me.columnREMUNERACION_TIPO1 = MyBase.Columns("REMUNERACION_TIPO1")
+            Me.columnREMUNERACION_TIPO2 = MyBase.Columns("REMUNERACION_TIPO2")
+            Me.columnREMUNERACION_TIPO3 = MyBase.Columns("REMUNERACION_TIPO3")
+            Me.columnREMUNERACION_TIPO4 = MyBase.Columns("REMUNERACION_TIPO4")
+            Me.columnREMUNERACION_TIPO5 = MyBase.Columns("REMUNERACION_TIPO5")
+            Me.columnREMUNERACION_TIPO6 = MyBase.Columns("REMUNERACION_TIPO6")
+            Me.columnREMUNERACION_TIPO7 = MyBase.Columns("REMUNERACION_TIPO7")
+            Me.columnREMUNERACION_TIPO8 = MyBase.Columns("REMUNERACION_TIPO8")
+            Me.columnREMUNERACION_TIPO9 = MyBase.Columns("REMUNERACION_TIPO9")
+            Me.columnREMUNERACION_TIPO10 = MyBase.Columns("REMUNERACION_TIPO10")
+            Me.columnREMUNERACION_TIPO11 = MyBase.Columns("REMUNERACION_TIPO11")
+            Me.columnREMUNERACION_TIPO12 = MyBase.Columns("REMUNERACION_TIPO12")
+            Me.columnREMUNERACION_TIPO13 = MyBase.Columns("REMUNERACION_TIPO13")
+            Me.columnREMUNERACION_TIPO14 = MyBase.Columns("REMUNERACION_TIPO14")
+            Me.columnREMUNERACION_TIPO15 = MyBase.Columns("REMUNERACION_TIPO15")
+            Me.columnREMUNERACION_TIPO16 = MyBase.Columns("REMUNERACION_TIPO16")
+            Me.columnREMUNERACION_TIPO17 = MyBase.Columns("REMUNERACION_TIPO17")
+            Me.columnREMUNERACION_TIPO18 = MyBase.Columns("REMUNERACION_TIPO18")
+            Me.columnREMUNERACION_TIPO19 = MyBase.Columns("REMUNERACION_TIPO19")
+            Me.columnREMUNERACION_TIPO20 = MyBase.Columns("REMUNERACION_TIPO20")
+            Me.columnREMUNERACION_TIPO21 = MyBase.Columns("REMUNERACION_TIPO21")
+            Me.columnREMUNERACION_TIPO22 = MyBase.Columns("REMUNERACION_TIPO22")
+            Me.columnREMUNERACION_TIPO23 = MyBase.Columns("REMUNERACION_TIPO23")
+            Me.columnREMUNERACION_TIPO24 = MyBase.Columns("REMUNERACION_TIPO24")
+            Me.columnREMUNERACION_TIPO25 = MyBase.Columns("REMUNERACION_TIPO25")
+            Me.columnREMUNERACION_TIPO26 = MyBase.Columns("REMUNERACION_TIPO26")
+            Me.columnREMUNERACION_TIPO27 = MyBase.Columns("REMUNERACION_TIPO27")
+            Me.columnREMUNERACION_TIPO28 = MyBase.Columns("REMUNERACION_TIPO28")
+            Me.columnREMUNERACION_TIPO29 = MyBase.Columns("REMUNERACION_TIPO29")
+            Me.columnREMUNERACION_TIPO30 = MyBase.Columns("REMUNERACION_TIPO30")
+            Me.columnREMUNERACION_TIPO31 = MyBase.Columns("REMUNERACION_TIPO31")
             Me.columnLRT_FIJO_PAGADO = MyBase.Columns("LRT_FIJO_PAGADO")
             Me.columnLRT_VARIABLE_PAGADO = MyBase.Columns("LRT_VARIABLE_PAGADO")
             Me.columnSCVO_PAGADO = MyBase.Columns("SCVO_PAGADO")
@@ -1280,6 +1433,72 @@ Partial Public Class DataSetListados_libro_sueldos_digital
             MyBase.Columns.Add(Me.columnREMUNERACION8)
             Me.columnREMUNERACION9 = New Global.System.Data.DataColumn("REMUNERACION9", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREMUNERACION9)
+            Me.columnREMUNERACION10 = New Global.System.Data.DataColumn("REMUNERACION10", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION10)
+            Me.columnREMUNERACION11 = New Global.System.Data.DataColumn("REMUNERACION11", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION11)
+            Me.columnREMUNERACION_TIPO1 = New Global.System.Data.DataColumn("REMUNERACION_TIPO1", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO1)
+            Me.columnREMUNERACION_TIPO2 = New Global.System.Data.DataColumn("REMUNERACION_TIPO2", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO2)
+            Me.columnREMUNERACION_TIPO3 = New Global.System.Data.DataColumn("REMUNERACION_TIPO3", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO3)
+            Me.columnREMUNERACION_TIPO4 = New Global.System.Data.DataColumn("REMUNERACION_TIPO4", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO4)
+            Me.columnREMUNERACION_TIPO5 = New Global.System.Data.DataColumn("REMUNERACION_TIPO5", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO5)
+            Me.columnREMUNERACION_TIPO6 = New Global.System.Data.DataColumn("REMUNERACION_TIPO6", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO6)
+            Me.columnREMUNERACION_TIPO7 = New Global.System.Data.DataColumn("REMUNERACION_TIPO7", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO7)
+            Me.columnREMUNERACION_TIPO8 = New Global.System.Data.DataColumn("REMUNERACION_TIPO8", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO8)
+            Me.columnREMUNERACION_TIPO9 = New Global.System.Data.DataColumn("REMUNERACION_TIPO9", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO9)
+            Me.columnREMUNERACION_TIPO10 = New Global.System.Data.DataColumn("REMUNERACION_TIPO10", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO10)
+            Me.columnREMUNERACION_TIPO11 = New Global.System.Data.DataColumn("REMUNERACION_TIPO11", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO11)
+            Me.columnREMUNERACION_TIPO12 = New Global.System.Data.DataColumn("REMUNERACION_TIPO12", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO12)
+            Me.columnREMUNERACION_TIPO13 = New Global.System.Data.DataColumn("REMUNERACION_TIPO13", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO13)
+            Me.columnREMUNERACION_TIPO14 = New Global.System.Data.DataColumn("REMUNERACION_TIPO14", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO14)
+            Me.columnREMUNERACION_TIPO15 = New Global.System.Data.DataColumn("REMUNERACION_TIPO15", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO15)
+            Me.columnREMUNERACION_TIPO16 = New Global.System.Data.DataColumn("REMUNERACION_TIPO16", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO16)
+            Me.columnREMUNERACION_TIPO17 = New Global.System.Data.DataColumn("REMUNERACION_TIPO17", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO17)
+            Me.columnREMUNERACION_TIPO18 = New Global.System.Data.DataColumn("REMUNERACION_TIPO18", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO18)
+            Me.columnREMUNERACION_TIPO19 = New Global.System.Data.DataColumn("REMUNERACION_TIPO19", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO19)
+            Me.columnREMUNERACION_TIPO20 = New Global.System.Data.DataColumn("REMUNERACION_TIPO20", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO20)
+            Me.columnREMUNERACION_TIPO21 = New Global.System.Data.DataColumn("REMUNERACION_TIPO21", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO21)
+            Me.columnREMUNERACION_TIPO22 = New Global.System.Data.DataColumn("REMUNERACION_TIPO22", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO22)
+            Me.columnREMUNERACION_TIPO23 = New Global.System.Data.DataColumn("REMUNERACION_TIPO23", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO23)
+            Me.columnREMUNERACION_TIPO24 = New Global.System.Data.DataColumn("REMUNERACION_TIPO24", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO24)
+            Me.columnREMUNERACION_TIPO25 = New Global.System.Data.DataColumn("REMUNERACION_TIPO25", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO25)
+            Me.columnREMUNERACION_TIPO26 = New Global.System.Data.DataColumn("REMUNERACION_TIPO26", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO26)
+            Me.columnREMUNERACION_TIPO27 = New Global.System.Data.DataColumn("REMUNERACION_TIPO27", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO27)
+            Me.columnREMUNERACION_TIPO28 = New Global.System.Data.DataColumn("REMUNERACION_TIPO28", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO28)
+            Me.columnREMUNERACION_TIPO29 = New Global.System.Data.DataColumn("REMUNERACION_TIPO29", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO29)
+            Me.columnREMUNERACION_TIPO30 = New Global.System.Data.DataColumn("REMUNERACION_TIPO30", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO30)
+            Me.columnREMUNERACION_TIPO31 = New Global.System.Data.DataColumn("REMUNERACION_TIPO31", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREMUNERACION_TIPO31)
             Me.columnLRT_FIJO_PAGADO = New Global.System.Data.DataColumn("LRT_FIJO_PAGADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnLRT_FIJO_PAGADO)
             Me.columnLRT_VARIABLE_PAGADO = New Global.System.Data.DataColumn("LRT_VARIABLE_PAGADO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
@@ -1740,6 +1959,87 @@ Partial Public Class DataSetListados_libro_sueldos_digital
             End Get
             Set
                 Me(Me.tablePADRON.REMUNERACION9Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO8() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO8Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO8Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO9() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO9Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO9Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO20() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO20Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO20Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO24() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO24Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO24Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO25() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO25Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO25Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO26() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO26Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO26Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO27() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO27Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO27Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO28() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO28Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO28Column) = value
+            End Set
+        End Property
+
+        Public Property REMUNERACION_TIPO29() As Decimal
+            Get
+                Return CType(Me(Me.tablePADRON.REMUNERACION_TIPO29Column), Decimal)
+            End Get
+            Set
+                Me(Me.tablePADRON.REMUNERACION_TIPO29Column) = value
             End Set
         End Property
 

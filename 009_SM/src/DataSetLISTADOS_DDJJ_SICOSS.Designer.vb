@@ -817,7 +817,7 @@ Partial Public Class DataSetLISTADOS_DDJJ_SICOSS
             MyBase.Columns.Add(Me.columnREMUNERATIVOS)
             Me.columnDESCUENTO = New Global.System.Data.DataColumn("DESCUENTO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCUENTO)
-            Me.columnSAC = New Global.System.Data.DataColumn("SAC", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSAC = New Global.System.Data.DataColumn("SAC", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSAC)
             Me.columnNO_REMUNERATIVOS = New Global.System.Data.DataColumn("NO_REMUNERATIVOS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNO_REMUNERATIVOS)
@@ -1324,9 +1324,9 @@ Partial Public Class DataSetLISTADOS_DDJJ_SICOSS
             End Set
         End Property
 
-        Public Property SAC() As Boolean
+        Public Property SAC() As Decimal
             Get
-                Return CType(Me(Me.tableREGISTROS931.SACColumn), Boolean)
+                Return CType(Me(Me.tableREGISTROS931.SACColumn), Decimal)
             End Get
             Set
                 Me(Me.tableREGISTROS931.SACColumn) = value

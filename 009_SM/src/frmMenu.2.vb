@@ -442,7 +442,7 @@ Partial Public Class frmMenu
 
     Private Sub SeguridadLoguinToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeguridadLoguinToolStripMenuItem.Click
         If Login() = True Then
-            USUARIO = oSeguridad.USUARIO
+            BrimeLin.USUARIO = oSeguridad.USUARIO
             StatusStrip1.Items("UsuarioToolStripStatusLabel").Text = USUARIO
         End If
     End Sub

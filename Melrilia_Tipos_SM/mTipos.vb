@@ -481,9 +481,10 @@ Public Module mTipos
 
     ''' <summary>
     ''' Bank credit list layout (PARAMETROS.FORMATO_LISTA_ACREDITACION): frmListadosMovimientosArchivosLiquidacion takes
-    ''' 2 as the new layout.
+    ''' 2 as the new layout and any other value as the old one; Herramientas sets one or the other.
     ''' </summary>
     Public Enum TiposFormatoAcreditacionENUM
+        Viejo = 1
         Nuevo = 2
     End Enum
 

@@ -7,7 +7,7 @@ Public Class DatabaseTests
     <OneTimeSetUp>
     Public Sub Conectar()
         StandIn.EnsureRunning()
-        BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = "127.0.0.1"
+        BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = StandIn.Servidor
         BrimeLin.Module1.CONFIG_BASE_SUELDOS = "SUELDOS_" & Guid.NewGuid().ToString("N")
         BrimeLin.Module1.CONFIG_USUARIO = "sa"
         BrimeLin.Module1.CONFIG_CONTRASENIA = "SmStandIn.2026"

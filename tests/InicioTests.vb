@@ -7,7 +7,7 @@ Public Class InicioTests
         Dim menu = Programa.AbrirMenu()
         Assert.IsTrue(menu.Visible)
         Assert.IsTrue(menu.IsMdiContainer)
-        Assert.AreEqual("127.0.0.1", BrimeLin.CONFIG_SERVIDOR_INSTANCIA)
+        Assert.AreEqual(StandIn.Servidor, BrimeLin.CONFIG_SERVIDOR_INSTANCIA)
         Assert.AreEqual(Programa.BaseDeDatos, BrimeLin.CONFIG_BASE_SUELDOS)
         Assert.AreEqual(1152, BrimeLin.oVERSION.SELECT_VERSION())
         Programa.IniciarSesion()

@@ -28,7 +28,7 @@ Public Module Programa
         Directory.CreateDirectory(Carpeta)
         BaseDeDatos = StandIn.NewDatabase("SUELDOS")
         Dim xml = File.ReadAllText(Path.Combine(Path.GetDirectoryName(SM.Location), "CONFIGURACION.XML"))
-        File.WriteAllText(Path.Combine(Carpeta, "CONFIGURACION.XML"), xml.Replace("<BASE_SUELDOS>SUELDOS<", "<BASE_SUELDOS>" & BaseDeDatos & "<"))
+        File.WriteAllText(Path.Combine(Carpeta, "CONFIGURACION.XML"), xml.Replace("<BASE_SUELDOS>SUELDOS<", "<BASE_SUELDOS>" & BaseDeDatos & "<").Replace("<SERVIDOR>127.0.0.1<", "<SERVIDOR>" & StandIn.Servidor & "<"))
 
         BrimeLin.Module1.PATH_ARCHIVOS_DE_PROGRAMAS = Carpeta
         GalveTor.oConfiguracionPathXMLs.Init()

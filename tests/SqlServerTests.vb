@@ -184,7 +184,7 @@ Public Class SqlServerTests
 
     <Test>
     Public Sub BrimeLin_ConnectionStringInsertAndAdapterFillGiveTypedRow()
-        BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = "127.0.0.1"
+        BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = StandIn.Servidor
         BrimeLin.Module1.CONFIG_BASE_SUELDOS = db
         BrimeLin.Module1.CONFIG_USUARIO = StandIn.User
         BrimeLin.Module1.CONFIG_CONTRASENIA = StandIn.Password

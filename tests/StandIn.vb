@@ -3,19 +3,23 @@ Imports System.IO
 Imports System.Net.Sockets
 
 ''' <summary>
-''' Test helper: makes sure the SQL Server stand-in (stubs/SqlServer) listens on 127.0.0.1:1433,
+''' Test helper: makes sure the SQL Server stand-in (stubs/SqlServer) listens on 127.0.0.1 (on a port of
+''' this checkout's own, SM_STANDIN_PORT or one derived from its path, so that test runs of several
+''' checkouts on one machine keep apart),
 ''' starting the built dll when nothing listens there, and gives connection strings as the program
 ''' builds them (BrimeLin's CADENA_CONEXION_SQLSERVER).
 ''' </summary>
 Public Module StandIn
-    Public Const Port As Integer = 1433
+    Public ReadOnly Port As Integer = If(Environment.GetEnvironmentVariable("SM_STANDIN_PORT"), CStr(14330 + RepoRoot().Sum(Function(ch) AscW(ch)) Mod 500))
+    ''' <summary>The Data Source the program's settings name for it (SERVIDOR in CONFIGURACION.XML).</summary>
+    Public ReadOnly Servidor As String = "127.0.0.1," & Port
     Public Const User As String = "sa"
     Public Const Password As String = "SmStandIn.2026"
 
     Private started As Process
 
     Public Function ConnectionString(database As String) As String
-        Return "Data Source=127.0.0.1; Initial Catalog = " & database & "; MultipleActiveResultSets = True; User ID = " & User & "; Password=" & Password
+        Return "Data Source=" & Servidor & "; Initial Catalog = " & database & "; MultipleActiveResultSets = True; User ID = " & User & "; Password=" & Password
     End Function
 
     ''' <summary>A database name not used before, for tests that make their own tables.</summary>
@@ -59,7 +63,7 @@ Public Module StandIn
             RunDotnet("build stubs/SqlServer -c Release -nologo -v:q", root)
             dll = Path.Combine(root, "stubs", "SqlServer", "bin", "Release", "net10.0", "SqlServer.dll")
         End If
-        Dim data = Path.Combine(Path.GetTempPath(), "sm-standin")
+        Dim data = Path.Combine(Path.GetTempPath(), "sm-standin-" & Port)
         Dim schema = Path.Combine(root, "009_SM", "database")
         started = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ " & Port & " """ & data & """ --schema """ & schema & """") With {.WorkingDirectory = root, .UseShellExecute = False})
         Dim until = DateTime.Now.AddSeconds(60)

@@ -21,7 +21,7 @@ Public Class frmBuscarLegajos1
             DT.Rows.Add(NewRow)
             Dim BS As New BindingSource
             BS.DataSource = DT
-            BS.Sort = "codigo"
+            BS.Sort = "CODIGO"
             txtSituacion.DataSource = BS
             txtSituacion.DisplayMember = "DESCRIPCION"
             txtSituacion.ValueMember = "CODIGO"

@@ -34,6 +34,7 @@ Public Module Programa
         GalveTor.oConfiguracionPathXMLs.Init()
         Melrilia_Logger.oLogger.PathLog = GalveTor.oConfiguracionPathXMLs.PATH
         GalveTor.oConfiguracionLocal.Init()
+        SM.GetType("SM.mDialogosOcultos").GetMethod("Vigilar").Invoke(Nothing, Nothing)
         SM.GetType("SM.Module1").GetMethod("SeleccionaEmpresa").Invoke(Nothing, Nothing)
         If Not BrimeLin.oLIQUIDACIONES.EXISTE_LIQUIDACIONES(BrimeLin.ANIO_ACTIVADO, BrimeLin.MES_ACTIVADO, BrimeLin.LIQUIDACION_ACTIVADO) Then
             BrimeLin.ANIO_ACTIVADO = 0

@@ -20,6 +20,7 @@ Module Module1
         PATH_ARCHIVOS_DE_PROGRAMAS = Application.StartupPath
 
         Application.EnableVisualStyles()
+        mDialogosOcultos.Vigilar()
         oConfiguracionPathXMLs.Init()
 
         oLogger.PathLog = oConfiguracionPathXMLs.PATH

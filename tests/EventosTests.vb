@@ -102,18 +102,10 @@ Public Class EventosTests
         Ejecutar(Sub() CType(b, Button).PerformClick(), dialogo, respuestas)
     End Sub
 
-    ''' <summary>
-    ''' Programa.Ejecutar, then the forms enabled before are enabled again: Mono gives back the
-    ''' forms a modal dialog disabled only when the dialog closes, not when it hides itself (as the
-    ''' program's dialogs end), where .NET gives them back when ShowDialog returns.
-    ''' </summary>
+    ''' <summary>Programa.Ejecutar, with Mensajes holding only this action's texts.</summary>
     Friend Shared Sub Ejecutar(accion As Action, dialogo As Action(Of Form), ParamArray respuestas() As DialogResult)
-        Dim habilitados = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Enabled).ToList()
         Programa.Mensajes.Clear()
         Programa.Ejecutar(accion, dialogo, respuestas)
-        For Each x In habilitados.Where(Function(y) Not y.IsDisposed)
-            x.Enabled = True
-        Next
     End Sub
 
     ''' <summary>

@@ -15,8 +15,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         Me.Top = 0
         Me.Left = 0
 
-        ' Generate starts disabled and, within this code, is disabled again after a successful
-        ' save.
         cmdGenerar.Enabled = False
         cmdBorrarDejos.Visible = False
 
@@ -43,7 +41,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         dtTrab.Columns.Add("APOT", GetType(Double))
         dtTrab.Columns.Add("CONTJU", GetType(Double))
         dtTrab.Columns.Add("CONTOS", GetType(Double))
-        ' Each line has 20 concept slots, each made of a code, a quantity and an amount.
         ' This statement declares no concept lines, so the 20 slots the DEJOS writer reads stay
         ' at zero.
         For i As Integer = 1 To 20
@@ -53,8 +50,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         Next
 
         For l = 1 To 20
-            ' The CAN and IMP columns are expected at d+1 and d+2 because Add appends at the end
-            ' of the collection.
             Dim d As Integer = dgTrab.Columns.Add("dgcIncluir_con" & l.ToString, "CON" & l.ToString)
             dgTrab.Columns(d).DataPropertyName = "CON" & l.ToString
             dgTrab.Columns(d).DefaultCellStyle.Format = "0000"
@@ -75,8 +70,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         dtErrores.Columns.Add("NOMBRE", GetType(String))
         dtErrores.Columns.Add("ERROR", GetType(String))
 
-        ' A nonzero active year fills the period as a four-digit year, a slash and a two-digit
-        ' month. The LostFocus handler is then run directly, as if the user had left the box.
         If ANIO_ACTIVADO Then
             txtPeriodo.Text = Format(ANIO_ACTIVADO, "0000") & "/" & Format(MES_ACTIVADO, "00")
             txtPeriodo_LostFocus(sender, e)
@@ -98,8 +91,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             Exit Sub
         End If
 
-        ' Code 0 means no concept is configured, and the type check is skipped. Any other code
-        ' must have DEJOS type 2 or generation stops here.
         If DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO Then
             If oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) <> 2 Then
                 MessageBox.Show("El tipo Dejos del concepto " & CStr(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) & " indicado para acumular conceptos no es no remunerativo. Corrija este problema y reintente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -107,8 +98,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             End If
         End If
 
-        ' The tables are cleared only after every check has passed, so a rejected click leaves the
-        ' previous results in place.
         dtTrab.Rows.Clear()
         dtErrores.Rows.Clear()
 
@@ -117,8 +106,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         cancelado = False
 
         Dim cantErrores As Integer = 0
-        ' The grids stay unbound while rows are added. If the run is cancelled they are never
-        ' rebound and show nothing.
         dgTrab.DataSource = Nothing
         dgErrores.DataSource = Nothing
         Me.Cursor = Cursors.WaitCursor
@@ -129,7 +116,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             Using da As New SqlClient.SqlDataAdapter("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION ORDER BY NOMBRE", cn)
                 da.SelectCommand.Parameters.AddWithValue("@ANIO", CInt(GetAnioPeriodo(txtPeriodo.Text)))
                 da.SelectCommand.Parameters.AddWithValue("@MES", CInt(GetMesPeriodo(txtPeriodo.Text)))
-                ' The run is taken from the second column of the selected item and passed as text.
                 da.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", lv.SelectedItems(0).SubItems(1).Text)
                 da.Fill(dtLiquis)
 
@@ -137,8 +123,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         End Using
 
         Me.ProgressToolStripProgressBar.Minimum = 0
-        ' Progress values run from 0 to the row count minus 1, so 10 payslips give a Maximum of 9.
-        ' With no payslips, Math.Max keeps Maximum at 0 instead of -1, below Minimum.
         Me.ProgressToolStripProgressBar.Maximum = Math.Max(dtLiquis.Rows.Count - 1, 0)
 
         Dim cant_pensiones_excluidas As Integer = 0
@@ -147,8 +131,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
             'si paga por dejos
             If oLEGAJOS.SELECT_DEJOS_NUMERO_LUGAR_PAGO(legajo) <> 0 Then
-                ' A False result from NuevaLineaTXT only adds to the error count. The loop goes on
-                ' with the next payslip.
                 If Not NuevaLineaTXT(legajo, dtLiquis.Rows(p)) Then
                     cantErrores = cantErrores + 1
                 End If
@@ -157,8 +139,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             End If
 
             Me.ProgressToolStripProgressBar.Value = p
-            ' DoEvents lets the cancel panel be clicked during the loop. The flag is read only
-            ' after the current payslip is finished, so cancelling never stops a line halfway.
             Application.DoEvents()
 
             If cancelado Then
@@ -169,8 +149,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         Me.Cursor = Cursors.Default
 
         If Not cancelado Then
-            ' This starts as True, so with no errors the records are saved without asking. When
-            ' asked, the default answer is No.
             Dim IgnorarErrores As Boolean = True
 
             If dtTrab.Rows.Count > 0 Then
@@ -185,8 +163,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                     Me.Cursor = Cursors.WaitCursor
                     Me.ProcesoToolStripStatusLabel.Text = "Grabando..."
                     Me.Refresh()
-                    ' A save exception is only shown. Whether anything was saved is decided by the
-                    ' EXISTE_DEJOS check below.
                     Try
                         GenerarDEJOS()
                     Catch ex As Exception
@@ -198,21 +174,16 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                     'CONTROL SI GRABO OK REGISTROS
                     Dim grabo_ok As Boolean = False
                     Try
-                        ' A run value that does not parse as Short, or any failure in the check,
-                        ' leaves grabo_ok False.
                         grabo_ok = EXISTE_DEJOS(Short.Parse(lv.SelectedItems(0).SubItems(1).Text))
                     Catch ex As Exception
 
                     End Try
                     If grabo_ok Then
-                        ' After a confirmed save, the selected run is marked in its fifth column.
-                        ' Deleting is offered and Generate is disabled.
                         lv.SelectedItems(0).SubItems(4).Text = "√"
                         cmdBorrarDejos.Visible = True
                         cmdGenerar.Enabled = False
 
                         Try
-                            ' A failure here is ignored and does not change the success message.
                             Call PackNTX()
                         Catch ex As Exception
 
@@ -224,8 +195,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                     End If
                 End If
             Else
-                ' No lines with no errors means nothing was found. No lines with errors means
-                ' every reported employee failed.
                 If cantErrores = 0 Then
                     MessageBox.Show("No se encontraron registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
@@ -233,14 +202,11 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                 End If
             End If
 
-            ' Exclusions are reported even when nothing was saved or saving was declined.
             If cant_pensiones_excluidas > 0 Then
                 oMessageBox.MostrarExclamacion((cant_pensiones_excluidas.ToString.Trim & " exclusiones han sido encontradas."), "LISTADOS > DECLARACION JURADA DEDOS")
             End If
 
 
-            ' Only the designer columns and the CON, CAN and IMP columns added on load are shown.
-            ' Rows appear in RENGLON order, not in the NOMBRE order of the query.
             dgTrab.AutoGenerateColumns = False
             Dim bsTrab As New BindingSource
             bsTrab.DataSource = dtTrab
@@ -255,7 +221,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
         End If
 
-        ' The panels are restored whether the loop finished or was cancelled.
         pnlGenerar.Visible = True
         pnlCancelar.Visible = False
     End Sub
@@ -263,7 +228,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
     Private Sub ExportarExcelToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportarExcelToolStripButton.Click
 
         If lv.SelectedItems.Count = 0 Then
-            ' Both the file name and the period line need the selected settlement's subitems.
             MessageBox.Show("Seleccione una liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Exit Sub
         End If
@@ -271,8 +235,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         Dim bOK As Boolean
         Dim sArch As String = ""
 
-        ' The year is padded to four digits and the month to two. For example, month 3 with code
-        ' "5" gives "NOMINA DE DEJOS " followed by the year, then "03 - 5".
         sArch = "NOMINA DE DEJOS " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & Format(GetMesPeriodo(txtPeriodo.Text), "00") & " - " & lv.SelectedItems(0).SubItems(1).Text
 
         SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
@@ -280,7 +242,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         SaveDlg.FileName = sArch
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
 
-        ' Anything other than Cancel counts as accepted.
         If Not SaveDlg.ShowDialog() = DialogResult.Cancel Then
 
             sArch = SaveDlg.FileName
@@ -293,13 +254,10 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
             xlLibro = xlApp.Workbooks.Add
             xlHoja = xlLibro.Worksheets(1)
-            ' The workbook and Excel are closed at the end whether or not the save succeeds.
             xlHoja.Name = "Hoja1"
 
             xlHoja.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE()
             xlHoja.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION()
-            ' The leading apostrophe stores the value as text in Excel, so it is not reformatted
-            ' as a number.
             xlHoja.Cells(3, 1) = "'" & oORGANIZACION.SELECT_PARAMETROS_CUIT()
 
             xlHoja.Cells(5, 1) = "NOMINA DE DEJOS"
@@ -310,8 +268,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             Dim X As Integer
             Dim Y As Integer
 
-            ' Sheet layout: organization header in rows 1 to 3, title in row 5, period line in row
-            ' 8, column headers in row 9, and data from row 10 onwards.
             X = 9
             For Y = 1 To dgTrab.Columns.Count
                 xlHoja.Cells(X, Y) = dgTrab.Columns(Y - 1).HeaderText
@@ -335,17 +291,12 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
             For Y = 0 To dtTrab.Rows.Count - 1
                 For Z As Integer = 0 To dgTrab.Columns.Count - 1
-                    ' This loop runs for the dtTrab row count but reads from dgTrab, so the grid
-                    ' must show the same rows in the same order as the table.
                     xlHoja.Cells(X + 1 + Y, Z + 1) = dgTrab.Rows(Y).Cells(Z).Value
                 Next
             Next
 
             For Z As Integer = 0 To dtTrab.Columns.Count - 1
                 If dtTrab.Columns(Z).DataType Is GetType(Decimal) Or dtTrab.Columns(Z).DataType Is GetType(Double) Or dtTrab.Columns(Z).DataType Is GetType(Single) Then
-                    ' Column Z of dtTrab is paired with column Z of dgTrab, so the grid's columns
-                    ' must follow the table's column order for the number formats to land
-                    ' correctly.
                     xlHoja.Range(xlHoja.Cells(X + 1, Z + 1), xlHoja.Cells(X + dtTrab.Rows.Count, Z + 1)).NumberFormat = dgTrab.Columns(Z).DefaultCellStyle.Format
                     xlHoja.Range(xlHoja.Cells(X, Z + 1), xlHoja.Cells(X + dtTrab.Rows.Count, Z + 1)).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
                 ElseIf dtTrab.Columns(Z).DataType Is GetType(Integer) Then
@@ -353,14 +304,11 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                 End If
             Next
 
-            ' This is the last data row, X plus the row count. With no rows it falls back to the
-            ' header row itself.
             With xlHoja.Range(xlHoja.Cells(X + 1 + dgTrab.Rows.Count - 1, 1), xlHoja.Cells(X + 1 + dgTrab.Rows.Count - 1, dgTrab.Columns.Count)).Borders(Excel.XlBordersIndex.xlEdgeBottom)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
             End With
 
-            ' AutoFit spans from the header row to the last data row across every sheet column.
             xlHoja.Range(xlHoja.Cells(X, 1), xlHoja.Cells(X + dtTrab.Rows.Count, xlHoja.Columns.Count)).Columns.AutoFit() 'Autoajustamos el ancho de las columnas
 
             Me.Cursor = Cursors.Default
@@ -377,14 +325,12 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
             End Try
 
-            ' This runs after both a successful and a failed save, so Excel is always quit here.
             xlLibro.Close()
             xlApp.Quit()
             xlApp = Nothing
 
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-            ' The file is only opened when SaveAs completed without an exception.
             If bOK Then
                 System.Diagnostics.Process.Start(sArch)
             End If
@@ -395,8 +341,6 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
     Private Sub DejosToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DejosToolStripButton.Click
 
-        ' The current directory applies to the whole process and is not restored afterwards. Shell
-        ' with Wait set to True blocks the form until DEJOS.EXE closes.
         My.Computer.FileSystem.CurrentDirectory = CONFIG_PATH_DEJOS
         Shell("DEJOS.EXE", AppWinStyle.NormalFocus, True)
 

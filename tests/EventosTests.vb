@@ -13,7 +13,7 @@ Public Class EventosTests
     Const GRUPO As String = "GRUPO 170"
 
     ''' <summary>Agreement, category, situation and area 170, type and group, concepts 17001-17002, legajos 17001-17002.</summary>
-    Friend Shared Sub Maestros()
+    Private Shared Sub Maestros()
         Programa.IniciarSesion()
         If Programa.Consultar("SELECT * FROM CONVENIOS WHERE CODIGO = 170").Rows.Count > 0 Then Return
         oCONVENIOS.INSERT(170, "CONVENIO 170", 1)
@@ -42,7 +42,7 @@ Public Class EventosTests
     End Sub
 
     ''' <summary>The liquidation 2036/01 as the active period: made through Movimientos > Liquidaciones and activated there.</summary>
-    Friend Shared Sub Periodo()
+    Private Shared Sub Periodo()
         Maestros()
         If ANIO_ACTIVADO = 2036 Then Return
         Dim m = Programa.AbrirMenu()
@@ -50,18 +50,17 @@ Public Class EventosTests
         Application.DoEvents()
         Dim f = Programa.Hijo("frmMovimientosLiquidaciones1")
         If Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2036 AND MES = 1").Rows.Count = 0 Then
-            Clic(f, "cmdNuevo",
-                              Sub(d)
-                                  Programa.Control(d, "txtPeriodo").Text = "2036/01"
-                                  Programa.Control(d, "txtDescripcion").Text = "ENERO 2036"
-                                  Programa.Control(d, "txtFecha_liquidacion").Text = "31/01/2036"
-                                  Programa.Control(d, "txtTipo").Text = TIPO
-                                  Programa.Control(d, "txtGrupo").Text = GRUPO
-                                  Programa.Control(d, "txtFecha_retencion").Text = "31/01/2036"
-                                  Programa.Control(d, "txtLugar_retencion").Text = "CAPITAL"
-                                  Programa.Control(d, "txtFecha_pago").Text = "05/02/2036"
-                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
-                              End Sub, {DialogResult.OK, DialogResult.Yes})
+            Clic(f, "cmdNuevo", Sub(d)
+                                    Programa.Control(d, "txtPeriodo").Text = "2036/01"
+                                    Programa.Control(d, "txtDescripcion").Text = "ENERO 2036"
+                                    Programa.Control(d, "txtFecha_liquidacion").Text = "31/01/2036"
+                                    Programa.Control(d, "txtTipo").Text = TIPO
+                                    Programa.Control(d, "txtGrupo").Text = GRUPO
+                                    Programa.Control(d, "txtFecha_retencion").Text = "31/01/2036"
+                                    Programa.Control(d, "txtLugar_retencion").Text = "CAPITAL"
+                                    Programa.Control(d, "txtFecha_pago").Text = "05/02/2036"
+                                    CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                                End Sub, DialogResult.OK, DialogResult.Yes)
         Else
             Dim tv = CType(Programa.Control(f, "tv"), TreeView)
             Dim nodo = tv.Nodes(0).Nodes("2036").Nodes("2036/01")
@@ -75,14 +74,14 @@ Public Class EventosTests
     End Sub
 
     ''' <summary>Opens a screen from frmMenu's item, as the user does.</summary>
-    Friend Shared Function Abrir(item As String, formulario As String) As Form
+    Private Shared Function Abrir(item As String, formulario As String) As Form
         Dim m = Programa.AbrirMenu()
         Ejecutar(Sub() Programa.Item(m, item).PerformClick(), Nothing)
         Return Programa.Hijo(formulario)
     End Function
 
     ''' <summary>Types into a box and leaves it: its LostFocus runs.</summary>
-    Friend Shared Sub Escribir(f As Form, nombre As String, texto As String)
+    Private Shared Sub Escribir(f As Form, nombre As String, texto As String)
         Dim c = Programa.Control(f, nombre)
         c.Text = texto
         GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
@@ -92,7 +91,7 @@ Public Class EventosTests
     ''' Clicks a button of a screen as the user does, bringing up first the tab it is on (a button
     ''' of a hidden tab cannot be clicked), answering what it opens.
     ''' </summary>
-    Friend Shared Sub Clic(f As Form, boton As String, dialogo As Action(Of Form), ParamArray respuestas() As DialogResult)
+    Private Shared Sub Clic(f As Form, boton As String, dialogo As Action(Of Form), ParamArray respuestas() As DialogResult)
         Dim b = Programa.Control(f, boton)
         Dim p = b.Parent
         While p IsNot Nothing
@@ -103,7 +102,7 @@ Public Class EventosTests
     End Sub
 
     ''' <summary>Programa.Ejecutar, with Mensajes holding only this action's texts.</summary>
-    Friend Shared Sub Ejecutar(accion As Action, dialogo As Action(Of Form), ParamArray respuestas() As DialogResult)
+    Private Shared Sub Ejecutar(accion As Action, dialogo As Action(Of Form), ParamArray respuestas() As DialogResult)
         Programa.Mensajes.Clear()
         Programa.Ejecutar(accion, dialogo, respuestas)
     End Sub
@@ -112,13 +111,13 @@ Public Class EventosTests
     ''' Clicks a button of a modal form from inside a dialogo once the dialogo has returned, so that
     ''' what the click opens in its turn is answered too.
     ''' </summary>
-    Friend Shared Sub Pulsar(f As Form, boton As String)
+    Private Shared Sub Pulsar(f As Form, boton As String)
         Dim b = CType(Programa.Control(f, boton), Button)
         f.BeginInvoke(New Action(Sub() b.PerformClick()))
     End Sub
 
-    ''' <summary>The group search by category 170 and the tab's value dialog, answered as the user does.</summary>
-    Friend Shared Function PorGrupo(valor As String, Optional comentario As String = "") As Action(Of Form)
+    ''' <summary>The group search by category 170 and the amount dialog, answered as the user does.</summary>
+    Private Shared Function PorGrupo(monto As String) As Action(Of Form)
         Return Sub(d)
                    Select Case d.GetType().Name
                        Case "frmBuscarGrupoLegajos1"
@@ -127,12 +126,8 @@ Public Class EventosTests
                            Pulsar(d, "cmdAceptar")
                        Case "frmBuscarGrupoLegajos2"
                            Pulsar(d, "cmdAceptar")
-                       Case Else
-                           Dim valores = d.Controls.Find("txtMonto", True).Concat(d.Controls.Find("txtCantidad", True))
-                           If valores.Any() Then valores.First().Text = valor
-                           Dim combo = d.Controls.Find("txtIncluir", True)
-                           If combo.Any() Then CType(combo(0), ComboBox).SelectedIndex = CInt(valor)
-                           Programa.Control(d, "txtComentarios").Text = comentario
+                       Case "frmLegajosConceptosFijosPorConcepto_agregar_grupo_monto"
+                           Programa.Control(d, "txtMonto").Text = monto
                            Pulsar(d, "cmdGrabar")
                    End Select
                End Sub

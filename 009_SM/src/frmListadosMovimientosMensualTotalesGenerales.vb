@@ -53,7 +53,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
     ''' </summary>
     Public periodo_mostrado As String
 
-    Private Sub frmListadosMovimientosLiquidacionListadosPorConceptosAgrupadoPlanilla_Load(sender As Object, e As EventArgs)
+    Private Sub frmListadosMovimientosLiquidacionListadosPorConceptosAgrupadoPlanilla_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Top = 0
         Me.Left = 0
         ' With no active year, load stops here, so the period box, periodo_mostrado and the lists

@@ -216,6 +216,20 @@ Partial Public Class frmMenu
         End With
     End Sub
 
+    ''' <summary>
+    ''' The web application of the global liquidation runs at the company's APPWEB_IP:APPWEB_PORT; the
+    ''' browser form signs in with a token made from the company's connection, as its cancellation does.
+    ''' </summary>
+    Private Sub AplicacionWebLiquidacionGlobalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AplicacionWebLiquidacionGlobalToolStripMenuItem.Click
+        With frmLiquidacionWeb
+            .token = JWT.GenerarToken(CONFIG_SERVIDOR, CONFIG_INSTANCIA, CONFIG_BASE_SUELDOS, CONFIG_USUARIO, CONFIG_CONTRASENIA)
+            .Uri = $"http://{CONFIG_WEBAPP_URL}:{CONFIG_WEBAPP_PORT}/MovimientosRecibos/LiquidacionGlobal"
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
 #End Region
 
 #Region "LISTADOS"
@@ -304,6 +318,14 @@ Partial Public Class frmMenu
             Exit Sub
         End If
         With frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub EnviarArchivosLiquidacionesToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnviarArchivosLiquidacionesToolStripMenuItem11.Click
+        With frmListadosMovimientosArchivosLiquidacion
             .MdiParent = Me
             .Show()
             .Focus()
@@ -494,6 +516,11 @@ Partial Public Class frmMenu
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
         End Try
         MostrarInformacion(origen.Rows.Count.ToString & " registros han sido importados.")
+    End Sub
+
+    ''' <summary>Carpeta Sueldos: the company's documents folder (PATH_DOCUMENTOS), where the listings are saved.</summary>
+    Private Sub PathDatosToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PathDatosToolStripButton1.Click
+        Process.Start(CONFIG_PATH_DOCUMENTOS)
     End Sub
 
 #End Region

@@ -82,7 +82,7 @@ Public Module Programa
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
     ''' of the answers (OK/Yes when they run out) and its text goes to Mensajes; each other modal form
-    ''' goes to dialogo, which fills it and clicks its button.
+    ''' goes to dialogo, once it is ready (not behind a message box of its own), which fills it and clicks its button.
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
@@ -91,7 +91,7 @@ Public Module Programa
         AddHandler reloj.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal OrElse Not f.Enabled Then Continue For
                     vistos.Add(f)
                     If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                         Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
@@ -99,7 +99,10 @@ Public Module Programa
                         Dim boton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = r OrElse (r = DialogResult.OK AndAlso b.DialogResult = DialogResult.Yes))
                         If boton IsNot Nothing Then boton.PerformClick() Else f.DialogResult = r
                     ElseIf dialogo IsNot Nothing Then
-                        dialogo(f)
+                        ' Run after this tick returns: Mono's timer does not tick again while its
+                        ' handler runs, so message boxes the dialog opens would go unanswered.
+                        Dim d = f
+                        d.BeginInvoke(New Action(Sub() dialogo(d)))
                     End If
                 Next
             End Sub

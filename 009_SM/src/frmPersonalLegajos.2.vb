@@ -271,7 +271,8 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        If txtDejos_descripcion_lugar_pago.Text = "" Then
+        ' The place of payment is looked up only where the DEJOS tab is shown; without it Nuevo sets the default 1.
+        If TabDejos.Parent IsNot Nothing AndAlso txtDejos_descripcion_lugar_pago.Text = "" Then
             tbControl.SelectedIndex = 3
             MessageBox.Show("Número de lugar de pago (Dejos) incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtDejos_codigo_lugar_pago.Focus()

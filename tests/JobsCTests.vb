@@ -47,17 +47,13 @@ Public Class JobsCTests
         CType(Programa.Control(f, "txtCodigo_situacion"), ComboBox).SelectedIndex = 0
         Programa.Ejecutar(Sub() Clic(f, "cmdBuscarLista_cr"),
                           Sub(d)
-                              Console.WriteLine("dialog " & d.Name)
                               CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                           End Sub)
-        Console.WriteLine("after lista en=" & f.Enabled & f.MdiParent.Enabled)
         Programa.Ejecutar(Sub() Clic(f, "cmdBuscarCategoria"),
                           Sub(d)
-                              Console.WriteLine("dialog " & d.Name)
                               If d.GetType().Name = "frmBuscarCategoria1" Then Programa.Control(d, "txtCodigo").Text = "50" : CType(Programa.Control(d, "cmdBuscar"), Button).PerformClick()
                               If d.GetType().Name = "frmBuscarCategoria2" Then CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                           End Sub)
-        Console.WriteLine("en=" & f.Enabled & f.MdiParent.Enabled & " cat=" & Programa.Control(f, "txtCodigo_categoria").Text & "/" & Programa.Control(f, "txtDescripcion_categoria").Text & " lista=" & Programa.Control(f, "txtDescripcion_lista_cr").Text)
         Programa.Control(f, "txtFecha_categoria").Text = "01/03/2032"
         Programa.Control(f, "txtSICOSS_Codigo_condicion").Text = "1"
         Programa.Control(f, "txtSICOSS_Codigo_siniestrado").Text = "0"
@@ -65,7 +61,6 @@ Public Class JobsCTests
         Programa.Control(f, "txtSICOSS_codigo_contratacion").Text = "8"
         CType(Programa.Control(f, "txtSICOSS_Trabajador_convencionado"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtSICOSS_Forma_pago"), ComboBox).SelectedIndex = 3
-        Console.WriteLine("lista=" & Programa.Control(f, "txtDescripcion_lista_cr").Text & " grabar enabled=" & Programa.Control(f, "cmdGrabar").CanSelect & " vis=" & f.Visible & " en=" & f.Enabled & " menuen=" & f.MdiParent.Enabled & " p2=" & Programa.Control(f, "Panel2").Visible & " btnen=" & Programa.Control(f, "cmdGrabar").Enabled & Programa.Control(f, "cmdGrabar").Visible)
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
         Return f
     End Function
@@ -81,12 +76,43 @@ Public Class JobsCTests
         b.PerformClick()
     End Sub
 
+    ''' <summary>Answers a file dialog (open or save) with a path, as a user types it.</summary>
+    Private Shared Function Archivo(ruta As String) As Action(Of Form)
+        Return Sub(d)
+                   d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                   CType(d.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
     <Test>
-    Public Sub C01_Legajos_AltaModificacionBajaYBusqueda()
-        Programa.Mensajes.Clear()
-        AltaLegajo(5001, "PEREZ, ANA", 30111222)
-        Console.WriteLine(String.Join(" | ", Programa.Mensajes))
-        Dim dt = Programa.Consultar("SELECT LEGAJO, NOMBRE, CODIGO_CATEGORIA, CODIGO_AREA, PROVINCIA FROM LEGAJOS WHERE LEGAJO = 5001")
-        Assert.AreEqual(1, dt.Rows.Count)
+    Public Sub C01_Legajos_AltaModificacionBusquedaFotoYBorrado()
+        Dim f = AltaLegajo(5001, "PEREZ, ANA", 30111222)
+        Assert.AreEqual("PEREZ, ANA|50|50|NEUQUEN|True", String.Join("|", Programa.Consultar("SELECT NOMBRE, CODIGO_CATEGORIA, CODIGO_AREA, PROVINCIA, ACTIVO FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0).ItemArray))
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5001 AND CODIGO = 50 AND VIGENTE = 1").Rows.Count)
+
+        Programa.Ejecutar(Sub() Clic(f, "cmdModificar"))
+        Programa.Control(f, "txtNombre").Text = "PEREZ, ANA MARIA"
+        Programa.Ejecutar(Sub() Clic(f, "cmdGrabar"))
+        Assert.AreEqual("PEREZ, ANA MARIA", Programa.Consultar("SELECT NOMBRE FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0)(0))
+
+        Programa.Ejecutar(Sub() Clic(f, "cmdCancelar"))
+        Programa.Control(f, "txtNombre").Text = ""
+        Programa.Ejecutar(Sub() Clic(f, "cmdBuscar"),
+                          Sub(d)
+                              If d.GetType().Name = "frmBuscarLegajos1" Then Programa.Control(d, "txtLegajo").Text = "5001"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub)
+        Assert.AreEqual("PEREZ, ANA MARIA", Programa.Control(f, "txtNombre").Text)
+
+        Dim foto = IO.Path.Combine(Programa.Carpeta, "foto.png")
+        Using bmp As New Drawing.Bitmap(8, 8)
+            bmp.Save(foto, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Programa.Ejecutar(Sub() Clic(f, "cmdCambiarImagen"), Archivo(foto))
+        Assert.IsFalse(IsDBNull(Programa.Consultar("SELECT FOTO FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0)(0)))
+
+        Programa.Ejecutar(Sub() Clic(f, "cmdBorrar"), respuestas:={DialogResult.Yes})
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS WHERE LEGAJO = 5001").Rows.Count)
+        StringAssert.Contains("ha sido borrado", Programa.Mensajes.Last())
     End Sub
 End Class

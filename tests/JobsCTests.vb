@@ -27,7 +27,7 @@ Public Class JobsCTests
     End Function
 
     ''' <summary>Personal > Legajos, the form's own Nuevo / Grabar with the fields a user fills.</summary>
-    Private Shared Function AltaLegajo(legajo As Long, nombre As String, dni As Long) As Form
+    Private Shared Function AltaLegajo(legajo As Long, nombre As String, dni As Long, Optional egreso As String = Nothing) As Form
         Dim m = Menu()
         Programa.Item(m, "PersonalLegajosToolStripMenuItem").PerformClick()
         Dim f = Programa.Hijo("frmPersonalLegajos")
@@ -41,6 +41,7 @@ Public Class JobsCTests
         CType(Programa.Control(f, "txtEstado_civil"), ComboBox).SelectedIndex = 1
         Programa.Control(f, "txtProvincia").Text = "NEUQUEN"
         Programa.Control(f, "txtIngreso").Text = "01/03/2032"
+        If egreso IsNot Nothing Then Programa.Control(f, "txtEgreso").Text = egreso
         CType(Programa.Control(f, "txtCondicion"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtArea"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtParticion"), ComboBox).SelectedIndex = 0
@@ -49,11 +50,7 @@ Public Class JobsCTests
                           Sub(d)
                               CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                           End Sub)
-        Programa.Ejecutar(Sub() Clic(f, "cmdBuscarCategoria"),
-                          Sub(d)
-                              If d.GetType().Name = "frmBuscarCategoria1" Then Programa.Control(d, "txtCodigo").Text = "50" : CType(Programa.Control(d, "cmdBuscar"), Button).PerformClick()
-                              If d.GetType().Name = "frmBuscarCategoria2" Then CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
-                          End Sub)
+        Programa.Ejecutar(Sub() Clic(f, "cmdBuscarCategoria"), Sub(d) BuscarCategoria(d, 50))
         Programa.Control(f, "txtFecha_categoria").Text = "01/03/2032"
         Programa.Control(f, "txtSICOSS_Codigo_condicion").Text = "1"
         Programa.Control(f, "txtSICOSS_Codigo_siniestrado").Text = "0"
@@ -75,6 +72,13 @@ Public Class JobsCTests
         Loop
         b.PerformClick()
     End Sub
+
+    ''' <summary>Answers the category search dialogs (code, then the row found); True when d is one of them.</summary>
+    Private Shared Function BuscarCategoria(d As Form, codigo As Integer) As Boolean
+        If d.GetType().Name = "frmBuscarCategoria1" Then Programa.Control(d, "txtCodigo").Text = CStr(codigo) : CType(Programa.Control(d, "cmdBuscar"), Button).PerformClick() : Return True
+        If d.GetType().Name = "frmBuscarCategoria2" Then CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick() : Return True
+        Return False
+    End Function
 
     ''' <summary>Answers a file dialog (open or save) with a path, as a user types it.</summary>
     Private Shared Function Archivo(ruta As String) As Action(Of Form)
@@ -114,5 +118,45 @@ Public Class JobsCTests
         Programa.Ejecutar(Sub() Clic(f, "cmdBorrar"), respuestas:={DialogResult.Yes})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS WHERE LEGAJO = 5001").Rows.Count)
         StringAssert.Contains("ha sido borrado", Programa.Mensajes.Last())
+    End Sub
+
+    <Test>
+    Public Sub C02_Legajos_AlHistorico()
+        Dim f = AltaLegajo(5002, "GOMEZ, LUIS", 30111223, "30/06/2032")
+        Programa.Ejecutar(Sub() Clic(f, "cmdDesactivar"),
+                          Sub(d)
+                              Programa.Control(d, "txtMes_baja_ddjj").Text = "2032/06"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub, {DialogResult.Yes})
+        StringAssert.Contains("enviado al Hist", Programa.Mensajes.Last())
+        Assert.AreEqual("False|2032/06", String.Join("|", Programa.Consultar("SELECT ACTIVO, MES_BAJA_DDJJ FROM LEGAJOS WHERE LEGAJO = 5002").Rows(0).ItemArray))
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_EGRESOS WHERE LEGAJO = 5002 AND VIGENTE = 1").Rows.Count)
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_GRUPOS WHERE LEGAJO = 5002").Rows.Count)
+    End Sub
+
+    <Test>
+    Public Sub C03_Legajos_PromocionYRectificacionDeCategoria()
+        Dim f = AltaLegajo(5003, "DIAZ, EVA", 30111224)
+        Dim promocion = Sub(d As Form)
+                            If BuscarCategoria(d, 51) Then Return
+                            Programa.Control(d, "txtFecha_categoria").Text = "01/07/2032"
+                            Programa.Control(d, "txtResolucion_categoria").Text = "RES 7"
+                            CType(Programa.Control(d, "cmdBuscarCategoria"), Button).PerformClick()
+                            CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                        End Sub
+        Programa.Ejecutar(Sub() Programa.Item(f, "PromicionCategoriaToolStripMenuItem").PerformClick(), promocion)
+        Assert.AreEqual("51", Programa.Control(f, "txtCodigo_categoria").Text)
+        Assert.AreEqual("1:50:False|2:51:True", String.Join("|", Programa.Consultar("SELECT REGISTRO, CODIGO, VIGENTE FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5003 ORDER BY REGISTRO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
+
+        Programa.Ejecutar(Sub() Programa.Item(f, "RectificarCategoriaToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              If BuscarCategoria(d, 50) Then Return
+                              Programa.Control(d, "txtFecha_categoria").Text = "01/07/2032"
+                              Programa.Control(d, "txtResolucion_categoria").Text = "RES 7 BIS"
+                              CType(Programa.Control(d, "cmdBuscarCategoria"), Button).PerformClick()
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Assert.AreEqual("50|RES 7 BIS", String.Join("|", Programa.Consultar("SELECT CODIGO_CATEGORIA, RESOLUCION_CATEGORIA FROM LEGAJOS WHERE LEGAJO = 5003").Rows(0).ItemArray))
+        Assert.AreEqual("1:50:False|2:50:True", String.Join("|", Programa.Consultar("SELECT REGISTRO, CODIGO, VIGENTE FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5003 ORDER BY REGISTRO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
     End Sub
 End Class

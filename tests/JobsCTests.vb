@@ -159,4 +159,31 @@ Public Class JobsCTests
         Assert.AreEqual("50|RES 7 BIS", String.Join("|", Programa.Consultar("SELECT CODIGO_CATEGORIA, RESOLUCION_CATEGORIA FROM LEGAJOS WHERE LEGAJO = 5003").Rows(0).ItemArray))
         Assert.AreEqual("1:50:False|2:50:True", String.Join("|", Programa.Consultar("SELECT REGISTRO, CODIGO, VIGENTE FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5003 ORDER BY REGISTRO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
     End Sub
+    <Test>
+    Public Sub C04_Legajos_Familiares()
+        Dim f = AltaLegajo(5004, "RUIZ, JUAN", 30111225)
+        Programa.Ejecutar(Sub() Programa.Item(f, "FamiliaresToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosFamiliares1" Then
+                                  CType(Programa.Control(d, "cmdNuevoFamiliar"), Button).PerformClick()
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  dg.CurrentCell = dg.Rows(0).Cells(1)
+                                  CType(Programa.Control(d, "cmdModificarFamiliar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              ElseIf Programa.Control(d, "txtNombre").Text = "" Then
+                                  Programa.Control(d, "txtNombre").Text = "RUIZ, TOMAS"
+                                  CType(Programa.Control(d, "txtTipo_documento"), ComboBox).SelectedIndex = 0
+                                  Programa.Control(d, "txtNumero_documento").Text = "55111222"
+                                  Programa.Control(d, "txtNacimiento").Text = "10/02/2020"
+                                  CType(Programa.Control(d, "txtParentesco"), ComboBox).SelectedIndex = 1
+                                  CType(Programa.Control(d, "txtSalud"), ComboBox).SelectedIndex = 1
+                                  CType(Programa.Control(d, "txtTipo_constancia_escolar"), ComboBox).SelectedIndex = 0
+                                  CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              Else
+                                  CType(Programa.Control(d, "txtEstudio"), ComboBox).SelectedIndex = 2
+                                  CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Assert.AreEqual("RUIZ, TOMAS|HIJO|PRIMARIA", String.Join("|", Programa.Consultar("SELECT NOMBRE, PARENTESCO, ESTUDIO FROM LEGAJOS_FAMILIARES WHERE LEGAJO = 5004 AND NUMERO_DOCUMENTO = 55111222").Rows(0).ItemArray))
+    End Sub
 End Class

@@ -186,4 +186,23 @@ Public Class JobsCTests
                           End Sub)
         Assert.AreEqual("RUIZ, TOMAS|HIJO|PRIMARIA", String.Join("|", Programa.Consultar("SELECT NOMBRE, PARENTESCO, ESTUDIO FROM LEGAJOS_FAMILIARES WHERE LEGAJO = 5004 AND NUMERO_DOCUMENTO = 55111222").Rows(0).ItemArray))
     End Sub
+
+    <Test>
+    Public Sub C05_Legajos_PrestamosMacro()
+        Dim f = AltaLegajo(5005, "SOSA, RITA", 30111226)
+        Programa.Ejecutar(Sub() Programa.Item(f, "PrestamosMacroToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosPrestamos" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdActivar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtNumero_prestamo").Text = "5005001"
+                                  Programa.Control(d, "txtFecha_alta").Text = "01/04/2032"
+                                  Programa.Control(d, "txtComentarios").Text = "CUOTAS 12"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub, {DialogResult.OK, DialogResult.Yes})
+        Assert.AreEqual("0005005001|False|CUOTAS 12", String.Join("|", Programa.Consultar("SELECT NUMERO_PRESTAMO, ACTIVO, COMENTARIOS FROM LEGAJOS_PRESTAMOS_MACRO WHERE LEGAJO = 5005").Rows(0).ItemArray))
+    End Sub
 End Class

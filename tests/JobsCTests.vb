@@ -205,4 +205,24 @@ Public Class JobsCTests
                           End Sub, {DialogResult.OK, DialogResult.Yes})
         Assert.AreEqual("0005005001|False|CUOTAS 12", String.Join("|", Programa.Consultar("SELECT NUMERO_PRESTAMO, ACTIVO, COMENTARIOS FROM LEGAJOS_PRESTAMOS_MACRO WHERE LEGAJO = 5005").Rows(0).ItemArray))
     End Sub
+
+    <Test>
+    Public Sub C06_Legajos_Contratos()
+        Dim f = AltaLegajo(5006, "VEGA, PAULA", 30111227)
+        Programa.Ejecutar(Sub() Programa.Item(f, "ContratosToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosContratos1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtDesde").Text = "01/07/2032"
+                                  Programa.Control(d, "txtHasta").Text = "31/12/2032"
+                                  Programa.Control(d, "txtComentarios").Text = "RENOVACION"
+                                  CType(Programa.Control(d, "chkCambiarEgreso"), CheckBox).Checked = True
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Assert.AreEqual("ALTA DE LEGAJO|RENOVACION", String.Join("|", Programa.Consultar("SELECT COMENTARIOS FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5006 ORDER BY DESDE").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.AreEqual("31/12/2032", Programa.Control(f, "txtEgreso").Text)
+    End Sub
 End Class

@@ -225,4 +225,30 @@ Public Class JobsCTests
         Assert.AreEqual("ALTA DE LEGAJO|RENOVACION", String.Join("|", Programa.Consultar("SELECT COMENTARIOS FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5006 ORDER BY DESDE").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Assert.AreEqual("31/12/2032", Programa.Control(f, "txtEgreso").Text)
     End Sub
+
+    <Test>
+    Public Sub C07_RenovacionMasivaDeContratos()
+        AltaLegajo(5071, "RENOV, UNO", 30111271, "30/09/2032")
+        AltaLegajo(5072, "RENOV, DOS", 30111272)
+        Dim m = Menu()
+        Programa.Item(m, "RenovaciónMasivaDeContratosToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmPersonalRenovacionMasivaContratos")
+        Programa.Ejecutar(Sub() Programa.Item(f, "BuscarToolStripButton").PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtNombre").Text = "RENOV"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub)
+        Dim lv = CType(Programa.Control(f, "lv"), ListView)
+        Assert.AreEqual(2, lv.Items.Count)
+        Programa.Ejecutar(Sub() Programa.Item(f, "EgresoToolStripButton").PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtEgreso").Text = "31/03/2033"
+                              Programa.Control(d, "txtComentarios").Text = "RENOVACION MASIVA"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub, {DialogResult.Yes})
+        Assert.AreEqual("01/10/2032|31/03/2033|RENOVACION MASIVA", String.Join("|", Programa.Consultar("SELECT DESDE, HASTA, COMENTARIOS FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5071 AND COMENTARIOS = 'RENOVACION MASIVA'").Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Date, Format(v, "dd/MM/yyyy"), v))))
+        Assert.AreEqual(#3/31/2033#, Programa.Consultar("SELECT EGRESO FROM LEGAJOS WHERE LEGAJO = 5071").Rows(0)(0))
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5072 AND COMENTARIOS = 'RENOVACION MASIVA'").Rows.Count)
+        StringAssert.StartsWith("Para renonvar", lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "5072").SubItems(10).Text)
+    End Sub
 End Class

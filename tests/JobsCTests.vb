@@ -21,6 +21,14 @@ Public Class JobsCTests
             BrimeLin.oCATEGORIAS.INSERT(50, "CATEGORIA C1", 100000D, 0D, "PLANTA", 50)
             BrimeLin.oCATEGORIAS.INSERT(51, "CATEGORIA C2", 150000D, 0D, "PLANTA", 50)
             BrimeLin.oLISTAS_CR.INSERT(50, "LISTA C")
+            ' The DEJOS place of payment 1 that new legajos get (no screen keeps this table).
+            Using cn As New SqlClient.SqlConnection(BrimeLin.CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Using tr = cn.BeginTransaction()
+                    BrimeLin.oDEJOS_LUGARES_PAGO.INSERT(tr, 1, "LUGAR DE PAGO C")
+                    tr.Commit()
+                End Using
+            End Using
             preparado = True
         End If
         Return m
@@ -73,6 +81,21 @@ Public Class JobsCTests
         b.PerformClick()
     End Sub
 
+    ''' <summary>frmPersonalLegajos' "Al histórico" on the legajo shown, confirmed, with June 2032 as the month of the statement.</summary>
+    Private Shared Sub AlHistorico(f As Form)
+        Programa.Ejecutar(Sub() Clic(f, "cmdDesactivar"),
+                          Sub(d)
+                              Programa.Control(d, "txtMes_baja_ddjj").Text = "2032/06"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub, {DialogResult.Yes})
+    End Sub
+
+    ''' <summary>Answers the legajo search dialogs (number, then the row found).</summary>
+    Private Shared Sub BuscarLegajo(d As Form, legajo As Long)
+        If d.GetType().Name = "frmBuscarLegajos1" Then Programa.Control(d, "txtLegajo").Text = CStr(legajo)
+        CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+    End Sub
+
     ''' <summary>Answers the category search dialogs (code, then the row found); True when d is one of them.</summary>
     Private Shared Function BuscarCategoria(d As Form, codigo As Integer) As Boolean
         If d.GetType().Name = "frmBuscarCategoria1" Then Programa.Control(d, "txtCodigo").Text = CStr(codigo) : CType(Programa.Control(d, "cmdBuscar"), Button).PerformClick() : Return True
@@ -103,8 +126,7 @@ Public Class JobsCTests
         Programa.Control(f, "txtNombre").Text = ""
         Programa.Ejecutar(Sub() Clic(f, "cmdBuscar"),
                           Sub(d)
-                              If d.GetType().Name = "frmBuscarLegajos1" Then Programa.Control(d, "txtLegajo").Text = "5001"
-                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              BuscarLegajo(d, 5001)
                           End Sub)
         Assert.AreEqual("PEREZ, ANA MARIA", Programa.Control(f, "txtNombre").Text)
 
@@ -123,11 +145,7 @@ Public Class JobsCTests
     <Test>
     Public Sub C02_Legajos_AlHistorico()
         Dim f = AltaLegajo(5002, "GOMEZ, LUIS", 30111223, "30/06/2032")
-        Programa.Ejecutar(Sub() Clic(f, "cmdDesactivar"),
-                          Sub(d)
-                              Programa.Control(d, "txtMes_baja_ddjj").Text = "2032/06"
-                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
-                          End Sub, {DialogResult.Yes})
+        AlHistorico(f)
         StringAssert.Contains("enviado al Hist", Programa.Mensajes.Last())
         Assert.AreEqual("False|2032/06", String.Join("|", Programa.Consultar("SELECT ACTIVO, MES_BAJA_DDJJ FROM LEGAJOS WHERE LEGAJO = 5002").Rows(0).ItemArray))
         Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_EGRESOS WHERE LEGAJO = 5002 AND VIGENTE = 1").Rows.Count)
@@ -250,5 +268,27 @@ Public Class JobsCTests
         Assert.AreEqual(#3/31/2033#, Programa.Consultar("SELECT EGRESO FROM LEGAJOS WHERE LEGAJO = 5071").Rows(0)(0))
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5072 AND COMENTARIOS = 'RENOVACION MASIVA'").Rows.Count)
         StringAssert.StartsWith("Para renonvar", lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "5072").SubItems(10).Text)
+    End Sub
+
+    <Test>
+    Public Sub C08_HistorialDeLegajos_AnulaBajaYReingreso()
+        AlHistorico(AltaLegajo(5008, "HISTORICO, ANULA", 30111228, "30/06/2032"))
+        AlHistorico(AltaLegajo(5009, "HISTORICO, REINGRESA", 30111229, "30/06/2032"))
+        Programa.Item(Menu(), "PersonalLegajosHistorialToolStripMenuItem").PerformClick()
+        Dim h = Programa.Hijo("frmPersonalLegajosHistorico")
+
+        Programa.Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5008))
+        Programa.Ejecutar(Sub() Clic(h, "cmdAnularBaja"), respuestas:={DialogResult.Yes, DialogResult.Yes})
+        StringAssert.StartsWith("La baja ha sido revertida", Programa.Mensajes.Last())
+        Assert.AreEqual(True, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5008").Rows(0)(0))
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_EGRESOS WHERE LEGAJO = 5008").Rows.Count)
+
+        Programa.Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5009))
+        Programa.Control(h, "txtIngreso").Text = "01/01/2033"
+        Programa.Ejecutar(Sub() Clic(h, "cmdReingreso"), respuestas:={DialogResult.Yes, DialogResult.Yes})
+        StringAssert.StartsWith("El legajo ha sido dado de alta", Programa.Mensajes.Last())
+        Assert.AreEqual(True, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5009").Rows(0)(0))
+        Assert.AreEqual(2, Programa.Consultar("SELECT * FROM LEGAJOS_INGRESOS WHERE LEGAJO = 5009").Rows.Count)
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5009 AND COMENTARIOS = 'REINGRESO'").Rows.Count)
     End Sub
 End Class

@@ -90,6 +90,14 @@ Public Class JobsCTests
                           End Sub, {DialogResult.Yes})
     End Sub
 
+    ''' <summary>Personal > Registro de Eventos with the legajo typed in (and left, as a user tabs out).</summary>
+    Private Shared Function Eventos(legajo As Long) As Form
+        Programa.Item(Menu(), "PersonalEventosToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmPersonalEventos")
+        Programa.Control(f, "txtLegajo").Text = CStr(legajo)
+        Return f
+    End Function
+
     ''' <summary>Answers the legajo search dialogs (number, then the row found).</summary>
     Private Shared Sub BuscarLegajo(d As Form, legajo As Long)
         If d.GetType().Name = "frmBuscarLegajos1" Then Programa.Control(d, "txtLegajo").Text = CStr(legajo)
@@ -290,5 +298,39 @@ Public Class JobsCTests
         Assert.AreEqual(True, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5009").Rows(0)(0))
         Assert.AreEqual(2, Programa.Consultar("SELECT * FROM LEGAJOS_INGRESOS WHERE LEGAJO = 5009").Rows.Count)
         Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_CONTRATOS WHERE LEGAJO = 5009 AND COMENTARIOS = 'REINGRESO'").Rows.Count)
+    End Sub
+
+    <Test>
+    Public Sub C09_RegistroDeEventos_BuscaElLegajo()
+        AltaLegajo(5010, "EVENTOS, ROSA", 30111230)
+        Dim f = Eventos(0)
+        Programa.Ejecutar(Sub() Clic(f, "cmdBuscarLegajo"), Sub(d) BuscarLegajo(d, 5010))
+        Assert.AreEqual("5010|EVENTOS, ROSA", Programa.Control(f, "txtLegajo").Text & "|" & Programa.Control(f, "txtNombre").Text)
+    End Sub
+
+    <Test>
+    Public Sub C10_EventosDelLegajo_AltaYBorrado()
+        AltaLegajo(5011, "EVENTOS, PEDRO", 30111231)
+        Dim f = Eventos(5011)
+        Dim alta = Sub(d As Form)
+                       If d.GetType().Name = "frmPersonalLegajosEventos1" Then
+                           CType(Programa.Control(d, "cmdNuevoEvento"), Button).PerformClick()
+                           d.Close()
+                       Else
+                           Programa.Control(d, "txtFecha").Text = "15/04/2032"
+                           Programa.Control(d, "txtDetalle").Text = "LLEGADA TARDE"
+                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                       End If
+                   End Sub
+        Programa.Ejecutar(Sub() Clic(f, "cmdEventos"), alta)
+        Assert.AreEqual("LLEGADA TARDE", Programa.Consultar("SELECT DETALLE FROM LEGAJOS_EVENTOS WHERE LEGAJO = 5011").Rows(0)(0))
+        Programa.Ejecutar(Sub() Clic(f, "cmdEventos"),
+                          Sub(d)
+                              Dim dg = CType(Programa.Control(d, "dgEventos"), DataGridView)
+                              dg.CurrentCell = dg.Rows(0).Cells(0)
+                              CType(Programa.Control(d, "cmdBorrarEvento"), Button).PerformClick()
+                              d.Close()
+                          End Sub, {DialogResult.Yes})
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_EVENTOS WHERE LEGAJO = 5011").Rows.Count)
     End Sub
 End Class

@@ -333,4 +333,33 @@ Public Class JobsCTests
                           End Sub, {DialogResult.Yes})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_EVENTOS WHERE LEGAJO = 5011").Rows.Count)
     End Sub
+
+    <Test>
+    Public Sub C11_LicenciasYSuspensiones_AltaYModificacion()
+        AltaLegajo(5012, "LICENCIAS, ANA", 30111232)
+        Dim f = Eventos(5012)
+        Programa.Ejecutar(Sub() Clic(f, "cmdLicencias"),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosLicencias1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  dg.CurrentCell = dg.Rows(0).Cells(0)
+                                  CType(Programa.Control(d, "cmdModificar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              ElseIf Programa.Control(d, "txtComentarios").Text = "" Then
+                                  Programa.Control(d, "txtDesde").Text = "01/05/2032"
+                                  Programa.Control(d, "txtHasta").Text = "10/05/2032"
+                                  CType(Programa.Control(d, "txtTipo"), ComboBox).SelectedIndex = 0
+                                  Programa.Control(d, "txtComentarios").Text = "EXAMEN"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtHasta").Text = "12/05/2032"
+                                  CType(Programa.Control(d, "txtTipo"), ComboBox).SelectedIndex = 1
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT DESDE, HASTA, TIPO, COMENTARIOS FROM LEGAJOS_LICENCIAS WHERE LEGAJO = 5012").Rows
+        Assert.AreEqual(1, r.Count)
+        Assert.AreEqual("01/05/2032|12/05/2032|2|EXAMEN", Format(r(0)(0), "dd/MM/yyyy") & "|" & Format(r(0)(1), "dd/MM/yyyy") & "|" & r(0)(2) & "|" & r(0)(3))
+    End Sub
 End Class

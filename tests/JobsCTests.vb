@@ -362,4 +362,33 @@ Public Class JobsCTests
         Assert.AreEqual(1, r.Count)
         Assert.AreEqual("01/05/2032|12/05/2032|2|EXAMEN", Format(r(0)(0), "dd/MM/yyyy") & "|" & Format(r(0)(1), "dd/MM/yyyy") & "|" & r(0)(2) & "|" & r(0)(3))
     End Sub
+
+    <Test>
+    Public Sub C12_Vacaciones_AltaYModificacion()
+        AltaLegajo(5013, "VACACIONES, LIA", 30111233)
+        Dim f = Eventos(5013)
+        Programa.Ejecutar(Sub() Clic(f, "cmdVacaciones"),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosVacaciones1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  dg.CurrentCell = dg.Rows(0).Cells(0)
+                                  CType(Programa.Control(d, "cmdModificar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              ElseIf Programa.Control(d, "txtAnio").Text = "" Then
+                                  Programa.Control(d, "txtAnio").Text = "2032"
+                                  Programa.Control(d, "txtDias_vacaciones").Text = "14"
+                                  Programa.Control(d, "txtDesde").Text = "02/08/2032"
+                                  Programa.Control(d, "txtHasta").Text = "15/08/2032"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtHasta").Text = "20/08/2032"
+                                  Programa.Control(d, "txtDias_vacaciones").Text = "19"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT ANIO, DIAS_VACACIONES, DESDE, HASTA FROM LEGAJOS_VACACIONES WHERE LEGAJO = 5013").Rows
+        Assert.AreEqual(1, r.Count)
+        Assert.AreEqual("2032|19|02/08/2032|20/08/2032", r(0)(0) & "|" & r(0)(1) & "|" & Format(r(0)(2), "dd/MM/yyyy") & "|" & Format(r(0)(3), "dd/MM/yyyy"))
+    End Sub
 End Class

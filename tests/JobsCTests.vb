@@ -391,4 +391,31 @@ Public Class JobsCTests
         Assert.AreEqual(1, r.Count)
         Assert.AreEqual("2032|19|02/08/2032|20/08/2032", r(0)(0) & "|" & r(0)(1) & "|" & Format(r(0)(2), "dd/MM/yyyy") & "|" & Format(r(0)(3), "dd/MM/yyyy"))
     End Sub
+
+    <Test>
+    Public Sub C13_Faltas_AltaPorRangoYBorrado()
+        AltaLegajo(5014, "FALTAS, NOE", 30111234)
+        ' TIPOS_FALTA: the installation's own absence types (formulas count them by code); no screen keeps them.
+        Programa.Consultar("INSERT INTO TIPOS_FALTA (TIPO, DESCRIPCION) VALUES (50, 'INJUSTIFICADA C')")
+        Dim f = Eventos(5014)
+        Programa.Ejecutar(Sub() Clic(f, "cmdFaltas"),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosFaltas" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  dg.CurrentCell = dg.Rows(0).Cells(0)
+                                  dg.Rows(0).Selected = True
+                                  CType(Programa.Control(d, "cmdBorrar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtDesde").Text = "05/04/2032"
+                                  Programa.Control(d, "txtHasta").Text = "07/04/2032"
+                                  CType(Programa.Control(d, "txtTipo"), ComboBox).SelectedValue = CShort(50)
+                                  Programa.Control(d, "txtPeriodo").Text = "2032/04"
+                                  CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              End If
+                          End Sub, {DialogResult.OK, DialogResult.Yes})
+        Dim r = Programa.Consultar("SELECT FECHA, TIPO, ANIO, MES FROM LEGAJOS_FALTAS WHERE LEGAJO = 5014 ORDER BY FECHA").Rows
+        Assert.AreEqual("05/04/2032 50 2032 4|06/04/2032 50 2032 4", String.Join("|", r.Cast(Of DataRow).Select(Function(x) Format(x(0), "dd/MM/yyyy") & " " & x(1) & " " & x(2) & " " & x(3))))
+    End Sub
 End Class

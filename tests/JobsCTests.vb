@@ -418,4 +418,24 @@ Public Class JobsCTests
         Dim r = Programa.Consultar("SELECT FECHA, TIPO, ANIO, MES FROM LEGAJOS_FALTAS WHERE LEGAJO = 5014 ORDER BY FECHA").Rows
         Assert.AreEqual("05/04/2032 50 2032 4|06/04/2032 50 2032 4", String.Join("|", r.Cast(Of DataRow).Select(Function(x) Format(x(0), "dd/MM/yyyy") & " " & x(1) & " " & x(2) & " " & x(3))))
     End Sub
+
+    <Test>
+    Public Sub C14_HistorialDeCategorias_AltaDeUnaAnterior()
+        AltaLegajo(5015, "CATEGORIAS, IVO", 30111235)
+        Dim f = Eventos(5015)
+        Programa.Ejecutar(Sub() Clic(f, "cmdHistorialCategorias"),
+                          Sub(d)
+                              If BuscarCategoria(d, 51) Then Return
+                              If d.GetType().Name = "frmPersonalLegajosHistorialCategorias" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  d.Close()
+                              Else
+                                  CType(Programa.Control(d, "cmdBuscarCategoria"), Button).PerformClick()
+                                  Programa.Control(d, "txtFecha_categoria").Text = "01/01/2030"
+                                  Programa.Control(d, "txtResolucion_categoria").Text = "RES ANTERIOR"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Assert.AreEqual("1:50:True|2:51:False", String.Join("|", Programa.Consultar("SELECT REGISTRO, CODIGO, VIGENTE FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5015 ORDER BY REGISTRO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
+    End Sub
 End Class

@@ -438,4 +438,64 @@ Public Class JobsCTests
                           End Sub)
         Assert.AreEqual("1:50:True|2:51:False", String.Join("|", Programa.Consultar("SELECT REGISTRO, CODIGO, VIGENTE FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5015 ORDER BY REGISTRO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
     End Sub
+
+    <Test>
+    Public Sub C15_HistorialDeBajas_AltaDeUnaAnterior()
+        AltaLegajo(5016, "BAJAS, ELSA", 30111236)
+        Dim f = Eventos(5016)
+        Programa.Ejecutar(Sub() Clic(f, "cmdHistorialEgresos"),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosHistorialEgresos1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  d.Close()
+                              Else
+                                  Programa.Control(d, "txtIngreso").Text = "01/02/2028"
+                                  Programa.Control(d, "txtEgreso").Text = "31/12/2029"
+                                  Programa.Control(d, "txtComentarios_baja").Text = "FIN DE CONTRATO"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT INGRESO, EGRESO, COMENTARIOS_BAJA, VIGENTE FROM LEGAJOS_EGRESOS WHERE LEGAJO = 5016").Rows
+        Assert.AreEqual("01/02/2028|31/12/2029|FIN DE CONTRATO|False", Format(r(0)(0), "dd/MM/yyyy") & "|" & Format(r(0)(1), "dd/MM/yyyy") & "|" & r(0)(2) & "|" & r(0)(3))
+    End Sub
+
+    <Test>
+    Public Sub C16_HistorialDeIngresos_MuestraElAlta()
+        AltaLegajo(5017, "INGRESOS, BRUNO", 30111237)
+        Dim f = Eventos(5017)
+        Dim mostrado As DataTable = Nothing
+        Programa.Ejecutar(Sub() Clic(f, "cmdHistorialIngresos"),
+                          Sub(d)
+                              mostrado = CType(CType(Programa.Control(d, "dg"), DataGridView).DataSource, DataTable)
+                              CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                          End Sub)
+        Assert.AreEqual(1, mostrado.Rows.Count)
+        Assert.AreEqual(#3/1/2032#, mostrado.Rows(0)("INGRESO"))
+    End Sub
+
+    <Test>
+    Public Sub C17_SituacionSicoss_AltaYBorrado()
+        AltaLegajo(5018, "SICOSS, TEO", 30111238)
+        Dim f = Eventos(5018)
+        Dim codigo As Object = Nothing
+        Programa.Ejecutar(Sub() Clic(f, "cmdSituacionSicoss"),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosSicossSituacion1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  codigo = Programa.Consultar("SELECT SICOSS_CODIGO_SITUACION FROM LEGAJOS WHERE LEGAJO = 5018").Rows(0)(0)
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  dg.CurrentCell = dg.Rows(0).Cells(0)
+                                  CType(Programa.Control(d, "cmdBorrar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtFecha").Text = "01/06/2032"
+                                  Programa.Control(d, "txtCodigo").Text = "13"
+                                  Programa.Control(d, "txtDetalle").Text = "LICENCIA"
+                                  CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              End If
+                          End Sub, {DialogResult.OK, DialogResult.Yes})
+        Assert.AreEqual(13, codigo)
+        Assert.AreEqual(1, Programa.Consultar("SELECT SICOSS_CODIGO_SITUACION FROM LEGAJOS WHERE LEGAJO = 5018").Rows(0)(0))
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_SITUACION_SICOSS WHERE LEGAJO = 5018").Rows.Count)
+    End Sub
 End Class

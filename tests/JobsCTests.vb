@@ -498,4 +498,23 @@ Public Class JobsCTests
         Assert.AreEqual(1, Programa.Consultar("SELECT SICOSS_CODIGO_SITUACION FROM LEGAJOS WHERE LEGAJO = 5018").Rows(0)(0))
         Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_SITUACION_SICOSS WHERE LEGAJO = 5018").Rows.Count)
     End Sub
+
+    <Test>
+    Public Sub C18_TablaDeDeduccionesDeGanancias_PorEjercicio()
+        AltaLegajo(5019, "GANANCIAS, OLGA", 30111239)
+        Dim f = Eventos(5019)
+        Programa.Ejecutar(Sub() Clic(f, "cmdTablaDeducciones"),
+                          Sub(d)
+                              If d.GetType().Name = "frmMovimientosLegajos_ganancias_tipo_tabla_deducciones1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtEjercicio").Text = "2032"
+                                  Dim tabla = CType(Programa.Control(d, "txtTipo_tabla_deducciones"), ComboBox)
+                                  tabla.SelectedIndex = tabla.FindStringExact("RG 3770 bruto entre $ 15.000 y $ 18.000")
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Assert.AreEqual("2032|3", String.Join("|", Programa.Consultar("SELECT EJERCICIO, TIPO_TABLA FROM LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS WHERE LEGAJO = 5019").Rows(0).ItemArray))
+    End Sub
 End Class

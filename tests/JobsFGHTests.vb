@@ -1,0 +1,145 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Windows.Forms
+Imports BrimeLin
+Imports Melrilia_Tipos_SM.mTipos
+
+''' <summary>
+''' Data of the F/G/H jobs (statutory declarations, accounting, tools), made once per run through the
+''' program's own code in this area's keys (codes 140–169, legajos and concepts 14000–16999, year
+''' 2035): an area, a category, a group and a type of liquidation, two employees, three concepts
+''' (basic salary, pension deduction, a non-remunerative sum) and liquidation 2035/03, run through the
+''' program's payroll (frmMovimientosLiquidacionGlobal and its formula compiler).
+''' </summary>
+Public Module DatosFGH
+    Public Const Anio As Short = 2035
+    Public Const Mes As Short = 3
+    Public Const Codigo As Integer = 140
+    Public Const Grupo As String = "GRUPO FGH 140"
+    Public Const Tipo As String = "MENSUAL FGH 140"
+    Public Const Localidad As String = "LOCALIDAD FGH 140"
+    Public ReadOnly Legajos As Long() = {14001, 14002}
+    Public Const Basico As Integer = 14001, Jubilacion As Integer = 14002, NoRemunerativo As Integer = 14003
+    Public Liquidacion As Short
+
+    ''' <summary>Makes the data (once), logs in, activates 2035/03 and runs its payroll.</summary>
+    Public Sub Preparar()
+        Programa.AbrirMenu()
+        Programa.IniciarSesion()
+        If Liquidacion = 0 Then
+            Crear()
+            Liquidar()
+        End If
+        Activar()
+    End Sub
+
+    Public Sub Activar()
+        ANIO_ACTIVADO = Anio
+        MES_ACTIVADO = Mes
+        LIQUIDACION_ACTIVADO = Liquidacion
+    End Sub
+
+    Private Sub Crear()
+        Dim cero As New Date(1, 1, 1)
+        oAREAS.INSERT(Codigo, "AREA FGH")
+        oAREAS_PARTICIONES.INSERT(Codigo, 0, "PARTICION FGH")
+        oSITUACIONES_REVISTA.INSERT_SITUACIONES_REVISTA(Codigo, "ACTIVO FGH")
+        oCONVENIOS.INSERT(Codigo, "CONVENIO FGH", 1)
+        oCATEGORIAS.INSERT(Codigo, "CATEGORIA FGH", 100000D, 0D, "", Codigo)
+        oGRUPOS_LIQUIDACION.INSERT(Grupo)
+        oTIPOS_LIQUIDACION.INSERT(Tipo, 0, False, False)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Using cm As New SqlCommand("INSERT INTO SICOSS_LOCALIDADES (LOCALIDAD, CODIGO_ZONA) VALUES (@L, 51)", cn)
+                cm.Parameters.AddWithValue("@L", Localidad)
+                cm.ExecuteNonQuery()
+            End Using
+            Dim trs = cn.BeginTransaction()
+            Dim nombres = {"ALVAREZ FGH, ANA", "BENITEZ FGH, BRUNO"}
+            For i = 0 To 1
+                oLEGAJOS.INSERT(trs, Legajos(i), nombres(i), "DNI", 30000001 + i, New Date(1990, 1, 1), If(i = 0, "F", "M"), "ARGENTINA", "SOLTERO", "",
+                                "CALLE 1", "POSADAS", "3300", "MISIONES", {"27300000014", "20300000025"}(i), "CUIL", New Date(2030, 1, 1), cero, 1, 0D, Codigo, New Date(2030, 1, 1), "",
+                                Codigo, New Date(2030, 1, 1), "", "ADMINISTRATIVO", CShort(Codigo), 0, "", 0, 0, 0, 0, "001", "12345" & i, "28500001000000000000" & i,
+                                1, 1, 0, 49, 8, Localidad, "125707", 1, False, False, 0D, 0D, False, "", 1, 1, 0, 0, "", "", "", "", "fgh" & i & "@correo.example")
+                oLEGAJOS_GRUPOS.INSERT_GRUPOS(trs, Legajos(i), Grupo)
+            Next
+            Dim sinLinks As New Collection
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Basico, "BASICO FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.REMUNERATIVO, True, TiposConceptoTCENUM.BASICO, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 10,
+                                        True, True, True, True, True, True, True, True, True, True, False, 10, False, "", "", "", sinLinks, New Collection)
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Jubilacion, "JUBILACION FGH", "CON(" & Basico & ") * Porcentaje() / 100", "True", "True", "", "0", "11", "0", "0", TiposConceptoENUM.DESCUENTO, False, TiposConceptoTCENUM.APORTE_JUBILATORIO, True, DBNull.Value, "0000/00", "9999/99", False, True, False, "", "", Date.Now, 0, 0,
+                                        False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, NoRemunerativo, "NO REMUNERATIVO FGH", "Importe()", "True", "True", "", "5000", "0", "0", "0", TiposConceptoENUM.NO_REMUNERATIVO, False, TiposConceptoTCENUM.NO_REMUNERATIVOS, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 3,
+                                        False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
+            trs.Commit()
+        End Using
+        oLIQUIDACIONES.INSERT(Anio, Mes, Liquidacion, "MENSUAL MARZO", New Date(Anio, Mes, 31), Tipo, Grupo, New Date(Anio, Mes, 31), "POSADAS", "", False, 0, New Date(Anio, Mes, 1), New Date(Anio, Mes, 31), New Date(Anio, 4, 5))
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            For i = 0 To 1
+                oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, Anio, Mes, Liquidacion, Legajos(i), Basico, 100000D + 20000D * i, "", Date.Now)
+                oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trs, Anio, Mes, Liquidacion, Legajos(i), Jubilacion, "", Date.Now)
+                oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trs, Anio, Mes, Liquidacion, Legajos(i), NoRemunerativo, "", Date.Now)
+            Next
+            trs.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>Movimientos > Liquidación global on the active period: Liquidar.</summary>
+    Private Sub Liquidar()
+        If oPARAMETROS.SELECT_MAX_NETO() < 10000000D Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim trs = cn.BeginTransaction()
+                oPARAMETROS.UPDATE_MAX_NETO(trs, 10000000D)
+                trs.Commit()
+            End Using
+        End If
+        Activar()
+        Dim f As Form = Nothing
+        Programa.Ejecutar(Sub()
+                              f = Programa.Formulario("frmMovimientosLiquidacionGlobal")
+                              f.MdiParent = Programa.AbrirMenu()
+                              f.Show()
+                          End Sub)
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdLiquidar"), Button).PerformClick())
+        Dim errores = CType(CType(Programa.Control(f, "dgErrores"), DataGridView).DataSource, DataView)
+        If errores IsNot Nothing Then Programa.Mensajes.AddRange(errores.ToTable().Rows.Cast(Of DataRow).Select(Function(r) r("LEGAJO").ToString & ": " & r("COMENTARIOS").ToString))
+        f.Close()
+    End Sub
+
+    ''' <summary>Answers a save/open file dialog with a full path.</summary>
+    Public Sub ElegirArchivo(dialogo As Form, ruta As String)
+        Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim owner = GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", campos).GetValue(dialogo)
+        CType(GetType(FileDialog).GetField("fileNameComboBox", campos).GetValue(owner), ComboBox).Text = ruta
+        CType(GetType(FileDialog).GetField("openSaveButton", campos).GetValue(owner), Button).PerformClick()
+    End Sub
+End Module
+
+Public Class JobsFGHTests
+
+    ''' <summary>The records of this area's employees in a text file the program wrote.</summary>
+    Private Shared Function Renglones(archivo As String) As String()
+        Return File.ReadAllLines(archivo).Where(Function(l) l.StartsWith("27300000014") OrElse l.StartsWith("20300000025")).ToArray()
+    End Function
+
+    <Test>
+    Public Sub F01_SICOSS42_ArchivoConElRegistroDeCadaEmpleado()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ExportaraSICOSS42ToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradas931v42")
+        Dim archivo = Path.Combine(Programa.Carpeta, "SICOSS_2035_03.txt")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdExportar"), Button).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo))
+        f.Close()
+        Dim r = Renglones(archivo)
+        Assert.AreEqual(2, r.Length)
+        Assert.IsTrue(r.All(Function(l) l.Length = 499))
+        ' CUIL, name(30), spouse, children, situation, condition, activity, zone, % additional, contract, social work, adherents
+        Assert.AreEqual("20300000025BENITEZ FGH, BRUNO            F00010104951" & "00,00" & "00812570700", r(1).Substring(0, 69))
+        Assert.AreEqual("   120000,00", r(1).Substring(81, 12))   ' remuneración imponible 1
+        Assert.AreEqual("     5000,00", r(1).Substring(405, 12))  ' conceptos no remunerativos
+        Assert.AreEqual("   120000,00", r(1).Substring(438, 12))  ' remuneración imponible 9
+    End Sub
+End Class

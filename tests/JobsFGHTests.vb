@@ -19,7 +19,7 @@ Public Module DatosFGH
     Public Const Tipo As String = "MENSUAL FGH 140"
     Public Const Localidad As String = "LOCALIDAD FGH 140"
     Public ReadOnly Legajos As Long() = {14001, 14002}
-    Public Const Basico As Integer = 14001, Jubilacion As Integer = 14002, NoRemunerativo As Integer = 14003
+    Public Const Basico As Integer = 14001, Jubilacion As Integer = 14002, NoRemunerativo As Integer = 14003, Ganancias As Integer = 14004
     Public Liquidacion As Short
 
     ''' <summary>Makes the data (once), logs in, activates 2035/03 and runs its payroll.</summary>
@@ -70,6 +70,8 @@ Public Module DatosFGH
                                         False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
             oCONCEPTOS.INSERT_CONCEPTOS(trs, NoRemunerativo, "NO REMUNERATIVO FGH", "Importe()", "True", "True", "", "5000", "0", "0", "0", TiposConceptoENUM.NO_REMUNERATIVO, False, TiposConceptoTCENUM.NO_REMUNERATIVOS, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 3,
                                         False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Ganancias, "RETENCION GANANCIAS FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.DESCUENTO, False, TiposConceptoTCENUM.OTROS_DESCUENTOS, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 0,
+                                        False, False, False, False, False, False, False, False, False, False, False, TiposConceptoGananciaENUM.retenciones_ganancias, False, "", "", "", New Collection, New Collection)
             trs.Commit()
         End Using
         oLIQUIDACIONES.INSERT(Anio, Mes, Liquidacion, "MENSUAL MARZO", New Date(Anio, Mes, 31), Tipo, Grupo, New Date(Anio, Mes, 31), "POSADAS", "", False, 0, New Date(Anio, Mes, 1), New Date(Anio, Mes, 31), New Date(Anio, 4, 5))
@@ -81,6 +83,7 @@ Public Module DatosFGH
                 oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trs, Anio, Mes, Liquidacion, Legajos(i), Jubilacion, "", Date.Now)
                 oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trs, Anio, Mes, Liquidacion, Legajos(i), NoRemunerativo, "", Date.Now)
             Next
+            oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, Anio, Mes, Liquidacion, Legajos(0), Ganancias, 1500.5D, "", Date.Now)
             trs.Commit()
         End Using
     End Sub
@@ -141,5 +144,26 @@ Public Class JobsFGHTests
         Assert.AreEqual("   120000,00", r(1).Substring(81, 12))   ' remuneración imponible 1
         Assert.AreEqual("     5000,00", r(1).Substring(405, 12))  ' conceptos no remunerativos
         Assert.AreEqual("   120000,00", r(1).Substring(438, 12))  ' remuneración imponible 9
+    End Sub
+
+    <Test>
+    Public Sub F04_SICORE_ArchivoConLaRetencionDeGanancias()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosMovimientosExportarSICOREToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasSICORE")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ProcesarToolStripButton"), ToolStripButton).PerformClick())
+        Dim archivo = Path.Combine(Programa.Carpeta, "SICORE_203503.TXT")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo))
+        Dim total = Programa.Control(f, "txtRetenciones").Text
+        f.Close()
+        Dim r = File.ReadAllLines(archivo).Where(Function(l) l.Contains("27300000014")).ToArray()
+        Assert.AreEqual(1, r.Length)
+        Assert.AreEqual(145, r(0).Length)
+        StringAssert.StartsWith("0731/03/2035", r(0))
+        Assert.AreEqual("        92499.50" & "0787160" & "1", r(0).Substring(28, 24))   ' neto of the payslip, tax, regime, operation
+        Assert.AreEqual("       1500.50", r(0).Substring(79, 14))                      ' withheld
+        Assert.AreEqual("86" & "27300000014         ", r(0).Substring(109, 22))          ' CUIL
+        Assert.AreEqual("1500,50", total)
     End Sub
 End Class

@@ -47,6 +47,14 @@ Public Module DatosFGH
         oCONVENIOS.INSERT(Codigo, "CONVENIO FGH", 1)
         oCATEGORIAS.INSERT(Codigo, "CATEGORIA FGH", 100000D, 0D, "", Codigo)
         oGRUPOS_LIQUIDACION.INSERT(Grupo)
+        If oORGANIZACION.SELECT_PARAMETROS_CUIT() = "" Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim trs = cn.BeginTransaction()
+                oORGANIZACION.UPDATE(trs, "MUNICIPALIDAD DE PRUEBA", "CALLE 1", "POSADAS", "3300", "MISIONES", "30-99999999-7", "0")
+                trs.Commit()
+            End Using
+        End If
         oTIPOS_LIQUIDACION.INSERT(Tipo, 0, False, False)
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
@@ -165,5 +173,22 @@ Public Class JobsFGHTests
         Assert.AreEqual("       1500.50", r(0).Substring(79, 14))                      ' withheld
         Assert.AreEqual("86" & "27300000014         ", r(0).Substring(109, 22))          ' CUIL
         Assert.AreEqual("1500,50", total)
+    End Sub
+
+    <Test>
+    Public Sub F06_RegimenInformacion27260_ArchivoDelMes()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenInformacion27260ToolStripMenuItem10").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasRegimenInformacion27260")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ProcesarToolStripButton"), ToolStripButton).PerformClick())
+        Dim archivo = Path.Combine(Programa.Carpeta, "2035_03.TXT")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo))
+        f.Close()
+        Dim r = File.ReadAllLines(archivo).Where(Function(l) l.Contains("27300000014")).ToArray()
+        Assert.AreEqual(1, r.Length, String.Join(" | ", Programa.Mensajes))
+        StringAssert.StartsWith("203503" & "30999999997" & "MUNICIPALIDAD DE PRUEBA", r(0))
+        ' CUIL, total, remunerative (100000 - 11000 - 1500.50) and non-remunerative mass, rates
+        Assert.AreEqual("27300000014" & "         9249950" & "         8749950" & "          500000" & "1900" & "1000", r(0).Substring(117, 67))
     End Sub
 End Class

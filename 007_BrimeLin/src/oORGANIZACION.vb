@@ -48,9 +48,8 @@ Public Class oORGANIZACION
     Public Shared Sub UPDATE(ByVal trs As SqlTransaction, nombre As String, direccion As String, localidad As String, cp As String, provincia As String, cuit As String, numero_municipio As String)
         Dim sentencia As String = "UPDATE ORGANIZACION SET NOMBRE = @NOMBRE, DIRECCION = @DIRECCION, " _
             & "LOCALIDAD = @LOCALIDAD, CP = @CP," _
-            & "PROVINCIA = @PRIVINCIA, CUIT = @CUIT, FIRMA = @FIRMAMOSTRAR_DEJOS = @MOSTRAR_DEJOS, " _
-            & "NUMERO_MUNICIPIO = @NUMERO_MUNICIPIO" _
-            & ")"
+            & "PROVINCIA = @PROVINCIA, CUIT = @CUIT, FIRMA = @FIRMA, MOSTRAR_DEJOS = @MOSTRAR_DEJOS, " _
+            & "NUMERO_MUNICIPIO = @NUMERO_MUNICIPIO"
 
         Using comando As New SqlCommand(sentencia, trs.Connection, trs)
             comando.Parameters.AddWithValue("@NOMBRE", nombre)
@@ -62,7 +61,7 @@ Public Class oORGANIZACION
             comando.Parameters.AddWithValue("@FIRMA", DBNull.Value)
             comando.Parameters.AddWithValue("@MOSTRAR_DEJOS", False)
             comando.Parameters.AddWithValue("@NUMERO_MUNICIPIO", numero_municipio)
-
+            comando.ExecuteNonQuery()
         End Using
     End Sub
 

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Windows.Forms
 Imports BrimeLin
@@ -119,6 +120,48 @@ Public Module DatosFGH
         f.Close()
     End Sub
 
+    Private servidorCorreo As Process
+    Private ReadOnly recibido As New Text.StringBuilder
+
+    ''' <summary>
+    ''' A mail server on 127.0.0.1 (Debian's aiosmtpd, which prints what it receives) set as the
+    ''' program's SMTP server (Archivos > Servidor SMTP's data); what it received so far.
+    ''' </summary>
+    Public Function Correo() As Text.StringBuilder
+        If servidorCorreo Is Nothing Then
+            Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            l.Start()
+            Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+            l.Stop()
+            servidorCorreo = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puerto) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            AddHandler servidorCorreo.OutputDataReceived, Sub(o, e)
+                                                      SyncLock recibido
+                                                          recibido.AppendLine(e.Data)
+                                                      End SyncLock
+                                                  End Sub
+            servidorCorreo.BeginOutputReadLine()
+            Threading.Thread.Sleep(1500)
+            oPARAMETROS.UPDATE_SMTP("sueldos@municipio.example", "", "", "127.0.0.1", puerto, False, "SUELDOS")
+        End If
+        Return recibido
+    End Function
+
+    Public Sub TerminarCorreo()
+        If servidorCorreo IsNot Nothing AndAlso Not servidorCorreo.HasExited Then servidorCorreo.Kill()
+        servidorCorreo = Nothing
+    End Sub
+
+    ''' <summary>Waits until the mail server printed the text (a few seconds at most).</summary>
+    Public Function Esperar(texto As String) As Boolean
+        For i = 1 To 50
+            SyncLock recibido
+                If recibido.ToString.Contains(texto) Then Return True
+            End SyncLock
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
     ''' <summary>Answers a save/open file dialog with a full path.</summary>
     Public Sub ElegirArchivo(dialogo As Form, ruta As String)
         Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -130,9 +173,21 @@ End Module
 
 Public Class JobsFGHTests
 
+    <OneTimeTearDown>
+    Public Sub TerminarCorreo()
+        DatosFGH.TerminarCorreo()
+    End Sub
+
     ''' <summary>The records of this area's employees in a text file the program wrote.</summary>
     Private Shared Function Renglones(archivo As String) As String()
         Return File.ReadAllLines(archivo).Where(Function(l) l.StartsWith("27300000014") OrElse l.StartsWith("20300000025")).ToArray()
+    End Function
+
+    ''' <summary>The texts and numbers of an .xlsx file the program wrote (its shared strings and sheets).</summary>
+    Private Shared Function TextoXlsx(archivo As String) As String
+        Using z = IO.Compression.ZipFile.OpenRead(archivo)
+            Return String.Join(vbLf, z.Entries.Where(Function(e) e.FullName.StartsWith("xl/")).Select(Function(e) New StreamReader(e.Open()).ReadToEnd()))
+        End Using
     End Function
 
     <Test>
@@ -187,8 +242,30 @@ Public Class JobsFGHTests
         f.Close()
         Dim r = File.ReadAllLines(archivo).Where(Function(l) l.Contains("27300000014")).ToArray()
         Assert.AreEqual(1, r.Length, String.Join(" | ", Programa.Mensajes))
-        StringAssert.StartsWith("203503" & "30999999997" & "MUNICIPALIDAD DE PRUEBA", r(0))
+        StringAssert.StartsWith("203503" & oORGANIZACION.SELECT_PARAMETROS_CUIT().Replace("-", "") & oORGANIZACION.SELECT_PARAMETROS_NOMBRE(), r(0))
         ' CUIL, total, remunerative (100000 - 11000 - 1500.50) and non-remunerative mass, rates
         Assert.AreEqual("27300000014" & "         9249950" & "         8749950" & "          500000" & "1900" & "1000", r(0).Substring(117, 67))
+    End Sub
+
+    <Test>
+    Public Sub F08_PadronRUL_MuestraYExportaAExcel()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosExportarPadronRULToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmListadosMovimientosInformeRUL")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MostrarToolStripButton"), ToolStripButton).PerformClick())
+        Dim filas = CType(Programa.Control(f, "dg"), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) DatosFGH.Legajos.Contains(CLng(CType(r.DataBoundItem, DataRowView)("LEGAJO")))).ToList()
+        Assert.AreEqual(2, filas.Count)
+        Assert.AreEqual("ACTIVO", CType(filas(0).DataBoundItem, DataRowView)("ESTADO"))
+        Dim archivo = Path.Combine(Programa.Carpeta, "RUL.XLSX")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExcelToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo))
+        Dim texto = TextoXlsx(archivo)
+        StringAssert.Contains("BENITEZ FGH, BRUNO", texto)
+        StringAssert.Contains(oORGANIZACION.SELECT_PARAMETROS_CUIT(), texto)
+        Dim recibido = DatosFGH.Correo()
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MailToolStripButton2"), ToolStripButton).PerformClick())
+        f.Close()
+        Assert.IsTrue(DatosFGH.Esperar("rul@siap.misiones.gob.ar"), String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("PADRON DE PERSONAL PARA RUL", recibido.ToString)
     End Sub
 End Class

@@ -162,6 +162,17 @@ Public Module DatosFGH
         Return False
     End Function
 
+    ''' <summary>Types into a text box and leaves it with Tab, as a user does (its LostFocus runs).</summary>
+    Public Sub Escribir(f As Form, nombre As String, texto As String)
+        Dim c = Programa.Control(f, nombre)
+        f.Activate()
+        c.Focus()
+        Application.DoEvents()
+        c.Text = texto
+        f.SelectNextControl(c, True, True, True, True)
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Answers a save/open file dialog with a full path.</summary>
     Public Sub ElegirArchivo(dialogo As Form, ruta As String)
         Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -267,5 +278,21 @@ Public Class JobsFGHTests
         f.Close()
         Assert.IsTrue(DatosFGH.Esperar("rul@siap.misiones.gob.ar"), String.Join(" | ", Programa.Mensajes))
         StringAssert.Contains("PADRON DE PERSONAL PARA RUL", recibido.ToString)
+    End Sub
+
+    <Test>
+    Public Sub F09_InformeABL_EmpleadosConElConceptoYExcel()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosExportarInformeABLToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmListadosInformeABL")
+        DatosFGH.Escribir(f, "txtCodigo", DatosFGH.Jubilacion.ToString)
+        Assert.AreEqual("JUBILACION FGH", Programa.Control(f, "txtDescripcion_concepto").Text)
+        Dim archivo = Path.Combine(Programa.Carpeta, "ABL.XLSX")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarExcelToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo))
+        Dim total = Programa.Control(f, "txtTotal_monto").Text
+        f.Close()
+        Assert.AreEqual("24.200,00", total)
+        StringAssert.Contains("ALVAREZ FGH, ANA", TextoXlsx(archivo))
     End Sub
 End Class

@@ -173,6 +173,14 @@ Public Module DatosFGH
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks a button as a user does: the focus moves to it first (the control left runs its LostFocus).</summary>
+    Public Sub Clic(f As Form, boton As String, Optional dialogo As Action(Of Form) = Nothing)
+        Dim b = CType(Programa.Control(f, boton), Button)
+        b.Focus()
+        Application.DoEvents()
+        Programa.Ejecutar(Sub() b.PerformClick(), dialogo)
+    End Sub
+
     ''' <summary>Answers a save/open file dialog with a full path.</summary>
     Public Sub ElegirArchivo(dialogo As Form, ruta As String)
         Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -294,5 +302,31 @@ Public Class JobsFGHTests
         f.Close()
         Assert.AreEqual("24.200,00", total)
         StringAssert.Contains("ALVAREZ FGH, ANA", TextoXlsx(archivo))
+    End Sub
+
+    <Test>
+    Public Sub G01_NumerosDePlanilla_CambiaElNumeroDelArea()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "MovimientosContabilidadNumerosDePlanillaToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmContabilidadMovimientosPlanillas")
+        Assert.AreEqual("2035", Programa.Control(f, "txtAnio").Text)
+        DatosFGH.Clic(f, "cmdCargar")
+        Dim lv = CType(Programa.Control(f, "lv"), ListView)
+        Dim item = lv.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text = "140")
+        Assert.AreEqual("AREA FGH", item.SubItems(5).Text)
+        lv.Focus()   ' the user clicks the row
+        Application.DoEvents()
+        item.Selected = True
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdModificar"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtNumero").Text = "777"
+                              CType(Programa.Control(d, "cmdAplicar"), Button).PerformClick()
+                          End Sub)
+        f.Close()
+        Assert.AreEqual("000777", item.SubItems(6).Text, String.Join(" | ", Programa.Mensajes))
+        Dim planillas = Programa.Consultar("SELECT DISTINCT NUMERO_PLANILLA FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2035 AND CODIGO_AREA = 140")
+        Assert.AreEqual(1, planillas.Rows.Count)
+        Assert.AreEqual(777, CInt(planillas.Rows(0)(0)))
     End Sub
 End Class

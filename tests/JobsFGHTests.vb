@@ -48,6 +48,8 @@ Public Module DatosFGH
         oCONVENIOS.INSERT(Codigo, "CONVENIO FGH", 1)
         oCATEGORIAS.INSERT(Codigo, "CATEGORIA FGH", 100000D, 0D, "", Codigo)
         oGRUPOS_LIQUIDACION.INSERT(Grupo)
+        oCUENTAS.INSERT(Codigo, "SUELDOS FGH", 1)
+        oCUENTAS.INSERT(Codigo + 1, "APORTES FGH", 1)
         If oORGANIZACION.SELECT_PARAMETROS_CUIT() = "" Then
             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 cn.Open()
@@ -73,9 +75,9 @@ Public Module DatosFGH
                 oLEGAJOS_GRUPOS.INSERT_GRUPOS(trs, Legajos(i), Grupo)
             Next
             Dim sinLinks As New Collection
-            oCONCEPTOS.INSERT_CONCEPTOS(trs, Basico, "BASICO FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.REMUNERATIVO, True, TiposConceptoTCENUM.BASICO, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 10,
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Basico, "BASICO FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.REMUNERATIVO, True, TiposConceptoTCENUM.BASICO, True, Codigo, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 10,
                                         True, True, True, True, True, True, True, True, True, True, False, 10, False, "", "", "", sinLinks, New Collection)
-            oCONCEPTOS.INSERT_CONCEPTOS(trs, Jubilacion, "JUBILACION FGH", "CON(" & Basico & ") * Porcentaje() / 100", "True", "True", "", "0", "11", "0", "0", TiposConceptoENUM.DESCUENTO, False, TiposConceptoTCENUM.APORTE_JUBILATORIO, True, DBNull.Value, "0000/00", "9999/99", False, True, False, "", "", Date.Now, 0, 0,
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Jubilacion, "JUBILACION FGH", "CON(" & Basico & ") * Porcentaje() / 100", "True", "True", "", "0", "11", "0", "0", TiposConceptoENUM.DESCUENTO, False, TiposConceptoTCENUM.APORTE_JUBILATORIO, True, Codigo + 1, "0000/00", "9999/99", False, True, False, "", "", Date.Now, 0, 0,
                                         False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
             oCONCEPTOS.INSERT_CONCEPTOS(trs, NoRemunerativo, "NO REMUNERATIVO FGH", "Importe()", "True", "True", "", "5000", "0", "0", "0", TiposConceptoENUM.NO_REMUNERATIVO, False, TiposConceptoTCENUM.NO_REMUNERATIVOS, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 3,
                                         False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
@@ -179,6 +181,14 @@ Public Module DatosFGH
         b.Focus()
         Application.DoEvents()
         Programa.Ejecutar(Sub() b.PerformClick(), dialogo)
+    End Sub
+
+    ''' <summary>Answers a folder dialog with a folder.</summary>
+    Public Sub ElegirCarpeta(dialogo As Form, ruta As String)
+        Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim owner = CType(GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", campos).GetValue(dialogo), FolderBrowserDialog)
+        owner.SelectedPath = ruta
+        dialogo.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>Answers a save/open file dialog with a full path.</summary>
@@ -328,5 +338,26 @@ Public Class JobsFGHTests
         Dim planillas = Programa.Consultar("SELECT DISTINCT NUMERO_PLANILLA FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2035 AND CODIGO_AREA = 140")
         Assert.AreEqual(1, planillas.Rows.Count)
         Assert.AreEqual(777, CInt(planillas.Rows(0)(0)))
+    End Sub
+
+    <Test>
+    Public Sub G02_ExportarASistemaContable_CarpetaDelPeriodo()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ExportarSistemaContableToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmContabilidadExportar")
+        ' The Excel files follow templates kept by Listados > Exportar a Excel; the bank lists are another job's.
+        CType(Programa.Control(f, "chkIncluirArchivosXLSXs"), CheckBox).Checked = False
+        CType(Programa.Control(f, "chkIncluirListasAcreditacionTXT"), CheckBox).Checked = False
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, Programa.Carpeta))
+        f.Close()
+        Dim carpeta = Path.Combine(Programa.Carpeta, "Sueldos032035")
+        StringAssert.StartsWith("Se ha creado la carpeta", Programa.Mensajes.Last())
+        Assert.AreEqual(7, Directory.GetFiles(carpeta).Length)
+        ' area, sheet, account, amount (deductions subtract)
+        Dim csu = File.ReadAllLines(Path.Combine(carpeta, "2035030" & DatosFGH.Liquidacion & ".csu")).Where(Function(l) l.StartsWith("140 ")).ToArray()
+        Dim planilla = CInt(Programa.Consultar("SELECT MAX(NUMERO_PLANILLA) FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2035 AND CODIGO_AREA = 140").Rows(0)(0)).ToString("000000")
+        Assert.AreEqual({"140            " & planilla & "        0140           220000.00", "140            " & planilla & "        0141           -24200.00"}, csu)
+        Assert.IsTrue(File.ReadAllText(Path.Combine(carpeta, "LIBRO DE SUELDOS - PERIODO 03-2035 - LIQUIDACION 0" & DatosFGH.Liquidacion & ".pdf")).StartsWith("%PDF"))
     End Sub
 End Class

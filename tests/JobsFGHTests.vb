@@ -360,4 +360,27 @@ Public Class JobsFGHTests
         Assert.AreEqual({"140            " & planilla & "        0140           220000.00", "140            " & planilla & "        0141           -24200.00"}, csu)
         Assert.IsTrue(File.ReadAllText(Path.Combine(carpeta, "LIBRO DE SUELDOS - PERIODO 03-2035 - LIQUIDACION 0" & DatosFGH.Liquidacion & ".pdf")).StartsWith("%PDF"))
     End Sub
+
+    Private Shared Function Recibos(legajo As Long) As String
+        Return String.Join(",", Programa.Consultar("SELECT ANIO, MES, LIQUIDACION FROM LIQUIDACIONES_RECIBOS WHERE LEGAJO = " & legajo).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "/" & r(1).ToString & "-" & r(2).ToString))
+    End Function
+
+    <Test>
+    Public Sub H05_MoverLiquidacion_TodosLosRecibosAOtroPeriodoYDeVuelta()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Dim origen = "2035/03-" & DatosFGH.Liquidacion.ToString("00")
+        For Each mover In {New String() {origen, "2035/05-01"}, New String() {"2035/05-01", origen}}
+            Programa.Ejecutar(Sub() Programa.Item(m, "HerramientasMoverLiquidaciónToolStripMenuItem").PerformClick(),
+                              Sub(d) d.BeginInvoke(Sub()
+                                                       Programa.Control(d, "txtPeriodo_origen").Text = mover(0)
+                                                       Programa.Control(d, "txtPeriodo_destino").Text = mover(1)
+                                                       CType(Programa.Control(d, "cmdIniciar"), Button).PerformClick()
+                                                       d.Close()
+                                                   End Sub))
+            Assert.AreEqual(mover(1).Replace("/0", "/").Replace("-0", "-"), Recibos(14001), String.Join(" | ", Programa.Mensajes))
+            Assert.IsTrue(oLIQUIDACIONES.EXISTE_LIQUIDACIONES(2035, CShort(mover(1).Substring(5, 2)), CShort(mover(1).Substring(8))))
+        Next
+    End Sub
+
 End Class

@@ -42,7 +42,7 @@ Public Class frmSJ_Buscar_recibo1
             Dim bs As New BindingSource
             bs.DataSource = dt
             ' Sorting puts the DBNull row first, so index 0 below selects the blank entry.
-            bs.Sort = "codigo"
+            bs.Sort = "CODIGO"
             'Fuente de datos del control
             txtSituacion.DataSource = bs
             txtSituacion.DisplayMember = "DESCRIPCION"

@@ -191,6 +191,17 @@ Public Module DatosFGH
         dialogo.DialogResult = DialogResult.OK
     End Sub
 
+    ''' <summary>Answers an InputBox: types the text and accepts.</summary>
+    Public Sub Responder(dialogo As Form, texto As String)
+        Dim caja = dialogo.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).OfType(Of TextBox).First()
+        caja.Text = texto
+        If dialogo.AcceptButton IsNot Nothing Then
+            dialogo.AcceptButton.PerformClick()
+        Else
+            dialogo.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
+        End If
+    End Sub
+
     ''' <summary>Answers a save/open file dialog with a full path.</summary>
     Public Sub ElegirArchivo(dialogo As Form, ruta As String)
         Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -383,4 +394,63 @@ Public Class JobsFGHTests
         Next
     End Sub
 
+
+    Private Shared Function Valor(sql As String) As String
+        Return Programa.Consultar(sql).Rows(0)(0).ToString
+    End Function
+
+    ''' <summary>Clicks a Herramientas item, confirming and giving the tools key when asked.</summary>
+    Private Shared Sub Herramienta(item As String, Optional clave As String = "<CLAVE_HERRAMIENTAS>")
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), item).PerformClick(), Sub(d) DatosFGH.Responder(d, clave))
+    End Sub
+
+    <Test>
+    Public Sub H07_DeclararSoloRemuneracion9_BorraLasRemuneraciones2a8()
+        DatosFGH.Preparar()
+        Herramienta("HerramientasExportarSoloR9ToolStripMenuItem10", "otra")
+        StringAssert.Contains("Error en la clave", String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("1|1", Valor("SELECT CAST(SICOSS_TIPOREM2 AS VARCHAR) + '|' + CAST(SICOSS_TIPOREM8 AS VARCHAR) FROM CONCEPTOS WHERE CODIGO = 14001"))
+        Herramienta("HerramientasExportarSoloR9ToolStripMenuItem10")
+        Assert.AreEqual("0", Valor("SELECT COUNT(*) FROM CONCEPTOS WHERE CODIGO = 14001 AND (SICOSS_TIPOREM2 = 1 OR SICOSS_TIPOREM3 = 1 OR SICOSS_TIPOREM4 = 1 OR SICOSS_TIPOREM5 = 1 OR SICOSS_TIPOREM6 = 1 OR SICOSS_TIPOREM7 = 1 OR SICOSS_TIPOREM8 = 1)"))
+        Assert.AreEqual("True", Valor("SELECT SICOSS_TIPOREM9 FROM CONCEPTOS WHERE CODIGO = 14001"))
+    End Sub
+
+    <Test>
+    Public Sub H08_AjustarSAC_IncluyeYExcluyeLosNoRemunerativos()
+        DatosFGH.Preparar()
+        Herramienta("HerramientasAjustarSACParaComputarANRTToolStripMenuItem")
+        Assert.AreEqual("True", Valor("SELECT SAC FROM CONCEPTOS WHERE CODIGO = 14003"))
+        Herramienta("HerramientasAjustarSACParaExcluírLosConceptosNoRemunerativosToolStripMenuItem")
+        Assert.AreEqual("False", Valor("SELECT SAC FROM CONCEPTOS WHERE CODIGO = 14003"))
+        Assert.AreEqual("True", Valor("SELECT SAC FROM CONCEPTOS WHERE CODIGO = 14001"))
+    End Sub
+
+    <Test>
+    Public Sub H09_SCVO_FijaYRevierteParaTodoElPadron()
+        DatosFGH.Preparar()
+        Herramienta("HerramientasFijarLaCondiciónSeguroColectivoDeVidaParaTodoElPadrónToolStripMenuItem")
+        Assert.AreEqual("0", Valor("SELECT COUNT(*) FROM LEGAJOS WHERE SICOSS_SCVO = 0"))
+        Herramienta("HerramientasRevertirElProcesoDeFijarSCVOToolStripMenuItem")
+        Assert.AreEqual("0", Valor("SELECT COUNT(*) FROM LEGAJOS WHERE SICOSS_SCVO = 1"))
+    End Sub
+
+    <Test>
+    Public Sub H10_CodigoDeActividad_905Y906ParaCadaEmpleado()
+        DatosFGH.Preparar()
+        Herramienta("CambiarCódigoDeActividadDeCadaEmpleadoC905ToolStripMenuItem")
+        Assert.AreEqual("905", Valor("SELECT SICOSS_CODIGO_ACTIVIDAD FROM LEGAJOS WHERE LEGAJO = 14001"))
+        Herramienta("CambiarCódigoDeActividadDeCadaEmpleadoC906ToolStripMenuItem")
+        Assert.AreEqual("0", Valor("SELECT COUNT(*) FROM LEGAJOS WHERE SICOSS_CODIGO_ACTIVIDAD <> 906"))
+    End Sub
+
+    <Test>
+    Public Sub H11_Remuneracion9EnNoRemunerativos_EstableceYRevierte()
+        DatosFGH.Preparar()
+        Herramienta("HerramientasEstablecerRemuneración9EnConceptosNoRemunerativosToolStripMenuItem")
+        Assert.AreEqual("True", Valor("SELECT SICOSS_TIPOREM9 FROM CONCEPTOS WHERE CODIGO = 14003"))
+        Herramienta("HerramientasRevertirEstablecerRemuneración9EnConceptosNoRemunerativosToolStripMenuItem")
+        Assert.AreEqual("False", Valor("SELECT SICOSS_TIPOREM9 FROM CONCEPTOS WHERE CODIGO = 14003"))
+        Assert.AreEqual("True", Valor("SELECT SICOSS_TIPOREM9 FROM CONCEPTOS WHERE CODIGO = 14001"))
+    End Sub
 End Class

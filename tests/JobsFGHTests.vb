@@ -395,6 +395,34 @@ Public Class JobsFGHTests
     End Sub
 
 
+    <Test>
+    Public Sub H06_MoverRecibo_UnLegajoAOtraLiquidacion()
+        DatosFGH.Preparar()
+        Dim destino As Short
+        oLIQUIDACIONES.INSERT(DatosFGH.Anio, DatosFGH.Mes, destino, "COMPLEMENTARIA", New Date(2035, 3, 31), DatosFGH.Tipo, DatosFGH.Grupo, New Date(2035, 3, 31), "", "", False, 0, New Date(2035, 3, 1), New Date(2035, 3, 31), New Date(2035, 4, 5))
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "MoverReciboToolStripMenuItem9").PerformClick(),
+                          Sub(d) d.BeginInvoke(Sub()
+                                                   Select Case d.Name
+                                                       Case "frmHerramientasMoverRecibos"
+                                                           CType(Programa.Item(d, "BuscarToolStripButton1"), ToolStripButton).PerformClick()
+                                                           CType(Programa.Item(d, "MoverRecibosToolStripButton"), ToolStripButton).PerformClick()
+                                                           d.Close()
+                                                       Case "frmSJ_Buscar_recibo1"
+                                                           Programa.Control(d, "txtLegajo").Text = "14002"
+                                                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                                       Case "frmHerramientasMoverRecibosDonde"
+                                                           Programa.Control(d, "txtPeriodo").Text = "2035/03-" & destino.ToString("00")
+                                                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                                   End Select
+                                               End Sub), {DialogResult.Yes, DialogResult.OK})   ' Mono's Yes/No box: the answer is given as Yes
+        Assert.AreEqual("2035/3-" & destino, Recibos(14002), String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("2035/3-" & DatosFGH.Liquidacion, Recibos(14001))
+        Assert.AreEqual("3", Valor("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LEGAJO = 14002 AND LIQUIDACION = " & destino))
+        ' back where the other jobs read it, through the tool's own move
+        Programa.SM.GetType("SM.oHerramientasMoverRecibos").GetMethod("Mover").Invoke(Nothing, {"2035/03-" & destino.ToString("00"), "2035/03-" & DatosFGH.Liquidacion.ToString("00"), 14002L})
+    End Sub
+
     Private Shared Function Valor(sql As String) As String
         Return Programa.Consultar(sql).Rows(0)(0).ToString
     End Function

@@ -377,6 +377,50 @@ Public Class JobsFGHTests
     End Function
 
     <Test>
+    Public Sub H02_CambiarCodigoDeArea_EnTodasLasTablas()
+        DatosFGH.Preparar()
+        oAREAS.INSERT(150, "AREA FGH 150")
+        oAREAS_PARTICIONES.INSERT(150, 0, "PARTICION FGH 150")
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ModificacionCodigoAreaToolStripMenuItem11").PerformClick())
+        Dim f = Programa.AbrirMenu().MdiChildren.First(Function(x) x.GetType().Name = "frmHerramientasCambioCodigoArea")   ' its Name says frmHerramientasCambioLegajo
+        DatosFGH.Escribir(f, "txtCodigo_area_original", "150")
+        Assert.AreEqual("AREA FGH 150", Programa.Control(f, "txtDescripcion_original").Text)
+        Programa.Control(f, "txtCodigo_area").Text = "151"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdIniciar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        f.Close()
+        Assert.AreEqual("El proceso ha concluído.", Programa.Mensajes.Last())
+        Assert.AreEqual("0|1|1", Valor("SELECT CAST((SELECT COUNT(*) FROM AREAS WHERE CODIGO = 150) AS VARCHAR) + '|' + CAST((SELECT COUNT(*) FROM AREAS WHERE CODIGO = 151) AS VARCHAR) + '|' + CAST((SELECT COUNT(*) FROM AREAS_PARTICIONES WHERE CODIGO = 151) AS VARCHAR)"))
+    End Sub
+
+    <Test>
+    Public Sub H04_CambiarCodigoDeConcepto_EnTodasLasTablas()
+        DatosFGH.Preparar()
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, 14020, "ADICIONAL FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.REMUNERATIVO, False, 0, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 0,
+                                        False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
+            oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, 2035, 6, 1, 14001, 14020, 10D, "", Date.Now)
+            trs.Commit()
+        End Using
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "HerramientasCambiarCodigoConceptoToolStripMenuItem11").PerformClick())
+        Dim f = Programa.Hijo("frmHerramientasCambioCodigoConcepto")
+        Programa.Control(f, "txtCodigo_original").Text = "14020"
+        Programa.Control(f, "txtCodigo_nuevo").Text = "14004"
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdIniciar"), Button).PerformClick())
+        Assert.AreEqual("El nuevo código ya existe.", Programa.Mensajes.Last())
+        Programa.Control(f, "txtCodigo_nuevo").Text = "14021"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdIniciar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        f.Close()
+        Assert.AreEqual("ADICIONAL FGH", oCONCEPTOS.SELECT_DESCRIPCION(14021))
+        Assert.IsFalse(oCONCEPTOS.EXISTE(14020))
+        Assert.AreEqual("14021", Valor("SELECT CODIGO FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE ANIO = 2035 AND MES = 6 AND LEGAJO = 14001"))
+    End Sub
+
+    <Test>
     Public Sub H05_MoverLiquidacion_TodosLosRecibosAOtroPeriodoYDeVuelta()
         DatosFGH.Preparar()
         Dim m = Programa.AbrirMenu()
@@ -423,6 +467,24 @@ Public Class JobsFGHTests
         Programa.SM.GetType("SM.oHerramientasMoverRecibos").GetMethod("Mover").Invoke(Nothing, {"2035/03-" & destino.ToString("00"), "2035/03-" & DatosFGH.Liquidacion.ToString("00"), 14002L})
     End Sub
 
+    <Test>
+    Public Sub H20_GenerarTablaPrestadores_YaExiste()
+        DatosFGH.Preparar()
+        Herramienta("GenerarTABLAPRESTADORESToolStripMenuItem")
+        Assert.AreEqual(2, Programa.Mensajes.Count)
+        StringAssert.Contains("TABLA_PRESTADORES", Programa.Mensajes(1))
+        Assert.AreEqual("0", Valor("SELECT COUNT(*) FROM TABLA_PRESTADORES WHERE REGISTRO < 0"))
+    End Sub
+
+    <Test>
+    Public Sub H21_FormatoDeListaDeAcreditacion_2021YViejo()
+        DatosFGH.Preparar()
+        Herramienta("CambiarAListaDeAcreditaciónFormato2021ToolStripMenuItem")
+        Assert.AreEqual(Melrilia_Tipos_SM.mTipos.TiposFormatoAcreditacionENUM.Nuevo, oPARAMETROS.SELECT_FORMATO_LISTA_ACREDITACION())
+        Herramienta("CambiarAListaDeAcreditaciónFormatoViejoToolStripMenuItem")
+        Assert.AreEqual(Melrilia_Tipos_SM.mTipos.TiposFormatoAcreditacionENUM.Viejo, oPARAMETROS.SELECT_FORMATO_LISTA_ACREDITACION())
+    End Sub
+
     Private Shared Function Valor(sql As String) As String
         Return Programa.Consultar(sql).Rows(0)(0).ToString
     End Function
@@ -430,7 +492,7 @@ Public Class JobsFGHTests
     ''' <summary>Clicks a Herramientas item, confirming and giving the tools key when asked.</summary>
     Private Shared Sub Herramienta(item As String, Optional clave As String = "<CLAVE_HERRAMIENTAS>")
         Programa.Mensajes.Clear()
-        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), item).PerformClick(), Sub(d) DatosFGH.Responder(d, clave))
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), item).PerformClick(), Sub(d) DatosFGH.Responder(d, clave), {DialogResult.Yes, DialogResult.OK, DialogResult.OK})
     End Sub
 
     <Test>

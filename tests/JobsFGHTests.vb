@@ -73,6 +73,7 @@ Public Module DatosFGH
                                 Codigo, New Date(2030, 1, 1), "", "ADMINISTRATIVO", CShort(Codigo), 0, "", 0, 0, 0, 0, "001", "12345" & i, "28500001000000000000" & i,
                                 1, 1, 0, 49, 8, Localidad, "125707", 1, False, False, 0D, 0D, False, "", 1, 1, 0, 0, "", "", "", "", "fgh" & i & "@correo.example")
                 oLEGAJOS_GRUPOS.INSERT_GRUPOS(trs, Legajos(i), Grupo)
+                oLEGAJOS_SITUACION_SICOSS.INSERT(trs, Legajos(i), New Date(2030, 1, 1), 1, "ACTIVO")   ' as Personal > Legajos adds it
             Next
             Dim sinLinks As New Collection
             oCONCEPTOS.INSERT_CONCEPTOS(trs, Basico, "BASICO FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.REMUNERATIVO, True, TiposConceptoTCENUM.BASICO, True, Codigo, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 10,
@@ -268,6 +269,34 @@ Public Class JobsFGHTests
         Assert.AreEqual("       1500.50", r(0).Substring(79, 14))                      ' withheld
         Assert.AreEqual("86" & "27300000014         ", r(0).Substring(109, 22))          ' CUIL
         Assert.AreEqual("1500,50", total)
+    End Sub
+
+    <Test>
+    Public Sub F05_LibroDeSueldosDigital_ArchivoSJ()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenLibroSueldosDigitalToolStripMenuItem2").PerformClick())
+        Dim f = Programa.Hijo("frmListados_movimientos_lsd_v41b")
+        Dim archivo = Path.Combine(Programa.Carpeta, "SICOSS_2035_03.TXT")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "GenerarToolStripButton1"), ToolStripButton).PerformClick(),
+                          Sub(d) d.BeginInvoke(Sub()
+                                                   Select Case d.Name
+                                                       Case "frmSJ_ListadosMovimientosGenerarLSDGrupo"
+                                                           CType(Programa.Control(d, "lv"), ListView).Items(0).Selected = True
+                                                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                                       Case "frmSJ_ListadosMovimientosGenerarLSDTipo"
+                                                           CType(Programa.Control(d, "optSJ"), RadioButton).Checked = True
+                                                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                                       Case Else
+                                                           DatosFGH.ElegirArchivo(d, archivo)
+                                                   End Select
+                                               End Sub), {DialogResult.Yes, DialogResult.OK, DialogResult.OK})
+        f.Close()
+        Dim lineas = File.ReadAllText(archivo).Split({vbCrLf}, StringSplitOptions.None)
+        ' header: type, CUIT, identification, period, monthly, liquidation, base days, workers
+        StringAssert.StartsWith("01" & oORGANIZACION.SELECT_PARAMETROS_CUIT().Replace("-", "") & "SJ" & "203503" & "M" & DatosFGH.Liquidacion.ToString("00000") & "30", lineas(0))
+        Dim r = lineas.Where(Function(l) l.Contains("27300000014")).ToArray()
+        Assert.AreEqual({"02", "03", "03", "03", "03", "04"}, r.Select(Function(l) l.Substring(0, 2)).ToArray(), String.Join(" | ", Programa.Mensajes))
     End Sub
 
     <Test>

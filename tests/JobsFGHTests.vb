@@ -317,6 +317,23 @@ Public Class JobsFGHTests
     End Sub
 
     <Test>
+    Public Sub F07_RegimenInformacion27260Anual_UnArchivoPorMes()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenInformacion27260AnualToolStripMenuItem10").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasRegimenInformacion27260Anio")
+        Programa.Control(f, "txtPeriodo_desde").Text = "2035/02"
+        Programa.Control(f, "txtPeriodo_hasta").Text = "2035/03"
+        Dim carpeta = Path.Combine(Programa.Carpeta, "L27260")
+        Directory.CreateDirectory(carpeta)
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, carpeta))
+        f.Close()
+        Assert.AreEqual({"2035_03.TXT"}, Directory.GetFiles(carpeta).Select(Function(x) Path.GetFileName(x)).ToArray(), String.Join(" | ", Programa.Mensajes))
+        Dim r = File.ReadAllLines(Path.Combine(carpeta, "2035_03.TXT")).Where(Function(l) l.Contains("20300000025")).ToArray()
+        Assert.AreEqual("20300000025" & "        11180000" & "        10680000" & "          500000" & "1900" & "1000", r(0).Substring(117, 67))
+    End Sub
+
+    <Test>
     Public Sub F08_PadronRUL_MuestraYExportaAExcel()
         DatosFGH.Preparar()
         Dim m = Programa.AbrirMenu()

@@ -423,6 +423,27 @@ Public Class JobsFGHTests
     End Function
 
     <Test>
+    Public Sub G03_RendicionTrimestral_CarpetaConLosArchivosComprimidos()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ContabilidadTrimestreDigitalToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmExportarTrimestre")
+        Assert.AreEqual("2035/01", Programa.Control(f, "txtPeriodo").Text)
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, Programa.Carpeta))
+        f.Close()
+        Dim carpeta = Path.Combine(Programa.Carpeta, "Trimestre012035")
+        Assert.IsTrue(Directory.Exists(carpeta), String.Join(" | ", Programa.Mensajes))
+        StringAssert.StartsWith("Se ha creado la carpeta", Programa.Mensajes.Last())
+        Using z = IO.Compression.ZipFile.OpenRead(Path.Combine(carpeta, "Maestro de Sueldos Trimestre2035-01.ZIP"))
+            Assert.AreEqual(3, z.Entries.Count)   ' one per month of the quarter
+        End Using
+        Using z = IO.Compression.ZipFile.OpenRead(Path.Combine(carpeta, "Planilla Liquidacion Sueldos Trimestre 2035-01.ZIP"))
+            Assert.AreEqual(3, z.Entries.Count)
+        End Using
+        StringAssert.Contains("BENITEZ FGH, BRUNO", TextoXlsx(Directory.GetFiles(carpeta, "*.XLSX").Single()))
+    End Sub
+
+    <Test>
     Public Sub H02_CambiarCodigoDeArea_EnTodasLasTablas()
         DatosFGH.Preparar()
         oAREAS.INSERT(150, "AREA FGH 150")

@@ -20,7 +20,7 @@ Public Module DatosFGH
     Public Const Tipo As String = "MENSUAL FGH 140"
     Public Const Localidad As String = "LOCALIDAD FGH 140"
     Public ReadOnly Legajos As Long() = {14001, 14002}
-    Public Const Basico As Integer = 14001, Jubilacion As Integer = 14002, NoRemunerativo As Integer = 14003, Ganancias As Integer = 14004
+    Public Const Basico As Integer = 14001, Jubilacion As Integer = 14002, NoRemunerativo As Integer = 14003, Ganancias As Integer = 14004, Embargo As Integer = 14005
     Public Liquidacion As Short
 
     ''' <summary>Makes the data (once), logs in, activates 2035/03 and runs its payroll.</summary>
@@ -84,6 +84,8 @@ Public Module DatosFGH
                                         False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
             oCONCEPTOS.INSERT_CONCEPTOS(trs, Ganancias, "RETENCION GANANCIAS FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.DESCUENTO, False, TiposConceptoTCENUM.OTROS_DESCUENTOS, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 0,
                                         False, False, False, False, False, False, False, False, False, False, False, TiposConceptoGananciaENUM.retenciones_ganancias, False, "", "", "", New Collection, New Collection)
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Embargo, "EMBARGO JUDICIAL FGH", "Importe()", "True", "True", "", "0", "0", "0", "0", CType(7, TiposConceptoENUM), False, TiposConceptoTCENUM.OTROS_DESCUENTOS, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 0,
+                                        False, False, False, False, False, False, False, False, False, False, False, 0, False, "JUZGADO FGH", "4-123-0001234-5", "", New Collection, New Collection)
             trs.Commit()
         End Using
         oLIQUIDACIONES.INSERT(Anio, Mes, Liquidacion, "MENSUAL MARZO", New Date(Anio, Mes, 31), Tipo, Grupo, New Date(Anio, Mes, 31), "POSADAS", "", False, 0, New Date(Anio, Mes, 1), New Date(Anio, Mes, 31), New Date(Anio, 4, 5))
@@ -96,6 +98,7 @@ Public Module DatosFGH
                 oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trs, Anio, Mes, Liquidacion, Legajos(i), NoRemunerativo, "", Date.Now)
             Next
             oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, Anio, Mes, Liquidacion, Legajos(0), Ganancias, 1500.5D, "", Date.Now)
+            oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, Anio, Mes, Liquidacion, Legajos(1), Embargo, 3000D, "", Date.Now)
             trs.Commit()
         End Using
     End Sub
@@ -372,6 +375,21 @@ Public Class JobsFGHTests
     End Sub
 
     <Test>
+    Public Sub F10_ListaJudicialesMensual_ArchivoParaElBanco()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosExportarRetencionJudicialNuevaBancaToolStripMenuItem11").PerformClick())
+        Dim f = Programa.Hijo("frmMovimientosListasAcreditacionJudicialesMensual")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ProcesarToolStripButton"), ToolStripButton).PerformClick())
+        Dim archivo = Path.Combine(Programa.Carpeta, "LISTA JU.TXT")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo), {DialogResult.Yes, DialogResult.OK})
+        f.Close()
+        Dim r = File.ReadAllLines(archivo).Where(Function(l) l.Contains("JUZGADO FGH")).ToArray()
+        ' line, agency, holder(64), account, CBU, amount, new accounts: tab separated
+        Assert.AreEqual({"", "JUZGADO FGH".PadRight(64), "4-123-0001234-5", "", "3000.00", ""}, r.Single().Split(ControlChars.Tab).Skip(1).ToArray(), String.Join(" | ", Programa.Mensajes))
+    End Sub
+
+    <Test>
     Public Sub G01_NumerosDePlanilla_CambiaElNumeroDelArea()
         DatosFGH.Preparar()
         Dim m = Programa.AbrirMenu()
@@ -529,7 +547,7 @@ Public Class JobsFGHTests
                                                End Sub), {DialogResult.Yes, DialogResult.OK})   ' Mono's Yes/No box: the answer is given as Yes
         Assert.AreEqual("2035/3-" & destino, Recibos(14002), String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual("2035/3-" & DatosFGH.Liquidacion, Recibos(14001))
-        Assert.AreEqual("3", Valor("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LEGAJO = 14002 AND LIQUIDACION = " & destino))
+        Assert.AreEqual("4", Valor("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LEGAJO = 14002 AND LIQUIDACION = " & destino))
         ' back where the other jobs read it, through the tool's own move
         Programa.SM.GetType("SM.oHerramientasMoverRecibos").GetMethod("Mover").Invoke(Nothing, {"2035/03-" & destino.ToString("00"), "2035/03-" & DatosFGH.Liquidacion.ToString("00"), 14002L})
     End Sub

@@ -12,19 +12,19 @@ Imports Melrilia_Tipos_SM.mTipos
 ''' (basic salary, pension deduction, a non-remunerative sum) and liquidation 2035/03, run through the
 ''' program's payroll (frmMovimientosLiquidacionGlobal and its formula compiler).
 ''' </summary>
-Public Module DatosFGH
+Public NotInheritable Class DatosFGH
     Public Const Anio As Short = 2035
     Public Const Mes As Short = 3
     Public Const Codigo As Integer = 140
     Public Const Grupo As String = "GRUPO FGH 140"
     Public Const Tipo As String = "MENSUAL FGH 140"
     Public Const Localidad As String = "LOCALIDAD FGH 140"
-    Public ReadOnly Legajos As Long() = {14001, 14002}
+    Public Shared ReadOnly Legajos As Long() = {14001, 14002}
     Public Const Basico As Integer = 14001, Jubilacion As Integer = 14002, NoRemunerativo As Integer = 14003, Ganancias As Integer = 14004, Embargo As Integer = 14005
-    Public Liquidacion As Short
+    Public Shared Liquidacion As Short
 
     ''' <summary>Makes the data (once), logs in, activates 2035/03 and runs its payroll.</summary>
-    Public Sub Preparar()
+    Public Shared Sub Preparar()
         Programa.AbrirMenu()
         Programa.IniciarSesion()
         If Liquidacion = 0 Then
@@ -34,13 +34,13 @@ Public Module DatosFGH
         Activar()
     End Sub
 
-    Public Sub Activar()
+    Public Shared Sub Activar()
         ANIO_ACTIVADO = Anio
         MES_ACTIVADO = Mes
         LIQUIDACION_ACTIVADO = Liquidacion
     End Sub
 
-    Private Sub Crear()
+    Private Shared Sub Crear()
         Dim cero As New Date(1, 1, 1)
         oAREAS.INSERT(Codigo, "AREA FGH")
         oAREAS_PARTICIONES.INSERT(Codigo, 0, "PARTICION FGH")
@@ -104,7 +104,7 @@ Public Module DatosFGH
     End Sub
 
     ''' <summary>Movimientos > Liquidación global on the active period: Liquidar.</summary>
-    Private Sub Liquidar()
+    Private Shared Sub Liquidar()
         If oPARAMETROS.SELECT_MAX_NETO() < 10000000D Then
             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 cn.Open()
@@ -126,14 +126,14 @@ Public Module DatosFGH
         f.Close()
     End Sub
 
-    Private servidorCorreo As Process
-    Private ReadOnly recibido As New Text.StringBuilder
+    Private Shared servidorCorreo As Process
+    Private Shared ReadOnly recibido As New Text.StringBuilder
 
     ''' <summary>
     ''' A mail server on 127.0.0.1 (Debian's aiosmtpd, which prints what it receives) set as the
     ''' program's SMTP server (Archivos > Servidor SMTP's data); what it received so far.
     ''' </summary>
-    Public Function Correo() As Text.StringBuilder
+    Public Shared Function Correo() As Text.StringBuilder
         If servidorCorreo Is Nothing Then
             Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             l.Start()
@@ -152,13 +152,13 @@ Public Module DatosFGH
         Return recibido
     End Function
 
-    Public Sub TerminarCorreo()
+    Public Shared Sub TerminarCorreo()
         If servidorCorreo IsNot Nothing AndAlso Not servidorCorreo.HasExited Then servidorCorreo.Kill()
         servidorCorreo = Nothing
     End Sub
 
     ''' <summary>Waits until the mail server printed the text (a few seconds at most).</summary>
-    Public Function Esperar(texto As String) As Boolean
+    Public Shared Function Esperar(texto As String) As Boolean
         For i = 1 To 50
             SyncLock recibido
                 If recibido.ToString.Contains(texto) Then Return True
@@ -169,7 +169,7 @@ Public Module DatosFGH
     End Function
 
     ''' <summary>Types into a text box and leaves it with Tab, as a user does (its LostFocus runs).</summary>
-    Public Sub Escribir(f As Form, nombre As String, texto As String)
+    Public Shared Sub Escribir(f As Form, nombre As String, texto As String)
         Dim c = Programa.Control(f, nombre)
         f.Activate()
         c.Focus()
@@ -180,7 +180,7 @@ Public Module DatosFGH
     End Sub
 
     ''' <summary>Clicks a button as a user does: the focus moves to it first (the control left runs its LostFocus).</summary>
-    Public Sub Clic(f As Form, boton As String, Optional dialogo As Action(Of Form) = Nothing)
+    Public Shared Sub Clic(f As Form, boton As String, Optional dialogo As Action(Of Form) = Nothing)
         Dim b = CType(Programa.Control(f, boton), Button)
         b.Focus()
         Application.DoEvents()
@@ -188,7 +188,7 @@ Public Module DatosFGH
     End Sub
 
     ''' <summary>Answers a folder dialog with a folder.</summary>
-    Public Sub ElegirCarpeta(dialogo As Form, ruta As String)
+    Public Shared Sub ElegirCarpeta(dialogo As Form, ruta As String)
         Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim owner = CType(GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", campos).GetValue(dialogo), FolderBrowserDialog)
         owner.SelectedPath = ruta
@@ -196,7 +196,7 @@ Public Module DatosFGH
     End Sub
 
     ''' <summary>Answers an InputBox: types the text and accepts.</summary>
-    Public Sub Responder(dialogo As Form, texto As String)
+    Public Shared Sub Responder(dialogo As Form, texto As String)
         Dim caja = dialogo.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).OfType(Of TextBox).First()
         caja.Text = texto
         If dialogo.AcceptButton IsNot Nothing Then
@@ -207,13 +207,13 @@ Public Module DatosFGH
     End Sub
 
     ''' <summary>Answers a save/open file dialog with a full path.</summary>
-    Public Sub ElegirArchivo(dialogo As Form, ruta As String)
+    Public Shared Sub ElegirArchivo(dialogo As Form, ruta As String)
         Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim owner = GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", campos).GetValue(dialogo)
         CType(GetType(FileDialog).GetField("fileNameComboBox", campos).GetValue(owner), ComboBox).Text = ruta
         CType(GetType(FileDialog).GetField("openSaveButton", campos).GetValue(owner), Button).PerformClick()
     End Sub
-End Module
+End Class
 
 Public Class JobsFGHTests
 

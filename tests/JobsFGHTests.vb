@@ -553,6 +553,36 @@ Public Class JobsFGHTests
     End Sub
 
     <Test>
+    Public Sub H13_AsistenteAdicionalEspecial_ConceptoFijoDelLegajo()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "HerramientasAsistentesAdicinoalEspecialToolStripMenuItem11").PerformClick())
+        Dim f = Programa.Hijo("frmHerramientasAsistentesAdicionalesEspeciales")
+        Programa.Control(f, "txtLegajo").Text = "14001"
+        Programa.Control(f, "txtImporte_adicional").Text = "2500,50"
+        Programa.Control(f, "txtCodigo").Text = "14040"
+        Programa.Control(f, "txtDescripcion_concepto").Text = "ADICIONAL ESPECIAL FGH"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
+        StringAssert.StartsWith("Se generó el concepto fijo", Programa.Mensajes.Last())
+        Assert.AreEqual("ADICIONAL ESPECIAL FGH", oCONCEPTOS.SELECT_DESCRIPCION(14040))
+        Assert.AreEqual("2500,50", CDec(Valor("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 14001 AND CODIGO = 14040")).ToString("0.00"))
+        Assert.AreEqual("2035/03", Valor("SELECT DESDE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 14001 AND CODIGO = 14040"))
+    End Sub
+
+    <Test>
+    Public Sub H14_AsistenteNoRemunerativo_CreaElConcepto()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "HerramientasAsistenteConceptosNoRemunerativosToolStripMenuItem11").PerformClick())
+        Dim f = Programa.Hijo("frmHerramientasAsistentesConceptosNoRemunerativos")
+        Programa.Control(f, "txtCodigo").Text = "14041"
+        Programa.Control(f, "txtDescripcion_concepto").Text = "SUMA NO REMUNERATIVA FGH"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
+        StringAssert.StartsWith("Se generó el concepto", Programa.Mensajes.Last())
+        Assert.AreEqual("SUMA NO REMUNERATIVA FGH|2035/03|PRECIO * CANTIDAD * PORCENTAJE / 100.00", Valor("SELECT DESCRIPCION + '|' + DESDE + '|' + FORMULA_MONTO FROM CONCEPTOS WHERE CODIGO = 14041"))
+    End Sub
+
+    <Test>
     Public Sub H20_GenerarTablaPrestadores_YaExiste()
         DatosFGH.Preparar()
         Herramienta("GenerarTABLAPRESTADORESToolStripMenuItem")

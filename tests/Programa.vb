@@ -81,7 +81,7 @@ Public Module Programa
 
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
-    ''' of the answers (OK/Yes when they run out) and its text goes to Mensajes; each other modal form
+    ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes; each other modal form
     ''' goes to dialogo, which fills it and clicks its button.
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
@@ -96,8 +96,13 @@ Public Module Programa
                     If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                         Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                         Dim r = If(pendientes.Count > 0, pendientes.Dequeue(), DialogResult.OK)
-                        Dim boton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = r OrElse (r = DialogResult.OK AndAlso b.DialogResult = DialogResult.Yes))
-                        If boton IsNot Nothing Then boton.PerformClick() Else f.DialogResult = r
+                        ' Mono's box buttons carry no DialogResult: they stand in the order of its MessageBoxButtons.
+                        Dim orden = CType(f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
+                        Dim resultados = {({DialogResult.OK}), ({DialogResult.OK, DialogResult.Cancel}), ({DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}),
+                                          ({DialogResult.Yes, DialogResult.No, DialogResult.Cancel}), ({DialogResult.Yes, DialogResult.No}), ({DialogResult.Retry, DialogResult.Cancel})}(orden)
+                        Dim i = Array.IndexOf(resultados, r)
+                        Dim botones = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
+                        botones(Math.Max(i, 0)).PerformClick()
                     ElseIf dialogo IsNot Nothing Then
                         dialogo(f)
                     End If

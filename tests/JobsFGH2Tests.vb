@@ -1,0 +1,207 @@
+Imports System.Data.SqlClient
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Windows.Forms
+Imports BrimeLin
+Imports Melrilia_Tipos_SM.mTipos
+
+''' <summary>
+''' Data of the F/G/H jobs left after JobsFGHTests (mail, FTP, legajo renumbering, retention
+''' wizards), made once per run through the program's own code in this area's keys (codes 230–249,
+''' legajos and concepts 23000–24999, year 2038): an area, a category, a group and a type of
+''' liquidation, two employees (the first with two children), two concepts and liquidation 2038/03,
+''' run through the program's payroll. A mail server of Debian's (aiosmtpd) is set as the program's
+''' SMTP server through Archivos > Parámetros SMTP.
+''' </summary>
+Public NotInheritable Class DatosFGH2
+    Public Const Anio As Short = 2038
+    Public Const Mes As Short = 3
+    Public Const Codigo As Integer = 230
+    Public Const Grupo As String = "GRUPO FGH2 230"
+    Public Const Tipo As String = "MENSUAL FGH2 230"
+    Public Shared ReadOnly Legajos As Long() = {23001, 23002}
+    Public Const Basico As Integer = 23001, Jubilacion As Integer = 23002
+    Public Shared Liquidacion As Short
+
+    Public Shared Sub Preparar()
+        Programa.AbrirMenu()
+        Programa.IniciarSesion()
+        If Liquidacion = 0 Then
+            Crear()
+            Liquidar()
+        End If
+        Activar()
+    End Sub
+
+    Public Shared Sub Activar()
+        ANIO_ACTIVADO = Anio
+        MES_ACTIVADO = Mes
+        LIQUIDACION_ACTIVADO = Liquidacion
+    End Sub
+
+    ''' <summary>An employee of this area (legajo, name, CUIL), outside any group unless given one.</summary>
+    Public Shared Sub Legajo(trs As SqlTransaction, numero As Long, nombre As String, cuil As String)
+        Dim cero As New Date(1, 1, 1)
+        oLEGAJOS.INSERT(trs, numero, nombre, "DNI", numero * 1000, New Date(1990, 1, 1), "F", "ARGENTINA", "SOLTERO", "",
+                        "CALLE 2", "POSADAS", "3300", "MISIONES", cuil, "CUIL", New Date(2036, 1, 1), cero, 1, 0D, Codigo, New Date(2036, 1, 1), "",
+                        Codigo, New Date(2036, 1, 1), "", "ADMINISTRATIVO", CShort(Codigo), 0, "", 0, 0, 0, 0, "001", "2300" & numero, "28500001000000" & numero,
+                        1, 1, 0, 49, 8, "POSADAS", "125707", 1, False, False, 0D, 0D, False, "", 1, 1, 0, 0, "", "", "", "", "")
+        oLEGAJOS_SITUACION_SICOSS.INSERT(trs, numero, New Date(2036, 1, 1), 1, "ACTIVO")
+    End Sub
+
+    Private Shared Sub Crear()
+        oAREAS.INSERT(Codigo, "AREA FGH2")
+        oAREAS_PARTICIONES.INSERT(Codigo, 0, "PARTICION FGH2")
+        oSITUACIONES_REVISTA.INSERT_SITUACIONES_REVISTA(Codigo, "ACTIVO FGH2")
+        oCONVENIOS.INSERT(Codigo, "CONVENIO FGH2", 1)
+        oCATEGORIAS.INSERT(Codigo, "CATEGORIA FGH2", 200000D, 0D, "", Codigo)
+        oGRUPOS_LIQUIDACION.INSERT(Grupo)
+        oCUENTAS.INSERT(Codigo, "SUELDOS FGH2", 1)
+        oCUENTAS.INSERT(Codigo + 1, "APORTES FGH2", 1)
+        If oORGANIZACION.SELECT_PARAMETROS_CUIT() = "" Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim trs = cn.BeginTransaction()
+                oORGANIZACION.UPDATE(trs, "MUNICIPALIDAD DE PRUEBA", "CALLE 1", "POSADAS", "3300", "MISIONES", "30-99999999-7", "0")
+                trs.Commit()
+            End Using
+        End If
+        oTIPOS_LIQUIDACION.INSERT(Tipo, 0, False, False)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            Legajo(trs, Legajos(0), "CABRERA FGH2, CLARA", "27230000129")
+            Legajo(trs, Legajos(1), "DUARTE FGH2, DIEGO", "20230000116")
+            For Each l In Legajos
+                oLEGAJOS_GRUPOS.INSERT_GRUPOS(trs, l, Grupo)
+            Next
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Basico, "BASICO FGH2", "Importe()", "True", "True", "", "0", "0", "0", "0", TiposConceptoENUM.REMUNERATIVO, True, TiposConceptoTCENUM.BASICO, True, Codigo, "0000/00", "9999/99", False, False, False, "", "", Date.Now, 0, 10,
+                                        True, True, True, True, True, True, True, True, True, True, False, 10, False, "", "", "", New Collection, New Collection)
+            oCONCEPTOS.INSERT_CONCEPTOS(trs, Jubilacion, "JUBILACION FGH2", "CON(" & Basico & ") * Porcentaje() / 100", "True", "True", "", "0", "11", "0", "0", TiposConceptoENUM.DESCUENTO, False, TiposConceptoTCENUM.APORTE_JUBILATORIO, True, Codigo + 1, "0000/00", "9999/99", False, True, False, "", "", Date.Now, 0, 0,
+                                        False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "", New Collection, New Collection)
+            trs.Commit()
+        End Using
+        For i = 1 To 2   ' Personal > Familiares: two children of the first employee
+            oLEGAJOS_FAMILIARES.INSERT(Legajos(0), "CABRERA FGH2, HIJO " & i, "", "DNI", 23000100 + i, New Date(2030 + i, 1, 1), "M", "ARGENTINA", "HIJO", "", 0, 0, "", New Date(2036, 1, 1), False, False, 0, True)
+        Next
+        oLIQUIDACIONES.INSERT(Anio, Mes, Liquidacion, "MENSUAL MARZO FGH2", New Date(Anio, Mes, 31), Tipo, Grupo, New Date(Anio, Mes, 31), "POSADAS", "", False, 0, New Date(Anio, Mes, 1), New Date(Anio, Mes, 31), New Date(Anio, 4, 5))
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            For i = 0 To 1
+                oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, Anio, Mes, Liquidacion, Legajos(i), Basico, 200000D + 50000D * i, "", Date.Now)
+                oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trs, Anio, Mes, Liquidacion, Legajos(i), Jubilacion, "", Date.Now)
+            Next
+            trs.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>Movimientos > Liquidación global on the active period: Liquidar.</summary>
+    Private Shared Sub Liquidar()
+        If oPARAMETROS.SELECT_MAX_NETO() < 10000000D Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim trs = cn.BeginTransaction()
+                oPARAMETROS.UPDATE_MAX_NETO(trs, 10000000D)
+                trs.Commit()
+            End Using
+        End If
+        Activar()
+        Dim f As Form = Nothing
+        Programa.Ejecutar(Sub()
+                              f = Programa.Formulario("frmMovimientosLiquidacionGlobal")
+                              f.MdiParent = Programa.AbrirMenu()
+                              f.Show()
+                          End Sub)
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdLiquidar"), Button).PerformClick())
+        f.Close()
+    End Sub
+
+    Private Shared servidorCorreo As Process
+    Private Shared ReadOnly recibido As New Text.StringBuilder
+
+    ''' <summary>
+    ''' Starts a mail server on 127.0.0.1 (Debian's aiosmtpd, which prints what it receives) and sets
+    ''' it as the program's SMTP server through Archivos > Parámetros SMTP, as a user does.
+    ''' </summary>
+    Public Shared Sub Correo()
+        If servidorCorreo IsNot Nothing Then Return
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        servidorCorreo = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puerto) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler servidorCorreo.OutputDataReceived, Sub(o, e)
+                                                          SyncLock recibido
+                                                              recibido.AppendLine(e.Data)
+                                                          End SyncLock
+                                                      End Sub
+        servidorCorreo.BeginOutputReadLine()
+        Threading.Thread.Sleep(1500)
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "ArchivosParametrosSMTPToolStripMenuItem9").PerformClick(),
+                          Sub(d) d.BeginInvoke(Sub()
+                                                   Programa.Control(d, "txtSMTP_Mail").Text = "sueldos.fgh2@municipio.example"
+                                                   Programa.Control(d, "txtSMTP_Host").Text = "127.0.0.1"
+                                                   Programa.Control(d, "txtPuerto").Text = puerto.ToString
+                                                   CType(Programa.Control(d, "chkSMTP_HabilitarSSL"), CheckBox).Checked = False
+                                                   CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                                               End Sub), {DialogResult.Yes, DialogResult.OK})
+    End Sub
+
+    Public Shared Sub TerminarCorreo()
+        If servidorCorreo IsNot Nothing AndAlso Not servidorCorreo.HasExited Then servidorCorreo.Kill()
+        servidorCorreo = Nothing
+    End Sub
+
+    ''' <summary>The message the server received whose text holds texto (waits a few seconds for it), or "".</summary>
+    Public Shared Function Mensaje(texto As String) As String
+        For i = 1 To 100
+            SyncLock recibido
+                Dim m = recibido.ToString.Split({"---------- MESSAGE FOLLOWS ----------"}, StringSplitOptions.None).LastOrDefault(Function(x) x.Contains(texto))
+                If m IsNot Nothing Then Return m
+            End SyncLock
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+End Class
+
+Public Class JobsFGH2Tests
+
+    <OneTimeTearDown>
+    Public Sub TerminarCorreo()
+        DatosFGH2.TerminarCorreo()
+    End Sub
+
+    Private Shared Function Valor(sql As String) As String
+        Return Programa.Consultar(sql).Rows(0)(0).ToString
+    End Function
+
+    <Test>
+    Public Sub H03_CambiarNumeroDeLegajo_EnTodasLasTablasYNoAUnoExistente()
+        DatosFGH2.Preparar()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim trs = cn.BeginTransaction()
+            DatosFGH2.Legajo(trs, 23010, "ESPINOLA FGH2, EVA", "27230001037")
+            oLEGAJOS_GRUPOS.INSERT_GRUPOS(trs, 23010, DatosFGH2.Grupo)
+            oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, DatosFGH2.Anio, 5, 1, 23010, DatosFGH2.Basico, 10D, "", Date.Now)
+            trs.Commit()
+        End Using
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ModificaciónDeNúmeroDeLegajoToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmHerramientasCambioLegajo")
+        Programa.Control(f, "txtLegajo_original").Text = "23010"
+        Programa.Control(f, "txtLegajo_nuevo").Text = "23001"
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdIniciar"), Button).PerformClick())
+        Assert.AreEqual({"Legajo existente."}, Programa.Mensajes.ToArray())
+        Programa.Control(f, "txtLegajo_nuevo").Text = "23011"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdIniciar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        f.Close()
+        Assert.AreEqual("El proceso ha concluído.", Programa.Mensajes.Last())
+        Dim tablas = {"LEGAJOS", "LEGAJOS_GRUPOS", "LEGAJOS_SITUACION_SICOSS", "LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE"}
+        Assert.AreEqual("0|0|0|0 1|1|1|1", String.Join(" ", {23010, 23011}.Select(Function(l) String.Join("|", tablas.Select(Function(t) Valor("SELECT COUNT(*) FROM " & t & " WHERE LEGAJO = " & l))))))
+        Assert.AreEqual("ESPINOLA FGH2, EVA", oLEGAJOS.SELECT_NOMBRE(23011))
+    End Sub
+End Class

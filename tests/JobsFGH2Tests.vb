@@ -204,4 +204,51 @@ Public Class JobsFGH2Tests
         Assert.AreEqual("0|0|0|0 1|1|1|1", String.Join(" ", {23010, 23011}.Select(Function(l) String.Join("|", tablas.Select(Function(t) Valor("SELECT COUNT(*) FROM " & t & " WHERE LEGAJO = " & l))))))
         Assert.AreEqual("ESPINOLA FGH2, EVA", oLEGAJOS.SELECT_NOMBRE(23011))
     End Sub
+    <Test>
+    Public Sub H15_AsistenteRetencionAlimentos_ConceptoFijoYGrupoFamiliar()
+        DatosFGH2.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "AsistenteConceptosRetenciónJudicialPorAlimentosToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmHerramientasAsistentesRetencionAlimentos")
+        DatosFGH.Escribir(f, "txtLegajo", "23001")
+        DatosFGH.Escribir(f, "txtGrupo", "1")
+        Dim hijos = CType(Programa.Control(f, "lvFamiliares"), ListView).Items
+        Assert.AreEqual("CABRERA FGH2, HIJO 1|CABRERA FGH2, HIJO 2", String.Join("|", hijos.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text)))
+        hijos(1).Checked = True
+        Programa.Control(f, "txtPorcentaje").Text = "20"
+        Programa.Control(f, "txtCodigo").Text = "23040"
+        Programa.Control(f, "txtDescripcion_retencion").Text = "RET.DEP.JUD.EXPTE 230"
+        Programa.Control(f, "txtNombre_judicial").Text = "JUZGADO FGH2"
+        Programa.Control(f, "txtCuenta_judicial").Text = "230001"
+        Programa.Mensajes.Clear()
+        DatosFGH.Clic(f, "cmdAyudaCodigo")
+        DatosFGH.Clic(f, "cmdGrabar")
+        StringAssert.StartsWith("Se guardó el concepto", Programa.Mensajes.Last(), String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("RET.DEP.JUD.EXPTE 230|20|JUZGADO FGH2|230001", Valor("SELECT DESCRIPCION + '|' + FORMULA_PORCENTAJE + '|' + NOMBRE_JUDICIAL + '|' + CUENTA_JUDICIAL FROM CONCEPTOS WHERE CODIGO = 23040"))
+        StringAssert.StartsWith("HIJOSN(1) * PRE(", Valor("SELECT FORMULA_PRECIO FROM CONCEPTOS WHERE CODIGO = 23040"))
+        Assert.AreEqual("2038/03", Valor("SELECT DESDE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 23001 AND CODIGO = 23040"))
+        Assert.AreEqual("0|1", String.Join("|", Programa.Consultar("SELECT GRUPO_FAMILIAR FROM LEGAJOS_FAMILIARES WHERE LEGAJO = 23001 ORDER BY NUMERO_DOCUMENTO").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+    <Test>
+    Public Sub H16_AsistenteEmbargos_CodigosYSalarioMinimo()
+        DatosFGH2.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Dim item = Programa.Item(m, "AsistenteConceptosRetenciónJudicialPorEmbargosNoAlimentosToolStripMenuItem")
+        Programa.Ejecutar(Sub() item.PerformClick())
+        Dim f = Programa.Hijo("frmHerramientasAsistentesRetencionOtrosServiciosExtraordinarios")
+        Programa.Control(f, "txtCodigo_hs_sim").Text = "23001"
+        Programa.Control(f, "txtCodigo_subrogancia").Text = "23999"
+        Programa.Control(f, "txtSueldo_minimo_vital_movil").Text = "250000,50"
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
+        Assert.AreEqual({"Código inexistente."}, Programa.Mensajes.ToArray())
+        Assert.AreNotEqual(23001, oORGANIZACION.SELECT_CODIGO_HSSIM())
+        Programa.Control(f, "txtCodigo_subrogancia").Text = "23002"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
+        StringAssert.StartsWith("Se guardó el registro", Programa.Mensajes.Last())
+        Programa.Ejecutar(Sub() item.PerformClick())
+        f = Programa.Hijo("frmHerramientasAsistentesRetencionOtrosServiciosExtraordinarios")
+        Assert.AreEqual("23001|23002|250000,50", Programa.Control(f, "txtCodigo_hs_sim").Text & "|" & Programa.Control(f, "txtCodigo_subrogancia").Text & "|" & Programa.Control(f, "txtSueldo_minimo_vital_movil").Text)
+        f.Close()
+    End Sub
 End Class

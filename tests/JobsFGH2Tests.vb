@@ -251,4 +251,49 @@ Public Class JobsFGH2Tests
         Assert.AreEqual("23001|23002|250000,50", Programa.Control(f, "txtCodigo_hs_sim").Text & "|" & Programa.Control(f, "txtCodigo_subrogancia").Text & "|" & Programa.Control(f, "txtSueldo_minimo_vital_movil").Text)
         f.Close()
     End Sub
+    ''' <summary>Answers the mail dialog (frmMail) with a recipient and sends.</summary>
+    Private Shared Sub Enviar(dialogo As Form, destino As String)
+        dialogo.BeginInvoke(Sub()
+                                Programa.Control(dialogo, "txtMail_to").Text = destino
+                                CType(Programa.Control(dialogo, "cmdEnviar"), Button).PerformClick()
+                            End Sub)
+    End Sub
+
+    <Test>
+    Public Sub F06_RegimenInformacion27260_MailDelArchivoDelMes()
+        DatosFGH2.Preparar()
+        DatosFGH2.Correo()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenInformacion27260ToolStripMenuItem10").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasRegimenInformacion27260")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ProcesarToolStripButton"), ToolStripButton).PerformClick())
+        Dim archivo = Path.Combine(Programa.Carpeta, "2038_03.TXT")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirArchivo(d, archivo))
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MailToolStripButton"), ToolStripButton).PerformClick(), Sub(d) Enviar(d, "l27260.fgh2@prevision.example"))
+        f.Close()
+        Dim mail = DatosFGH2.Mensaje("To: l27260.fgh2@prevision.example")
+        StringAssert.Contains("Subject: ARMONIZACION DE SISTEMAS PREVISIONALES PROVINCIALES MUNICIPALIDAD DE PRUEBA PERIODO 03/2038", mail, String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("filename=2038_03.TXT", mail)
+        ' the month's liquidations record the mailing (to the address of the parameters)
+        Assert.AreEqual(Date.Today, CDate(Valor("SELECT FECHA_MAIL_L27260 FROM LIQUIDACIONES WHERE ANIO = 2038 AND MES = 3")).Date)
+    End Sub
+    <Test>
+    Public Sub F07_RegimenInformacion27260Anual_MailDeLosArchivosDelRango()
+        DatosFGH2.Preparar()
+        DatosFGH2.Correo()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenInformacion27260AnualToolStripMenuItem10").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasRegimenInformacion27260Anio")
+        Programa.Control(f, "txtPeriodo_desde").Text = "2038/02"
+        Programa.Control(f, "txtPeriodo_hasta").Text = "2038/03"
+        Dim carpeta = Path.Combine(Programa.Carpeta, "L27260_2038")
+        Directory.CreateDirectory(carpeta)
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, carpeta))
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MailToolStripButton2"), ToolStripButton).PerformClick(), Sub(d) Enviar(d, "l27260anual.fgh2@prevision.example"))
+        f.Close()
+        Dim mail = DatosFGH2.Mensaje("To: l27260anual.fgh2@prevision.example")
+        StringAssert.Contains("PERIODOS DESDE 02/2038 HASTA 03/2038", mail, String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("filename=2038_03.TXT", mail)
+        StringAssert.DoesNotContain("filename=2038_02", mail)   ' February has no liquidation: no file
+    End Sub
 End Class

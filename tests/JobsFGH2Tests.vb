@@ -164,6 +164,15 @@ Public NotInheritable Class DatosFGH2
         Next
         Return ""
     End Function
+
+    ''' <summary>The subject of a received message, its encoded words (RFC 2047, Q or B in UTF-8) decoded.</summary>
+    Public Shared Function Asunto(mail As String) As String
+        Dim linea = mail.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("Subject: ")).Substring(9).TrimEnd(vbCr(0))
+        Return Text.RegularExpressions.Regex.Replace(linea, "=\?utf-8\?([QB])\?(.*?)\?=",
+            Function(x) Text.Encoding.UTF8.GetString(If(x.Groups(1).Value.ToUpper = "B", Convert.FromBase64String(x.Groups(2).Value),
+                Text.RegularExpressions.Regex.Replace(x.Groups(2).Value.Replace("_", " "), "=([0-9A-F]{2})", Function(h) ChrW(Convert.ToInt32(h.Groups(1).Value, 16))).Select(Function(c) CByte(AscW(c))).ToArray())),
+            Text.RegularExpressions.RegexOptions.IgnoreCase)
+    End Function
 End Class
 
 Public Class JobsFGH2Tests
@@ -295,5 +304,31 @@ Public Class JobsFGH2Tests
         StringAssert.Contains("PERIODOS DESDE 02/2038 HASTA 03/2038", mail, String.Join(" | ", Programa.Mensajes))
         StringAssert.Contains("filename=2038_03.TXT", mail)
         StringAssert.DoesNotContain("filename=2038_02", mail)   ' February has no liquidation: no file
+    End Sub
+    ''' <summary>Answers the send dialog (frmDialogoSendMail) with its proposed text, then the folder dialog with a folder.</summary>
+    Private Shared Sub EnviarA(dialogo As Form, carpeta As String)
+        If dialogo.Name = "frmDialogoSendMail" Then
+            dialogo.BeginInvoke(Sub() CType(Programa.Control(dialogo, "cmdEnviar"), Button).PerformClick())
+        Else
+            DatosFGH.ElegirCarpeta(dialogo, carpeta)
+        End If
+    End Sub
+
+    <Test>
+    Public Sub G02_ExportarASistemaContable_MailConLosArchivosDelPeriodo()
+        DatosFGH2.Preparar()
+        DatosFGH2.Correo()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ExportarSistemaContableToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmContabilidadExportar")
+        Dim carpeta = Path.Combine(Programa.Carpeta, "G02_2038")
+        Directory.CreateDirectory(carpeta)
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MailToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) EnviarA(d, carpeta))
+        f.Close()
+        Dim mail = DatosFGH2.Mensaje("To: contable@estudio.example")
+        Assert.AreEqual("Adjunto archivos de MUNICIPALIDAD DE PRUEBA correspondientes al período 2038/03", DatosFGH2.Asunto(mail), String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("filename=2038030" & DatosFGH2.Liquidacion & ".csu", mail)
+        StringAssert.EndsWith("archivos han sido enviados.", Programa.Mensajes.Last())
     End Sub
 End Class

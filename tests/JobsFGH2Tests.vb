@@ -305,10 +305,13 @@ Public Class JobsFGH2Tests
         StringAssert.Contains("filename=2038_03.TXT", mail)
         StringAssert.DoesNotContain("filename=2038_02", mail)   ' February has no liquidation: no file
     End Sub
-    ''' <summary>Answers the send dialog (frmDialogoSendMail) with its proposed text, then the folder dialog with a folder.</summary>
-    Private Shared Sub EnviarA(dialogo As Form, carpeta As String)
+    ''' <summary>Answers the send dialog (frmDialogoSendMail) with its proposed text (or other recipients), then the folder dialog with a folder.</summary>
+    Private Shared Sub EnviarA(dialogo As Form, carpeta As String, Optional destinos As String = Nothing)
         If dialogo.Name = "frmDialogoSendMail" Then
-            dialogo.BeginInvoke(Sub() CType(Programa.Control(dialogo, "cmdEnviar"), Button).PerformClick())
+            dialogo.BeginInvoke(Sub()
+                                    If destinos IsNot Nothing Then Programa.Control(dialogo, "txtDestinos").Text = destinos
+                                    CType(Programa.Control(dialogo, "cmdEnviar"), Button).PerformClick()
+                                End Sub)
         Else
             DatosFGH.ElegirCarpeta(dialogo, carpeta)
         End If
@@ -330,5 +333,26 @@ Public Class JobsFGH2Tests
         Assert.AreEqual("Adjunto archivos de MUNICIPALIDAD DE PRUEBA correspondientes al período 2038/03", DatosFGH2.Asunto(mail), String.Join(" | ", Programa.Mensajes))
         StringAssert.Contains("filename=2038030" & DatosFGH2.Liquidacion & ".csu", mail)
         StringAssert.EndsWith("archivos han sido enviados.", Programa.Mensajes.Last())
+    End Sub
+    <Test>
+    Public Sub G03_RendicionTrimestral_MailConLosArchivosComprimidos()
+        DatosFGH2.Preparar()
+        DatosFGH2.Correo()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ContabilidadTrimestreDigitalToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmExportarTrimestre")
+        Assert.AreEqual("2038/01", Programa.Control(f, "txtPeriodo").Text)
+        Dim carpeta = Path.Combine(Programa.Carpeta, "G03_2038")
+        Directory.CreateDirectory(carpeta)
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MailToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) EnviarA(d, carpeta, "rendiciones.fgh2@tribunal.example"))
+        f.Close()
+        Dim mail = DatosFGH2.Mensaje("To: rendiciones.fgh2@tribunal.example")
+        Assert.AreEqual("Adjunto archivos de MUNICIPALIDAD DE PRUEBA correspondientes al trimestre 2038/01", DatosFGH2.Asunto(mail), String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("filename=""Maestro de Sueldos Trimestre2038-01.zip""", mail)
+        StringAssert.Contains("filename=""Planilla Liquidacion Sueldos Trimestre 2038-01.zip""", mail)
+        Assert.AreEqual({"3 archivos han sido enviados."}, Programa.Mensajes.Where(Function(x) x.EndsWith("han sido enviados.")).ToArray())
+        StringAssert.StartsWith("Se ha creado la carpeta", Programa.Mensajes.Last())
+        Assert.AreEqual("rendiciones.fgh2@tribunal.example", oPARAMETROS.SELECT_MAIL_RENDICIONES_HTC())   ' proposed next time
     End Sub
 End Class

@@ -126,10 +126,7 @@ Public NotInheritable Class DatosFGH2
     ''' </summary>
     Public Shared Sub Correo()
         If servidorCorreo IsNot Nothing Then Return
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
+        Dim puerto = PuertoLibre()
         servidorCorreo = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puerto) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler servidorCorreo.OutputDataReceived, Sub(o, e)
                                                           SyncLock recibido
@@ -147,6 +144,13 @@ Public NotInheritable Class DatosFGH2
                                                    CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
                                                End Sub), {DialogResult.Yes, DialogResult.OK})
     End Sub
+
+    Public Shared Function PuertoLibre() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        PuertoLibre = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
 
     Public Shared Sub TerminarCorreo()
         If servidorCorreo IsNot Nothing AndAlso Not servidorCorreo.HasExited Then servidorCorreo.Kill()
@@ -354,5 +358,42 @@ Public Class JobsFGH2Tests
         Assert.AreEqual({"3 archivos han sido enviados."}, Programa.Mensajes.Where(Function(x) x.EndsWith("han sido enviados.")).ToArray())
         StringAssert.StartsWith("Se ha creado la carpeta", Programa.Mensajes.Last())
         Assert.AreEqual("rendiciones.fgh2@tribunal.example", oPARAMETROS.SELECT_MAIL_RENDICIONES_HTC())   ' proposed next time
+    End Sub
+    <Test>
+    Public Sub G02_ExportarASistemaContable_SubeAlFTP()
+        DatosFGH2.Preparar()
+        Dim raiz = Path.Combine(Programa.Carpeta, "ftp")
+        Directory.CreateDirectory(raiz)
+        Dim puerto = DatosFGH2.PuertoLibre()
+        ' An FTP server of Debian's (pyftpdlib) on 127.0.0.1, its folder a throwaway one; set through Archivos > Parámetros
+        Using ftp = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p " & puerto & " -w -u sueldos -P clave230 -d """ & raiz & """") With {.UseShellExecute = False, .RedirectStandardError = True})
+            ftp.BeginErrorReadLine()
+            Threading.Thread.Sleep(1500)
+            Try
+                Dim m = Programa.AbrirMenu()
+                Programa.Ejecutar(Sub() Programa.Item(m, "ArchivosParametrosToolStripMenuItem").PerformClick())
+                Dim p = Programa.Hijo("frmArchivosParametros")
+                Programa.Control(p, "txtFTP_URL").Text = "ftp://127.0.0.1:" & puerto
+                Programa.Control(p, "txtFTP_Usuario").Text = "sueldos"
+                Programa.Control(p, "txtFTP_Password").Text = "clave230"
+                Programa.Control(p, "txtFTP_Folder").Text = "contable"
+                If Programa.Control(p, "txtNumero_municipio").Text = "" Then Programa.Control(p, "txtNumero_municipio").Text = "1"   ' asked for on saving
+                Programa.Mensajes.Clear()
+                Programa.Ejecutar(Sub() CType(Programa.Control(p, "cmdAplicar"), Button).PerformClick())
+                p.Close()
+                Assert.AreEqual({"El registro ha sido grabado."}, Programa.Mensajes.ToArray())
+                Programa.Ejecutar(Sub() Programa.Item(m, "ExportarSistemaContableToolStripMenuItem").PerformClick())
+                Dim f = Programa.Hijo("frmContabilidadExportar")
+                Dim carpeta = Path.Combine(Programa.Carpeta, "G02_FTP")
+                Directory.CreateDirectory(carpeta)
+                Programa.Ejecutar(Sub() CType(Programa.Item(f, "FTPToolStripButton"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, carpeta))
+                f.Close()
+                StringAssert.EndsWith("y subidos al FTP.", Programa.Mensajes.Last())
+                Dim subida = Path.Combine(raiz, "contable", "Sueldos032038")
+                Assert.AreEqual(File.ReadAllBytes(Path.Combine(carpeta, "Sueldos032038", "2038030" & DatosFGH2.Liquidacion & ".csu")), File.ReadAllBytes(Path.Combine(subida, "2038030" & DatosFGH2.Liquidacion & ".csu")))
+            Finally
+                ftp.Kill()
+            End Try
+        End Using
     End Sub
 End Class

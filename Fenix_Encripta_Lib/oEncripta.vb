@@ -25,9 +25,11 @@ Public Class oEncripta
 
     ''' <summary>
     ''' Inverse of EncriptaDES. Text that is not Base64, or that was encrypted with another key,
-    ''' raises FormatException or CryptographicException.
+    ''' raises FormatException or CryptographicException. An empty text (a setting never stored,
+    ''' such as LICENCIA_FINGERPRINT before a licence is granted) gives an empty text.
     ''' </summary>
     Public Shared Function DesencriptaDES(ByVal textoEncriptado As String, ByVal clave As String, ByVal iv As String) As String
+        If textoEncriptado = "" Then Return ""
         Using des As DESCryptoServiceProvider = NuevoDES(clave, iv)
             Using desencriptador As ICryptoTransform = des.CreateDecryptor()
                 Dim datos As Byte() = Convert.FromBase64String(textoEncriptado)

@@ -482,7 +482,9 @@ Public Class oConfiguracionLocal
     Public Shared Sub QuitarEmpresa(id As String)
         Dim listaEmpresas As VB.Collection = oConfiguracionLocal.Empresas
         listaEmpresas.Remove(id)
-        Empresas = listaEmpresas
+        ' Only that company's node goes: rebuilding EMPRESAS from the list would drop the elements it does not carry (USUARIO, APPWEB_*, PATH_DOCUMENTOS).
+        Dim nodo As Xml.XmlNode = XmlConfiguracion.SelectSingleNode("//EMPRESAS/EMPRESA[@ID='" & id & "']")
+        nodo.ParentNode.RemoveChild(nodo)
         Grabar()
     End Sub
 

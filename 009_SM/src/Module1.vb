@@ -238,24 +238,29 @@ Module Module1
 
     End Sub
 
-    Public Sub AGREGAR_EMPRESAS_XML(nombreempresa As String, servidor As String, instancia As String, usuario As String, basesueldos As String, contrasenia As String, PathDejos As String)
+    Public Sub AGREGAR_EMPRESAS_XML(nombreempresa As String, servidor As String, instancia As String, basesueldos As String, usuario As String, contrasenia As String, PathDejos As String)
         Dim oDocAppConfig As New XmlDocument
         oDocAppConfig.Load(oConfiguracionPathXMLs.PATH & "\CONFIGURACION.XML")
 
-        Dim oNodoEmpresa As XmlNode = oDocAppConfig.SelectSingleNode("CONFIGURACION").ChildNodes(0)
+        Dim oNodoEmpresa As XmlNode = oDocAppConfig.SelectSingleNode("CONFIGURACION/EMPRESAS")
 
         Dim oElementEntry As XmlElement = oDocAppConfig.CreateElement("EMPRESA")
         oElementEntry.SetAttribute("ID", nombreempresa)
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("SERVIDOR")).AppendChild(oDocAppConfig.CreateTextNode(servidor))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("INSTANCIA")).AppendChild(oDocAppConfig.CreateTextNode(instancia))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("BASE_SUELDOS")).AppendChild(oDocAppConfig.CreateTextNode(basesueldos))
-        oElementEntry.AppendChild(oDocAppConfig.CreateElement("USUARIO")).AppendChild(oDocAppConfig.CreateTextNode(usuario))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("CONTRASENIA")).AppendChild(oDocAppConfig.CreateTextNode(Sylania_Encripta_Lib.oEncripta.EncriptaDES(contrasenia, Sylania_Encripta_Lib.oEncripta.KeyDES, Sylania_Encripta_Lib.oEncripta.KeyDES)))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("ANIO"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("MES"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("LIQUIDACION"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("DEJOS")).AppendChild(oDocAppConfig.CreateTextNode(PathDejos))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("PATH_GANANCIAS")).AppendChild(oDocAppConfig.CreateTextNode(PathDejos))
+        ' Every element SeleccionaEmpresa reads, in the order of the migrated file (USUARIO last).
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("EMAIL"))
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("APPWEB_IP"))
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("APPWEB_PORT"))
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("PATH_DOCUMENTOS"))
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("USUARIO")).AppendChild(oDocAppConfig.CreateTextNode(usuario))
 
         oNodoEmpresa.AppendChild(oElementEntry)
 
@@ -336,7 +341,7 @@ Module Module1
         Dim AppConfig As New XmlDocument
         AppConfig.Load(oConfiguracionPathXMLs.PATH & "\CONFIGURACION.XML")
 
-        Dim EmpresasNode As XmlNode = AppConfig.SelectSingleNode("CONFIGURACION").ChildNodes(0)
+        Dim EmpresasNode As XmlNode = AppConfig.SelectSingleNode("CONFIGURACION/EMPRESAS")
 
         For y As Integer = 0 To EmpresasNode.ChildNodes.Count - 1
             Dim EmpresaNode As XmlNode = EmpresasNode.ChildNodes(y)

@@ -205,7 +205,7 @@ Public Class frmSeleccionEmpresa
             .txtInstancia.Text = Me.pINSTANCIA
             .txtBaseSueldos.Text = Me.pBASE_SUELDOS
             .txtUsuario.Text = Me.pBASE_USUARIO
-            .txtContrasena.Text = Me.pCONTRASENIA
+            .txtContrasena.Text = Sylania_Encripta_Lib.oEncripta.DesencriptaDES(Me.pCONTRASENIA, Sylania_Encripta_Lib.oEncripta.KeyDES, Sylania_Encripta_Lib.oEncripta.KeyDES)
             .txtPathDejos.Text = Me.pPATH_DEJOS
             .txtPathGanancias.Text = Me.pPATH_GANANCIAS
             .txtPathDocumentos.Text = Me.pPATH_DOCUMENTOS

@@ -19,8 +19,9 @@ Public Class frmSeleccionEmpresasNuevo
     Private Function Prueba() As Boolean
         Dim StrConnec As String
         Dim builder As New SqlConnectionStringBuilder()
-        ' For example, server "SRV" and instance "SQLEXPRESS" give "SRV\SQLEXPRESS".
-        builder.DataSource = txtServidor.Text & "\" & txtInstancia.Text
+        ' For example, server "SRV" and instance "SQLEXPRESS" give "SRV\SQLEXPRESS"; with no instance,
+        ' the server alone, as SeleccionaEmpresa builds it ("SRV\" is not a valid data source).
+        builder.DataSource = txtServidor.Text & If(txtInstancia.Text <> "", "\" & txtInstancia.Text, "")
         builder.InitialCatalog = txtBaseSueldos.Text
         builder.MultipleActiveResultSets = True
         builder.UserID = txtUsuario.Text

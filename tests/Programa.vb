@@ -28,12 +28,13 @@ Public Module Programa
         Directory.CreateDirectory(Carpeta)
         BaseDeDatos = StandIn.NewDatabase("SUELDOS")
         Dim xml = File.ReadAllText(Path.Combine(Path.GetDirectoryName(SM.Location), "CONFIGURACION.XML"))
-        File.WriteAllText(Path.Combine(Carpeta, "CONFIGURACION.XML"), xml.Replace("<BASE_SUELDOS>SUELDOS<", "<BASE_SUELDOS>" & BaseDeDatos & "<"))
+        File.WriteAllText(Path.Combine(Carpeta, "CONFIGURACION.XML"), xml.Replace("<BASE_SUELDOS>SUELDOS<", "<BASE_SUELDOS>" & BaseDeDatos & "<").Replace("<SERVIDOR>127.0.0.1<", "<SERVIDOR>" & StandIn.Servidor & "<"))
 
         BrimeLin.Module1.PATH_ARCHIVOS_DE_PROGRAMAS = Carpeta
         GalveTor.oConfiguracionPathXMLs.Init()
         Melrilia_Logger.oLogger.PathLog = GalveTor.oConfiguracionPathXMLs.PATH
         GalveTor.oConfiguracionLocal.Init()
+        SM.GetType("SM.mDialogosOcultos").GetMethod("Vigilar").Invoke(Nothing, Nothing)
         SM.GetType("SM.Module1").GetMethod("SeleccionaEmpresa").Invoke(Nothing, Nothing)
         If Not BrimeLin.oLIQUIDACIONES.EXISTE_LIQUIDACIONES(BrimeLin.ANIO_ACTIVADO, BrimeLin.MES_ACTIVADO, BrimeLin.LIQUIDACION_ACTIVADO) Then
             BrimeLin.ANIO_ACTIVADO = 0

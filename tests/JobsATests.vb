@@ -34,6 +34,10 @@ Public Class JobsATests
         Return doc.SelectSingleNode("//EMPRESA[@ID='" & id & "']")
     End Function
 
+    Private Shared Sub Clic(f As Form, boton As String)
+        CType(Programa.Control(f, boton), Button).PerformClick()
+    End Sub
+
     ''' <summary>Runs pasos on the open frmABMUsuarios once it shows (Seguridad > Administración), answering its dialogs with dialogo.</summary>
     Private Sub Administracion(pasos As Action(Of Form), Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Programa.Ejecutar(Sub() Programa.Item(menu, "SeguridadAdministraciónToolStripMenuItem").PerformClick(),
@@ -43,7 +47,7 @@ Public Class JobsATests
                                                     Try
                                                         pasos(f)
                                                     Finally
-                                                        Programa.Clic(f, "cmdSalir")
+                                                        Clic(f, "cmdSalir")
                                                     End Try
                                                 End Sub)
                               ElseIf dialogo IsNot Nothing Then
@@ -57,7 +61,7 @@ Public Class JobsATests
         Dim clave = StandIn.Password
         Dim datos = Sub(f As Form)
                         f.BeginInvoke(Sub()
-                                          Programa.Control(f, "txtServidor").Text = "127.0.0.1"
+                                          Programa.Control(f, "txtServidor").Text = StandIn.Servidor
                                           Programa.Control(f, "txtInstancia").Text = ""
                                           Programa.Control(f, "txtBaseSueldos").Text = Programa.BaseDeDatos
                                           Programa.Control(f, "txtUsuario").Text = StandIn.User
@@ -67,8 +71,8 @@ Public Class JobsATests
                                           Else
                                               Programa.Control(f, "txtPathDejos").Text = "/tmp/dejos-a02"
                                           End If
-                                          Programa.Clic(f, "cmdProbar")
-                                          Programa.Clic(f, "cmdGrabar")
+                                          Clic(f, "cmdProbar")
+                                          Clic(f, "cmdGrabar")
                                       End Sub)
                     End Sub
         ' The picker shows at start only with two companies or more: a second one is written by hand, as the README says.
@@ -91,7 +95,7 @@ Public Class JobsATests
                                                 Finally
                                                     Dim fila = If(lv.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.Text = "A02 EMPRESA"), lv.Items(0))
                                                     fila.Selected = True
-                                                    Programa.Clic(f, "cmdAceptar")
+                                                    Clic(f, "cmdAceptar")
                                                 End Try
                                             End Sub)
                           End Sub)
@@ -131,7 +135,7 @@ Public Class JobsATests
                               intentos += 1
                               Programa.Control(f, "txtUsuario").Text = "ADMIN"
                               Programa.Control(f, "txtPassword").Text = If(intentos = 1, "otra", "admin")
-                              Programa.Clic(f, "cmdAceptar")
+                              Clic(f, "cmdAceptar")
                           End Sub)
         Assert.AreEqual(2, intentos)
         Assert.AreEqual({"Nombre de usuario y/o contraseña no válidos."}, Programa.Mensajes.ToArray())
@@ -142,19 +146,19 @@ Public Class JobsATests
     Public Sub A04_Usuarios_AltaYBajaConElProtegidoIntocable()
         Programa.Mensajes.Clear()
         Administracion(Sub(f)
-                           Programa.Clic(f, "cmdNuevoUsuario")
+                           Clic(f, "cmdNuevoUsuario")
                            Dim usuarios = CType(Programa.Control(f, "txtUsuario"), ComboBox)
                            usuarios.Text = "ADMIN"
-                           Programa.Clic(f, "cmdBorrarUsuaro")
+                           Clic(f, "cmdBorrarUsuaro")
                            usuarios.SelectedItem = "A04USR"
                            Assert.AreEqual(1, Programa.Consultar("SELECT * FROM SEGURIDAD_USUARIOS WHERE USUARIO = 'A04USR' AND NOMBRE = 'Usuario A04'").Rows.Count)
-                           Programa.Clic(f, "cmdBorrarUsuaro")
+                           Clic(f, "cmdBorrarUsuaro")
                        End Sub,
                        Sub(f)
                            Programa.Control(f, "txtUsuario").Text = "A04USR"
                            Programa.Control(f, "txtPassord").Text = "clave04"
                            Programa.Control(f, "txtNombre").Text = "Usuario A04"
-                           Programa.Clic(f, "cmdAceptar")
+                           Clic(f, "cmdAceptar")
                        End Sub)
         Assert.AreEqual({"El registro ha sido insertado.", "El usuario está protegido por el Sistema.", "Éstá seguro que desea Borrar el Usuario?", "El registro ha sido Borrado."}, Programa.Mensajes.ToArray())
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM SEGURIDAD_USUARIOS WHERE USUARIO = 'A04USR'").Rows.Count)
@@ -167,26 +171,26 @@ Public Class JobsATests
         Administracion(Sub(f)
                            Dim tabs = CType(Programa.Control(f, "TabControl1"), TabControl)
                            tabs.SelectedIndex = 1
-                           Programa.Clic(f, "cmdNuevoGrupo")
+                           Clic(f, "cmdNuevoGrupo")
                            tabs.SelectedIndex = 0
                            CType(Programa.Control(f, "txtUsuario"), ComboBox).SelectedItem = "ADMIN"
                            CType(Programa.Control(f, "txtGrupoUsuarios1"), ListBox).SelectedItem = "A05 GRUPO"
-                           Programa.Clic(f, "cmdVincularGrupoUsuarios")
+                           Clic(f, "cmdVincularGrupoUsuarios")
                            Assert.AreEqual(1, Programa.Consultar("SELECT * FROM SEGURIDAD_USUARIOS_GRUPOS WHERE USUARIO = 'ADMIN' AND GRUPO = 'A05 GRUPO'").Rows.Count)
                            tabs.SelectedIndex = 1
                            CType(Programa.Control(f, "txtGrupo"), ComboBox).SelectedItem = "A05 GRUPO"
-                           Programa.Clic(f, "cmdBorrarGrupo")
+                           Clic(f, "cmdBorrarGrupo")
                            tabs.SelectedIndex = 0
                            CType(Programa.Control(f, "txtGrupoUsuarios2"), ListBox).SelectedItem = "A05 GRUPO"
-                           Programa.Clic(f, "cmdDesvincularGrupoUsuarios")
+                           Clic(f, "cmdDesvincularGrupoUsuarios")
                            tabs.SelectedIndex = 1
                            CType(Programa.Control(f, "txtGrupo"), ComboBox).SelectedItem = "A05 GRUPO"
-                           Programa.Clic(f, "cmdBorrarGrupo")
+                           Clic(f, "cmdBorrarGrupo")
                        End Sub,
                        Sub(f)
                            Programa.Control(f, "txtGrupo").Text = "A05 GRUPO"
                            Programa.Control(f, "txtComentarios").Text = "Grupo de A05"
-                           Programa.Clic(f, "cmdAceptar")
+                           Clic(f, "cmdAceptar")
                        End Sub)
         Assert.AreEqual({"El registro ha sido insertado.", "No puede borrar el grupo porque hay usuarios vinculados.", "Éstá seguro que desea Borrar el grupo?", "El registro ha sido Borrado."}, Programa.Mensajes.ToArray())
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM SEGURIDAD_GRUPOS WHERE GRUPO = 'A05 GRUPO'").Rows.Count)
@@ -197,7 +201,7 @@ Public Class JobsATests
     Public Sub A06_Permisos_MarcarUnDerechoLoGrabaParaElGrupo()
         Administracion(Sub(f)
                            CType(Programa.Control(f, "TabControl1"), TabControl).SelectedIndex = 1
-                           Programa.Clic(f, "cmdNuevoGrupo")
+                           Clic(f, "cmdNuevoGrupo")
                            CType(Programa.Control(f, "TabControl1"), TabControl).SelectedIndex = 2
                            CType(Programa.Control(f, "txtGruposPermisos"), ListBox).SelectedItem = "A06 GRUPO"
                            CType(Programa.Control(f, "txtMenuPermisos"), ComboBox).SelectedItem = "PERSONAL"
@@ -208,7 +212,7 @@ Public Class JobsATests
                        End Sub,
                        Sub(f)
                            Programa.Control(f, "txtGrupo").Text = "A06 GRUPO"
-                           Programa.Clic(f, "cmdAceptar")
+                           Clic(f, "cmdAceptar")
                        End Sub)
         Dim p = Programa.Consultar("SELECT * FROM SEGURIDAD_PERMISOS WHERE GRUPO = 'A06 GRUPO' AND SISTEMA = 'SUELDOS' AND MENU = 'PERSONAL' AND MODULO = 'LEGAJOS'")
         Assert.AreEqual(1, p.Rows.Count)
@@ -220,9 +224,9 @@ Public Class JobsATests
     Public Sub A07_CambiarContrasena_ElUsuarioEntraConLaNueva()
         Programa.Mensajes.Clear()
         Administracion(Sub(f)
-                           Programa.Clic(f, "cmdNuevoUsuario")
+                           Clic(f, "cmdNuevoUsuario")
                            CType(Programa.Control(f, "txtUsuario"), ComboBox).SelectedItem = "A07USR"
-                           Programa.Clic(f, "cmdCambiarPassword")
+                           Clic(f, "cmdCambiarPassword")
                        End Sub,
                        Sub(f)
                            If f.GetType().Name = "frmABMUsuariosNuevo" Then
@@ -232,7 +236,7 @@ Public Class JobsATests
                                Programa.Control(f, "txtPassword1").Text = "nueva07"
                                Programa.Control(f, "txtPassword2").Text = "nueva07"
                            End If
-                           Programa.Clic(f, "cmdAceptar")
+                           Clic(f, "cmdAceptar")
                        End Sub)
         Assert.Contains("La contraseña ha sido cambiada.", Programa.Mensajes)
         Assert.IsTrue(QuaneVan.mSeguridad.UsuarioValido("A07USR", "nueva07"))
@@ -248,8 +252,8 @@ Public Class JobsATests
         Dim dlg = Programa.Formulario("frmHabilitacionLicenciaUsoFingerprint")
         Programa.Ejecutar(Sub() dlg.ShowDialog(),
                           Sub(f) f.BeginInvoke(Sub()
-                                                   Programa.Clic(f, "cmdSolicitar")
-                                                   Programa.Clic(f, "cmdCancelar")
+                                                   Clic(f, "cmdSolicitar")
+                                                   Clic(f, "cmdCancelar")
                                                End Sub))
         Assert.IsTrue(CBool(dlg.GetType().GetField("cancelado").GetValue(dlg)))
         dlg.Dispose()
@@ -266,7 +270,7 @@ Public Class JobsATests
                               For Each c In {"txtTipoControl", "txtVersion_reciente", "txtFecha_vence_licencia_uso"}
                                   vista(c) = Programa.Control(f, c).Text
                               Next
-                              Programa.Clic(f, "cmdSalir")
+                              Clic(f, "cmdSalir")
                           End Sub)
         Assert.AreEqual("FINGERPRINT", vista("txtTipoControl"))
         Assert.AreEqual("No se pudo conectar a " & GalveTor.oConfiguracionLocal.wsVERSION, vista("txtVersion_reciente"))
@@ -282,8 +286,8 @@ Public Class JobsATests
                           Sub(f) f.BeginInvoke(Sub()
                                                    CType(Programa.Control(f, "RadioButtonIP"), RadioButton).Checked = True
                                                    Programa.Control(f, "txtNumero_ip").Text = "127.0.0.1"
-                                                   Programa.Clic(f, "cmdAplicar")
-                                                   Programa.Clic(f, "cmdCancelar")
+                                                   Clic(f, "cmdAplicar")
+                                                   Clic(f, "cmdCancelar")
                                                End Sub))
         dlg.Dispose()
         StringAssert.Contains("No se encontró ninguna HARDKey", Programa.Mensajes.Single())
@@ -304,9 +308,9 @@ Public Class JobsATests
         Programa.Ejecutar(Sub() Programa.Item(menu, "ServidorSQLServerToolStripMenuItem").PerformClick(),
                           Sub(f)
                               filas = CType(Programa.Control(f, "lv"), ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & "=" & i.SubItems(2).Text).ToArray()
-                              Programa.Clic(f, "cmdCerrar")
+                              Clic(f, "cmdCerrar")
                           End Sub)
-        Assert.AreEqual({"Servidor=127.0.0.1", "Instancia de SQL Server=", "Carpeta DEJOS=" & BrimeLin.CONFIG_PATH_DEJOS}, filas)
+        Assert.AreEqual({"Servidor=" & StandIn.Servidor, "Instancia de SQL Server=", "Carpeta DEJOS=" & BrimeLin.CONFIG_PATH_DEJOS}, filas)
     End Sub
 
     <Test>
@@ -314,11 +318,11 @@ Public Class JobsATests
         Programa.Item(menu, "AyudaEventosDelSistemaToolStripMenuItem").PerformClick()
         Dim eventos = Programa.Hijo("frmArchivosEventos1")
         Programa.Mensajes.Clear()
-        Programa.Ejecutar(Sub() Programa.Clic(eventos, "cmdNuevoEvento"),
+        Programa.Ejecutar(Sub() Clic(eventos, "cmdNuevoEvento"),
                           Sub(f)
                               Programa.Control(f, "txtFecha").Text = "15/03/2030"
                               Programa.Control(f, "txtDetalle").Text = "A14 evento de prueba"
-                              Programa.Clic(f, "cmdAceptar")
+                              Clic(f, "cmdAceptar")
                           End Sub)
         Dim fila = Programa.Consultar("SELECT * FROM EVENTOS WHERE DETALLE = 'A14 evento de prueba'")
         Assert.AreEqual(1, fila.Rows.Count)
@@ -326,7 +330,7 @@ Public Class JobsATests
         Assert.AreEqual("ADMIN", fila.Rows(0)("USUARIO"))
         Dim grilla = CType(Programa.Control(eventos, "dgEventos"), DataGridView)
         grilla.CurrentCell = grilla.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("dgcDetalle").Value) = "A14 evento de prueba").Cells(0)
-        Programa.Ejecutar(Sub() Programa.Clic(eventos, "cmdBorrarEvento"))
+        Programa.Ejecutar(Sub() Clic(eventos, "cmdBorrarEvento"))
         eventos.Close()
         Assert.AreEqual({"El registro ha sido grabado.", "Está seguro que desea borrar el registro?"}, Programa.Mensajes.ToArray())
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM EVENTOS WHERE DETALLE = 'A14 evento de prueba'").Rows.Count)
@@ -349,7 +353,7 @@ Public Class JobsATests
         Programa.Ejecutar(Sub() Programa.Item(menu, "DescargarActualizaciónDelSistemaToolStripMenuItem").PerformClick(),
                           Sub(f)
                               formularios.Add(f.GetType().Name)
-                              If f.GetType().Name = "frmAyudaDescargaSetupSM" Then f.BeginInvoke(Sub() Programa.Clic(f, "cmdIniciarDescarga"))
+                              If f.GetType().Name = "frmAyudaDescargaSetupSM" Then f.BeginInvoke(Sub() Clic(f, "cmdIniciarDescarga"))
                           End Sub)
         Assert.AreEqual({"frmAyudaDescargaSetupSM"}, formularios.ToArray())
         Assert.AreEqual(1, Programa.Mensajes.Count)
@@ -389,8 +393,8 @@ Public Class JobsATests
                                                            Programa.Control(f, "txtSMTP_Host").Text = "127.0.0.1"
                                                            Programa.Control(f, "txtPuerto").Text = puerto.ToString()
                                                            CType(Programa.Control(f, "chkSMTP_HabilitarSSL"), CheckBox).Checked = False
-                                                           Programa.Clic(f, "cmdProbarParametros")
-                                                           Programa.Clic(f, "cmdGrabar")
+                                                           Clic(f, "cmdProbarParametros")
+                                                           Clic(f, "cmdGrabar")
                                                        End Sub))
                 Dim hastaMail = DateTime.Now.AddSeconds(10)
                 While Not recibido.ToString().Contains("END MESSAGE") AndAlso DateTime.Now < hastaMail

@@ -88,12 +88,9 @@ Public Module Programa
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
         Dim vistos As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        ' The forms enabled before are enabled at the end, as .NET leaves them (see Rehabilitar).
-        Dim habilitados = vistos.Where(Function(f) f.Enabled).ToList()
         Dim reloj As New Timer With {.Interval = 150}
         AddHandler reloj.Tick,
             Sub()
-                Rehabilitar()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal OrElse Not f.Enabled Then Continue For
                     vistos.Add(f)
@@ -114,26 +111,7 @@ Public Module Programa
         Finally
             reloj.Stop()
             reloj.Dispose()
-            For Each f In habilitados.Where(Function(x) Not x.IsDisposed)
-                f.Enabled = True
-            Next
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Mono gives back the forms a modal dialog disabled only when the dialog closes, not when it
-    ''' hides itself, as most of the program's dialogs end (.NET gives them back then too): when every
-    ''' visible modal dialog is disabled, none is above them, and they are enabled again.
-    ''' </summary>
-    Private Sub Rehabilitar()
-        Dim modales = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToList()
-        If modales.All(Function(f) Not f.Enabled) Then modales.ForEach(Sub(f) f.Enabled = True)
-    End Sub
-
-    ''' <summary>Presses a button of a form as a user would (see Rehabilitar).</summary>
-    Public Sub Clic(f As Form, boton As String)
-        Rehabilitar()
-        CType(Control(f, boton), Button).PerformClick()
     End Sub
 
     ''' <summary>An MDI child of frmMenu by form name, once the menu has opened it.</summary>

@@ -244,6 +244,18 @@ Public Class JobsATests
     End Sub
 
     <Test>
+    Public Sub A08_Salir_CierraLaVentanaPrincipalConSusPantallas()
+        Programa.Item(menu, "AyudaEventosDelSistemaToolStripMenuItem").PerformClick()
+        Dim pantalla = Programa.Hijo("frmArchivosEventos1")
+        Programa.Item(menu, "SalirToolStripMenuItem").PerformClick()
+        Application.DoEvents()
+        Assert.IsTrue(menu.IsDisposed)
+        Assert.IsTrue(pantalla.IsDisposed)
+        ' The tests after this one go on in a main window opened again.
+        Abrir()
+    End Sub
+
+    <Test>
     Public Sub A09_ExtenderLicencia_SinAutoridadDeLicenciasNoSeExtiendeNiSeGraba()
         ' The menu item shows this dialog and ends the program (End) when it comes back without a
         ' licence; the test shows the dialog as the item does and stops before that End.
@@ -297,6 +309,7 @@ Public Class JobsATests
     <Test>
     Public Sub A12_NumeroLicenciaHARDKey_SinLlaveNoSeEscribe()
         Programa.Mensajes.Clear()
+        Melrilia_Driver_HARDKey.mHARDKEY.HARDKEY_MENSAJE_ERROR = ""
         Programa.Ejecutar(Sub() Programa.Item(menu, "NúmeroLicenciaValriZaToolStripMenuItem").PerformClick())
         Assert.AreEqual(1, Programa.Mensajes.Count)
         StringAssert.StartsWith("No se encontró ninguna HARDKey", Melrilia_Driver_HARDKey.mHARDKEY.HARDKEY_MENSAJE_ERROR)

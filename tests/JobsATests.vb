@@ -124,6 +124,10 @@ Public Class JobsATests
         Assert.IsNull(Empresa("A02 EMPRESA"))
         Assert.AreEqual(StandIn.User, Empresa("SM").SelectSingleNode("USUARIO").InnerText)
         Assert.AreEqual(1, lista.Items.Count)
+        ' With one company again, a start opens it without asking.
+        GalveTor.oConfiguracionLocal.Init()
+        Programa.SM.GetType("SM.Module1").GetMethod("SeleccionaEmpresa").Invoke(Nothing, Nothing)
+        Assert.AreEqual("SM", BrimeLin.CONFIG_EMPRESA_ID)
     End Sub
 
     <Test>

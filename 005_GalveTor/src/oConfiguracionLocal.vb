@@ -482,7 +482,8 @@ Public Class oConfiguracionLocal
     Public Shared Sub QuitarEmpresa(id As String)
         Dim listaEmpresas As VB.Collection = oConfiguracionLocal.Empresas
         listaEmpresas.Remove(id)
-        ' Only that company's node goes: rebuilding EMPRESAS from the list would drop the elements it does not carry (USUARIO, APPWEB_*, PATH_DOCUMENTOS).
+        ' Only that company's node goes: rebuilding EMPRESAS from the list (Empresas) would drop the
+        ' elements the list does not carry (USUARIO, APPWEB_IP, APPWEB_PORT, PATH_DOCUMENTOS).
         Dim nodo As Xml.XmlNode = XmlConfiguracion.SelectSingleNode("//EMPRESAS/EMPRESA[@ID='" & id & "']")
         nodo.ParentNode.RemoveChild(nodo)
         Grabar()

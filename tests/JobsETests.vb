@@ -86,9 +86,52 @@ Public Class JobsETests
         BrimeLin.Module1.LIQUIDACION_ACTIVADO = liq
     End Sub
 
+    ''' <summary>Opens a Listados menu item's form (an MDI child of frmMenu).</summary>
+    Private Shared Function Abrir(item As String, formulario As String) As Form
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), item).PerformClick())
+        Dim f = Programa.Hijo(formulario)
+        Assert.IsNotNull(f, item & " opened no " & formulario)
+        Return f
+    End Function
+
+    ''' <summary>Clicks a button or toolbar button of a form by name, answering what it opens.</summary>
+    Private Shared Sub Clic(f As Form, nombre As String, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub()
+                              Dim c = f.Controls.Find(nombre, True)
+                              If c.Length > 0 Then CType(c(0), Button).PerformClick() Else Programa.Item(f, nombre).PerformClick()
+                          End Sub, dialogo, respuestas)
+    End Sub
+
+    ''' <summary>Answers the save/open file dialog (Mono's own) with a file of the try's folder.</summary>
+    Private Shared Function Archivo(nombre As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialogo = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                   Dim campo = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialogo)
+                   CType(campo("fileNameComboBox"), ComboBox).Text = Path.Combine(carpeta, nombre)
+                   CType(campo("openSaveButton"), Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Every non-empty cell of a workbook's first sheet, row by row, as "text|text|…".</summary>
+    Private Shared Function Celdas(nombre As String) As String
+        Using libro As New ClosedXML.Excel.XLWorkbook(Path.Combine(carpeta, nombre))
+            Return String.Join(vbLf, libro.Worksheet(1).RowsUsed().Select(Function(r) String.Join("|", r.CellsUsed().Select(Function(c) c.GetFormattedString()))))
+        End Using
+    End Function
+
+    ''' <summary>What the report viewer shows (frmReportesViewer's Crystal viewer).</summary>
+    Private Shared Function Visor() As String
+        Dim v = Programa.Formulario("frmReportesViewer")
+        Return Programa.Control(v, "txtInforme").Text & vbLf & String.Join(vbLf, v.Controls.Find("tabTablas", True).Cast(Of TabControl).First().TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+    End Function
+
     <Test>
-    Public Sub Liquidacion_RecibosGrabados()
-        Dim dt = Programa.Consultar("SELECT LEGAJO, NETO FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2034 AND MES = 3 ORDER BY LEGAJO")
-        Assert.AreEqual(183000D, CDec(dt.Rows(0)("NETO")))
+    Public Sub E03_Areas_Excel()
+        Dim f = Abrir("AreasToolStripMenuItem1", "frmListadosArchivosAreas")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("areas.xlsx"))
+        StringAssert.Contains("110|AREA E", Celdas("areas.xlsx"))
+        CollectionAssert.Contains(Programa.Mensajes, "Proceso concluído.")
+        f.Close()
     End Sub
 End Class

@@ -149,7 +149,7 @@ Public Class frmListadosArchivosAreas
                 If bExportOK Then
                     ' Opens the saved workbook with whatever program Windows associates with
                     ' .xlsx.
-                    Process.Start(sArch)
+                    AbrirArchivo(sArch)
                 End If
 
 

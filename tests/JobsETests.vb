@@ -30,6 +30,8 @@ Public Class JobsETests
         BrimeLin.oAREAS_PARTICIONES.INSERT(110, 1, "PARTICION E")
         BrimeLin.oGRUPOS_LIQUIDACION.INSERT(GRUPO)
         BrimeLin.oTIPOS_LIQUIDACION.INSERT(TIPO, 0, False, False)
+        BrimeLin.oCUENTAS.INSERT(110, "CUENTA E", Melrilia_Tipos_SM.TiposImputacionContableENUM.SUELDOS_Y_RETRIBUCIONES)
+        BrimeLin.oLISTAS_CR.INSERT(110, "LISTA E")
         Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Dim trs = cn.BeginTransaction()
@@ -40,6 +42,7 @@ Public Class JobsETests
             Legajo(trs, 11002, "GOMEZ E, ANA", 30111002)
             trs.Commit()
         End Using
+        BrimeLin.oLEGAJOS_FAMILIARES.INSERT(11001, "PEREZ E, LUCIA", "", "DNI", 50111001, New Date(2020, 2, 1), "FEMENINO", "ARGENTINA", "HIJO", "", 0, 0, "", New Date(2030, 1, 1), False, False, 0, True)
 
         liqMarzo = Liquidacion(3)
         BrimeLin.oCATEGORIAS.UPDATE(110, "CATEGORIA E", 220000D, 0D, "", 110)
@@ -48,7 +51,7 @@ Public Class JobsETests
 
     Private Shared Sub Concepto(trs As SqlClient.SqlTransaction, codigo As Long, descripcion As String, monto As String, porcentaje As String, clase As Melrilia_Tipos_SM.TiposConceptoENUM)
         BrimeLin.oCONCEPTOS.INSERT_CONCEPTOS(trs, codigo, descripcion, monto, "True", "True", "", "0", If(porcentaje = "", "0", porcentaje), "0", "0",
-                                             clase, False, Melrilia_Tipos_SM.TiposConceptoTCENUM.NO_APLICA, True, DBNull.Value, "2030/01", "9999/12", False, porcentaje <> "", False, "", "",
+                                             clase, False, Melrilia_Tipos_SM.TiposConceptoTCENUM.NO_APLICA, True, 110, "2030/01", "9999/12", False, porcentaje <> "", False, "", "",
                                              New Date(2030, 1, 1), 0, 0, False, False, False, False, False, False, False, False, False, False, False,
                                              0, False, "", "", "", New Collection From {TIPO}, New Collection From {"110"})
     End Sub
@@ -132,6 +135,94 @@ Public Class JobsETests
         Clic(f, "ExportarExcelToolStripButton", Archivo("areas.xlsx"))
         StringAssert.Contains("110|AREA E", Celdas("areas.xlsx"))
         CollectionAssert.Contains(Programa.Mensajes, "Proceso concluído.")
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E01_Personal_PadronPorAreaAExcel()
+        Dim f = Abrir("ListadosPersonalPadronToolStripMenuItem", "frmListadosPersonal")
+        Dim tc = CType(Programa.Control(f, "tc"), TabControl)
+        tc.SelectedTab = tc.TabPages("TabPageArea")
+        For Each it As ListViewItem In CType(Programa.Control(f, "lvAreas"), ListView).Items
+            it.Checked = it.SubItems(1).Text = "110"
+        Next
+        Clic(f, "ExcelToolStripButton", Archivo("padron.xlsx"))
+        Dim hoja = Celdas("padron.xlsx")
+        StringAssert.Contains("11001|PEREZ E, JUAN|20301110019", hoja)
+        StringAssert.Contains("AREA E|CATEGORIA E|CONVENIO E|PLANTA E", hoja)
+        Assert.AreEqual(2, hoja.Split(CChar(vbLf)).Count(Function(l) l.Contains("|AREA E|")), hoja)
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E02_Familiares_EnPantalla()
+        Dim f = Abrir("FamiliaresToolStripMenuItem", "frmListadosPersonalFamiliares")
+        Clic(f, "MostrarToolStripButton")
+        Dim dt = CType(CType(Programa.Control(f, "dg"), DataGridView).DataSource, DataTable)
+        Assert.AreEqual("PEREZ E, LUCIA", dt.Select("LEGAJO = 11001")(0)("NOMBRE"))
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E04_Cuentas_EnPantallaEImpresion()
+        Dim f = Abrir("CuentasToolStripMenuItem1", "frmListadosArchivosCuentas")
+        Clic(f, "MostrarToolStripButton")
+        Assert.AreEqual("CUENTA E", CType(CType(Programa.Control(f, "dg"), DataGridView).DataSource, DataTable).Select("CODIGO = 110")(0)("DESCRIPCION"))
+        Clic(f, "ImprimirToolStripButton")
+        StringAssert.StartsWith("crArchivosCuentas", Visor())
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E05_GruposLiquidacion_Excel()
+        Dim f = Abrir("GruposDeLiquidaciónToolStripMenuItem", "frmListadosArchivosGruposLiquidacion")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("grupos.xlsx"))
+        StringAssert.Contains(vbLf & GRUPO, Celdas("grupos.xlsx"))
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E06_ListasAcreditacion_Excel()
+        Dim f = Abrir("ListadosArchivosListasAcreditacionToolStripMenuItem", "frmListadosArchivosListas_cr")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("listas.xlsx"))
+        StringAssert.Contains("110|LISTA E", Celdas("listas.xlsx"))
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E07_Categorias_Excel()
+        Dim f = Abrir("CategoríasToolStripMenuItem1", "frmListadosArchivosCategorias")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("categorias.xlsx"))
+        StringAssert.Contains("110|CATEGORIA E", Celdas("categorias.xlsx"))
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E08_Convenios_Excel()
+        Dim f = Abrir("ConveniuosToolStripMenuItem", "frmListadosArchivosConvenios")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("convenios.xlsx"))
+        StringAssert.Contains("110|CONVENIO E", Celdas("convenios.xlsx"))
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E09_Conceptos_PantallaAgrupadaPorTipo()
+        Dim f = Abrir("ConceptosToolStripMenuItem", "frmListadosArchivosConceptos")
+        Dim tc = CType(Programa.Control(f, "tc"), TabControl)
+        tc.SelectedIndex = 1
+        For Each it As ListViewItem In CType(Programa.Control(f, "lvTipos"), ListView).Items
+            it.Checked = it.SubItems(1).Text = "2"
+        Next
+        Dim filas As New List(Of String)
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               Dim lv = CType(Programa.Control(p, "lv"), ListView)
+                                               lv.Items(0).Selected = True
+                                               For Each r As DataGridViewRow In CType(Programa.Control(p, "dg"), DataGridView).Rows
+                                                   filas.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue)))
+                                               Next
+                                               p.Close()
+                                           End Sub)
+        CollectionAssert.Contains(filas, "11002|JUBILACION E|110|CUENTA E|")
         f.Close()
     End Sub
 End Class

@@ -154,7 +154,7 @@ Public Class frmListadosArchivosCategorias
                 If bExportOK Then
                     ' Opens the saved workbook with whatever program Windows associates with
                     ' .xlsx.
-                    Process.Start(sArch)
+                    AbrirArchivo(sArch)
                 End If
 
 

@@ -214,7 +214,7 @@ Public Class frmListadosArchivosConceptos
 
             If blnARCHIVOAbierto Then
                 ' Opening the path starts the application associated with .xlsx files.
-                System.Diagnostics.Process.Start(strArchivo)
+                AbrirArchivo(strArchivo)
             End If
         End If
     End Sub
@@ -325,7 +325,7 @@ Public Class frmListadosArchivosConceptos
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             If blnARCHIVOAbierto Then
-                System.Diagnostics.Process.Start(strArchivo)
+                AbrirArchivo(strArchivo)
             End If
         End If
     End Sub
@@ -431,7 +431,7 @@ Public Class frmListadosArchivosConceptos
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             If blnARCHIVOAbierto Then
-                System.Diagnostics.Process.Start(strArchivo)
+                AbrirArchivo(strArchivo)
             End If
         End If
     End Sub

@@ -27,6 +27,8 @@ Public Class frmListadosArchivosConceptos_pantalla_agrupado_cuenta
                 ' SubItems(1) is the account code.
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO_CUENTA", Long.Parse(lv.SelectedItems(0).SubItems(1).Text))
                 da.Fill(dt)
+                ' Bound again so that the grid maps its columns to the ones Fill has just added (Mono maps them only on binding).
+                dg.DataSource = Nothing : dg.DataSource = bs
             End Using
         End Using
 

@@ -25,6 +25,8 @@ Public Class frmListadosArchivosConceptos_pantalla_agrupado_tipo
                     ' SubItems(1) is the TIPO column.
                     da.SelectCommand.Parameters.AddWithValue("@TIPO", lvi.SubItems(1).Text)
                     da.Fill(dt)
+                    ' Bound again so that the grid maps its columns to the ones Fill has just added (Mono maps them only on binding).
+                    dg.DataSource = Nothing : dg.DataSource = bs
                 End Using
             End Using
 

@@ -153,7 +153,7 @@ Public Class frmListadosArchivosConvenios
                 MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 If MostrarPlanilla Then
-                    Process.Start(ArchivoExcel)
+                    AbrirArchivo(ArchivoExcel)
                 End If
 
             End If

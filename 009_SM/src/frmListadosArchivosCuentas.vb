@@ -153,7 +153,7 @@ Public Class frmListadosArchivosCuentas
                 If bExportOK Then
                     ' Opens the saved workbook with whatever program Windows associates with
                     ' .xlsx.
-                    Process.Start(sArch)
+                    AbrirArchivo(sArch)
                 End If
 
 

@@ -118,7 +118,7 @@ Public Class frmListadosArchivosGruposLiquidacion
             oApp.Quit()
             oApp = Nothing
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            If bError = True Then Process.Start(sNombreArchivoExcel)
+            If bError = True Then AbrirArchivo(sNombreArchivoExcel)
         End If
     End Sub
 

@@ -124,7 +124,7 @@ Public Class frmListadosArchivosListas_cr
 
             ' The file is opened only when SaveAs succeeded, although the completion message is
             ' shown either way.
-            If Not cancelado Then Process.Start(nombre_archivo_excel)
+            If Not cancelado Then AbrirArchivo(nombre_archivo_excel)
         End If
     End Sub
 

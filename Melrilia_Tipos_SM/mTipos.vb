@@ -16,7 +16,8 @@ Public Module mTipos
         oficioApaisadoCalibri7SinFuncion = 5
         oficioVerticalCalibri8 = 6
         a4ApaisadoCalibri8 = 7
-        NUEVO = 8
+        ' The newest layout (the last one INICIALIZA writes), which the receipts mailed as PDF use.
+        NUEVO = a4ApaisadoCalibri8
         FORMULARIO_CONTINUO = 9
     End Enum
 

@@ -75,10 +75,10 @@ Public Class JobsETests
         Dim f = Programa.Formulario("frmMovimientosLiquidacionGlobal")
         Programa.Ejecutar(Sub() f.Show())
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdLiquidar"), Button).PerformClick())
-        Dim errores = CType(CType(Programa.Control(f, "dgErrores"), DataGridView).DataSource, DataView)
+        Dim errores = If(CType(CType(Programa.Control(f, "dgErrores"), DataGridView).DataSource, DataView), New DataView(New DataTable()))
         f.Close()
         Assert.AreEqual(2, Programa.Consultar("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & ANIO & " AND MES = " & mes & " AND LIQUIDACION = " & liq).Rows(0)(0),
-                        "payslips of " & mes & "/" & ANIO & ": " & String.Join(" | ", errores.Cast(Of DataRowView).Select(Function(r) r("COMENTARIOS").ToString())))
+                        "payslips of " & mes & "/" & ANIO & ": " & String.Join(" | ", errores.Cast(Of DataRowView).Select(Function(r) r("COMENTARIOS").ToString()).Concat(Programa.Mensajes)))
         Return liq
     End Function
 
@@ -123,6 +123,17 @@ Public Class JobsETests
         End Using
     End Function
 
+    ''' <summary>The text of a PDF (poppler's pdftotext).</summary>
+    Private Shared Function PdfTexto(pdf As Byte()) As String
+        Dim ruta = Path.Combine(carpeta, Guid.NewGuid().ToString("N") & ".pdf")
+        File.WriteAllBytes(ruta, pdf)
+        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & ruta & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim texto = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return texto
+        End Using
+    End Function
+
     ''' <summary>What the report viewer shows (frmReportesViewer's Crystal viewer).</summary>
     Private Shared Function Visor() As String
         Dim v = Programa.Formulario("frmReportesViewer")
@@ -137,6 +148,50 @@ Public Class JobsETests
         CollectionAssert.Contains(Programa.Mensajes, "Proceso concluído.")
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' A real SMTP server on 127.0.0.1 (Debian's python3-aiosmtpd, printing what it receives),
+    ''' set in the program's SMTP settings as Archivos > Servidor SMTP saves them. Dispose stops it.
+    ''' </summary>
+    Private Class ServidorSmtp
+        Implements IDisposable
+        Const PUERTO As Integer = 2587
+        Private ReadOnly proceso As Process
+        Private ReadOnly texto As New Text.StringBuilder
+
+        Sub New()
+            proceso = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & PUERTO) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            AddHandler proceso.OutputDataReceived, Sub(o, e)
+                                                       SyncLock texto
+                                                           texto.AppendLine(e.Data)
+                                                       End SyncLock
+                                                   End Sub
+            proceso.BeginOutputReadLine()
+            For i = 1 To 50
+                Try
+                    Using c As New Net.Sockets.TcpClient("127.0.0.1", PUERTO)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            BrimeLin.oPARAMETROS.UPDATE_SMTP("sueldos@correo.example", "", "", "127.0.0.1", PUERTO, False, "SUELDOS")
+        End Sub
+
+        ''' <summary>The messages received so far, as the server printed them.</summary>
+        Function Recibido() As String
+            Threading.Thread.Sleep(300)
+            SyncLock texto
+                Return texto.ToString()
+            End SyncLock
+        End Function
+
+        Sub Dispose() Implements IDisposable.Dispose
+            proceso.Kill()
+            proceso.WaitForExit()
+        End Sub
+    End Class
 
     <Test>
     Public Sub E01_Personal_PadronPorAreaAExcel()
@@ -224,5 +279,46 @@ Public Class JobsETests
                                            End Sub)
         CollectionAssert.Contains(filas, "11002|JUBILACION E|110|CUENTA E|")
         f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E11_Recibos_ImprimirTodos()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("RecibosToolStripMenuItem", "frmListadosMovimientosLiquidacionRecibos")
+        Dim informe As String = ""
+        Clic(f, "ImprimirTodoToolStripButton", Sub(v)
+                                                   informe = Visor()
+                                                   v.Close()
+                                               End Sub)
+        StringAssert.StartsWith("crReciboA4VerticalNarrow8", informe)
+        StringAssert.Contains("REGISTROS (4)", informe)
+        StringAssert.Contains("LIQUIDACIONES_RECIBOS (2)", informe)
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E12_Recibos_EnviarPorMail()
+        Activar(3, liqMarzo)
+        Using smtp As New ServidorSmtp
+            Dim f = Abrir("RecibosToolStripMenuItem", "frmListadosMovimientosLiquidacionRecibos")
+            Dim dg = CType(Programa.Control(f, "dg"), DataGridView)
+            dg.ClearSelection()
+            dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 11001).Selected = True
+            Dim errores As String = ""
+            Clic(f, "MailToolStripButton", Sub(e)
+                                               errores = e.Name
+                                               e.Close()
+                                           End Sub)
+            f.Close()
+            Assert.AreEqual("", errores)
+            CollectionAssert.Contains(Programa.Mensajes, "Proceso concluido.")
+            Dim correo = smtp.Recibido()
+            StringAssert.Contains("To: e11001@correo.example", correo)
+            Dim adjunto = "filename=""RECIBO PERIODO 2034_03 LIQ " & liqMarzo.ToString("00") & " LEG 11001.PDF"""
+            StringAssert.Contains(adjunto, correo)
+            Dim base64 = correo.Substring(correo.IndexOf(adjunto) + adjunto.Length).Trim().Split({"--"}, StringSplitOptions.None)(0)
+            StringAssert.Contains("PEREZ E, JUAN", PdfTexto(Convert.FromBase64String(base64)))
+            Assert.AreEqual("e11001@correo.example", Programa.Consultar("SELECT MAIL FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2034 AND MES = 3 AND LEGAJO = 11001").Rows(0)(0))
+        End Using
     End Sub
 End Class

@@ -12,9 +12,11 @@ Public Class JobsETests
     Const ANIO As Short = 2034
     Const GRUPO As String = "GRUPO E"
     Const TIPO As String = "MENSUAL E"
+    Const TIPO_F1357 As String = "MENSUAL F1357 E"
     Shared carpeta As String
-    ''' <summary>The liquidation numbers the program gave March and April 2034.</summary>
-    Shared liqMarzo, liqAbril As Short
+    ''' <summary>The liquidation numbers the program gave March, April and May 2034 (May's type
+    ''' computes the income tax and its F.1357).</summary>
+    Shared liqMarzo, liqAbril, liqMayo As Short
 
     <OneTimeSetUp>
     Public Sub Liquidar()
@@ -30,6 +32,7 @@ Public Class JobsETests
         BrimeLin.oAREAS_PARTICIONES.INSERT(110, 1, "PARTICION E")
         BrimeLin.oGRUPOS_LIQUIDACION.INSERT(GRUPO)
         BrimeLin.oTIPOS_LIQUIDACION.INSERT(TIPO, 0, False, False)
+        BrimeLin.oTIPOS_LIQUIDACION.INSERT(TIPO_F1357, 0, False, True)
         BrimeLin.oCUENTAS.INSERT(110, "CUENTA E", Melrilia_Tipos_SM.TiposImputacionContableENUM.SUELDOS_Y_RETRIBUCIONES)
         BrimeLin.oLISTAS_CR.INSERT(110, "LISTA E")
         Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
@@ -40,6 +43,10 @@ Public Class JobsETests
             Concepto(trs, 11003, "ADICIONAL E", "5000", "", Melrilia_Tipos_SM.TiposConceptoENUM.No_Remunerativo)
             Legajo(trs, 11001, "PEREZ E, JUAN", 30111001)
             Legajo(trs, 11002, "GOMEZ E, ANA", 30111002)
+            ' The income tax tables of May 2034 (Archivos > Ganancias): one bracket of 10 %.
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2034/05", 1, 999999999D, 0D, 10D, 0D)
+            BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.INSERT(trs, "2034/05", 0D, 0D, 0D, 0D, 0D, 0D)
+            BrimeLin.oGANANCIAS_DEDUCCIONES.INSERT(trs, "2034/05", 1, 100000D, 0D, 0D, 0D, 0D, 200000D)
             trs.Commit()
         End Using
         BrimeLin.oLEGAJOS_FAMILIARES.INSERT(11001, "PEREZ E, LUCIA", "", "DNI", 50111001, New Date(2020, 2, 1), "FEMENINO", "ARGENTINA", "HIJO", "", 0, 0, "", New Date(2030, 1, 1), False, False, 0, True)
@@ -47,13 +54,17 @@ Public Class JobsETests
         liqMarzo = Liquidacion(3)
         BrimeLin.oCATEGORIAS.UPDATE(110, "CATEGORIA E", 220000D, 0D, "", 110)
         liqAbril = Liquidacion(4)
+        Dim calcular = BrimeLin.oPARAMETROS.SELECT_GANANCIAS_CALCULAR()
+        BrimeLin.oPARAMETROS.UPDATE_GANANCIAS_CALCULAR(True)
+        liqMayo = Liquidacion(5, TIPO_F1357)
+        BrimeLin.oPARAMETROS.UPDATE_GANANCIAS_CALCULAR(calcular)
     End Sub
 
     Private Shared Sub Concepto(trs As SqlClient.SqlTransaction, codigo As Long, descripcion As String, monto As String, porcentaje As String, clase As Melrilia_Tipos_SM.TiposConceptoENUM)
         BrimeLin.oCONCEPTOS.INSERT_CONCEPTOS(trs, codigo, descripcion, monto, "True", "True", "", "0", If(porcentaje = "", "0", porcentaje), "0", "0",
                                              clase, False, Melrilia_Tipos_SM.TiposConceptoTCENUM.NO_APLICA, True, 110, "2030/01", "9999/12", False, porcentaje <> "", False, "", "",
                                              New Date(2030, 1, 1), 0, 0, False, False, False, False, False, False, False, False, False, False, False,
-                                             0, False, "", "", "", New Collection From {TIPO}, New Collection From {"110"})
+                                             0, False, "", "", "", New Collection From {TIPO, TIPO_F1357}, New Collection From {"110"})
     End Sub
 
     Private Shared Sub Legajo(trs As SqlClient.SqlTransaction, legajo As Long, nombre As String, documento As Long)
@@ -66,10 +77,10 @@ Public Class JobsETests
 
     ''' <summary>Creates the month's liquidation of group E, activates it and runs the program's
     ''' payroll on it (Liquidar on frmMovimientosLiquidacionGlobal).</summary>
-    Private Shared Function Liquidacion(mes As Short) As Short
+    Private Shared Function Liquidacion(mes As Short, Optional tipo_liquidacion As String = TIPO) As Short
         Dim liq As Short
         Dim desde = New Date(ANIO, mes, 1)
-        BrimeLin.oLIQUIDACIONES.INSERT(ANIO, mes, liq, "SUELDOS E " & mes, desde.AddMonths(1).AddDays(-1), TIPO, GRUPO, desde.AddMonths(1).AddDays(4), "POSADAS", "",
+        BrimeLin.oLIQUIDACIONES.INSERT(ANIO, mes, liq, "SUELDOS E " & mes, desde.AddMonths(1).AddDays(-1), tipo_liquidacion, GRUPO, desde.AddMonths(1).AddDays(4), "POSADAS", "",
                                        False, 0, desde, desde.AddMonths(1).AddDays(-1), desde.AddMonths(1).AddDays(4))
         Activar(mes, liq)
         Dim f = Programa.Formulario("frmMovimientosLiquidacionGlobal")
@@ -294,6 +305,20 @@ Public Class JobsETests
         StringAssert.Contains("REGISTROS (4)", informe)
         StringAssert.Contains("LIQUIDACIONES_RECIBOS (2)", informe)
         f.Close()
+    End Sub
+
+    <Test>
+    Public Sub E13_Recibos_RetencionGananciasF1357()
+        Activar(5, liqMayo)
+        Dim f = Abrir("RecibosToolStripMenuItem", "frmListadosMovimientosLiquidacionRecibos")
+        Clic(f, "ImprimirGananciasToolStripButton2")
+        Dim informe = Visor()
+        Programa.Formulario("frmReportesViewer").Close()
+        f.Close()
+        Assert.AreEqual(2, Programa.Consultar("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_GANANCIAS WHERE ANIO = 2034 AND MES = 5").Rows(0)(0))
+        StringAssert.StartsWith("crReciboF1357", informe, String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("PERIODO = 05/2034", informe)
+        StringAssert.Contains("LEGAJOS (1)", informe)
     End Sub
 
     <Test>

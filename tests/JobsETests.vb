@@ -322,6 +322,33 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E14_Recibos_WebServiceWSSM_SinServicio()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("RecibosToolStripMenuItem", "frmListadosMovimientosLiquidacionRecibos")
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() Programa.Item(f, "CargarRecibosToolStripMenuItem").PerformClick(), Nothing, {DialogResult.Yes})
+        Dim ws = Programa.Hijo("frmHerramientas_webservice_WSSM_liquidaciones")
+        Assert.AreEqual(2, CType(Programa.Control(ws, "dg"), DataGridView).SelectedRows.Count)
+        ws.Close()
+        f.Close()
+        Assert.AreEqual(2, Programa.Mensajes.Count, String.Join(" | ", Programa.Mensajes))
+        StringAssert.StartsWith("Error al subir los datos del recibo.", Programa.Mensajes(1))
+    End Sub
+
+    <Test>
+    Public Sub E15_UsuariosWebServiceWSSM_SinServicio()
+        Dim f = Programa.Formulario("frmHerramientas_webservice_WSSM_usuarios")
+        f.MdiParent = Programa.AbrirMenu()
+        f.Show()
+        Dim dg = CType(Programa.Control(f, "dg"), DataGridView)
+        dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 11001).Selected = True
+        Clic(f, "SubirUsuarioToolStripButton1", Nothing, {DialogResult.Yes})
+        f.Close()
+        StringAssert.StartsWith("No se pudieron cargar todos los registros.", Programa.Mensajes(1))
+        Assert.AreEqual("0 de 0 registros han sido subidos.", Programa.Mensajes(2))
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

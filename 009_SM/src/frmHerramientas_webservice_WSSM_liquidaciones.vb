@@ -60,8 +60,8 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
     Private Sub SubirPeriodoToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles SubirPeriodoToolStripButton1.Click
         Dim ws As New WSSM.WSSM
-        ws.LOGIN("SM", "<WS_PASSWORD>")
         Try
+            ws.LOGIN("SM", "<WS_PASSWORD>")
             If ws.LIQUIDACIONES_EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) Then
                 oMessageBox.MostrarError("Registro existente.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
@@ -78,8 +78,8 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
     Private Sub BorrarPeriodoToolStripButton2_Click(sender As System.Object, e As System.EventArgs) Handles BorrarPeriodoToolStripButton2.Click
         Dim ws = New WSSM.WSSM
-        ws.LOGIN("SM", "<WS_PASSWORD>")
         Try
+            ws.LOGIN("SM", "<WS_PASSWORD>")
             If Not ws.LIQUIDACIONES_EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) Then
                 oMessageBox.MostrarError("Registro inexistente.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
@@ -105,8 +105,8 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         If msg = Windows.Forms.DialogResult.No Then Return
 
         Dim ws = New WSSM.WSSM
-        ws.LOGIN("SM", "<WS_PASSWORD>")
         Try
+            ws.LOGIN("SM", "<WS_PASSWORD>")
             If ws.RECIBOS_COUNT(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) = 0 Then
                 oMessageBox.MostrarError("No se encontraron registros en el web service correspondiente al período.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
@@ -139,7 +139,12 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         If msg = Windows.Forms.DialogResult.No Then Return
 
         Dim ws = New WSSM.WSSM
-        ws.LOGIN("SM", "<WS_PASSWORD>")
+        Try
+            ws.LOGIN("SM", "<WS_PASSWORD>")
+        Catch ex As Exception
+            oMessageBox.MostrarExepcion("Error al subir los datos del recibo.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Subir recibos.", ex, "Revise las conexiones a Internet y reintente.")
+            Return
+        End Try
         Me.Cursor = Cursors.WaitCursor
         PBToolStripProgressBar1.Minimum = 0
         PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count
@@ -241,11 +246,11 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         If msg = Windows.Forms.DialogResult.No Then Return
 
         Dim ws = New WSSM.WSSM
-        ws.LOGIN("SM", "<WS_PASSWORD>")
         Dim tmpContador As Integer = 0
         Dim tmpCuantosGrabados As Integer = 0
 
         Try
+            ws.LOGIN("SM", "<WS_PASSWORD>")
             Me.Cursor = Cursors.WaitCursor
             PBToolStripProgressBar1.Minimum = 0
             PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count
@@ -321,11 +326,11 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         If msg = Windows.Forms.DialogResult.No Then Return
 
         Dim ws = New WSSM.WSSM
-        ws.LOGIN("SM", "<WS_PASSWORD>")
         Dim tmpContador As Integer = 0
         Dim tmpCuantosGrabados As Integer = 0
 
         Try
+            ws.LOGIN("SM", "<WS_PASSWORD>")
             Me.Cursor = Cursors.WaitCursor
             PBToolStripProgressBar1.Minimum = 0
             PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count

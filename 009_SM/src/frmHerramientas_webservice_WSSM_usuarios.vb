@@ -181,10 +181,10 @@ Public Class frmHerramientas_webservice_WSSM_usuarios
                         , "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
 
         Dim oWS_WSSM As New WSSM.WSSM
-        oWS_WSSM.LOGIN("SM", "indatabase")
 
         Dim iRegistros As Integer = 0, iCargados As Integer = 0
         Try
+            oWS_WSSM.LOGIN("SM", "indatabase")
             Me.Cursor = Cursors.WaitCursor
 
             PBToolStripProgressBar1.Minimum = 0

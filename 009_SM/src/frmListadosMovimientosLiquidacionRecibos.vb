@@ -347,4 +347,29 @@ Public Class frmListadosMovimientosLiquidacionRecibos
             frmReportesViewer.Show()
         End If
     End Sub
+
+    ''' <summary>
+    ''' The Web Service WSSM items act on the active period through the WSSM liquidations form,
+    ''' opened beside this one: delete the period, upload all its receipts, delete them all.
+    ''' </summary>
+    Private Sub BorrarPeríodoActualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarPeríodoActualToolStripMenuItem.Click
+        WebServiceWSSM().BorrarPeriodoToolStripButton2.PerformClick()
+    End Sub
+
+    Private Sub CargarRecibosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CargarRecibosToolStripMenuItem.Click
+        With WebServiceWSSM()
+            For Each dgr As DataGridViewRow In .dg.Rows : dgr.Selected = True : Next
+            .SubirRecibosToolStripButton1.PerformClick()
+        End With
+    End Sub
+
+    Private Sub BorrarTodosLosRecibosDelPeríodoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarTodosLosRecibosDelPeríodoToolStripMenuItem.Click
+        WebServiceWSSM().BorrarRecibosTodosToolStripButton1.PerformClick()
+    End Sub
+
+    Private Function WebServiceWSSM() As frmHerramientas_webservice_WSSM_liquidaciones
+        frmHerramientas_webservice_WSSM_liquidaciones.MdiParent = MdiParent
+        frmHerramientas_webservice_WSSM_liquidaciones.Show()
+        Return frmHerramientas_webservice_WSSM_liquidaciones
+    End Function
 End Class

@@ -349,6 +349,21 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E16_RecibosRDLC_ImprimirTodos()
+        Activar(4, liqAbril)
+        Dim f = Programa.Formulario("frmListadosMovimientosLiquidacionRecibosRDLC")
+        f.MdiParent = Programa.AbrirMenu()
+        f.Show()
+        Dim origenes As String = ""
+        Clic(f, "ImprimirTodoToolStripButton", Sub(v)
+                                                   origenes = String.Join("|", v.Controls.Find("tabOrigenes", True).Cast(Of TabControl).First().TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+                                                   v.Close()
+                                               End Sub)
+        f.Close()
+        Assert.AreEqual("DataSetRECIBOS (6)|DataSetREGISTROS (2)", origenes)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

@@ -81,7 +81,9 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
   Private Sub ImprimirTodoToolStripButton_Click(sender As Object, e As EventArgs) Handles ImprimirTodoToolStripButton.Click
     If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR LEGAJO - LIQUIDACIONES POR LEGAJO") = False Then Exit Sub
 
-    dg.SelectAll()
+    ' Every row is selected as a row: SelectAll selects only the cells in this grid's selection
+    ' mode, and printing takes the selected rows.
+    For Each dgr As DataGridViewRow In dg.Rows : dgr.Selected = True : Next
     ImprimirSeleccionToolStripButton_Click(sender, e)
   End Sub
 

@@ -145,10 +145,13 @@ Public Class JobsETests
         End Using
     End Function
 
-    ''' <summary>What the report viewer shows (frmReportesViewer's Crystal viewer).</summary>
+    ''' <summary>What the report viewer shows (frmReportesViewer's Crystal viewer), read as the
+    ''' user reads it before closing the window.</summary>
     Private Shared Function Visor() As String
         Dim v = Programa.Formulario("frmReportesViewer")
-        Return Programa.Control(v, "txtInforme").Text & vbLf & String.Join(vbLf, v.Controls.Find("tabTablas", True).Cast(Of TabControl).First().TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        Dim texto = Programa.Control(v, "txtInforme").Text & vbLf & String.Join(vbLf, v.Controls.Find("tabTablas", True).Cast(Of TabControl).First().TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        v.Close()
+        Return texto
     End Function
 
     <Test>
@@ -299,7 +302,6 @@ Public Class JobsETests
         Dim informe As String = ""
         Clic(f, "ImprimirTodoToolStripButton", Sub(v)
                                                    informe = Visor()
-                                                   v.Close()
                                                End Sub)
         StringAssert.StartsWith("crReciboA4VerticalNarrow8", informe)
         StringAssert.Contains("REGISTROS (4)", informe)
@@ -313,7 +315,6 @@ Public Class JobsETests
         Dim f = Abrir("RecibosToolStripMenuItem", "frmListadosMovimientosLiquidacionRecibos")
         Clic(f, "ImprimirGananciasToolStripButton2")
         Dim informe = Visor()
-        Programa.Formulario("frmReportesViewer").Close()
         f.Close()
         Assert.AreEqual(2, Programa.Consultar("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_GANANCIAS WHERE ANIO = 2034 AND MES = 5").Rows(0)(0))
         StringAssert.StartsWith("crReciboF1357", informe, String.Join(" | ", Programa.Mensajes))

@@ -365,6 +365,30 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E17_PlanillaLiquidacionHaberes_Excel()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("LisadosLiquidacionPlanillaLiquidacionHaberesToolStripMenuItem", "frmListadosMovimientosLiquidacionPlanillaLiquidacionHaberes")
+        Assert.AreEqual("2034/03-" & liqMarzo.ToString("00"), Programa.Control(f, "txtPeriodo").Text)
+        Clic(f, "ExcelToolStripButton", Archivo("haberes.xlsx"))
+        f.Close()
+        Dim hoja = Celdas("haberes.xlsx")
+        StringAssert.Contains("11001|PEREZ E, JUAN|20301110019|178000|0|5000|0|0|183000", hoja)
+        StringAssert.EndsWith(vbLf & "356000|0|10000|0|0|366000", hoja)
+    End Sub
+
+    <Test>
+    Public Sub E18_PlanillaImputacionContable_Impresion()
+        Activar(4, liqAbril)
+        Dim f = Abrir("ListadosImputacionContableToolStripMenuItem11", "frmListadosMovimientosLiquidacionPlanillaImputacionContable")
+        Dim informe As String = ""
+        Clic(f, "ImpresoraToolStripButton", Sub(v) informe = Visor())
+        f.Close()
+        StringAssert.StartsWith("crPlanillaImputacionContable", informe)
+        StringAssert.Contains("TABLA_AREAS (1)", informe)
+        StringAssert.Contains("MES = 4", informe)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

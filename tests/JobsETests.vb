@@ -134,6 +134,17 @@ Public Class JobsETests
         End Using
     End Function
 
+    ''' <summary>Selects a form's tab by its caption.</summary>
+    Private Shared Sub Pestania(f As Form, texto As String)
+        Dim tc = CType(Programa.Control(f, "tc"), TabControl)
+        tc.SelectedTab = tc.TabPages.Cast(Of TabPage).First(Function(p) p.Text = texto)
+    End Sub
+
+    ''' <summary>A grid's rows as the user reads them: the shown cells joined by "|".</summary>
+    Private Shared Function Renglones(dg As DataGridView) As List(Of String)
+        Return dg.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Visible).Select(Function(c) c.FormattedValue))).ToList()
+    End Function
+
     ''' <summary>The text of a PDF (poppler's pdftotext).</summary>
     Private Shared Function PdfTexto(pdf As Byte()) As String
         Dim ruta = Path.Combine(carpeta, Guid.NewGuid().ToString("N") & ".pdf")
@@ -386,6 +397,25 @@ Public Class JobsETests
         StringAssert.StartsWith("crPlanillaImputacionContable", informe)
         StringAssert.Contains("TABLA_AREAS (1)", informe)
         StringAssert.Contains("MES = 4", informe)
+    End Sub
+
+    <Test>
+    Public Sub E19_TotalesGeneralesLiquidacion_PantallaPorArea()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("LiquidacionesTotalesGeneralesToolStripMenuItem", "frmListadosMovimientosLiquidacionTotalesGenerales")
+        Pestania(f, "Agrupado por Area")
+        Dim filas As New List(Of String)
+        Dim neto As String = ""
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               CType(Programa.Control(p, "lv"), ListView).Items(0).Selected = True
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               neto = Programa.Control(p, "txtTotal_neto").Text
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.AreEqual("366.000,00", neto)
+        Assert.AreEqual(3, filas.Count, String.Join(vbLf, filas))
+        StringAssert.Contains("JUBILACION E", filas(1))
     End Sub
 
     <Test>

@@ -419,6 +419,25 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E20_PadronLiquidacion_PantallaPorCategoria()
+        Activar(4, liqAbril)
+        Dim f = Abrir("PadrónDeLiquidaciónToolStripMenuItem", "frmListadosMovimientosLiquidacionPadronLiquidacion")
+        CType(Programa.Control(f, "tc"), TabControl).SelectedTab = CType(Programa.Control(f, "TabPageCategoria"), TabPage)
+        For Each it As ListViewItem In CType(Programa.Control(f, "lvCategorias"), ListView).Items
+            it.Checked = it.SubItems(1).Text = "110"
+        Next
+        Dim filas As New List(Of String)
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               CType(Programa.Control(p, "lv"), ListView).Items(0).Selected = True
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.AreEqual(2, filas.Count, String.Join(vbLf, filas))
+        StringAssert.Contains("11001|PEREZ E, JUAN|20301110019|CATEGORIA E|PLANTA E|AREA E", String.Join(vbLf, filas))
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

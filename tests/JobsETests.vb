@@ -438,6 +438,18 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E21_LibroSueldosLiquidacion_Excel()
+        Activar(4, liqAbril)
+        Dim f = Abrir("LibroSueldosLiquidacionToolStripMenuItem8", "frmListadosMovimientosLiquidacionLibroSueldos")
+        Clic(f, "ExcelToolStripButton1", Archivo("libro.xlsx"))
+        f.Close()
+        Assert.AreEqual(1, Programa.Mensajes.Count, String.Join(" | ", Programa.Mensajes))
+        Dim hoja = Celdas("libro.xlsx")
+        StringAssert.Contains("11001|PEREZ E, JUAN|20301110019|CATEGORIA E|11002|JUBILACION E|0|24200", hoja)
+        StringAssert.EndsWith(vbLf & "450000|48400", hoja)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

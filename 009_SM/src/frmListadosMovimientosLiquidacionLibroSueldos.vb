@@ -723,7 +723,7 @@ Public Class frmListadosMovimientosLiquidacionLibroSueldos
             ' The workbook is written to the chosen path before it is opened.
             oListados_movimientos_liquidacion_libro_sueldos.GenerarXLSx(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), strArchivo)
             ' Opens the saved file with the program associated with .xlsx.
-            Process.Start(strArchivo)
+            AbrirArchivo(strArchivo)
 
         End If
 

@@ -113,7 +113,17 @@ Public Class JobsETests
         Programa.Mensajes.Clear()
         Programa.Ejecutar(Sub()
                               Dim c = f.Controls.Find(nombre, True)
-                              If c.Length > 0 Then CType(c(0), Button).PerformClick() Else Programa.Item(f, nombre).PerformClick()
+                              If c.Length = 0 Then
+                                  Programa.Item(f, nombre).PerformClick()
+                                  Return
+                              End If
+                              ' The user first brings up the tab the button is on.
+                              Dim p = c(0).Parent
+                              While p IsNot Nothing
+                                  If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+                                  p = p.Parent
+                              End While
+                              CType(c(0), Button).PerformClick()
                           End Sub, dialogo, respuestas)
     End Sub
 
@@ -127,10 +137,11 @@ Public Class JobsETests
                End Sub
     End Function
 
-    ''' <summary>Every non-empty cell of a workbook's first sheet, row by row, as "text|text|…".</summary>
+    ''' <summary>Every non-empty cell of a workbook's first sheet, row by row, as "text|text|…" (a
+    ''' formula by its value).</summary>
     Private Shared Function Celdas(nombre As String) As String
         Using libro As New ClosedXML.Excel.XLWorkbook(Path.Combine(carpeta, nombre))
-            Return String.Join(vbLf, libro.Worksheet(1).RowsUsed().Select(Function(r) String.Join("|", r.CellsUsed().Select(Function(c) c.GetFormattedString()))))
+            Return String.Join(vbLf, libro.Worksheet(1).RowsUsed().Select(Function(r) String.Join("|", r.CellsUsed().Select(Function(c) If(c.HasFormula, CStr(c.Value), c.GetFormattedString())))))
         End Using
     End Function
 
@@ -447,6 +458,28 @@ Public Class JobsETests
         Dim hoja = Celdas("libro.xlsx")
         StringAssert.Contains("11001|PEREZ E, JUAN|20301110019|CATEGORIA E|11002|JUBILACION E|0|24200", hoja)
         StringAssert.EndsWith(vbLf & "450000|48400", hoja)
+    End Sub
+
+    <Test>
+    Public Sub E22_ExportarLiquidacionXLSX_ConPlantilla()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ExportarAExcelToolStripMenuItem", "frmListadosMovimientosExportarLiquidacionXLSX")
+        Clic(f, "cmdAgregarCampos", Sub(d)
+                                        Programa.Item(d, "DatosLegajosToolStripButton").PerformClick()
+                                        For Each it As ListViewItem In CType(Programa.Control(d, "lv"), ListView).Items
+                                            it.Checked = it.Name = "LEGAJO" OrElse it.Name = "NOMBRE"
+                                        Next
+                                        CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                    End Sub)
+        Clic(f, "cmdAgregarTotalTipo", Sub(d)
+                                           CType(Programa.Control(d, "chkTotaliza"), CheckBox).Checked = True
+                                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                       End Sub)
+        Clic(f, "GenerarToolStripButton", Archivo("plantilla.xlsx"))
+        f.Close()
+        Dim hoja = Celdas("plantilla.xlsx")
+        StringAssert.Contains("11001|PEREZ E, JUAN|200000", hoja)
+        StringAssert.EndsWith("|400000", hoja)
     End Sub
 
     <Test>

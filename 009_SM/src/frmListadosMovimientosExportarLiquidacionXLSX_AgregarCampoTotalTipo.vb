@@ -74,12 +74,13 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_AgregarCampoTotalTipo
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        ' Hide keeps the form alive so the caller can read the selection and chkTotaliza.
+        ' Close only hides a dialog shown with ShowDialog, so the caller can read the selection and
+        ' chkTotaliza; Hide would leave the forms it disabled disabled under Mono.
         cancelado = False
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

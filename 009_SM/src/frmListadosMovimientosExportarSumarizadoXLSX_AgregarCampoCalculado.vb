@@ -44,13 +44,13 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampoCalculado
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        ' Hide, not Close, keeps the selections readable by the caller.
+        ' Close only hides a dialog shown with ShowDialog: the selections stay readable by the caller.
         cancelado = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -40,12 +40,12 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampos_periodos
             Exit Sub
         End If
         cancelado = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -483,6 +483,40 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E23_SaldosLiquidacion_EnPantalla()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ListadosSaldosLiquidacionToolStripMenuItem", "frmListados_movimientos_saldos_liquidacion")
+        Dim filas As New List(Of String)
+        Dim saldo As String = ""
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               saldo = Programa.Control(p, "txtTotal_saldo").Text
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.AreEqual("366.000,00", saldo)
+        StringAssert.Contains("PEREZ E, JUAN", filas(1))
+        StringAssert.Contains("183.000,00", filas(1))
+    End Sub
+
+    <Test>
+    Public Sub E28_SaldosMensual_EnPantalla()
+        Activar(4, liqAbril)
+        Dim f = Abrir("ListadoDeSaldosToolStripMenuItem", "frmListados_movimientos_saldos_mensual")
+        Assert.AreEqual("2034/04", Programa.Control(f, "txtPeriodo").Text)
+        Dim filas As New List(Of String)
+        Dim neto As String = ""
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               neto = Programa.Control(p, "txtTotal_neto").Text
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.AreEqual("401.600,00", neto, String.Join(vbLf, filas))
+        Assert.AreEqual(2, filas.Count)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

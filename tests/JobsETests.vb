@@ -517,6 +517,36 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E24_MensualListadoPorConcepto_PdfPorMail()
+        Activar(4, liqAbril)
+        Using smtp As New ServidorSmtp
+            Dim f = Abrir("ListadosMovimientosMensualesConceptosToolStripMenuItem", "frmListadosMovimientosMensualListadoConceptos")
+            Assert.AreEqual("2034/04", Programa.Control(f, "txtPeriodo").Text)
+            Programa.Control(f, "txtCodigo").Text = "11002"
+            Pestania(f, "No agrupado")
+            Clic(f, "MailToolStripButton1", Sub(d)
+                                                If d.Name = "frmReportesSendMail" Then
+                                                    Programa.Control(d, "txtDestinos").Text = "contable@correo.example"
+                                                    Programa.Control(d, "txtSubject").Text = "JUBILACION ABRIL"
+                                                    Programa.Control(d, "txtBody").Text = "Adjunto."
+                                                    CType(Programa.Control(d, "RadioButtonPDF"), RadioButton).Checked = True
+                                                    CType(Programa.Control(d, "cmdEnviar"), Button).PerformClick()
+                                                Else
+                                                    Archivo("concepto.pdf")(d)
+                                                End If
+                                            End Sub)
+            f.Close()
+            CollectionAssert.AreEqual({"Proceso concluido."}, Programa.Mensajes)
+            Dim correo = smtp.Recibido()
+            StringAssert.Contains("To: contable@correo.example", correo)
+            StringAssert.Contains("filename=concepto.pdf", correo.Replace("""", ""))
+            Dim texto = PdfTexto(File.ReadAllBytes(Path.Combine(carpeta, "concepto.pdf")))
+            StringAssert.Contains("crListadoMensualConceptos", texto)
+            StringAssert.Contains("CODIGO = 11002", texto)
+        End Using
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

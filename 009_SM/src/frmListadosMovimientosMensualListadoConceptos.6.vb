@@ -238,9 +238,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                     Case TabPageLiquidacion.Name
                         GrabarExcelAgrupadoLiquidacion(sDefault)
                 End Select
-                ' Opens the saved file with the program associated with its extension. A failure
-                ' here or while writing is caught and shown as a message.
-                Diagnostics.Process.Start(sDefault)
+                ' Opens the saved file with the program associated with its extension (where there
+                ' is none, AbrirArchivo says where it was saved). A failure while writing is caught
+                ' and shown as a message.
+                AbrirArchivo(sDefault)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try

@@ -326,15 +326,15 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                     Case "Agrupado por Planilla"
                         GrabarPDFAgrupadoPlanilla(mPathName)
                     Case "No agrupado"
-                        GrabarExcelAgrupadoPlanilla(mPathName)
+                        GrabarPDFNoagrupado(mPathName)
                     Case "Agrupado por Area"
-                        GrabarExcelAgrupadoArea(mPathName)
+                        GrabarPDFAgrupadoArea(mPathName)
                     Case "Agrupado por Categoria"
-                        GrabarExcelAgrupadoCategoria(mPathName)
+                        GrabarPDFAgrupadoCategoria(mPathName)
                     Case "Agrupado por Situación de Revista"
-                        GrabarExcelAgrupadoSituacion(mPathName)
+                        GrabarPDFAgrupadoSituacion(mPathName)
                     Case "Agrupado por Liquidación"
-                        GrabarExcelAgrupadoLiquidacion(mPathName)
+                        GrabarPDFAgrupadoLiquidacion(mPathName)
                 End Select
                 oMail.Send(mail_to, mail_cc, mail_subject, mail_body, {mPathName})
             Catch ex As Exception

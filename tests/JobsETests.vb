@@ -547,6 +547,21 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E25_MensualLibroSueldos_ImpresionPorLiquidacion()
+        Activar(4, liqAbril)
+        Dim f = Abrir("ListadosMovimientosMensualesLibroSueldosToolStripMenuItem", "frmListadosMovimientosMensualesLibroSueldos")
+        Pestania(f, "Agrupado por Liquidación")
+        Dim lista = CType(Programa.Control(f, "lvLiquidacion"), ListView)
+        Assert.AreEqual(liqAbril.ToString(), lista.Items(0).SubItems(1).Text)
+        lista.Items(0).Checked = True
+        Clic(f, "ImpresoraToolStripButton")
+        Dim informe = Visor()
+        f.Close()
+        StringAssert.StartsWith("crLibroSueldos_agrupado_liquidacion", informe)
+        StringAssert.Contains("TABLA_LIQUIDACIONES (1)", informe)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

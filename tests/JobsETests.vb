@@ -140,10 +140,21 @@ Public Class JobsETests
     ''' <summary>Every non-empty cell of a workbook's first sheet, row by row, as "text|text|…" (a
     ''' formula by its value).</summary>
     Private Shared Function Celdas(nombre As String) As String
+        If Not File.Exists(Path.Combine(carpeta, nombre)) Then Assert.Fail(nombre & " not written; messages: " & String.Join(" | ", Programa.Mensajes))
         Using libro As New ClosedXML.Excel.XLWorkbook(Path.Combine(carpeta, nombre))
             Return String.Join(vbLf, libro.Worksheet(1).RowsUsed().Select(Function(r) String.Join("|", r.CellsUsed().Select(Function(c) If(c.HasFormula, CStr(c.Value), c.GetFormattedString())))))
         End Using
     End Function
+
+    ''' <summary>Types into a box and leaves it (Tab), as the user does: its LostFocus runs.</summary>
+    Private Shared Sub Escribir(f As Form, nombre As String, texto As String)
+        Dim c = Programa.Control(f, nombre)
+        f.Activate()
+        c.Focus()
+        c.Text = texto
+        f.SelectNextControl(c, True, True, True, True)
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>Selects a form's tab by its caption.</summary>
     Private Shared Sub Pestania(f As Form, texto As String)

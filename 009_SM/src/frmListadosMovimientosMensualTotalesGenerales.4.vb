@@ -465,7 +465,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         '-----------------------------------------------------------------------------------------
 
-        If PRIMER_VUELTA Then Process.Start(ARCHIVO)
+        If PRIMER_VUELTA Then AbrirArchivo(ARCHIVO)
 
 
     End Sub

@@ -390,7 +390,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
             If ok Then
                 ' Opens the saved file with whatever application is associated with .XLSX.
-                Process.Start(sNombreArchivo)
+                AbrirArchivo(sNombreArchivo)
             End If
         End If
 

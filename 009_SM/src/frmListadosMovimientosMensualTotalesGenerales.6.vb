@@ -468,7 +468,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         ' Si hubo un problema no mostramos el Excel
         If blnSalidaOK Then
             ' Opens the saved file with the program Windows associates with its extension.
-            Process.Start(strNombreArchivoExcel)
+            AbrirArchivo(strNombreArchivoExcel)
         End If
 
     End Sub

@@ -393,7 +393,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
         If bExito = True Then
             ' Opens the saved file with the program Windows has set for its extension.
-            Process.Start(sArchivo)
+            AbrirArchivo(sArchivo)
         End If
       End If
     End Sub

@@ -573,6 +573,25 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E30_PeriodosLibroSueldos_PantallaNoAgrupado()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("LibroDeSueldosMensualToolStripMenuItem", "frmListadosMovimientosPeriodosLibroSueldos")
+        Assert.AreEqual("2034/03", Programa.Control(f, "txtDesde").Text)
+        Escribir(f, "txtHasta", "2034/04")
+        Pestania(f, "No agrupado")
+        Dim filas As New List(Of String)
+        Dim neto As String = ""
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               neto = Programa.Control(p, "txtTotal_neto").Text
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.AreEqual("767.600,00", neto, String.Join(vbLf, filas))
+        Assert.AreEqual(2, filas.Count)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

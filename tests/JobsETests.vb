@@ -592,6 +592,22 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E31_PeriodosTotalesGenerales_ExcelPorArea()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("MensualesTotalesGeneralesToolStripMenuItem", "frmListadosMovimientosPeriodosTotalesGenerales")
+        Escribir(f, "txtHasta", "2034/05")
+        Pestania(f, "Agrupado por Area")
+        For Each it As ListViewItem In CType(Programa.Control(f, "lvAreas"), ListView).Items
+            it.Checked = it.SubItems(1).Text = "110"
+        Next
+        Clic(f, "ExcelToolStripButton", Archivo("totales_periodos.xlsx"))
+        f.Close()
+        Dim hoja = Celdas("totales_periodos.xlsx")
+        StringAssert.Contains("11001|SUELDO BASICO E|", hoja)
+        StringAssert.Contains("1280000", hoja)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

@@ -499,7 +499,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
             If hayError = False Then
                 ' Opens the saved file with the application associated with .xlsx.
-                Process.Start(nameFile)
+                AbrirArchivo(nameFile)
             End If
 
         End If

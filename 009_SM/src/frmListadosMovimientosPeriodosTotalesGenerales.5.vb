@@ -360,7 +360,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
 		If bApertura Then
 			' Opens the saved file with the program Windows associates with .xlsx files.
-			Process.Start(sNombreArchivo)
+			AbrirArchivo(sNombreArchivo)
 		End If
 	End Sub
 End Class

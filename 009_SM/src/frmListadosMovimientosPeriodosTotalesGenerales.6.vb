@@ -435,7 +435,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
             If blnExportado = True Then
                 ' Opens the saved file with the application associated with .XLSX files.
-                Process.Start(strNombreArchivo)
+                AbrirArchivo(strNombreArchivo)
             End If
         End If
 

@@ -608,6 +608,29 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E32_ExportarSumarizadoXLSX_ConPlantilla()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ExportarExcelSumarizadoToolStripMenuItem", "frmListadosMovimientosExportarSumarizadoXLSX")
+        Escribir(f, "txtHasta", "2034/04")
+        Clic(f, "cmdAgregarCampos", Sub(d)
+                                        Programa.Item(d, "DatosLegajosToolStripButton").PerformClick()
+                                        For Each it As ListViewItem In CType(Programa.Control(d, "lv"), ListView).Items
+                                            it.Checked = it.Name = "LEGAJO" OrElse it.Name = "NOMBRE"
+                                        Next
+                                        CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                    End Sub)
+        Clic(f, "cmdAgregarTotalTipo", Sub(d)
+                                           CType(Programa.Control(d, "chkTotaliza"), CheckBox).Checked = True
+                                           CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                       End Sub)
+        Clic(f, "GenerarToolStripButton", Archivo("sumarizado.xlsx"))
+        f.Close()
+        Dim hoja = Celdas("sumarizado.xlsx")
+        StringAssert.Contains("11001|PEREZ E, JUAN|420000", hoja)
+        StringAssert.Contains(vbLf & "TOTAL|840000" & vbLf, hoja)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

@@ -631,6 +631,51 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E33_LiquidacionesPorLegajo_EnPantalla()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ListadosMovimientosLiquidacionesLegajoToolStripMenuItem", "frmListadosMovimientosLegajosLiquidacionesLegajo")
+        Escribir(f, "txtLegajo", "11001")
+        Assert.AreEqual("PEREZ E, JUAN", Programa.Control(f, "txtNombre").Text)
+        Escribir(f, "txtHasta", "2034/05")
+        Dim filas As New List(Of String)
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.AreEqual(3, filas.Count, String.Join(vbLf, filas))
+        StringAssert.StartsWith("2034/04|" & liqAbril & "|SUELDOS E 4", filas(1))
+    End Sub
+
+    <Test>
+    Public Sub E34_ListadoPorConceptoDeLegajo_Excel()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ListadosMovimientosLegajosListadoConceptosToolStripMenuItem", "frmListadosMovimientosLegajoListadoConceptos")
+        Escribir(f, "txtLegajo", "11002")
+        Escribir(f, "txtCodigo", "11002")
+        Escribir(f, "txtHasta", "2034/04")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("legajo_concepto.xlsx"))
+        Dim total = Programa.Control(f, "txtTotal_monto").Text
+        f.Close()
+        Assert.AreEqual("46.200,00", total)
+        Dim hoja = Celdas("legajo_concepto.xlsx")
+        StringAssert.Contains("LEGAJO: 11002 - GOMEZ E, ANA / CONCEPTO: 11002 - JUBILACION E", hoja)
+        StringAssert.Contains("2034/04|" & liqAbril & "|SUELDOS E 4|", hoja)
+    End Sub
+
+    <Test>
+    Public Sub E35_LiquidacionSumarizadaPorLegajo_EnPantalla()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("RecibosSumarizadosPorLegajoToolStripMenuItem", "frmListadosRecibosSumarizadosPorLegajo")
+        Escribir(f, "txtLegajo", "11001")
+        Escribir(f, "txtHasta", "2034/04")
+        Clic(f, "MostrarToolStripButton")
+        Dim filas = Renglones(CType(Programa.Control(f, "dg"), DataGridView))
+        f.Close()
+        Assert.IsTrue(filas.Any(Function(l) l.Contains("11001|SUELDO BASICO E") AndAlso l.Contains("420.000,00")), String.Join(vbLf, filas))
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

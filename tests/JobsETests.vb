@@ -58,6 +58,11 @@ Public Class JobsETests
         BrimeLin.oPARAMETROS.UPDATE_GANANCIAS_CALCULAR(True)
         liqMayo = Liquidacion(5, TIPO_F1357)
         BrimeLin.oPARAMETROS.UPDATE_GANANCIAS_CALCULAR(calcular)
+
+        ' Events of the employees, as their screens record them (Personal > Registro de eventos).
+        Programa.SM.GetType("SM.mPersonalVacaciones").GetMethod("INSERT_LEGAJOS_VACACIONES").Invoke(Nothing, New Object() {11001L, CShort(2034), CShort(10), New Date(2034, 3, 10), New Date(2034, 3, 19), "RES 110/34", "VACACIONES E"})
+        Programa.SM.GetType("SM.mPersonalOtrosEventos").GetMethod("INSERT_LEGAJOS_EVENTOS").Invoke(Nothing, New Object() {11001L, New Date(2034, 3, 15), "CAPACITACION E"})
+        BrimeLin.oLEGAJOS.INSERT_LICENCIAS(11002, Melrilia_Tipos_SM.TiposCaulsalLicencia.Ninguna, New Date(2034, 4, 1), New Date(2034, 4, 5), 1, False, "LICENCIA E")
     End Sub
 
     Private Shared Sub Concepto(trs As SqlClient.SqlTransaction, codigo As Long, descripcion As String, monto As String, porcentaje As String, clase As Melrilia_Tipos_SM.TiposConceptoENUM)
@@ -138,11 +143,11 @@ Public Class JobsETests
     End Function
 
     ''' <summary>Every non-empty cell of a workbook's first sheet, row by row, as "text|text|…" (a
-    ''' formula by its value).</summary>
+    ''' formula by its value, a date as dd/MM/yyyy).</summary>
     Private Shared Function Celdas(nombre As String) As String
         If Not File.Exists(Path.Combine(carpeta, nombre)) Then Assert.Fail(nombre & " not written; messages: " & String.Join(" | ", Programa.Mensajes))
         Using libro As New ClosedXML.Excel.XLWorkbook(Path.Combine(carpeta, nombre))
-            Return String.Join(vbLf, libro.Worksheet(1).RowsUsed().Select(Function(r) String.Join("|", r.CellsUsed().Select(Function(c) If(c.HasFormula, CStr(c.Value), c.GetFormattedString())))))
+            Return String.Join(vbLf, libro.Worksheet(1).RowsUsed().Select(Function(r) String.Join("|", r.CellsUsed().Select(Function(c) If(c.HasFormula, CStr(c.Value), If(c.DataType = ClosedXML.Excel.XLDataType.DateTime, CDate(c.Value).ToString("dd/MM/yyyy"), c.GetFormattedString()))))))
         End Using
     End Function
 
@@ -673,6 +678,40 @@ Public Class JobsETests
         Dim filas = Renglones(CType(Programa.Control(f, "dg"), DataGridView))
         f.Close()
         Assert.IsTrue(filas.Any(Function(l) l.Contains("11001|SUELDO BASICO E") AndAlso l.Contains("420.000,00")), String.Join(vbLf, filas))
+    End Sub
+
+    <Test>
+    Public Sub E36_Vacaciones_Excel()
+        Dim f = Abrir("ToolStripMenuItem9", "frmListados_movimientos_vacaciones")
+        Escribir(f, "txtFecha_desde", "01/03/2034")
+        Escribir(f, "txtFecha_hasta", "31/03/2034")
+        Clic(f, "ExportarExcelToolStripButton", Archivo("vacaciones.xlsx"))
+        f.Close()
+        StringAssert.Contains("11001|PEREZ E, JUAN|RES 110/34|10|10/03/2034|19/03/2034|VACACIONES E", Celdas("vacaciones.xlsx"))
+    End Sub
+
+    <Test>
+    Public Sub E37_Licencias_PantallaNoAgrupado()
+        Dim f = Abrir("ListadosMovimientosEventosLiceciasToolStripMenuItem", "frmListadosMovimientosEventos_licencias")
+        CType(Programa.Control(f, "tb"), TabControl).SelectedIndex = 1
+        Dim filas As New List(Of String)
+        Clic(f, "PantallaToolStripButton", Sub(p)
+                                               filas.AddRange(Renglones(CType(Programa.Control(p, "dg"), DataGridView)))
+                                               p.Close()
+                                           End Sub)
+        f.Close()
+        Assert.IsTrue(filas.Any(Function(l) l.Contains("11002") AndAlso l.Contains("GOMEZ E, ANA") AndAlso l.Contains("LICENCIA E")), String.Join(vbLf, filas))
+    End Sub
+
+    <Test>
+    Public Sub E38_OtrosEventos_EnPantalla()
+        Dim f = Abrir("ListadosMovimientosEventosToolStripMenuItem", "frmListadosMovimientosEventos")
+        Escribir(f, "txtDesde", "01/03/2034")
+        Escribir(f, "txtHasta", "31/03/2034")
+        Clic(f, "MostrarToolStripButton")
+        Dim filas = Renglones(CType(Programa.Control(f, "dg"), DataGridView))
+        f.Close()
+        CollectionAssert.Contains(filas, "11001|PEREZ E, JUAN|15/03/2034|CAPACITACION E")
     End Sub
 
     <Test>

@@ -10,12 +10,12 @@ Public Class frmListados_movimientos_vacaciones
 
     Private Sub frmListadosMovimientosEventos_licencias_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Both boxes are preset from the earliest and latest DESDE in LEGAJOS_LICENCIAS. When that
+        ' Both boxes are preset from the earliest and latest DESDE in LEGAJOS_VACACIONES. When that
         ' table is empty, MIN and MAX return NULL and the boxes stay blank.
         Using SQLConn = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             SQLConn.Open()
 
-            Using Comm As New SqlCommand("SELECT MIN(DESDE) FROM LEGAJOS_LICENCIAS", SQLConn)
+            Using Comm As New SqlCommand("SELECT MIN(DESDE) FROM LEGAJOS_VACACIONES", SQLConn)
                 Dim Reader As SqlDataReader = Comm.ExecuteReader
                 If (Reader.Read() = True) Then
                     If Reader(0) IsNot DBNull.Value Then
@@ -25,7 +25,7 @@ Public Class frmListados_movimientos_vacaciones
                 End If
             End Using
 
-            Using Comm As New SqlCommand("SELECT MAX(DESDE) FROM LEGAJOS_LICENCIAS", SQLConn)
+            Using Comm As New SqlCommand("SELECT MAX(DESDE) FROM LEGAJOS_VACACIONES", SQLConn)
                 Dim Reader As SqlDataReader = Comm.ExecuteReader
                 If (Reader.Read() = True) Then
                     If Reader(0) IsNot DBNull.Value Then
@@ -322,7 +322,7 @@ Public Class frmListados_movimientos_vacaciones
                     _Excel.Quit()
                     _Excel = Nothing
                     If pudo_grabar = True Then
-                        System.Diagnostics.Process.Start(NombreArchivo)
+                        AbrirArchivo(NombreArchivo)
                     End If
                 End If
             End If

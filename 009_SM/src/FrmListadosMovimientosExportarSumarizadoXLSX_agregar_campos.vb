@@ -22,11 +22,11 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_agregar_campos
         cancelado = False
         ' The form is hidden rather than closed, so the caller can still read lv, cancelado and
         ' the totalize choice.
-        Me.Close()
+        Me.Hide()
     End Sub
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
     Private Sub DatosLegajosToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DatosLegajosToolStripButton.Click
         Dim lvi As ListViewItem

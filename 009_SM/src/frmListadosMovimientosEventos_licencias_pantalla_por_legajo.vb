@@ -24,7 +24,7 @@ Public Class frmListadosMovimientosEventos_licencias_pantalla_por_legajo
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                     cn.Open()
                     Dim SQL As String
-                    SQL = "SELECT LEGAJOS_LICENCIAS.*, LEGAJOS.NOMBRE, TIPOS_LICENCIA.DESCRIPCION AS DESCRIPCION_TIPO_LICENCIA FROM LEGAJOS_LICENCIAS INNER JOIN LEGAJOS ON LEGAJOS.LEGAJO = LEGAJOS_LICENCIAS.LEGAJO INNER JOIN TIPOS_LICENCIA ON TIPOS_LICENCIA.TIPO = LEGAJOS_LICENCIAS.TIPO WHERE LEGAJOS_LICENCIAS.LEGAJO = @LEGAJO AND DESDE >= '" & Format(fecha_desde_desde, "yyyyMMdd") & "' AND DESDE <= '" & Format(fecha_desde_hasta, "yyyyMMdd") & "' AND LEGAJOS_LICENCIAS.HASTA >= '" & Format(fecha_hasta_desde, "yyyyMMdd") & "' AND LEGAJOS_LICENCIAS.HASTA <= '" & Format(fecha_hasta_hasta, "yyyyMMdd") & "' AND " & FiltroSelect & " ORDER BY LEGAJOS_LICENCIAS.DESDE"
+                    SQL = "SELECT LEGAJOS_LICENCIAS.*, LEGAJOS.NOMBRE, TIPOS_LICENCIA.DESCRIPCION AS DESCRIPCION_TIPO_LICENCIA FROM LEGAJOS_LICENCIAS INNER JOIN LEGAJOS ON LEGAJOS.LEGAJO = LEGAJOS_LICENCIAS.LEGAJO INNER JOIN TIPOS_LICENCIA ON TIPOS_LICENCIA.TIPO = LEGAJOS_LICENCIAS.TIPO WHERE LEGAJOS_LICENCIAS.LEGAJO = @LEGAJO AND DESDE >= '" & Format(fecha_desde_desde, "yyyyMMdd") & "' AND DESDE <= '" & Format(fecha_desde_hasta, "yyyyMMdd") & "' AND HASTA >= '" & Format(fecha_hasta_desde, "yyyyMMdd") & "' AND HASTA <= '" & Format(fecha_hasta_hasta, "yyyyMMdd") & "' AND " & FiltroSelect & " ORDER BY LEGAJOS_LICENCIAS.DESDE"
                     Using da As New SqlDataAdapter(SQL, cn)
                         da.SelectCommand.Parameters.AddWithValue("@LEGAJO", Me.dg1.Rows(e.RowIndex).Cells("dgc1Legajo").Value.ToString)
                         Dim dt As New DataTable

@@ -74,13 +74,12 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_AgregarCampoTotalTipo
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        ' Close only hides a dialog shown with ShowDialog, so the caller can read the selection and
-        ' chkTotaliza; Hide would leave the forms it disabled disabled under Mono.
+        ' Hide keeps the form alive so the caller can read the selection and chkTotaliza.
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 End Class

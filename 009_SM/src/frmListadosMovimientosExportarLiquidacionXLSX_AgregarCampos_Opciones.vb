@@ -7,14 +7,13 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_AgregarCampos_Opcione
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         cancelado = False
-        ' Close only hides a dialog shown with ShowDialog, so the caller can still read the check
-        ' states; Hide would leave the forms it disabled disabled under Mono.
-        Me.Close()
+        ' Hide rather than Close, so the caller can still read the check states.
+        Me.Hide()
     End Sub
 
     Private Sub cmdTodo_Click(sender As Object, e As EventArgs) Handles cmdTodo.Click

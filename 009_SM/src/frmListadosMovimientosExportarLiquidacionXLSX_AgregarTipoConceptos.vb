@@ -30,7 +30,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_AgregarTipoConceptos
     Private Sub cmdCancelar_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancelar.Click
 
         cancelado = True
-        Me.Close()
+        Me.Hide()
 
     End Sub
 
@@ -38,7 +38,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_AgregarTipoConceptos
 
         cancelado = False
         ' Hidden, not closed, so the caller can still read the chosen type and check boxes.
-        Me.Close()
+        Me.Hide()
 
     End Sub
 

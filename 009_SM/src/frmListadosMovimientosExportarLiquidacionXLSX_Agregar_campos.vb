@@ -25,16 +25,16 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_Agregar_campos
   Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
     Me.cancelado = False
 
-    ' Close only hides a dialog shown with ShowDialog, so the caller can still read cancelado and
-    ' the checked items; Hide would leave the forms it disabled disabled under Mono.
-    Me.Close()
+    ' Hide rather than Close keeps the form and lv alive, so the caller can still read cancelado
+    ' and the checked items.
+    Me.Hide()
   End Sub
 
   'Cancelar
   Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
     Me.cancelado = True
 
-    Me.Close()
+    Me.Hide()
   End Sub
 
 #Region "Datos legajo"

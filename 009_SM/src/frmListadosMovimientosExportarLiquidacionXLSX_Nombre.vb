@@ -18,12 +18,12 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX_Nombre
             Exit Sub
         End If
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
 End Class

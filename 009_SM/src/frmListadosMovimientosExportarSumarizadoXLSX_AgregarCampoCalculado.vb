@@ -44,13 +44,13 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampoCalculado
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        ' Close only hides a dialog shown with ShowDialog: the selections stay readable by the caller.
+        ' Hide, not Close, keeps the selections readable by the caller.
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 
 End Class

@@ -69,12 +69,12 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampoTotalTipo
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         ' The caller reads cancelado and the controls after the form hides.
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 End Class

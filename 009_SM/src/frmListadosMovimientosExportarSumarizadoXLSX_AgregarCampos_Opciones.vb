@@ -7,13 +7,13 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampos_Opciones
 
     Private Sub cmdCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
-        ' Close only hides a dialog shown with ShowDialog: the caller can still read the ticked options.
+        ' Hide, not Close, so the caller can still read the ticked options.
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdTodo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTodo.Click

@@ -40,12 +40,12 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarCampos_periodos
             Exit Sub
         End If
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
 End Class

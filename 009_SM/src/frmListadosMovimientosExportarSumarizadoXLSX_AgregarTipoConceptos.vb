@@ -24,11 +24,11 @@ Public Class frmListadosMovimientosExportarSumarizadoXLSX_AgregarTipoConceptos
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 End Class

@@ -13,12 +13,12 @@ Public Class frmListadosmovimientosExportarLiquidacionXLSX_Propiedades_EditarFil
 
   Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
     cancelado = False
-    Me.Close()
+    Me.Hide()
   End Sub
 
   Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
     cancelado = True
-    Me.Close()
+    Me.Hide()
   End Sub
 
   Private Sub lv_DoubleClick(sender As Object, e As EventArgs) Handles lv.DoubleClick

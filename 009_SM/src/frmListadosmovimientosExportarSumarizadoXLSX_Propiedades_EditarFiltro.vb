@@ -11,13 +11,13 @@ Public Class frmListadosmovimientosExportarSumarizadoXLSX_Propiedades_EditarFilt
     Public arowsCamposSeleccionados() As DataRow
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         cancelado = False
-        ' Close only hides a dialog shown with ShowDialog, so cancelado and txtCondicion stay
-        ' readable by the caller.
-        Me.Close()
+        ' Hide rather than Close keeps the form, cancelado and txtCondicion readable by the
+        ' caller.
+        Me.Hide()
     End Sub
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
     Private Sub lv_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lv.DoubleClick
         If lv.SelectedItems.Count Then

@@ -6,7 +6,7 @@ Public Class frmReportesSendMail
     Public cancelado As Boolean = True
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         cancelado = True
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub txtMail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -37,7 +37,7 @@ Public Class frmReportesSendMail
             Exit Sub
         End If
         cancelado = False
-        Me.Close()
+        Me.Hide()
     End Sub
 
     Private Sub txtHost_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

@@ -715,6 +715,31 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E39_ReporteAMedida_Excel()
+        Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            ' A template as the report designer stores it (PLANTILLAS_REPORTE).
+            Using cmd As New SqlClient.SqlCommand("INSERT INTO PLANTILLAS_REPORTE (NOMBRE, PLANTILLA) VALUES (@NOMBRE, @PLANTILLA)", cn)
+                cmd.Parameters.AddWithValue("@NOMBRE", "BASICOS E")
+                cmd.Parameters.AddWithValue("@PLANTILLA", "<INFORME_XML><VERSION>1</VERSION><TITULO>BASICOS E</TITULO>" &
+                    "<PARAMETROS><PARAMETRO><NOMBRE_CAMPO>LIQUIDACION</NOMBRE_CAMPO><LEYENDA>LIQUIDACION</LEYENDA><TIPO>PERIODO</TIPO><OBLIGATORIO>1</OBLIGATORIO></PARAMETRO></PARAMETROS>" &
+                    "<COLUMNAS><COLUMNA><FORMULA>LEGAJO()</FORMULA><TITULO1>LEGAJO</TITULO1><LONGITUD>8</LONGITUD></COLUMNA>" &
+                    "<COLUMNA><FORMULA>NOMBRE()</FORMULA><TITULO1>NOMBRE</TITULO1><LONGITUD>30</LONGITUD></COLUMNA>" &
+                    "<COLUMNA><FORMULA>BASICO()</FORMULA><TITULO1>BASICO</TITULO1><LONGITUD>12</LONGITUD><TOTALIZA>1</TOTALIZA></COLUMNA></COLUMNAS></INFORME_XML>")
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Activar(4, liqAbril)
+        Dim f = Abrir("ImprimirReportesaMedidaToolStripMenuItem", "frmInformesXMLImprimir")
+        CType(Programa.Control(f, "lv"), ListView).Items.Cast(Of ListViewItem).First(Function(i) i.Text = "BASICOS E").Selected = True
+        Clic(f, "cmdGenerarXLSX", Archivo("a_medida.xlsx"))
+        f.Close()
+        Dim hoja = Celdas("a_medida.xlsx")
+        StringAssert.Contains("11001|PEREZ E, JUAN|220000", hoja)
+        StringAssert.Contains("TOTAL GENERAL|440000", hoja)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

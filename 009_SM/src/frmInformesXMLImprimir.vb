@@ -285,7 +285,7 @@ Public Class frmInformesXMLImprimir
             Try
                 ' Opens the saved file with its associated program. A failure here is only
                 ' reported, and the file stays saved.
-                Process.Start(SaveDlg.FileName)
+                AbrirArchivo(SaveDlg.FileName)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try

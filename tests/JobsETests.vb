@@ -740,6 +740,22 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E41_ComparacionDeLiquidaciones()
+        Activar(4, liqAbril)
+        Dim f = Abrir("ComparaciónDePeríodosToolStripMenuItem", "frmListadosMovimientosComparacionLiquidacion")
+        Assert.AreEqual("2034/03-" & liqAbril.ToString("00"), Programa.Control(f, "txtPeriodo").Text)
+        Escribir(f, "txtPeriodo", "2034/03-" & liqMarzo.ToString("00"))
+        Clic(f, "CompararToolStripButton", Sub(d) CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick())
+        Dim padron = Renglones(CType(Programa.Control(f, "dgPadronModificaciones1"), DataGridView))
+        Dim conceptos = Renglones(CType(Programa.Control(f, "dgConceptos_modificaciones1"), DataGridView))
+        f.Close()
+        CollectionAssert.Contains(Programa.Mensajes, "Comparación concluída.")
+        Assert.AreEqual(2, padron.Count, String.Join(vbLf, padron))
+        Assert.AreEqual(2, conceptos.Count, String.Join(vbLf, conceptos))
+        StringAssert.Contains("PEREZ E, JUAN", String.Join(vbLf, padron))
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

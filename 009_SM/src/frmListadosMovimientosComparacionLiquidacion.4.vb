@@ -391,29 +391,37 @@ Partial Public Class frmListadosMovimientosComparacionLiquidacion
       dgPadronModificaciones1.DataMember = "MODIFICACIONES_PADRON1"
       dgPadronModificaciones1.Sort(dgPadronModificaciones1.Columns(2), ComponentModel.ListSortDirection.Ascending)
 
+      ' Each detail grid is bound to its master's relation only when the master has rows: Mono
+      ' cannot make the binding of a relation of an empty table.
+      If dsCompara.MODIFICACIONES_PADRON1.Rows.Count > 0 Then
       dgPadronModificaciones2.AutoGenerateColumns = False
       dgPadronModificaciones2.DataSource = dsCompara
       dgPadronModificaciones2.DataMember = "MODIFICACIONES_PADRON1.MODIFICACIONES_PADRON1_MODIFICACIONES_PADRON2"
+      End If
 
       dgConceptos_altas1.AutoGenerateColumns = False
       dgConceptos_altas1.DataSource = dsCompara
       dgConceptos_altas1.DataMember = "ALTAS_CONCEPTOS1"
       dgConceptos_altas1.Sort(dgConceptos_altas1.Columns(0), ComponentModel.ListSortDirection.Ascending)
 
+      If dsCompara.ALTAS_CONCEPTOS1.Rows.Count > 0 Then
       dgConceptos_altas2.AutoGenerateColumns = False
       dgConceptos_altas2.DataSource = dsCompara
       dgConceptos_altas2.DataMember = "ALTAS_CONCEPTOS1.ALTAS_CONCEPTOS1_ALTAS_CONCEPTOS2"
       dgConceptos_altas2.Sort(dgConceptos_altas2.Columns(1), ComponentModel.ListSortDirection.Ascending)
+      End If
 
       dgConceptos_bajas1.AutoGenerateColumns = False
       dgConceptos_bajas1.DataSource = dsCompara
       dgConceptos_bajas1.DataMember = "BAJAS_CONCEPTOS1"
       dgConceptos_bajas1.Sort(dgConceptos_bajas1.Columns(0), ComponentModel.ListSortDirection.Ascending)
 
+      If dsCompara.BAJAS_CONCEPTOS1.Rows.Count > 0 Then
       dgConceptos_bajas2.AutoGenerateColumns = False
       dgConceptos_bajas2.DataSource = dsCompara
       dgConceptos_bajas2.DataMember = "BAJAS_CONCEPTOS1.BAJAS_CONCEPTOS1_BAJAS_CONCEPTOS2"
       dgConceptos_bajas2.Sort(dgConceptos_bajas2.Columns(0), ComponentModel.ListSortDirection.Ascending)
+      End If
 
       dgConceptos_modificaciones1.AutoGenerateColumns = False
       dgConceptos_modificaciones1.DataSource = dsCompara

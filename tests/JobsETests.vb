@@ -756,6 +756,22 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E26_MensualTotalesGenerales_ExcelPorArea()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ListadosMovimientosMensualTotalesGeneralesToolStripMenuItem8", "frmListadosMovimientosMensualTotalesGenerales")
+        Assert.AreEqual("2034/03", Programa.Control(f, "txtPeriodo").Text)
+        Pestania(f, "Agrupado por Area")
+        For Each it As ListViewItem In CType(Programa.Control(f, "lvAreas"), ListView).Items
+            it.Checked = it.SubItems(1).Text = "110"
+        Next
+        Clic(f, "ExcelToolStripButton", Archivo("totales_mes.xlsx"))
+        f.Close()
+        Dim hoja = Celdas("totales_mes.xlsx")
+        StringAssert.Contains("11002|JUBILACION E|", hoja)
+        StringAssert.Contains("-44000", hoja)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

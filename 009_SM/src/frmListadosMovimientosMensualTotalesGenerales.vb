@@ -53,7 +53,30 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
     ''' </summary>
     Public periodo_mostrado As String
 
-    Private Sub frmListadosMovimientosLiquidacionListadosPorConceptosAgrupadoPlanilla_Load(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The Excel exports write one sheet column per row of dtColumnasXLSX: the field of their
+    ''' detail table, its heading, alignment and number format.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        dtColumnasXLSX = New DataTable
+        dtColumnasXLSX.Columns.Add("CAMPO", GetType(String))
+        dtColumnasXLSX.Columns.Add("LEYENDA", GetType(String))
+        dtColumnasXLSX.Columns.Add("ALINEADO", GetType(String))
+        dtColumnasXLSX.Columns.Add("FORMATO", GetType(String))
+        dtColumnasXLSX.Rows.Add("CODIGO", "CODIGO", "IZQUIERDA", "")
+        dtColumnasXLSX.Rows.Add("DESCRIPCION", "DESCRIPCION", "IZQUIERDA", "")
+        dtColumnasXLSX.Rows.Add("CANTIDAD", "CANTIDAD", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("REMUNERATIVO", "REMUNERATIVOS", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("SAC", "SAC", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("NO_REMUNERATIVO", "NO REMUNERATIVOS", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("ASIGNACION_FAMILIAR", "ASIGNACIONES FAMILIARES", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("RETENCION", "RETENCIONES", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("CONTRIBUCION", "CONTRIBUCIONES", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+        dtColumnasXLSX.Rows.Add("PROVISION_SAC", "PROVISION SAC", "DERECHA", "#,###,##0.00;-#,###,##0.00;")
+    End Sub
+
+    Private Sub frmListadosMovimientosLiquidacionListadosPorConceptosAgrupadoPlanilla_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Top = 0
         Me.Left = 0
         ' With no active year, load stops here, so the period box, periodo_mostrado and the lists

@@ -771,6 +771,44 @@ Public Class JobsETests
         StringAssert.Contains("-44000", hoja)
     End Sub
 
+    ''' <summary>Answers a folder dialog (Mono's own) with a folder of the try's folder.</summary>
+    Private Shared Function CarpetaElegida(nombre As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialogo = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                   Dim ruta = Path.Combine(carpeta, nombre)
+                   Directory.CreateDirectory(ruta)
+                   GetType(FolderBrowserDialog).GetField("selectedPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(dialogo, ruta)
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    <Test>
+    Public Sub E10_ArchivosDeLiquidacion_EmitirYEnviar()
+        Activar(3, liqMarzo)
+        Using smtp As New ServidorSmtp
+            Dim f = Programa.Formulario("frmListadosMovimientosArchivosLiquidacion")
+            f.MdiParent = Programa.AbrirMenu()
+            f.Show()
+            Clic(f, "MailToolStripButton1", Sub(d)
+                                                If d.Name = "frmMail" Then
+                                                    Programa.Control(d, "txtMail_to").Text = "contador@correo.example"
+                                                    CType(Programa.Control(d, "cmdEnviar"), Button).PerformClick()
+                                                Else
+                                                    CarpetaElegida("archivos")(d)
+                                                End If
+                                            End Sub)
+            f.Close()
+            Dim archivos = Directory.GetFiles(Path.Combine(carpeta, "archivos")).Select(Function(a) Path.GetFileName(a)).ToList()
+            Assert.Greater(archivos.Count, 3, String.Join(" | ", Programa.Mensajes))
+            StringAssert.Contains("PEREZ E, JUAN", PdfTexto(File.ReadAllBytes(Path.Combine(carpeta, "archivos", "RECIBOS.PDF"))))
+            Dim correo = smtp.Recibido()
+            StringAssert.Contains("To: contador@correo.example", correo)
+            For Each a In archivos
+                StringAssert.Contains(a, correo)
+            Next
+        End Using
+    End Sub
+
     <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)

@@ -810,6 +810,26 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub Comparacion_ContraLaMismaLiquidacionActiva_SeRechaza()
+        Activar(4, liqAbril)
+        Dim f = Abrir("ComparaciónDePeríodosToolStripMenuItem", "frmListadosMovimientosComparacionLiquidacion")
+        Escribir(f, "txtPeriodo", "2034/04-" & liqAbril.ToString("00"))
+        Clic(f, "CompararToolStripButton")
+        f.Close()
+        CollectionAssert.AreEqual({"Está intentando comparar contra la misma liquidación activa."}, Programa.Mensajes)
+    End Sub
+
+    <Test>
+    Public Sub ListadoMensualPorConcepto_CodigoInexistente_SeRechaza()
+        Activar(4, liqAbril)
+        Dim f = Abrir("ListadosMovimientosMensualesConceptosToolStripMenuItem", "frmListadosMovimientosMensualListadoConceptos")
+        Programa.Control(f, "txtCodigo").Text = "13999"
+        Clic(f, "PantallaToolStripButton")
+        f.Close()
+        CollectionAssert.AreEqual({"Código inexistente."}, Programa.Mensajes)
+    End Sub
+
+    <Test>
     Public Sub E12_Recibos_EnviarPorMail()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp

@@ -842,8 +842,10 @@ Public Class JobsETests
                                                errores = e.Name
                                                e.Close()
                                            End Sub)
+            Dim filas = Renglones(dg)
             f.Close()
             Assert.AreEqual("", errores)
+            Assert.AreEqual(1, filas.Where(Function(r) r.Contains("PEREZ E, JUAN")).Count(), String.Join(vbLf, filas))
             CollectionAssert.Contains(Programa.Mensajes, "Proceso concluido.")
             Dim correo = smtp.Recibido()
             StringAssert.Contains("To: e11001@correo.example", correo)

@@ -247,7 +247,9 @@ Public Class frmListadosMovimientosLiquidacionRecibos
                 Dim Mes As Int16 = dgr.Cells("dgcMes").Value
                 Dim Liquidacion As Int16 = dgr.Cells("dgcLiquidacion").Value
                 Dim Legajo As Long = dgr.Cells("dgcLegajo").Value
-                dg.Rows.Remove(dg.SelectedRows.Item(0))
+                ' Removed through the binding source, so that the row leaves the table too (Mono's
+                ' grid removes only its own row, and the receipt read again below was listed twice).
+                bsRECIBOS.Remove(dg.SelectedRows.Item(0).DataBoundItem)
                 SQL = "SELECT TOP 10000 LIQUIDACIONES_RECIBOS.*, LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) AS YYYYMM, RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) + '/' + LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) AS PERIODO, LIQUIDACIONES.DESCRIPCION AS DESCRIPCION_LIQUIDACION, TIPOS_CONDICION.DESCRIPCION AS DESCRIPCION_TIPO_CONDICION, " & _
                       "(SELECT SUM(CASE WHEN TIPO = 1 THEN MONTO WHEN TIPO = 2 THEN -1 * MONTO ELSE 0 END) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = LIQUIDACIONES_RECIBOS.ANIO AND MES = LIQUIDACIONES_RECIBOS.MES AND LIQUIDACION = LIQUIDACIONES_RECIBOS.LIQUIDACION AND LEGAJO = LIQUIDACIONES_RECIBOS.LEGAJO) AS TOTAL_REMUNERATIVO, " & _
                       "(SELECT SUM(CASE WHEN TIPO = 3 THEN MONTO ELSE 0 END) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = LIQUIDACIONES_RECIBOS.ANIO AND MES = LIQUIDACIONES_RECIBOS.MES AND LIQUIDACION = LIQUIDACIONES_RECIBOS.LIQUIDACION AND LEGAJO = LIQUIDACIONES_RECIBOS.LEGAJO) AS TOTAL_SAC, " & _

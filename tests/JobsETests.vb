@@ -786,9 +786,7 @@ Public Class JobsETests
     Public Sub E10_ArchivosDeLiquidacion_EmitirYEnviar()
         Activar(3, liqMarzo)
         Using smtp As New ServidorSmtp
-            Dim f = Programa.Formulario("frmListadosMovimientosArchivosLiquidacion")
-            f.MdiParent = Programa.AbrirMenu()
-            f.Show()
+            Dim f = Abrir("EnviarArchivosLiquidacionesToolStripMenuItem11", "frmListadosMovimientosArchivosLiquidacion")
             Clic(f, "MailToolStripButton1", Sub(d)
                                                 If d.Name = "frmMail" Then
                                                     Programa.Control(d, "txtMail_to").Text = "contador@correo.example"

@@ -102,7 +102,9 @@ Public Class frmListadosMovimientosLiquidacionRecibos
 
     Private Sub ImprimirTodoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirTodoToolStripButton.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR LEGAJO - LIQUIDACIONES POR LEGAJO") Then
-            dg.SelectAll()
+            ' Every row is selected as a row: SelectAll selects only the cells in this grid's
+            ' selection mode, and printing takes the selected rows.
+            For Each dgr As DataGridViewRow In dg.Rows : dgr.Selected = True : Next
             ImprimirSeleccionToolStripButton_Click(sender, e)
         End If
     End Sub
@@ -245,7 +247,9 @@ Public Class frmListadosMovimientosLiquidacionRecibos
                 Dim Mes As Int16 = dgr.Cells("dgcMes").Value
                 Dim Liquidacion As Int16 = dgr.Cells("dgcLiquidacion").Value
                 Dim Legajo As Long = dgr.Cells("dgcLegajo").Value
-                dg.Rows.Remove(dg.SelectedRows.Item(0))
+                ' Removed through the binding source, so that the row leaves the table too (Mono's
+                ' grid removes only its own row, and the receipt read again below was listed twice).
+                bsRECIBOS.Remove(dg.SelectedRows.Item(0).DataBoundItem)
                 SQL = "SELECT TOP 10000 LIQUIDACIONES_RECIBOS.*, LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) AS YYYYMM, RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) + '/' + LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) AS PERIODO, LIQUIDACIONES.DESCRIPCION AS DESCRIPCION_LIQUIDACION, TIPOS_CONDICION.DESCRIPCION AS DESCRIPCION_TIPO_CONDICION, " & _
                       "(SELECT SUM(CASE WHEN TIPO = 1 THEN MONTO WHEN TIPO = 2 THEN -1 * MONTO ELSE 0 END) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = LIQUIDACIONES_RECIBOS.ANIO AND MES = LIQUIDACIONES_RECIBOS.MES AND LIQUIDACION = LIQUIDACIONES_RECIBOS.LIQUIDACION AND LEGAJO = LIQUIDACIONES_RECIBOS.LEGAJO) AS TOTAL_REMUNERATIVO, " & _
                       "(SELECT SUM(CASE WHEN TIPO = 3 THEN MONTO ELSE 0 END) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = LIQUIDACIONES_RECIBOS.ANIO AND MES = LIQUIDACIONES_RECIBOS.MES AND LIQUIDACION = LIQUIDACIONES_RECIBOS.LIQUIDACION AND LEGAJO = LIQUIDACIONES_RECIBOS.LEGAJO) AS TOTAL_SAC, " & _
@@ -345,4 +349,29 @@ Public Class frmListadosMovimientosLiquidacionRecibos
             frmReportesViewer.Show()
         End If
     End Sub
+
+    ''' <summary>
+    ''' The Web Service WSSM items act on the active period through the WSSM liquidations form,
+    ''' opened beside this one: delete the period, upload all its receipts, delete them all.
+    ''' </summary>
+    Private Sub BorrarPeríodoActualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarPeríodoActualToolStripMenuItem.Click
+        WebServiceWSSM().BorrarPeriodoToolStripButton2.PerformClick()
+    End Sub
+
+    Private Sub CargarRecibosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CargarRecibosToolStripMenuItem.Click
+        With WebServiceWSSM()
+            For Each dgr As DataGridViewRow In .dg.Rows : dgr.Selected = True : Next
+            .SubirRecibosToolStripButton1.PerformClick()
+        End With
+    End Sub
+
+    Private Sub BorrarTodosLosRecibosDelPeríodoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarTodosLosRecibosDelPeríodoToolStripMenuItem.Click
+        WebServiceWSSM().BorrarRecibosTodosToolStripButton1.PerformClick()
+    End Sub
+
+    Private Function WebServiceWSSM() As frmHerramientas_webservice_WSSM_liquidaciones
+        frmHerramientas_webservice_WSSM_liquidaciones.MdiParent = MdiParent
+        frmHerramientas_webservice_WSSM_liquidaciones.Show()
+        Return frmHerramientas_webservice_WSSM_liquidaciones
+    End Function
 End Class

@@ -81,8 +81,9 @@ Public Module Programa
 
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
-    ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes; each other modal form
-    ''' goes to dialogo, which fills it and clicks its button.
+    ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes;
+    ''' each other modal form goes to dialogo once it is ready (not behind a message box of its own);
+    ''' dialogo fills it and clicks its button (through BeginInvoke when that click opens dialogs).
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
@@ -91,7 +92,7 @@ Public Module Programa
         AddHandler reloj.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal OrElse Not f.Enabled Then Continue For
                     vistos.Add(f)
                     If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                         Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))

@@ -138,6 +138,8 @@ Public NotInheritable Class DatosFGH2
         Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "ArchivosParametrosSMTPToolStripMenuItem9").PerformClick(),
                           Sub(d) d.BeginInvoke(Sub()
                                                    Programa.Control(d, "txtSMTP_Mail").Text = "sueldos.fgh2@municipio.example"
+                                                   Programa.Control(d, "txtSMTP_Usuario").Text = ""
+                                                   Programa.Control(d, "txtSMTP_Password").Text = ""
                                                    Programa.Control(d, "txtSMTP_Host").Text = "127.0.0.1"
                                                    Programa.Control(d, "txtPuerto").Text = puerto.ToString
                                                    CType(Programa.Control(d, "chkSMTP_HabilitarSSL"), CheckBox).Checked = False

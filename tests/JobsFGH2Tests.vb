@@ -203,6 +203,7 @@ Public Class JobsFGH2Tests
             oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(trs, DatosFGH2.Anio, 5, 1, 23010, DatosFGH2.Basico, 10D, "", Date.Now)
             trs.Commit()
         End Using
+        oLEGAJOS.INSERT_PRESTAMOS_MACRO(23002, "FGH2-23010", New Date(2038, 1, 1), 23010, True, "")   ' Personal > Préstamos: 23010 pays it
         Dim m = Programa.AbrirMenu()
         Programa.Ejecutar(Sub() Programa.Item(m, "ModificaciónDeNúmeroDeLegajoToolStripMenuItem").PerformClick())
         Dim f = Programa.Hijo("frmHerramientasCambioLegajo")
@@ -218,6 +219,7 @@ Public Class JobsFGH2Tests
         Dim tablas = {"LEGAJOS", "LEGAJOS_GRUPOS", "LEGAJOS_SITUACION_SICOSS", "LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE"}
         Assert.AreEqual("0|0|0|0 1|1|1|1", String.Join(" ", {23010, 23011}.Select(Function(l) String.Join("|", tablas.Select(Function(t) Valor("SELECT COUNT(*) FROM " & t & " WHERE LEGAJO = " & l))))))
         Assert.AreEqual("ESPINOLA FGH2, EVA", oLEGAJOS.SELECT_NOMBRE(23011))
+        Assert.AreEqual("23011", Valor("SELECT LEGAJO_PAGADOR FROM LEGAJOS_PRESTAMOS_MACRO WHERE NUMERO_PRESTAMO = 'FGH2-23010'"))
     End Sub
     <Test>
     Public Sub H15_AsistenteRetencionAlimentos_ConceptoFijoYGrupoFamiliar()

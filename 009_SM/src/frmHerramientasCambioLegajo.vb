@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports BrimeLin
 
 ''' <summary>
-''' Renumbers a legajo: every listed table that holds rows of the old number gets the new one,
+''' Renumbers a legajo: every listed table that holds rows of the old number (or loans it pays) gets the new one,
 ''' then the LEGAJOS row itself, all in one transaction.
 ''' </summary>
 Public Class frmHerramientasCambioLegajo
@@ -97,6 +97,14 @@ Public Class frmHerramientasCambioLegajo
                             oCommand.Parameters.AddWithValue("@LEGAJO_ORIGINAL", iLegajo_original)
                             oCommand.ExecuteNonQuery()
                         End Using
+                        ' Loans also name, by legajo, the employee who pays them.
+                        If oItem.SubItems(1).Text.EndsWith("_PRESTAMOS_MACRO") Then
+                            Using oCommand As New SqlCommand("UPDATE " & oItem.SubItems(1).Text & " SET LEGAJO_PAGADOR = @LEGAJO_NUEVO WHERE LEGAJO_PAGADOR = @LEGAJO_ORIGINAL", oConn, oTransa)
+                                oCommand.Parameters.AddWithValue("@LEGAJO_NUEVO", iLegajo_nuevo)
+                                oCommand.Parameters.AddWithValue("@LEGAJO_ORIGINAL", iLegajo_original)
+                                oCommand.ExecuteNonQuery()
+                            End Using
+                        End If
                         oItem.Checked = True
                     End If
                     lv.Refresh()

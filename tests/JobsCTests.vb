@@ -39,7 +39,7 @@ Public Class JobsCTests
         Dim m = Menu()
         Programa.Item(m, "PersonalLegajosToolStripMenuItem").PerformClick()
         Dim f = Programa.Hijo("frmPersonalLegajos")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick())
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick())
         Programa.Control(f, "txtLegajo").Text = CStr(legajo)
         Programa.Control(f, "txtNombre").Text = nombre
         CType(Programa.Control(f, "txtTipo_documento"), ComboBox).SelectedIndex = 0
@@ -54,11 +54,11 @@ Public Class JobsCTests
         CType(Programa.Control(f, "txtArea"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtParticion"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtCodigo_situacion"), ComboBox).SelectedIndex = 0
-        Programa.Ejecutar(Sub() Clic(f, "cmdBuscarLista_cr"),
+        Ejecutar(Sub() Clic(f, "cmdBuscarLista_cr"),
                           Sub(d)
                               CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                           End Sub)
-        Programa.Ejecutar(Sub() Clic(f, "cmdBuscarCategoria"), Sub(d) BuscarCategoria(d, 50))
+        Ejecutar(Sub() Clic(f, "cmdBuscarCategoria"), Sub(d) BuscarCategoria(d, 50))
         Programa.Control(f, "txtFecha_categoria").Text = "01/03/2032"
         Programa.Control(f, "txtSICOSS_Codigo_condicion").Text = "1"
         Programa.Control(f, "txtSICOSS_Codigo_siniestrado").Text = "0"
@@ -66,9 +66,14 @@ Public Class JobsCTests
         Programa.Control(f, "txtSICOSS_codigo_contratacion").Text = "8"
         CType(Programa.Control(f, "txtSICOSS_Trabajador_convencionado"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtSICOSS_Forma_pago"), ComboBox).SelectedIndex = 3
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
         Return f
     End Function
+
+    ''' <summary>Programa.Ejecutar with each dialog filled from the message loop (BeginInvoke), so the dialogs its clicks open are answered too.</summary>
+    Private Shared Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
+        Programa.Ejecutar(accion, If(dialogo Is Nothing, Nothing, Sub(d) d.BeginInvoke(New Action(Sub() dialogo(d)))), respuestas)
+    End Sub
 
     ''' <summary>Clicks a button as a user does: first the tab pages that hold it are brought to front.</summary>
     Private Shared Sub Clic(f As Form, nombre As String)
@@ -83,7 +88,7 @@ Public Class JobsCTests
 
     ''' <summary>frmPersonalLegajos' "Al histórico" on the legajo shown, confirmed, with June 2032 as the month of the statement.</summary>
     Private Shared Sub AlHistorico(f As Form)
-        Programa.Ejecutar(Sub() Clic(f, "cmdDesactivar"),
+        Ejecutar(Sub() Clic(f, "cmdDesactivar"),
                           Sub(d)
                               Programa.Control(d, "txtMes_baja_ddjj").Text = "2032/06"
                               CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
@@ -125,14 +130,14 @@ Public Class JobsCTests
         Assert.AreEqual("PEREZ, ANA|50|50|NEUQUEN|True", String.Join("|", Programa.Consultar("SELECT NOMBRE, CODIGO_CATEGORIA, CODIGO_AREA, PROVINCIA, ACTIVO FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0).ItemArray))
         Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5001 AND CODIGO = 50 AND VIGENTE = 1").Rows.Count)
 
-        Programa.Ejecutar(Sub() Clic(f, "cmdModificar"))
+        Ejecutar(Sub() Clic(f, "cmdModificar"))
         Programa.Control(f, "txtNombre").Text = "PEREZ, ANA MARIA"
-        Programa.Ejecutar(Sub() Clic(f, "cmdGrabar"))
+        Ejecutar(Sub() Clic(f, "cmdGrabar"))
         Assert.AreEqual("PEREZ, ANA MARIA", Programa.Consultar("SELECT NOMBRE FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0)(0))
 
-        Programa.Ejecutar(Sub() Clic(f, "cmdCancelar"))
+        Ejecutar(Sub() Clic(f, "cmdCancelar"))
         Programa.Control(f, "txtNombre").Text = ""
-        Programa.Ejecutar(Sub() Clic(f, "cmdBuscar"),
+        Ejecutar(Sub() Clic(f, "cmdBuscar"),
                           Sub(d)
                               BuscarLegajo(d, 5001)
                           End Sub)
@@ -142,10 +147,10 @@ Public Class JobsCTests
         Using bmp As New Drawing.Bitmap(8, 8)
             bmp.Save(foto, Drawing.Imaging.ImageFormat.Png)
         End Using
-        Programa.Ejecutar(Sub() Clic(f, "cmdCambiarImagen"), Archivo(foto))
+        Ejecutar(Sub() Clic(f, "cmdCambiarImagen"), Archivo(foto))
         Assert.IsFalse(IsDBNull(Programa.Consultar("SELECT FOTO FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0)(0)))
 
-        Programa.Ejecutar(Sub() Clic(f, "cmdBorrar"), respuestas:={DialogResult.Yes})
+        Ejecutar(Sub() Clic(f, "cmdBorrar"), respuestas:={DialogResult.Yes})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS WHERE LEGAJO = 5001").Rows.Count)
         StringAssert.Contains("ha sido borrado", Programa.Mensajes.Last())
     End Sub
@@ -170,11 +175,11 @@ Public Class JobsCTests
                             CType(Programa.Control(d, "cmdBuscarCategoria"), Button).PerformClick()
                             CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
                         End Sub
-        Programa.Ejecutar(Sub() Programa.Item(f, "PromicionCategoriaToolStripMenuItem").PerformClick(), promocion)
+        Ejecutar(Sub() Programa.Item(f, "PromicionCategoriaToolStripMenuItem").PerformClick(), promocion)
         Assert.AreEqual("51", Programa.Control(f, "txtCodigo_categoria").Text)
         Assert.AreEqual("1:50:False|2:51:True", String.Join("|", Programa.Consultar("SELECT REGISTRO, CODIGO, VIGENTE FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 5003 ORDER BY REGISTRO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
 
-        Programa.Ejecutar(Sub() Programa.Item(f, "RectificarCategoriaToolStripMenuItem").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "RectificarCategoriaToolStripMenuItem").PerformClick(),
                           Sub(d)
                               If BuscarCategoria(d, 50) Then Return
                               Programa.Control(d, "txtFecha_categoria").Text = "01/07/2032"
@@ -188,7 +193,7 @@ Public Class JobsCTests
     <Test>
     Public Sub C04_Legajos_Familiares()
         Dim f = AltaLegajo(5004, "RUIZ, JUAN", 30111225)
-        Programa.Ejecutar(Sub() Programa.Item(f, "FamiliaresToolStripMenuItem").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "FamiliaresToolStripMenuItem").PerformClick(),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosFamiliares1" Then
                                   CType(Programa.Control(d, "cmdNuevoFamiliar"), Button).PerformClick()
@@ -216,7 +221,7 @@ Public Class JobsCTests
     <Test>
     Public Sub C05_Legajos_PrestamosMacro()
         Dim f = AltaLegajo(5005, "SOSA, RITA", 30111226)
-        Programa.Ejecutar(Sub() Programa.Item(f, "PrestamosMacroToolStripMenuItem").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "PrestamosMacroToolStripMenuItem").PerformClick(),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosPrestamos" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -235,7 +240,7 @@ Public Class JobsCTests
     <Test>
     Public Sub C06_Legajos_Contratos()
         Dim f = AltaLegajo(5006, "VEGA, PAULA", 30111227)
-        Programa.Ejecutar(Sub() Programa.Item(f, "ContratosToolStripMenuItem").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "ContratosToolStripMenuItem").PerformClick(),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosContratos1" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -259,14 +264,14 @@ Public Class JobsCTests
         Dim m = Menu()
         Programa.Item(m, "RenovaciónMasivaDeContratosToolStripMenuItem").PerformClick()
         Dim f = Programa.Hijo("frmPersonalRenovacionMasivaContratos")
-        Programa.Ejecutar(Sub() Programa.Item(f, "BuscarToolStripButton").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "BuscarToolStripButton").PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtNombre").Text = "RENOV"
                               CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                           End Sub)
         Dim lv = CType(Programa.Control(f, "lv"), ListView)
         Assert.AreEqual(2, lv.Items.Count)
-        Programa.Ejecutar(Sub() Programa.Item(f, "EgresoToolStripButton").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "EgresoToolStripButton").PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtEgreso").Text = "31/03/2033"
                               Programa.Control(d, "txtComentarios").Text = "RENOVACION MASIVA"
@@ -285,15 +290,15 @@ Public Class JobsCTests
         Programa.Item(Menu(), "PersonalLegajosHistorialToolStripMenuItem").PerformClick()
         Dim h = Programa.Hijo("frmPersonalLegajosHistorico")
 
-        Programa.Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5008))
-        Programa.Ejecutar(Sub() Clic(h, "cmdAnularBaja"), respuestas:={DialogResult.Yes, DialogResult.Yes})
+        Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5008))
+        Ejecutar(Sub() Clic(h, "cmdAnularBaja"), respuestas:={DialogResult.Yes, DialogResult.Yes})
         StringAssert.StartsWith("La baja ha sido revertida", Programa.Mensajes.Last())
         Assert.AreEqual(True, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5008").Rows(0)(0))
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_EGRESOS WHERE LEGAJO = 5008").Rows.Count)
 
-        Programa.Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5009))
+        Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5009))
         Programa.Control(h, "txtIngreso").Text = "01/01/2033"
-        Programa.Ejecutar(Sub() Clic(h, "cmdReingreso"), respuestas:={DialogResult.Yes, DialogResult.Yes})
+        Ejecutar(Sub() Clic(h, "cmdReingreso"), respuestas:={DialogResult.Yes, DialogResult.Yes})
         StringAssert.StartsWith("El legajo ha sido dado de alta", Programa.Mensajes.Last())
         Assert.AreEqual(True, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5009").Rows(0)(0))
         Assert.AreEqual(2, Programa.Consultar("SELECT * FROM LEGAJOS_INGRESOS WHERE LEGAJO = 5009").Rows.Count)
@@ -304,7 +309,7 @@ Public Class JobsCTests
     Public Sub C09_RegistroDeEventos_BuscaElLegajo()
         AltaLegajo(5010, "EVENTOS, ROSA", 30111230)
         Dim f = Eventos(0)
-        Programa.Ejecutar(Sub() Clic(f, "cmdBuscarLegajo"), Sub(d) BuscarLegajo(d, 5010))
+        Ejecutar(Sub() Clic(f, "cmdBuscarLegajo"), Sub(d) BuscarLegajo(d, 5010))
         Assert.AreEqual("5010|EVENTOS, ROSA", Programa.Control(f, "txtLegajo").Text & "|" & Programa.Control(f, "txtNombre").Text)
     End Sub
 
@@ -322,9 +327,9 @@ Public Class JobsCTests
                            CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                        End If
                    End Sub
-        Programa.Ejecutar(Sub() Clic(f, "cmdEventos"), alta)
+        Ejecutar(Sub() Clic(f, "cmdEventos"), alta)
         Assert.AreEqual("LLEGADA TARDE", Programa.Consultar("SELECT DETALLE FROM LEGAJOS_EVENTOS WHERE LEGAJO = 5011").Rows(0)(0))
-        Programa.Ejecutar(Sub() Clic(f, "cmdEventos"),
+        Ejecutar(Sub() Clic(f, "cmdEventos"),
                           Sub(d)
                               Dim dg = CType(Programa.Control(d, "dgEventos"), DataGridView)
                               dg.CurrentCell = dg.Rows(0).Cells(0)
@@ -338,7 +343,7 @@ Public Class JobsCTests
     Public Sub C11_LicenciasYSuspensiones_AltaYModificacion()
         AltaLegajo(5012, "LICENCIAS, ANA", 30111232)
         Dim f = Eventos(5012)
-        Programa.Ejecutar(Sub() Clic(f, "cmdLicencias"),
+        Ejecutar(Sub() Clic(f, "cmdLicencias"),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosLicencias1" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -367,7 +372,7 @@ Public Class JobsCTests
     Public Sub C12_Vacaciones_AltaYModificacion()
         AltaLegajo(5013, "VACACIONES, LIA", 30111233)
         Dim f = Eventos(5013)
-        Programa.Ejecutar(Sub() Clic(f, "cmdVacaciones"),
+        Ejecutar(Sub() Clic(f, "cmdVacaciones"),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosVacaciones1" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -398,7 +403,7 @@ Public Class JobsCTests
         ' TIPOS_FALTA: the installation's own absence types (formulas count them by code); no screen keeps them.
         Programa.Consultar("INSERT INTO TIPOS_FALTA (TIPO, DESCRIPCION) VALUES (50, 'INJUSTIFICADA C')")
         Dim f = Eventos(5014)
-        Programa.Ejecutar(Sub() Clic(f, "cmdFaltas"),
+        Ejecutar(Sub() Clic(f, "cmdFaltas"),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosFaltas" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -423,7 +428,7 @@ Public Class JobsCTests
     Public Sub C14_HistorialDeCategorias_AltaDeUnaAnterior()
         AltaLegajo(5015, "CATEGORIAS, IVO", 30111235)
         Dim f = Eventos(5015)
-        Programa.Ejecutar(Sub() Clic(f, "cmdHistorialCategorias"),
+        Ejecutar(Sub() Clic(f, "cmdHistorialCategorias"),
                           Sub(d)
                               If BuscarCategoria(d, 51) Then Return
                               If d.GetType().Name = "frmPersonalLegajosHistorialCategorias" Then
@@ -443,7 +448,7 @@ Public Class JobsCTests
     Public Sub C15_HistorialDeBajas_AltaDeUnaAnterior()
         AltaLegajo(5016, "BAJAS, ELSA", 30111236)
         Dim f = Eventos(5016)
-        Programa.Ejecutar(Sub() Clic(f, "cmdHistorialEgresos"),
+        Ejecutar(Sub() Clic(f, "cmdHistorialEgresos"),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosHistorialEgresos1" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -464,7 +469,7 @@ Public Class JobsCTests
         AltaLegajo(5017, "INGRESOS, BRUNO", 30111237)
         Dim f = Eventos(5017)
         Dim mostrado As DataTable = Nothing
-        Programa.Ejecutar(Sub() Clic(f, "cmdHistorialIngresos"),
+        Ejecutar(Sub() Clic(f, "cmdHistorialIngresos"),
                           Sub(d)
                               mostrado = CType(CType(Programa.Control(d, "dg"), DataGridView).DataSource, DataTable)
                               CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
@@ -478,7 +483,7 @@ Public Class JobsCTests
         AltaLegajo(5018, "SICOSS, TEO", 30111238)
         Dim f = Eventos(5018)
         Dim codigo As Object = Nothing
-        Programa.Ejecutar(Sub() Clic(f, "cmdSituacionSicoss"),
+        Ejecutar(Sub() Clic(f, "cmdSituacionSicoss"),
                           Sub(d)
                               If d.GetType().Name = "frmPersonalLegajosSicossSituacion1" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
@@ -503,7 +508,7 @@ Public Class JobsCTests
     Public Sub C18_TablaDeDeduccionesDeGanancias_PorEjercicio()
         AltaLegajo(5019, "GANANCIAS, OLGA", 30111239)
         Dim f = Eventos(5019)
-        Programa.Ejecutar(Sub() Clic(f, "cmdTablaDeducciones"),
+        Ejecutar(Sub() Clic(f, "cmdTablaDeducciones"),
                           Sub(d)
                               If d.GetType().Name = "frmMovimientosLegajos_ganancias_tipo_tabla_deducciones1" Then
                                   CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()

@@ -29,10 +29,35 @@ Public Class JobsCTests
                     tr.Commit()
                 End Using
             End Using
+            Using cn As New SqlClient.SqlConnection(BrimeLin.CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Using tr = cn.BeginTransaction()
+                    Concepto(tr, 5000, "ADICIONAL FIJO C")
+                    Concepto(tr, 5001, "DESCUENTO FIJO C")
+                    tr.Commit()
+                End Using
+            End Using
             preparado = True
         End If
         Return m
     End Function
+
+    ''' <summary>A concept as Archivos > Conceptos stores it (oCONCEPTOS.INSERT_CONCEPTOS), its amount from the fixed or monthly values.</summary>
+    Private Shared Sub Concepto(tr As SqlClient.SqlTransaction, codigo As Long, descripcion As String)
+        BrimeLin.oCONCEPTOS.INSERT_CONCEPTOS(tr, codigo, descripcion, "IMPORTE", "True", "True", "", "0", "0", "0", "0",
+                                             Melrilia_Tipos_SM.TiposConceptoENUM.Remunerativo, False, Melrilia_Tipos_SM.TiposConceptoTCENUM.NO_APLICA, True, DBNull.Value, "2030/01", "9999/12", False, False, False, "", "",
+                                             New Date(2030, 1, 1), 0, 0, False, False, False, False, False, False, False, False, False, False, False,
+                                             0, False, "", "", "", New Collection, New Collection)
+    End Sub
+
+    ''' <summary>Types a value into a field and leaves it with Tab, as a user does (its LostFocus runs).</summary>
+    Private Shared Sub Escribir(f As Form, nombre As String, texto As String)
+        Dim c = Programa.Control(f, nombre)
+        c.Focus()
+        c.Text = texto
+        c.FindForm().SelectNextControl(c, True, True, True, True)
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>Personal > Legajos, the form's own Nuevo / Grabar with the fields a user fills.</summary>
     Private Shared Function AltaLegajo(legajo As Long, nombre As String, dni As Long, Optional egreso As String = Nothing) As Form
@@ -521,5 +546,35 @@ Public Class JobsCTests
                               End If
                           End Sub)
         Assert.AreEqual("2032|3", String.Join("|", Programa.Consultar("SELECT EJERCICIO, TIPO_TABLA FROM LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS WHERE LEGAJO = 5019").Rows(0).ItemArray))
+    End Sub
+
+    <Test>
+    Public Sub C19_ConceptosFijosPorLegajo_ValoresYCopiaDesdeOtroLegajo()
+        AltaLegajo(5020, "FIJOS, ALBA", 30111240)
+        AltaLegajo(5021, "FIJOS, BETO", 30111241)
+        Programa.Item(Menu(), "PersonalConceptosFijosPorLegajoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmPersonalConceptosFijosPorLegajo")
+        Escribir(f, "txtLegajo", "5020")
+        Ejecutar(Sub() Clic(f, "cmdNuevoImporte"),
+                 Sub(d)
+                     Escribir(d, "txtCodigo", "5000")
+                     Programa.Control(d, "txtImporte").Text = "1234,5"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Ejecutar(Sub() Clic(f, "cmdNuevoVigencia"),
+                 Sub(d)
+                     Escribir(d, "txtCodigo", "5000")
+                     Programa.Control(d, "txtDesde").Text = "2032/01"
+                     Programa.Control(d, "txtHasta").Text = "2032/12"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
+        Assert.AreEqual(1234.5D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5020 AND CODIGO = 5000").Rows(0)(0))
+
+        Escribir(f, "txtLegajo", "5021")
+        Ejecutar(Sub() Clic(f, "cmdCopiarDesde"), Sub(d) BuscarLegajo(d, 5020), {DialogResult.Yes})
+        Assert.AreEqual(1234.5D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5021 AND CODIGO = 5000").Rows(0)(0))
+        Assert.AreEqual("2032/12", Programa.Consultar("SELECT HASTA FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 5021 AND CODIGO = 5000").Rows(0)(0))
+        Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
     End Sub
 End Class

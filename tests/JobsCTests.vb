@@ -577,4 +577,28 @@ Public Class JobsCTests
         Assert.AreEqual("2032/12", Programa.Consultar("SELECT HASTA FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 5021 AND CODIGO = 5000").Rows(0)(0))
         Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
     End Sub
+
+    <Test>
+    Public Sub C20_ConceptosFijosPorConcepto_ImporteYCopiaDesdeOtroConcepto()
+        AltaLegajo(5022, "PORCONCEPTO, ANA", 30111242)
+        Programa.Item(Menu(), "ConceptosFijosPorConceptoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosFijosPorConcepto")
+        Escribir(f, "txtCodigo", "5001")
+        Ejecutar(Sub() Clic(f, "cmdNuevoImporte"),
+                 Sub(d)
+                     Escribir(d, "txtLegajo", "5022")
+                     Programa.Control(d, "txtImporte").Text = "777,25"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
+
+        Escribir(f, "txtCodigo", "5000")
+        Ejecutar(Sub() Clic(f, "cmdCopiarImporte"),
+                 Sub(d)
+                     Escribir(d, "txtCodigo", "5001")
+                     CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual(777.25D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5022 AND CODIGO = 5000").Rows(0)(0))
+        Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
+    End Sub
 End Class

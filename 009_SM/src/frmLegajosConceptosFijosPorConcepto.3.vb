@@ -144,7 +144,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
                     dr("f_modi") = DBNull.Value
                     dtImporte.Rows.Add(dr)
                     bsImporte.Position = bsImporte.Find("LEGAJO", Long.Parse(.txtLegajo.Text))
-                    TabControl1.TabPages.Item("TabPageImporte").Text = "Incluir (" & dtImporte.Rows.Count & ")"
+                    TabControl1.TabPages.Item("TabPageImporte").Text = "Importe (" & dtImporte.Rows.Count & ")"
                     ' Totals are recomputed after the row is added so the new amount is included.
                     Me.MuestraTotalesImporte()
                     System.Windows.Forms.MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -178,7 +178,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
                     dr("f_modi") = DBNull.Value
                     dtPorcentaje.Rows.Add(dr)
                     bsPorcentaje.Position = bsPorcentaje.Find("LEGAJO", Long.Parse(.txtLegajo.Text))
-                    TabControl1.TabPages.Item("TabPagePorcentaje").Text = "Incluir (" & dtPorcentaje.Rows.Count & ")"
+                    TabControl1.TabPages.Item("TabPagePorcentaje").Text = "Porcentaje (" & dtPorcentaje.Rows.Count & ")"
                     Me.MuestraTotalesPorcentaje()
                     System.Windows.Forms.MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception

@@ -601,4 +601,22 @@ Public Class JobsCTests
         Assert.AreEqual(777.25D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5022 AND CODIGO = 5000").Rows(0)(0))
         Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
     End Sub
+
+    <Test>
+    Public Sub C22_ConceptosMensualesPorLegajo_ImportePorRangoDeMeses()
+        AltaLegajo(5024, "MENSUALES, EMA", 30111244)
+        Programa.Item(Menu(), "PersonalConceptosMensualesCodigoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosMensualesPorLegajo")
+        Escribir(f, "txtLegajo", "5024")
+        Escribir(f, "txtCodigo", "5000")
+        Ejecutar(Sub() Clic(f, "cmdNuevoImporte"),
+                 Sub(d)
+                     Programa.Control(d, "txtDesde").Text = "2032/01"
+                     Programa.Control(d, "txtHasta").Text = "2032/03"
+                     Programa.Control(d, "txtImporte").Text = "150,5"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual("Importe (3)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
+        Assert.AreEqual("1 150,5|2 150,5|3 150,5", String.Join("|", Programa.Consultar("SELECT MES, IMPORTE FROM LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE WHERE LEGAJO = 5024 AND CODIGO = 5000 AND ANIO = 2032 ORDER BY MES").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0.0#"))))
+    End Sub
 End Class

@@ -619,4 +619,21 @@ Public Class JobsCTests
         Assert.AreEqual("Importe (3)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
         Assert.AreEqual("1 150,5|2 150,5|3 150,5", String.Join("|", Programa.Consultar("SELECT MES, IMPORTE FROM LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE WHERE LEGAJO = 5024 AND CODIGO = 5000 AND ANIO = 2032 ORDER BY MES").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0.0#"))))
     End Sub
+
+    <Test>
+    Public Sub C23_ConceptosMensualesPorConcepto_ImporteDeUnPeriodo()
+        AltaLegajo(5025, "MENSUALES, LEO", 30111245)
+        Programa.Item(Menu(), "PersonalConceptosMensualesLegajoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosMensualesPorCodigo")
+        Escribir(f, "txtPeriodo", "2032/05")
+        Escribir(f, "txtCodigo", "5001")
+        Ejecutar(Sub() Clic(f, "cmdNuevoImporte"),
+                 Sub(d)
+                     Escribir(d, "txtLegajo", "5025")
+                     Programa.Control(d, "txtImporte").Text = "99,9"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
+        Assert.AreEqual(99.9D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE WHERE LEGAJO = 5025 AND CODIGO = 5001 AND ANIO = 2032 AND MES = 5").Rows(0)(0))
+    End Sub
 End Class

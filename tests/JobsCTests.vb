@@ -34,6 +34,7 @@ Public Class JobsCTests
                 Using tr = cn.BeginTransaction()
                     Concepto(tr, 5000, "ADICIONAL FIJO C")
                     Concepto(tr, 5001, "DESCUENTO FIJO C")
+                    Concepto(tr, 5002, "COPIA FIJO C")
                     tr.Commit()
                 End Using
             End Using
@@ -592,13 +593,13 @@ Public Class JobsCTests
                  End Sub)
         Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
 
-        Escribir(f, "txtCodigo", "5000")
+        Escribir(f, "txtCodigo", "5002")
         Ejecutar(Sub() Clic(f, "cmdCopiarImporte"),
                  Sub(d)
                      Escribir(d, "txtCodigo", "5001")
                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
                  End Sub)
-        Assert.AreEqual(777.25D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5022 AND CODIGO = 5000").Rows(0)(0))
+        Assert.AreEqual(777.25D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5022 AND CODIGO = 5002").Rows(0)(0))
         Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
     End Sub
 

@@ -637,4 +637,30 @@ Public Class JobsCTests
         Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
         Assert.AreEqual(99.9D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE WHERE LEGAJO = 5025 AND CODIGO = 5001 AND ANIO = 2032 AND MES = 5").Rows(0)(0))
     End Sub
+
+    <Test>
+    Public Sub Legajos_NumeroDuplicadoYBajaSinFechaDeEgresoSeRechazan()
+        AltaLegajo(5040, "REGLAS, UNO", 30111260)
+        Programa.Mensajes.Clear()
+        Dim f = AltaLegajo(5040, "REGLAS, DOS", 30111261)
+        Assert.Contains("Legajo duplicado.", Programa.Mensajes)
+        Assert.AreEqual("REGLAS, UNO", Programa.Consultar("SELECT NOMBRE FROM LEGAJOS WHERE LEGAJO = 5040").Rows(0)(0))
+
+        Ejecutar(Sub() Clic(f, "cmdCancelar"))
+        Ejecutar(Sub() Clic(f, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5040))
+        Ejecutar(Sub() Clic(f, "cmdDesactivar"))
+        Assert.AreEqual("Debe indicar la fecha de baja.", Programa.Mensajes.Last())
+        Assert.AreEqual(True, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5040").Rows(0)(0))
+    End Sub
+
+    <Test>
+    Public Sub Historico_ReingresoSinFechaPosteriorSeRechaza()
+        AlHistorico(AltaLegajo(5041, "REGLAS, TRES", 30111262, "30/06/2032"))
+        Programa.Item(Menu(), "PersonalLegajosHistorialToolStripMenuItem").PerformClick()
+        Dim h = Programa.Hijo("frmPersonalLegajosHistorico")
+        Ejecutar(Sub() Clic(h, "cmdBuscar"), Sub(d) BuscarLegajo(d, 5041))
+        Ejecutar(Sub() Clic(h, "cmdReingreso"), respuestas:={DialogResult.Yes})
+        StringAssert.StartsWith("La fecha de reingreso no puede ser anterior o igual", Programa.Mensajes.Last())
+        Assert.AreEqual(False, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5041").Rows(0)(0))
+    End Sub
 End Class

@@ -45,7 +45,7 @@ Public Class JobsCTests
 
     ''' <summary>A concept as Archivos > Conceptos stores it (oCONCEPTOS.INSERT_CONCEPTOS), its amount from the fixed or monthly values.</summary>
     Private Shared Sub Concepto(tr As SqlClient.SqlTransaction, codigo As Long, descripcion As String)
-        BrimeLin.oCONCEPTOS.INSERT_CONCEPTOS(tr, codigo, descripcion, "IMPORTE", "True", "True", "", "0", "0", "0", "0",
+        BrimeLin.oCONCEPTOS.INSERT_CONCEPTOS(tr, codigo, descripcion, "Importe()", "True", "True", "", "0", "0", "0", "0",
                                              Melrilia_Tipos_SM.TiposConceptoENUM.Remunerativo, False, Melrilia_Tipos_SM.TiposConceptoTCENUM.NO_APLICA, True, DBNull.Value, "2030/01", "9999/12", False, False, False, "", "",
                                              New Date(2030, 1, 1), 0, 0, False, False, False, False, False, False, False, False, False, False, False,
                                              0, False, "", "", "", New Collection, New Collection)

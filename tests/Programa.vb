@@ -41,6 +41,13 @@ Public Module Programa
             BrimeLin.LIQUIDACION_ACTIVADO = 0
         End If
 
+        ' The payroll formula compiler references the libraries beside the exe (Application.StartupPath),
+        ' which under the test runner is the runner's folder: they are put there as the build puts them
+        ' beside SM.exe.
+        For Each dll In {"Melrilia Tipos SM.dll", "Melrilia Codigo Compartido SM.dll", "Melrilia Codigo Estatico Liquidacion SM.dll"}
+            File.Copy(Path.Combine(Path.GetDirectoryName(SM.Location), dll), Path.Combine(Application.StartupPath, dll), True)
+        Next
+
         menu = Formulario("frmMenu")
         menu.Show()
         Application.DoEvents()
@@ -81,16 +88,20 @@ Public Module Programa
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
     ''' of the answers (OK/Yes when they run out) and its text goes to Mensajes; each other modal form
-    ''' goes to dialogo, which fills it and clicks its button.
+    ''' goes to dialogo, once it is ready (not behind a message box of its own), which fills it and clicks its button.
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
         Dim vistos As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        ' Mono gives back the forms a modal dialog disabled only when the dialog closes, not when it
+        ' hides itself (as most of the program's dialogs end, where .NET gives them back): afterwards
+        ' the forms enabled before are enabled again, as .NET leaves them.
+        Dim habilitados = vistos.Where(Function(f) f.Enabled).ToList()
         Dim reloj As New Timer With {.Interval = 150}
         AddHandler reloj.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal OrElse Not f.Enabled Then Continue For
                     vistos.Add(f)
                     If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                         Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
@@ -98,7 +109,10 @@ Public Module Programa
                         Dim boton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = r OrElse (r = DialogResult.OK AndAlso b.DialogResult = DialogResult.Yes))
                         If boton IsNot Nothing Then boton.PerformClick() Else f.DialogResult = r
                     ElseIf dialogo IsNot Nothing Then
-                        dialogo(f)
+                        ' Run after this tick returns: Mono's timer does not tick again while its
+                        ' handler runs, so message boxes the dialog opens would go unanswered.
+                        Dim d = f
+                        d.BeginInvoke(New Action(Sub() dialogo(d)))
                     End If
                 Next
             End Sub
@@ -109,6 +123,9 @@ Public Module Programa
         Finally
             reloj.Stop()
             reloj.Dispose()
+            For Each f In habilitados.Where(Function(x) Not x.IsDisposed)
+                f.Enabled = True
+            Next
         End Try
     End Sub
 

@@ -153,16 +153,16 @@ Module Module1
         ' Carga el XML en el objeto XmlDocument
         xmlDoc.Load(filePath)
         ' Ruta al nodo EMPRESA
-        Dim nodoEmpresaPath As String = $"CONFIGURACION/EMPRESA[@ID='{BrimeLin.CONFIG_EMPRESA_ID}']"
+        Dim nodoEmpresaPath As String = $"CONFIGURACION/EMPRESAS/EMPRESA[@ID='{BrimeLin.CONFIG_EMPRESA_ID}']"
 
         ' Selecciona el nodo EMPRESA
         Dim nodoEmpresa As XmlNode = xmlDoc.SelectSingleNode(nodoEmpresaPath)
 
         If nodoEmpresa IsNot Nothing Then
-            ' Selecciona y actualiza el nodo ANIO_ACTIVADO dentro de EMPRESA
-            Dim nodoAnio As XmlNode = nodoEmpresa.SelectSingleNode("ANIO_ACTIVADO")
-            Dim nodoMes As XmlNode = nodoEmpresa.SelectSingleNode("MES_ACTIVADO")
-            Dim nodoLiquidacion As XmlNode = nodoEmpresa.SelectSingleNode("LIQUIDACION_ACTIVADO")
+            ' Selecciona y actualiza el nodo ANIO dentro de EMPRESA
+            Dim nodoAnio As XmlNode = nodoEmpresa.SelectSingleNode("ANIO")
+            Dim nodoMes As XmlNode = nodoEmpresa.SelectSingleNode("MES")
+            Dim nodoLiquidacion As XmlNode = nodoEmpresa.SelectSingleNode("LIQUIDACION")
 
             If nodoAnio IsNot Nothing Then
                 nodoAnio.InnerText = BrimeLin.ANIO_ACTIVADO.ToString()

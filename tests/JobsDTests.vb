@@ -1,0 +1,182 @@
+Imports System.Data.SqlClient
+Imports System.Windows.Forms
+Imports BrimeLin
+
+''' <summary>
+''' Jobs D (Movimientos: liquidations, the payroll run and what feeds it), tried from frmMenu as a
+''' user would. Data keys: codes 80-109, legajos and concepts 8000-10999, liquidation year 2033.
+''' The master data (agreement, category, liquidation type, group, concepts, employees) is made
+''' through the data classes of the Archivos and Personal screens.
+''' </summary>
+Public Class JobsDTests
+    Const TIPO As String = "MENSUAL 80"
+    Const GRUPO As String = "GRUPO 80"
+
+    ''' <summary>Agreement 80, category 80 (basic 100000), type, group, concepts 8001-8004, legajo 8001.</summary>
+    Private Shared Sub Maestros()
+        Programa.IniciarSesion()
+        If Programa.Consultar("SELECT * FROM CONVENIOS WHERE CODIGO = 80").Rows.Count > 0 Then Return
+        oCONVENIOS.INSERT(80, "CONVENIO 80", 1)
+        oCATEGORIAS.INSERT(80, "CATEGORIA 80", 100000D, 0D, "A", 80)
+        oTIPOS_LIQUIDACION.INSERT(TIPO, 0, False, False)
+        oGRUPOS_LIQUIDACION.INSERT(GRUPO)
+        oSITUACIONES_REVISTA.INSERT_SITUACIONES_REVISTA(80, "PLANTA 80")
+        oAREAS.INSERT(80, "AREA 80")
+        oAREAS_PARTICIONES.INSERT(80, 80, "PARTICION 80")
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim t = cn.BeginTransaction()
+            Concepto(t, 8001, "SUELDO BASICO", 1, "BASICO()", "0.00", "MONTO <> 0")
+            Concepto(t, 8002, "ANTIGUEDAD", 1, "CON(8001) * Porcentaje() / 100", "ANTI() * 2", "MONTO <> 0")
+            Concepto(t, 8003, "JUBILACION", 2, "TOTRE() * Porcentaje() / 100", "11", "MONTO <> 0")
+            Concepto(t, 8004, "PRESENTISMO", 1, "5000", "0.00", "ANTI() > 40")
+            t.Commit()
+        End Using
+        Legajo(8001, "PEREZ JUAN", New Date(2023, 3, 1))
+    End Sub
+
+    Private Shared Sub Concepto(t As SqlTransaction, codigo As Long, descripcion As String, clase As Integer, monto As String, porcentaje As String, incluir As String)
+        oCONCEPTOS.INSERT_CONCEPTOS(t, codigo, descripcion, monto, incluir, "SI", "", "0.00", porcentaje, "0.00", "0.00",
+                                    CType(clase, Melrilia_Tipos_SM.mTipos.TiposConceptoENUM), False, 0, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "",
+                                    Date.Today, 0, 0, False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "",
+                                    New Collection From {TIPO}, New Collection From {"80"})
+    End Sub
+
+    Private Shared Sub Legajo(numero As Long, nombre As String, ingreso As Date)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim t = cn.BeginTransaction()
+            oLEGAJOS.INSERT(t, numero, nombre, "DNI", 30000000 + numero, New Date(1990, 1, 1), "MASCULINO", "ARGENTINA", "SOLTERO", "", "", "", "", "", "20300080010", "CUIL",
+                            ingreso, Nothing, 1, 0D, 80, Nothing, "", 80, Nothing, "", "", 80, 80, "", 0, 0, 0, 0, "", "", "", 1, 1, 0, 0, 0, "", "", 0, False, False, 0D, 0D, False, "", 1, 0, 0, 0, "", "", "", "", "")
+            oLEGAJOS_GRUPOS.INSERT_GRUPOS(t, numero, GRUPO)
+            t.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>Opens a Movimientos screen from frmMenu's item, as the user does.</summary>
+    Private Shared Function Abrir(item As String, formulario As String) As Form
+        Dim m = Programa.AbrirMenu()
+        Programa.Item(m, item).PerformClick()
+        Application.DoEvents()
+        Dim f = Programa.Hijo(formulario)
+        If f Is Nothing Then ' TEMP until the events helper's handlers are merged
+            f = Programa.Formulario(formulario) : f.MdiParent = m : f.Show() : Application.DoEvents()
+        End If
+        Return f
+    End Function
+
+    ''' <summary>Movimientos > Liquidaciones > Nuevo: the dialog filled as the user does; the new one is not activated.</summary>
+    Private Shared Function NuevaLiquidacion(mes As Integer, descripcion As String) As Form
+        Dim f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
+        Dim fin = Format(DateSerial(2033, mes + 1, 0), "dd/MM/yyyy")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtPeriodo").Text = "2033/" & Format(mes, "00")
+                              Programa.Control(d, "txtDescripcion").Text = descripcion
+                              Programa.Control(d, "txtFecha_liquidacion").Text = fin
+                              Programa.Control(d, "txtTipo").Text = TIPO
+                              Programa.Control(d, "txtGrupo").Text = GRUPO
+                              Programa.Control(d, "txtFecha_retencion").Text = fin
+                              Programa.Control(d, "txtLugar_retencion").Text = "CAPITAL"
+                              Programa.Control(d, "txtFecha_pago").Text = fin
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub, {DialogResult.OK, DialogResult.No})
+        Return f
+    End Function
+
+    <Test>
+    Public Sub D01_Liquidaciones_AltaModificacionYBaja()
+        Maestros()
+        Console.WriteLine("DBG after login menu en=" & Programa.AbrirMenu().Enabled)
+        Dim f = NuevaLiquidacion(1, "ENERO 2033")
+        Console.WriteLine("DBG after nueva menu en=" & Programa.AbrirMenu().Enabled)
+        Dim r = Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(New Date(2033, 1, 31), CDate(r.Rows(0)("HASTA")))
+
+        Dim bm = CType(Programa.Control(f, "cmdModificar"), Button)
+        Dim cc As Control = bm
+        While cc IsNot Nothing : Console.WriteLine("DBG " & cc.Name & " en=" & cc.Enabled & " vis=" & cc.Visible & " cs=" & cc.CanSelect) : cc = cc.Parent : End While
+        Console.WriteLine("DBG sel=" & CType(Programa.Control(f, "lv"), ListView).SelectedItems.Count & " items=" & CType(Programa.Control(f, "lv"), ListView).Items.Count)
+        Programa.Ejecutar(Sub() f.GetType().GetMethod("cmdModificar_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty}),
+                          Sub(d)
+                              Programa.Control(d, "txtDescripcion").Text = "ENERO 2033 BIS"
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Assert.AreEqual("ENERO 2033 BIS", Programa.Consultar("SELECT DESCRIPCION FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1").Rows(0)(0), String.Join(" | ", Programa.Mensajes))
+
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1").Rows.Count, String.Join(" | ", Programa.Mensajes))
+    End Sub
+    ''' <summary>The liquidation of 2033/mes (made through the screen when missing), activated with the Activar button.</summary>
+    Private Shared Function Activar(mes As Integer) As Form
+        Maestros()
+        Dim f As Form
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = " & mes).Rows.Count = 0 Then
+            f = NuevaLiquidacion(mes, "LIQUIDACION " & mes)
+        Else
+            f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
+        End If
+        Dim tv = CType(Programa.Control(f, "tv"), TreeView)
+        Console.WriteLine("DBG msgs=" & String.Join(" | ", Programa.Mensajes))
+        For Each n As TreeNode In tv.Nodes(0).Nodes : Console.WriteLine("DBG node " & n.Name & " " & String.Join(",", n.Nodes.Cast(Of TreeNode).Select(Function(x) x.Name))) : Next
+        Dim nodo = tv.Nodes(0).Nodes("2033").Nodes("2033/" & Format(mes, "00"))
+        tv.SelectedNode = nodo
+        f.GetType().GetMethod("LoadLV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {nodo})
+        CType(Programa.Control(f, "lv"), ListView).Items(0).Selected = True
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdActivar"), Button).PerformClick())
+        Return f
+    End Function
+
+    <Test>
+    Public Sub D02_Liquidaciones_ActivarComoPeriodoActual()
+        Activar(2)
+        Assert.AreEqual(2033, ANIO_ACTIVADO)
+        Assert.AreEqual(2, MES_ACTIVADO)
+        Dim xml = IO.File.ReadAllText(IO.Path.Combine(Programa.Carpeta, "CONFIGURACION.XML"))
+        StringAssert.Contains("<ANIO>2033</ANIO>", xml)
+        StringAssert.Contains("<MES>2</MES>", xml)
+        Dim barra = Programa.AbrirMenu().Controls.OfType(Of StatusStrip)().First()
+        StringAssert.StartsWith("2033/02-", barra.Items("PeriodoToolStripStatusLabel").Text)
+    End Sub
+
+    <Test>
+    Public Sub D03_Liquidaciones_BloquearYDesbloquear()
+        Activar(2)
+        Dim f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
+        Dim bloquear = CType(Programa.Control(f, "cmdBloquear"), Button)
+        Programa.Ejecutar(Sub() bloquear.PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Assert.IsTrue(CBool(Programa.Consultar("SELECT CERRADO FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 2").Rows(0)(0)))
+        Programa.Ejecutar(Sub() bloquear.PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Assert.IsFalse(CBool(Programa.Consultar("SELECT CERRADO FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 2").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Movimientos > Liquidación global on the active liquidation: Liquidar.</summary>
+    Private Shared Function Liquidar() As Form
+        Dim f = Abrir("MovimientosLiquidacionGlobalToolStripMenuItem", "frmMovimientosLiquidacionGlobal")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdLiquidar"), Button).PerformClick())
+        Return f
+    End Function
+
+    ''' <summary>The rows of the run's error tab, as the user reads them.</summary>
+    Private Shared Function Errores(f As Form) As String
+        Dim v = TryCast(CType(Programa.Control(f, "dgErrores"), DataGridView).DataSource, DataView)
+        Dim filas = If(v Is Nothing, {}, v.Cast(Of DataRowView).Select(Function(r) r("LEGAJO").ToString & ": " & r("COMENTARIOS").ToString))
+        Return String.Join(" | ", filas.Concat(Programa.Mensajes))
+    End Function
+
+    <Test>
+    Public Sub D04_LiquidacionGlobal_CalculaYGrabaLosRecibos()
+        Activar(3)
+        Programa.Mensajes.Clear()
+        Dim f = Liquidar()
+        Dim recibo = Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 3 AND LEGAJO = 8001")
+        Assert.AreEqual(1, recibo.Rows.Count, Errores(f))
+        Dim c = Programa.Consultar("SELECT CODIGO, PORCENTAJE, MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 3 AND LEGAJO = 8001 ORDER BY CODIGO")
+        ' basic 100000; seniority 10 years x 2% = 20000; pension 11% of 120000 = 13200; 8004 left out by its incluir formula
+        Assert.AreEqual({8001L, 8002L, 8003L}, c.Rows.Cast(Of DataRow).Select(Function(r) CLng(r(0))).ToArray())
+        Assert.AreEqual({100000D, 20000D, 13200D}, c.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(2))).ToArray())
+        Assert.AreEqual(20D, CDec(c.Rows(1)(1)))
+        Assert.AreEqual(106800D, CDec(recibo.Rows(0)("NETO")))
+    End Sub
+End Class

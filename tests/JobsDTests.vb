@@ -12,7 +12,12 @@ Public Class JobsDTests
     Const TIPO As String = "MENSUAL 80"
     Const GRUPO As String = "GRUPO 80"
 
-    ''' <summary>Agreement 80, category 80 (basic 100000), type, group, concepts 8001-8004, legajo 8001.</summary>
+    ''' <summary>
+    ''' Agreement 80, category 80 (basic 100000), type, group, situation, area, legajo 8001 (10 years
+    ''' in 2033) and concepts: 8001 basic, 8002 seniority 2% a year, 8003 pension 11% of the
+    ''' remunerative total, 8004 left out by its incluir formula, 8005 SAC and 8006 a rounded amount
+    ''' (both in June only); 8001 and 8002 count for the SAC.
+    ''' </summary>
     Private Shared Sub Maestros()
         Programa.IniciarSesion()
         If Programa.Consultar("SELECT * FROM CONVENIOS WHERE CODIGO = 80").Rows.Count > 0 Then Return
@@ -26,18 +31,20 @@ Public Class JobsDTests
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Dim t = cn.BeginTransaction()
-            Concepto(t, 8001, "SUELDO BASICO", 1, "BASICO()", "0.00", "MONTO <> 0")
-            Concepto(t, 8002, "ANTIGUEDAD", 1, "CON(8001) * Porcentaje() / 100", "ANTI() * 2", "MONTO <> 0")
+            Concepto(t, 8001, "SUELDO BASICO", 1, "BASICO()", "0.00", "MONTO <> 0", True)
+            Concepto(t, 8002, "ANTIGUEDAD", 1, "CON(8001) * Porcentaje() / 100", "ANTI() * 2", "MONTO <> 0", True)
             Concepto(t, 8003, "JUBILACION", 2, "TOTRE() * Porcentaje() / 100", "11", "MONTO <> 0")
             Concepto(t, 8004, "PRESENTISMO", 1, "5000", "0.00", "ANTI() > 40")
+            Concepto(t, 8005, "AGUINALDO", 1, "SAC()", "0.00", "M_PERIODO.MES = 6")
+            Concepto(t, 8006, "ADICIONAL", 1, "1234.575", "0.00", "M_PERIODO.MES = 6")
             t.Commit()
         End Using
         Legajo(8001, "PEREZ JUAN", New Date(2023, 3, 1))
     End Sub
 
-    Private Shared Sub Concepto(t As SqlTransaction, codigo As Long, descripcion As String, clase As Integer, monto As String, porcentaje As String, incluir As String)
+    Private Shared Sub Concepto(t As SqlTransaction, codigo As Long, descripcion As String, clase As Integer, monto As String, porcentaje As String, incluir As String, Optional sac As Boolean = False)
         oCONCEPTOS.INSERT_CONCEPTOS(t, codigo, descripcion, monto, incluir, "SI", "", "0.00", porcentaje, "0.00", "0.00",
-                                    CType(clase, Melrilia_Tipos_SM.mTipos.TiposConceptoENUM), False, 0, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "",
+                                    CType(clase, Melrilia_Tipos_SM.mTipos.TiposConceptoENUM), sac, 0, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "",
                                     Date.Today, 0, 0, False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "",
                                     New Collection From {TIPO}, New Collection From {"80"})
     End Sub
@@ -56,6 +63,8 @@ Public Class JobsDTests
     ''' <summary>Opens a Movimientos screen from frmMenu's item, as the user does.</summary>
     Private Shared Function Abrir(item As String, formulario As String) As Form
         Dim m = Programa.AbrirMenu()
+        Dim abierto = Programa.Hijo(formulario)
+        If abierto IsNot Nothing Then abierto.Close()
         Programa.Item(m, item).PerformClick()
         Application.DoEvents()
         Dim f = Programa.Hijo(formulario)
@@ -87,18 +96,12 @@ Public Class JobsDTests
     <Test>
     Public Sub D01_Liquidaciones_AltaModificacionYBaja()
         Maestros()
-        Console.WriteLine("DBG after login menu en=" & Programa.AbrirMenu().Enabled)
         Dim f = NuevaLiquidacion(1, "ENERO 2033")
-        Console.WriteLine("DBG after nueva menu en=" & Programa.AbrirMenu().Enabled)
         Dim r = Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1")
         Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual(New Date(2033, 1, 31), CDate(r.Rows(0)("HASTA")))
 
-        Dim bm = CType(Programa.Control(f, "cmdModificar"), Button)
-        Dim cc As Control = bm
-        While cc IsNot Nothing : Console.WriteLine("DBG " & cc.Name & " en=" & cc.Enabled & " vis=" & cc.Visible & " cs=" & cc.CanSelect) : cc = cc.Parent : End While
-        Console.WriteLine("DBG sel=" & CType(Programa.Control(f, "lv"), ListView).SelectedItems.Count & " items=" & CType(Programa.Control(f, "lv"), ListView).Items.Count)
-        Programa.Ejecutar(Sub() f.GetType().GetMethod("cmdModificar_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty}),
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdModificar"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtDescripcion").Text = "ENERO 2033 BIS"
                               CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
@@ -118,8 +121,6 @@ Public Class JobsDTests
             f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
         End If
         Dim tv = CType(Programa.Control(f, "tv"), TreeView)
-        Console.WriteLine("DBG msgs=" & String.Join(" | ", Programa.Mensajes))
-        For Each n As TreeNode In tv.Nodes(0).Nodes : Console.WriteLine("DBG node " & n.Name & " " & String.Join(",", n.Nodes.Cast(Of TreeNode).Select(Function(x) x.Name))) : Next
         Dim nodo = tv.Nodes(0).Nodes("2033").Nodes("2033/" & Format(mes, "00"))
         tv.SelectedNode = nodo
         f.GetType().GetMethod("LoadLV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {nodo})
@@ -178,5 +179,69 @@ Public Class JobsDTests
         Assert.AreEqual({100000D, 20000D, 13200D}, c.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(2))).ToArray())
         Assert.AreEqual(20D, CDec(c.Rows(1)(1)))
         Assert.AreEqual(106800D, CDec(recibo.Rows(0)("NETO")))
+    End Sub
+
+    <Test>
+    Public Sub D05_LiquidacionGlobal_EliminarRecibosGrabados()
+        Activar(4)
+        Dim f = Liquidar()
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 4").Rows.Count, Errores(f))
+        ' not the current month: the program asks twice before deleting
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.Yes, DialogResult.OK})
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 4").Rows.Count)
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 4").Rows.Count)
+        Assert.AreEqual("1", Programa.Control(f, "txtPendientes").Text)
+    End Sub
+
+    ''' <summary>The June liquidation, run once: SAC and the rounded amount come in.</summary>
+    Private Shared Function Junio() As DataTable
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 6").Rows.Count = 0 Then
+            Activar(6)
+            Liquidar()
+        End If
+        Return Programa.Consultar("SELECT CODIGO, MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 6 AND LEGAJO = 8001 ORDER BY CODIGO")
+    End Function
+
+    Private Shared Function Monto(conceptos As DataTable, codigo As Long) As Decimal
+        Return CDec(conceptos.Select("CODIGO = " & codigo).Single()("MONTO"))
+    End Function
+
+    <Test>
+    Public Sub Liquidacion_SAC_MejorMesDelSemestrePorDiasSobre360()
+        ' best month of the first half: 8001 + 8002 = 120000; 180 days worked: 120000 x 180 / 360
+        Assert.AreEqual(60000D, Monto(Junio(), 8005))
+    End Sub
+
+    <Test>
+    Public Sub Liquidacion_Redondeo_ElMedioCentavoVaHaciaCero()
+        Dim c = Junio()
+        Assert.AreEqual(1234.57D, Monto(c, 8006))
+        ' pension 11% of 181234.57 = 19935.8027, rounded to 19935.80; net 181234.57 - 19935.80
+        Assert.AreEqual(19935.8D, Monto(c, 8003))
+        Assert.AreEqual(161298.77D, CDec(Programa.Consultar("SELECT NETO FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 6 AND LEGAJO = 8001").Rows(0)(0)))
+    End Sub
+
+    <Test>
+    Public Sub Liquidacion_FormulaQueNoCompila_SeInformaYNoGraba()
+        Activar(5)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim t = cn.BeginTransaction()
+            Concepto(t, 8099, "MAL ESCRITO", 1, "CON(8001) *", "0.00", "MONTO <> 0")
+            t.Commit()
+        End Using
+        Try
+            Programa.Mensajes.Clear()
+            Liquidar()
+            Assert.That(Programa.Mensajes.First(), Does.Match("en la línea de código [1-9]"))
+            Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 5").Rows.Count)
+        Finally
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                oCONCEPTOS.DELETE_CONCEPTOS(t, 8099)
+                t.Commit()
+            End Using
+        End Try
     End Sub
 End Class

@@ -244,4 +244,40 @@ Public Class JobsDTests
             End Using
         End Try
     End Sub
+
+    ''' <summary>Brings a tab page to the front, as the user clicks its tab.</summary>
+    Private Shared Sub Pestania(f As Form, pagina As String)
+        Dim p = CType(Programa.Control(f, pagina), TabPage)
+        CType(p.Parent, TabControl).SelectedTab = p
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types a concept code and leaves the box, as the user does: the dialog looks the concept up.</summary>
+    Private Shared Sub Codigo(d As Form, codigo As Long, siguiente As String)
+        Programa.Control(d, "txtCodigo").Focus()
+        Programa.Control(d, "txtCodigo").Text = codigo.ToString
+        Programa.Control(d, siguiente).Focus()
+        Application.DoEvents()
+    End Sub
+
+    <Test>
+    Public Sub D12_ConceptosVariablesPorLiquidacion_PorcentajeQueUsaLaLiquidacion()
+        Activar(7)
+        Dim f = Abrir("MovimientosConceptosVariablesLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionConceptos")
+        Pestania(f, "TabPagePorcentaje")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevoPorcentaje"), Button).PerformClick(),
+                          Sub(d)
+                              Codigo(d, 8003, "txtPorcentaje")
+                              Programa.Control(d, "txtPorcentaje").Text = "12"
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Dim p = Programa.Consultar("SELECT PORCENTAJE FROM LIQUIDACIONES_CONCEPTOS_PORCENTAJE WHERE ANIO = 2033 AND MES = 7 AND CODIGO = 8003")
+        Assert.AreEqual(1, p.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(12D, CDec(p.Rows(0)(0)))
+        Dim g = Liquidar()
+        ' the run takes the liquidation's 12% over the concept's 11%: 12% of 120000
+        Dim c = Programa.Consultar("SELECT PORCENTAJE, MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 7 AND LEGAJO = 8001 AND CODIGO = 8003")
+        Assert.AreEqual(1, c.Rows.Count, Errores(g))
+        Assert.AreEqual(14400D, CDec(c.Rows(0)("MONTO")))
+    End Sub
 End Class

@@ -280,4 +280,48 @@ Public Class JobsDTests
         Assert.AreEqual(1, c.Rows.Count, Errores(g))
         Assert.AreEqual(14400D, CDec(c.Rows(0)("MONTO")))
     End Sub
+
+    ''' <summary>Nuevo on a days/hours screen of the active period: legajo 8001 and a quantity.</summary>
+    Private Shared Sub Registrar(item As String, formulario As String, cantidad As Integer)
+        Dim f = Abrir(item, formulario)
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtLegajo").Focus()
+                              Programa.Control(d, "txtLegajo").Text = "8001"
+                              Programa.Control(d, "txtCantidad").Focus()
+                              Programa.Control(d, "txtCantidad").Text = cantidad.ToString
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        f.Close()
+    End Sub
+
+    Private Shared Function Cantidad(tabla As String) As Integer
+        Dim r = Programa.Consultar("SELECT CANTIDAD FROM " & tabla & " WHERE LEGAJO = 8001 AND ANIO = 2033 AND MES = 8")
+        Return If(r.Rows.Count = 0, -1, CInt(r.Rows(0)(0)))
+    End Function
+
+    <Test>
+    Public Sub D13_DiasTrabajados_Registro()
+        Activar(8)
+        If Cantidad("LEGAJOS_DIAS_TRABAJADOS") < 0 Then Registrar("MovimientosDiasTrabajadosToolStripMenuItem8", "frmMovimientosLegajosDiasTrabajados", 20)
+        Assert.AreEqual(20, Cantidad("LEGAJOS_DIAS_TRABAJADOS"), String.Join(" | ", Programa.Mensajes))
+    End Sub
+
+    <Test>
+    Public Sub D14_DiasFeriados_RegistroQueLaLiquidacionSumaALosTrabajados()
+        D13_DiasTrabajados_Registro()
+        Registrar("MovimientosDiasFeriadosToolStripMenuItem8", "frmMovimientosLegajosDiasFeriados", 2)
+        Assert.AreEqual(2, Cantidad("LEGAJOS_DIAS_FERIADOS"), String.Join(" | ", Programa.Mensajes))
+        Dim f = Liquidar()
+        Dim r = Programa.Consultar("SELECT DIAS_TRABAJADOS FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 8 AND LEGAJO = 8001")
+        Assert.AreEqual(1, r.Rows.Count, Errores(f))
+        Assert.AreEqual(22, CInt(r.Rows(0)(0)))
+    End Sub
+
+    <Test>
+    Public Sub D15_HorasTrabajadas_Registro()
+        Activar(8)
+        Registrar("MovimientosHorasTrabajadasToolStripMenuItem8", "frmMovimientosLegajosHorasTrabajadas", 160)
+        Assert.AreEqual(160, Cantidad("LEGAJOS_HORAS_TRABAJADAS"), String.Join(" | ", Programa.Mensajes))
+    End Sub
 End Class

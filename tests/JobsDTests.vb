@@ -324,4 +324,45 @@ Public Class JobsDTests
         Registrar("MovimientosHorasTrabajadasToolStripMenuItem8", "frmMovimientosLegajosHorasTrabajadas", 160)
         Assert.AreEqual(160, Cantidad("LEGAJOS_HORAS_TRABAJADAS"), String.Join(" | ", Programa.Mensajes))
     End Sub
+
+    ''' <summary>Answers a save-file dialog (Mono's own) with a full path.</summary>
+    Private Shared Sub ElegirArchivo(dialogo As Form, ruta As String)
+        Dim campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim owner = GetType(Form).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", campos).GetValue(dialogo)
+        CType(GetType(FileDialog).GetField("fileNameComboBox", campos).GetValue(owner), ComboBox).Text = ruta
+        CType(GetType(FileDialog).GetField("openSaveButton", campos).GetValue(owner), Button).PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub D16_DiasDeDescuento_RegistroYExcel()
+        Maestros()
+        ' the discount types come with the installation (no screen keeps them): one for the try
+        If Programa.Consultar("SELECT * FROM TIPOS_DESCUENTO WHERE TIPO = 80").Rows.Count = 0 Then Programa.Consultar("INSERT INTO TIPOS_DESCUENTO (TIPO, DESCRIPCION) VALUES (80, 'INASISTENCIA 80')")
+        Dim f = Abrir("MovimientosDescuentosToolStripMenuItem", "frmMovimientosDescuentos")
+        Programa.Control(f, "txtPeriodo").Focus()
+        Programa.Control(f, "txtPeriodo").Text = "2033/09"
+        Programa.Control(f, "dg").Focus()
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtLegajo").Focus()
+                              Programa.Control(d, "txtLegajo").Text = "8001"
+                              Programa.Control(d, "txtDias").Focus()
+                              Programa.Control(d, "txtDias").Text = "2"
+                              CType(Programa.Control(d, "txtTipo"), ComboBox).SelectedValue = CByte(80)
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT DIAS, TIPO FROM LEGAJOS_DESCUENTOS WHERE LEGAJO = 8001 AND ANIO = 2033 AND MES = 9")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(2D, CDec(r.Rows(0)("DIAS")))
+        Assert.AreEqual(80, CInt(r.Rows(0)("TIPO")))
+
+        Dim xlsx = IO.Path.Combine(Programa.Carpeta, "descuentos.xlsx")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdExportarExcel"), Button).PerformClick(), Sub(d) ElegirArchivo(d, xlsx))
+        Using libro As New ClosedXML.Excel.XLWorkbook(xlsx)
+            Dim hoja = libro.Worksheet(1)
+            Assert.AreEqual("PERIODO : 2033/09", hoja.Cell(7, 1).GetString())
+            Assert.AreEqual("8001", hoja.Cell(10, 1).GetString())
+            Assert.AreEqual("PEREZ JUAN", hoja.Cell(10, 2).GetString())
+        End Using
+    End Sub
 End Class

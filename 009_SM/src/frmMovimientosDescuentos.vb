@@ -290,7 +290,7 @@ Public Class frmMovimientosDescuentos
 
     ' Mostrar el libro
     If report_ok = True Then
-      Process.Start(filename)
+      AbrirArchivo(filename)
     End If
   End Sub
 

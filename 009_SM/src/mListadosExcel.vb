@@ -105,15 +105,22 @@ Friend Module mListadosExcel
 
         If bExportOK Then
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Try
-                Process.Start(sArch)
-            Catch ex As System.ComponentModel.Win32Exception
-                ' No program is associated with workbooks here; the file is saved all the same.
-                MessageBox.Show("El archivo se grabó en " & sArch & ".", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            End Try
+            AbrirArchivo(sArch)
         End If
         Return bExportOK
 
     End Function
+
+    ''' <summary>
+    ''' Opens a saved file with the program associated with it; where there is none (Mono opens
+    ''' no document with Process.Start), says where the file was saved.
+    ''' </summary>
+    Friend Sub AbrirArchivo(sArch As String)
+        Try
+            Process.Start(sArch)
+        Catch ex As System.ComponentModel.Win32Exception
+            MessageBox.Show("El archivo se grabó en " & sArch & ".", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
 
 End Module

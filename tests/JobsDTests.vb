@@ -67,11 +67,7 @@ Public Class JobsDTests
         If abierto IsNot Nothing Then abierto.Close()
         Programa.Item(m, item).PerformClick()
         Application.DoEvents()
-        Dim f = Programa.Hijo(formulario)
-        If f Is Nothing Then ' TEMP until the events helper's handlers are merged
-            f = Programa.Formulario(formulario) : f.MdiParent = m : f.Show() : Application.DoEvents()
-        End If
-        Return f
+        Return Programa.Hijo(formulario)
     End Function
 
     ''' <summary>Movimientos > Liquidaciones > Nuevo: the dialog filled as the user does; the new one is not activated.</summary>

@@ -129,9 +129,9 @@ Public Module Programa
         End Try
     End Sub
 
-    ''' <summary>An MDI child of frmMenu by form name, once the menu has opened it.</summary>
+    ''' <summary>An MDI child of frmMenu by form name or class (some forms carry another Name), once the menu has opened it.</summary>
     Public Function Hijo(nombre As String) As Form
-        Return AbrirMenu().MdiChildren.FirstOrDefault(Function(f) f.Name = nombre)
+        Return AbrirMenu().MdiChildren.FirstOrDefault(Function(f) f.Name = nombre OrElse f.GetType().Name = nombre)
     End Function
 
     ''' <summary>Rows the program stored, read from its database.</summary>

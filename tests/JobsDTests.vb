@@ -361,4 +361,28 @@ Public Class JobsDTests
             Assert.AreEqual("PEREZ JUAN", hoja.Cell(10, 2).GetString())
         End Using
     End Sub
+
+    <Test>
+    Public Sub D07_ConceptosVariablesPorLegajo_PorcentajeQueUsaLaLiquidacion()
+        Activar(10)
+        Dim f = Abrir("ConceptosVariablesdeLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionLegajosConceptos")
+        Programa.Control(f, "txtCodigo").Focus()
+        Programa.Control(f, "txtCodigo").Text = "8002"
+        Pestania(f, "TabPagePorcentaje")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevoPorcentaje"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtLegajo").Focus()
+                              Programa.Control(d, "txtLegajo").Text = "8001"
+                              Programa.Control(d, "txtPorcentaje").Focus()
+                              Programa.Control(d, "txtPorcentaje").Text = "25"
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Dim p = Programa.Consultar("SELECT PORCENTAJE FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE ANIO = 2033 AND MES = 10 AND LEGAJO = 8001 AND CODIGO = 8002")
+        Assert.AreEqual(1, p.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Dim g = Liquidar()
+        ' the employee's 25% for this liquidation over the formula's 2% a year: 25% of 100000
+        Dim c = Programa.Consultar("SELECT MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 10 AND LEGAJO = 8001 AND CODIGO = 8002")
+        Assert.AreEqual(1, c.Rows.Count, Errores(g))
+        Assert.AreEqual(25000D, CDec(c.Rows(0)(0)))
+    End Sub
 End Class

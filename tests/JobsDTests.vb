@@ -385,4 +385,30 @@ Public Class JobsDTests
         Assert.AreEqual(1, c.Rows.Count, Errores(g))
         Assert.AreEqual(25000D, CDec(c.Rows(0)(0)))
     End Sub
+
+    <Test>
+    Public Sub D08_ConceptosVariablesPorLegajo_CopiaDeOtraLiquidacion()
+        Activar(10)
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE ANIO = 2033 AND MES = 10 AND CODIGO = 8002").Rows.Count = 0 Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                oLIQUIDACIONES_LEGAJOS_CONCEPTOS.INSERT_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE(t, 2033, 10, 1, 8001, 8002, 25D, "", Date.Now)
+                t.Commit()
+            End Using
+        End If
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 11").Rows.Count = 0 Then NuevaLiquidacion(11, "LIQUIDACION 11")
+        ' into November, from the active October liquidation the search offers
+        Dim f = Abrir("ConceptosVariablesdeLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionLegajosConceptos")
+        Programa.Control(f, "txtPeriodo").Focus()
+        Programa.Control(f, "txtPeriodo").Text = "2033/11-01"
+        Programa.Control(f, "txtCodigo").Focus()
+        Programa.Control(f, "txtCodigo").Text = "8002"
+        Pestania(f, "TabPagePorcentaje")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdImportarPeriodoPorcentaje"), Button).PerformClick(),
+                          Sub(d) CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick())
+        Dim p = Programa.Consultar("SELECT PORCENTAJE FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE ANIO = 2033 AND MES = 11 AND LEGAJO = 8001 AND CODIGO = 8002")
+        Assert.AreEqual(1, p.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(25D, CDec(p.Rows(0)(0)))
+    End Sub
 End Class

@@ -411,4 +411,31 @@ Public Class JobsDTests
         Assert.AreEqual(1, p.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual(25D, CDec(p.Rows(0)(0)))
     End Sub
+
+    <Test>
+    Public Sub D10_ConceptosVariablesPorLegajo_ImportaHorasDelRelojTP()
+        Activar(12)
+        ' the time clock's fixed-width line: legajo (12), name (50), hours in hundredths at 77
+        Dim tp = IO.Path.Combine(Programa.Carpeta, "horas.txt")
+        IO.File.WriteAllText(tp, "8001".PadRight(12) & "PEREZ JUAN".PadRight(65) & "850".PadLeft(15) & vbCrLf)
+        Dim f = Abrir("ConceptosVariablesdeLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionLegajosConceptos")
+        Programa.Control(f, "txtCodigo").Focus()
+        Programa.Control(f, "txtCodigo").Text = "8006"
+        Pestania(f, "TabPageCantidad")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdImportar_desde_tp"), Button).PerformClick(),
+                          Sub(d)
+                              Select Case d.GetType().Name
+                                  Case "frmMovimientosPeriodosLiquidacionLegajosImportarTP"
+                                      CType(Programa.Control(d, "optHorasSimples"), RadioButton).Checked = True
+                                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                  Case "frmMovimientosPeriodosLiquidacionLegajosImportarTP_grabar"
+                                      CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                                  Case Else
+                                      ElegirArchivo(d, tp)
+                              End Select
+                          End Sub)
+        Dim c = Programa.Consultar("SELECT CANTIDAD FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD WHERE ANIO = 2033 AND MES = 12 AND LEGAJO = 8001 AND CODIGO = 8006")
+        Assert.AreEqual(1, c.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(8.5D, CDec(c.Rows(0)(0)))
+    End Sub
 End Class

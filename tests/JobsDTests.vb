@@ -438,4 +438,29 @@ Public Class JobsDTests
         Assert.AreEqual(1, c.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual(8.5D, CDec(c.Rows(0)(0)))
     End Sub
+
+    <Test>
+    Public Sub D11_ConceptosVariablesPorLegajo_AgregaUnGrupo()
+        Activar(12)
+        Dim f = Abrir("ConceptosVariablesdeLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionLegajosConceptos")
+        Programa.Control(f, "txtCodigo").Focus()
+        Programa.Control(f, "txtCodigo").Text = "8004"
+        Pestania(f, "TabPageActivo")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregarGrupoActivo"), Button).PerformClick(),
+                          Sub(d)
+                              Select Case d.GetType().Name
+                                  Case "frmBuscarGrupoLegajos1"
+                                      ' the employees of area 80, all of them ticked in the list that follows
+                                      Programa.Control(d, "txtCodigo_area_desde").Text = "80"
+                                      Programa.Control(d, "txtCodigo_area_hasta").Text = "80"
+                                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                  Case "frmBuscarGrupoLegajos2"
+                                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                  Case Else
+                                      CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End Select
+                          End Sub)
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO WHERE ANIO = 2033 AND MES = 12 AND LEGAJO = 8001 AND CODIGO = 8004").Rows.Count, String.Join(" | ", Programa.Mensajes))
+        StringAssert.Contains("1 registros ha sido grabados", Programa.Mensajes.Last())
+    End Sub
 End Class

@@ -463,4 +463,32 @@ Public Class JobsDTests
         Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO WHERE ANIO = 2033 AND MES = 12 AND LEGAJO = 8001 AND CODIGO = 8004").Rows.Count, String.Join(" | ", Programa.Mensajes))
         StringAssert.Contains("1 registros ha sido grabados", Programa.Mensajes.Last())
     End Sub
+
+    ''' <summary>Employee 8001's Banco Macro loan 0000008001, paid from his own salary (Personal's loan data).</summary>
+    Private Shared Sub Prestamo()
+        If Programa.Consultar("SELECT * FROM LEGAJOS_PRESTAMOS_MACRO WHERE NUMERO_PRESTAMO = '0000008001'").Rows.Count = 0 Then
+            oLEGAJOS.INSERT_PRESTAMOS_MACRO(8001, "0000008001", New Date(2033, 1, 10), 8001, True, "")
+        End If
+    End Sub
+
+    <Test>
+    Public Sub D17_PrestamosMacro_DescuentoDelMes()
+        Activar(12)
+        Prestamo()
+        Dim f = Abrir("PrestamosMacroDescuentosdelMesToolStripMenuItem", "frmMovimientosPrestamosMacro")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtPrestamo").Focus()
+                              Programa.Control(d, "txtPrestamo").Text = "8001"
+                              Programa.Control(d, "txtImporte").Focus()
+                              Programa.Control(d, "txtImporte").Text = "15000"
+                              CType(Programa.Control(d, "txtDescontar"), ComboBox).SelectedIndex = 1
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT LEGAJO, LEGAJO_PAGADOR, IMPORTE, DESCONTAR FROM PLANILLAS_PRESTAMOS_MACRO WHERE ANIO = 2033 AND MES = 12 AND NUMERO_PRESTAMO = '0000008001'")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(8001L, CLng(r.Rows(0)("LEGAJO_PAGADOR")))
+        Assert.AreEqual(15000D, CDec(r.Rows(0)("IMPORTE")))
+        Assert.IsTrue(CBool(r.Rows(0)("DESCONTAR")))
+    End Sub
 End Class

@@ -491,4 +491,26 @@ Public Class JobsDTests
         Assert.AreEqual(15000D, CDec(r.Rows(0)("IMPORTE")))
         Assert.IsTrue(CBool(r.Rows(0)("DESCONTAR")))
     End Sub
+
+    <Test>
+    Public Sub D18_PrestamosMacro_ControlDeDescuentos()
+        If Programa.Consultar("SELECT * FROM PLANILLAS_PRESTAMOS_MACRO WHERE ANIO = 2033 AND MES = 12").Rows.Count = 0 Then D17_PrestamosMacro_DescuentoDelMes()
+        Dim f = Abrir("PrestamosBancoMacroControldeDescuentosToolStripMenuItem", "frmMovimientosPrestamosMacroControldeCuentas")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBuscar"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtPeriodo1").Text = "2033/12"
+                              Programa.Control(d, "txtPeriodo2").Text = "2033/12"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub)
+        Dim filas = CType(CType(Programa.Control(f, "dg"), DataGridView).DataSource, DataTable)
+        Assert.AreEqual(1, filas.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("0000008001", filas.Rows(0)("NUMERO_PRESTAMO"))
+        Dim total = ""
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdResumir"), Button).PerformClick(),
+                          Sub(d)
+                              total = Programa.Control(d, "txtTotal_importe_descontado").Text
+                              CType(Programa.Control(d, "cmdCerrar"), Button).PerformClick()
+                          End Sub)
+        Assert.AreEqual(Format(15000D, "0.00"), total)
+    End Sub
 End Class

@@ -13,11 +13,11 @@ Public Class frmMovimientosPrestamosMacroControldeCuentas
                 ' compared as text.
                 If .txtPeriodo1.Text <> "    /" Then
                     where &= " AND LTRIM(STR(ANIO)) + RIGHT('00' + LTRIM(STR(MES)), 2) >= @periodo1"
-                    parametros.Add(New SqlParameter("@periodo1", .txtPeriodo1.Text))
+                    parametros.Add(New SqlParameter("@periodo1", .txtPeriodo1.Text.Replace("/", "")))
                 End If
                 If .txtPeriodo2.Text <> "    /" Then
                     where &= " AND LTRIM(STR(ANIO)) + RIGHT('00' + LTRIM(STR(MES)), 2) <= @periodo2"
-                    parametros.Add(New SqlParameter("@periodo2", .txtPeriodo2.Text))
+                    parametros.Add(New SqlParameter("@periodo2", .txtPeriodo2.Text.Replace("/", "")))
                 End If
                 If .txtPrestamo.Text <> "" Then
                     where &= " AND PLANILLAS_PRESTAMOS_MACRO.NUMERO_PRESTAMO = @prestamo"
@@ -44,7 +44,7 @@ Public Class frmMovimientosPrestamosMacroControldeCuentas
                 ' parentheses stop the OR from bypassing the earlier filters.
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
-                    Using da As New SqlDataAdapter("SELECT LTRIM(STR(ANIO)) + RIGHT('00' + LTRIM(STR(MES)), 2) AS PERIODO, PLANILLAS_PRESTAMOS_MACRO.NUMERO_PRESTAMO, LEGAJOS_DEUDOR.LEGAJO, LEGAJOS_DEUDOR.NOMBRE, PLANILLAS_PRESTAMOS_MACRO.IMPORTE, PLANILLAS_PRESTAMOS_MACRO.DESCONTAR, PLANILLAS_PRESTAMOS_MACRO.COMENTARIOS, PLANILLAS_PRESTAMOS_MACRO.LEGAJO_PAGADOR, LEGAJOS_PAGADOR.NOMBRE AS NOMBRE_PAGADOR FROM PLANILLAS_PRESTAMOS_MACRO LEFT JOIN LEGAJOS AS LEGAJOS_PAGADOR ON LEGAJOS_PAGADOR.LEGAJO = PLANILLAS_PRESTAMOS_MACRO.LEGAJO LEFT JOIN LEGAJOS_PRESTAMOS_MACRO ON LEGAJOS_PRESTAMOS_MACRO.NUMERO_PRESTAMO = PLANILLAS_PRESTAMOS_MACRO.NUMERO_PRESTAMO LEFT JOIN LEGAJOS AS LEGAJOS_DEUDOR ON LEGAJOS_DEUDOR.LEGAJO = LEGAJOS_PRESTAMOS_MACRO.LEGAJO WHERE " & where, cn)
+                    Using da As New SqlDataAdapter("SELECT LTRIM(STR(ANIO)) + RIGHT('00' + LTRIM(STR(MES)), 2) AS PERIODO, PLANILLAS_PRESTAMOS_MACRO.NUMERO_PRESTAMO, LEGAJOS_DEUDOR.LEGAJO, LEGAJOS_DEUDOR.NOMBRE, PLANILLAS_PRESTAMOS_MACRO.IMPORTE, PLANILLAS_PRESTAMOS_MACRO.DESCONTAR, PLANILLAS_PRESTAMOS_MACRO.COMENTARIOS, PLANILLAS_PRESTAMOS_MACRO.LEGAJO_PAGADOR, LEGAJOS_PAGADOR.NOMBRE AS NOMBRE_PAGADOR FROM PLANILLAS_PRESTAMOS_MACRO LEFT JOIN LEGAJOS AS LEGAJOS_PAGADOR ON LEGAJOS_PAGADOR.LEGAJO = PLANILLAS_PRESTAMOS_MACRO.LEGAJO_PAGADOR LEFT JOIN LEGAJOS_PRESTAMOS_MACRO ON LEGAJOS_PRESTAMOS_MACRO.NUMERO_PRESTAMO = PLANILLAS_PRESTAMOS_MACRO.NUMERO_PRESTAMO LEFT JOIN LEGAJOS AS LEGAJOS_DEUDOR ON LEGAJOS_DEUDOR.LEGAJO = LEGAJOS_PRESTAMOS_MACRO.LEGAJO WHERE " & where, cn)
                         ' Typed values reach the query only as parameters.
                         da.SelectCommand.Parameters.AddRange(parametros.ToArray())
                         Dim dt As New DataTable

@@ -513,4 +513,36 @@ Public Class JobsDTests
                           End Sub)
         Assert.AreEqual(Format(15000D, "0.00"), total)
     End Sub
+
+    <Test>
+    Public Sub D19_F572_CargaDeFamiliares()
+        Activar(12)
+        Dim f = Abrir("F572CargaDeFormulariosToolStripMenuItem", "frmMovimientosF572")
+        Programa.Control(f, "txtLegajo").Focus()
+        Programa.Control(f, "txtLegajo").Text = "8001"
+        Programa.Control(f, "lvMenu").Focus()
+        CType(Programa.Control(f, "lvMenu"), ListView).Items(0).Selected = True
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdCargar"), Button).PerformClick(),
+                          Sub(d)
+                              If d.GetType().Name = "frmMovimientosF572CargasFamiliares" Then
+                                  CType(Programa.Control(d, "cmdAgregar"), Button).PerformClick()
+                                  d.Enabled = True ' Mono leaves it disabled after the editor hides itself (see Programa.Ejecutar)
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtPeriodo").Text = "2033/03"
+                                  Programa.Control(d, "txtFecha").Text = "10/03/2033"
+                                  Programa.Control(d, "txtNombre").Text = "PEREZ ANA"
+                                  Programa.Control(d, "txtDNI").Text = "50800100"
+                                  Programa.Control(d, "txtNacimiento").Text = "01/02/2020"
+                                  Programa.Control(d, "txtParentesco").Text = "HIJO"
+                                  Programa.Control(d, "txtFecha_alta").Text = "01/03/2033"
+                                  Programa.Control(d, "txtFecha_baja").Text = "31/12/2033"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT PERIODO, NOMBRE, PARENTESCO FROM LEGAJOS_F572_DEDUCCIONES_FAMILIA WHERE LEGAJO = 8001 AND EJERCICIO = '2033'")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("2033/03", r.Rows(0)("PERIODO"))
+        Assert.AreEqual("HIJO", r.Rows(0)("PARENTESCO"))
+    End Sub
 End Class

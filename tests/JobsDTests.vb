@@ -526,7 +526,6 @@ Public Class JobsDTests
                           Sub(d)
                               If d.GetType().Name = "frmMovimientosF572CargasFamiliares" Then
                                   CType(Programa.Control(d, "cmdAgregar"), Button).PerformClick()
-                                  d.Enabled = True ' Mono leaves it disabled after the editor hides itself (see Programa.Ejecutar)
                                   CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
                               Else
                                   Programa.Control(d, "txtPeriodo").Text = "2033/03"

@@ -544,4 +544,35 @@ Public Class JobsDTests
         Assert.AreEqual("2033/03", r.Rows(0)("PERIODO"))
         Assert.AreEqual("HIJO", r.Rows(0)("PARENTESCO"))
     End Sub
+
+    <Test>
+    Public Sub D27_NominaPrestadores931_GeneraDeLaTablaYExportaElTxt()
+        Activar(12)
+        If Not oTABLA_PRESTADORES.EXISTE("20800080013") Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                oTABLA_PRESTADORES.INSERT(t, "PRESTADOR OCHENTA", "20800080013", "80008001", New Date(2033, 1, 1), Nothing, "", 50000D)
+                t.Commit()
+            End Using
+        End If
+        Dim txt = IO.Path.Combine(Programa.Carpeta, "prestadores.txt")
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "MovimientosPrestadores931ToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              If d.GetType().Name = "frmMovimientosPrestadores931" Then
+                                  Programa.Item(d, "CopiarTablaPrestadoresToolStripButton1").PerformClick()
+                                  Programa.Item(d, "TXT931ToolStripButton1").PerformClick()
+                                  Programa.Item(d, "SalirToolStripButton4").PerformClick()
+                              Else
+                                  ElegirArchivo(d, txt)
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT NOMBRE, IMPORTE FROM PRESTADORES_931 WHERE ANIO = 2033 AND MES = 12 AND CUIT = '20800080013'")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(50000D, CDec(r.Rows(0)("IMPORTE")))
+        Dim linea = IO.File.ReadAllLines(txt).Single(Function(l) l.StartsWith("20800080013"))
+        ' CUIT, name in 30, then the fixed codes and the amount in 12 with a decimal comma
+        StringAssert.StartsWith("20800080013PRESTADOR OCHENTA             F00010191351", linea)
+        StringAssert.Contains("    50000,00    50000,00", linea)
+    End Sub
 End Class

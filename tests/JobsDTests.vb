@@ -575,4 +575,33 @@ Public Class JobsDTests
         StringAssert.StartsWith("20800080013PRESTADOR OCHENTA             F00010191351", linea)
         StringAssert.Contains("    50000,00    50000,00", linea)
     End Sub
+
+    <Test>
+    Public Sub D26_PagosPorVentanilla_ListaDeAnticipos()
+        Activar(9)
+        Dim f = Abrir("MomvimientosPagosPorVentanillaToolStripMenuItem", "frmMovimientosPagosVentanilla")
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtDetalle").Text = "ANTICIPOS SETIEMBRE"
+                              Programa.Control(d, "txtFecha_pago").Text = "15/09/2033"
+                              CType(Programa.Control(d, "txtForma_pago"), ComboBox).SelectedIndex = 1
+                              CType(Programa.Control(d, "txtTipo_pago"), ComboBox).SelectedValue = CByte(Melrilia_Tipos_SM.mTipos.TiposPagoSueldoENUM.ANTICIPO)
+                              CType(Programa.Control(d, "cmdAcetar"), Button).PerformClick()
+                          End Sub)
+        Dim lista = Programa.Consultar("SELECT NUMERO, TIPO_PAGO FROM LIQUIDACIONES_PAGOS1 WHERE ANIO = 2033 AND MES = 9")
+        Assert.AreEqual(1, lista.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(2, CInt(lista.Rows(0)("TIPO_PAGO")))
+        ' the new list stays selected: an advance for legajo 8001
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregar"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtLegajo").Focus()
+                              Programa.Control(d, "txtLegajo").Text = "8001"
+                              Programa.Control(d, "txtImporte").Focus()
+                              Programa.Control(d, "txtImporte").Text = "20000"
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Dim pago = Programa.Consultar("SELECT IMPORTE FROM LIQUIDACIONES_PAGOS2 WHERE ANIO = 2033 AND MES = 9 AND LEGAJO = 8001")
+        Assert.AreEqual(1, pago.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(20000D, CDec(pago.Rows(0)(0)))
+    End Sub
 End Class

@@ -31,9 +31,9 @@ Public Class JobsDTests
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Dim t = cn.BeginTransaction()
-            Concepto(t, 8001, "SUELDO BASICO", 1, "BASICO()", "0.00", "MONTO <> 0", True)
-            Concepto(t, 8002, "ANTIGUEDAD", 1, "CON(8001) * Porcentaje() / 100", "ANTI() * 2", "MONTO <> 0", True)
-            Concepto(t, 8003, "JUBILACION", 2, "TOTRE() * Porcentaje() / 100", "11", "MONTO <> 0")
+            Concepto(t, 8001, "SUELDO BASICO", 1, "BASICO()", "0.00", "MONTO <> 0", True, 242)
+            Concepto(t, 8002, "ANTIGUEDAD", 1, "CON(8001) * Porcentaje() / 100", "ANTI() * 2", "MONTO <> 0", True, 242)
+            Concepto(t, 8003, "JUBILACION", 2, "TOTRE() * Porcentaje() / 100", "11", "MONTO <> 0", False, 247)
             Concepto(t, 8004, "PRESENTISMO", 1, "5000", "0.00", "ANTI() > 40")
             Concepto(t, 8005, "AGUINALDO", 1, "SAC()", "0.00", "M_PERIODO.MES = 6")
             Concepto(t, 8006, "ADICIONAL", 1, "1234.575", "0.00", "M_PERIODO.MES = 6")
@@ -42,10 +42,10 @@ Public Class JobsDTests
         Legajo(8001, "PEREZ JUAN", New Date(2023, 3, 1))
     End Sub
 
-    Private Shared Sub Concepto(t As SqlTransaction, codigo As Long, descripcion As String, clase As Integer, monto As String, porcentaje As String, incluir As String, Optional sac As Boolean = False)
+    Private Shared Sub Concepto(t As SqlTransaction, codigo As Long, descripcion As String, clase As Integer, monto As String, porcentaje As String, incluir As String, Optional sac As Boolean = False, Optional ganancias As Byte = 0)
         oCONCEPTOS.INSERT_CONCEPTOS(t, codigo, descripcion, monto, incluir, "SI", "", "0.00", porcentaje, "0.00", "0.00",
                                     CType(clase, Melrilia_Tipos_SM.mTipos.TiposConceptoENUM), sac, 0, True, DBNull.Value, "0000/00", "9999/99", False, False, False, "", "",
-                                    Date.Today, 0, 0, False, False, False, False, False, False, False, False, False, False, False, 0, False, "", "", "",
+                                    Date.Today, 0, 0, False, False, False, False, False, False, False, False, False, False, False, ganancias, False, "", "", "",
                                     New Collection From {TIPO}, New Collection From {"80"})
     End Sub
 
@@ -191,6 +191,7 @@ Public Class JobsDTests
 
     ''' <summary>The June liquidation, run once: SAC and the rounded amount come in.</summary>
     Private Shared Function Junio() As DataTable
+        Maestros()
         If Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 6").Rows.Count = 0 Then
             Activar(6)
             Liquidar()
@@ -603,5 +604,59 @@ Public Class JobsDTests
         Dim pago = Programa.Consultar("SELECT IMPORTE FROM LIQUIDACIONES_PAGOS2 WHERE ANIO = 2033 AND MES = 9 AND LEGAJO = 8001")
         Assert.AreEqual(1, pago.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual(20000D, CDec(pago.Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Answers the program's employee search (BuscarLegajo) with legajo 8001; False for other dialogs.</summary>
+    Private Shared Function BuscarLegajo8001(d As Form) As Boolean
+        Select Case d.GetType().Name
+            Case "frmBuscarLegajos1"
+                Programa.Control(d, "txtLegajo").Text = "8001"
+                CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+            Case "frmBuscarLegajos2"
+                CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+            Case Else
+                Return False
+        End Select
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The 2033 income-tax tables (Archivos > Ganancias): deduction caps, annual caps, the monthly
+    ''' personal deductions of table 1 (a non-taxable minimum of 1,000 a month, 12,000 for the
+    ''' year, nothing for family charges) and one scale row: 5% of all.
+    ''' </summary>
+    Private Shared Sub Ganancias2033()
+        If Programa.Consultar("SELECT * FROM GANANCIAS_TOPES_ANUALES WHERE EJERCICIO = '2033'").Rows.Count > 0 Then Return
+        oGANANCIAS_TOPES_ANUALES.INSERT("2033", 40D)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+            cn.Open()
+            Dim t = cn.BeginTransaction()
+            oGANANCIAS_TOPES_DEDUCCIONES.INSERT(t, "2033/12", 5D, 5D, 0D, 0D, 0D, 0D)
+            For mes = 1 To 12
+                oGANANCIAS_DEDUCCIONES.INSERT(t, "2033/" & Format(mes, "00"), 1, 1000D * mes, 0D, 0D, 0D, 0D, 0D)
+            Next
+            oGANANCIAS_ESCALA90.INSERT(t, "2033/12", 1, 999999999D, 0D, 5D, 0D)
+            t.Commit()
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub D22_F649Anual_LiquidaUnLegajo()
+        Junio()
+        Activar(12)
+        Ganancias2033()
+        Dim f = Abrir("F649LiquidaciónAnualDeGananciasToolStripMenuItem", "frmMoimientosF649Anual")
+        Programa.Control(f, "txtEjercicio").Text = "2033"
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 4, Sub(d) BuscarLegajo8001(d))
+        Assert.AreEqual(1, CType(Programa.Control(f, "lvPendientes"), ListView).Items.Count, String.Join(" | ", Programa.Mensajes))
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
+        Dim r = Programa.Consultar("SELECT * FROM F649 WHERE EJERCICIO = '2033' AND LEGAJO = 8001 AND TIPO = 1")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        ' the year's gross and pension as the payslips of 2033 hold them; 5% of gross - pension - 12,000
+        Dim suma = Function(codigos As String) CDec(Programa.Consultar("SELECT SUM(MONTO) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND LEGAJO = 8001 AND CODIGO IN (" & codigos & ")").Rows(0)(0))
+        Dim bruto = suma("8001, 8002"), jubilacion = suma("8003")
+        Assert.AreEqual(bruto, CDec(r.Rows(0)("REMUNERACION_BRUTA1")))
+        Assert.AreEqual(jubilacion, CDec(r.Rows(0)("JU1")))
+        Assert.AreEqual(Math.Round((bruto - jubilacion - 12000D) * 5D / 100D, 2, MidpointRounding.AwayFromZero), CDec(r.Rows(0)("IMPUESTO_DETERMINADO")))
     End Sub
 End Class

@@ -40,6 +40,11 @@ Public Class JobsDTests
             t.Commit()
         End Using
         Legajo(8001, "PEREZ JUAN", New Date(2023, 3, 1))
+        ' one who leaves in June, in area and group 81 (out of the runs of group 80)
+        oAREAS.INSERT(81, "AREA 81")
+        oAREAS_PARTICIONES.INSERT(81, 81, "PARTICION 81")
+        oGRUPOS_LIQUIDACION.INSERT("GRUPO 81")
+        Legajo(8002, "GOMEZ ANA", New Date(2023, 3, 1), New Date(2033, 6, 30), 81, "GRUPO 81")
     End Sub
 
     Private Shared Sub Concepto(t As SqlTransaction, codigo As Long, descripcion As String, clase As Integer, monto As String, porcentaje As String, incluir As String, Optional sac As Boolean = False, Optional ganancias As Byte = 0)
@@ -49,13 +54,13 @@ Public Class JobsDTests
                                     New Collection From {TIPO}, New Collection From {"80"})
     End Sub
 
-    Private Shared Sub Legajo(numero As Long, nombre As String, ingreso As Date)
+    Private Shared Sub Legajo(numero As Long, nombre As String, ingreso As Date, Optional egreso As Date = Nothing, Optional area As Short = 80, Optional grupo As String = GRUPO)
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Dim t = cn.BeginTransaction()
             oLEGAJOS.INSERT(t, numero, nombre, "DNI", 30000000 + numero, New Date(1990, 1, 1), "MASCULINO", "ARGENTINA", "SOLTERO", "", "", "", "", "", "20300080010", "CUIL",
-                            ingreso, Nothing, 1, 0D, 80, Nothing, "", 80, Nothing, "", "", 80, 80, "", 0, 0, 0, 0, "", "", "", 1, 1, 0, 0, 0, "", "", 0, False, False, 0D, 0D, False, "", 1, 0, 0, 0, "", "", "", "", "")
-            oLEGAJOS_GRUPOS.INSERT_GRUPOS(t, numero, GRUPO)
+                            ingreso, egreso, 1, 0D, 80, Nothing, "", 80, Nothing, "", "", area, area, "", 0, 0, 0, 0, "", "", "", 1, 1, 0, 0, 0, "", "", 0, False, False, 0D, 0D, False, "", 1, 0, 0, 0, "", "", "", "", "")
+            oLEGAJOS_GRUPOS.INSERT_GRUPOS(t, numero, grupo)
             t.Commit()
         End Using
     End Sub
@@ -71,7 +76,7 @@ Public Class JobsDTests
     End Function
 
     ''' <summary>Movimientos > Liquidaciones > Nuevo: the dialog filled as the user does; the new one is not activated.</summary>
-    Private Shared Function NuevaLiquidacion(mes As Integer, descripcion As String) As Form
+    Private Shared Function NuevaLiquidacion(mes As Integer, descripcion As String, Optional grupo As String = GRUPO) As Form
         Dim f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
         Dim fin = Format(DateSerial(2033, mes + 1, 0), "dd/MM/yyyy")
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
@@ -80,7 +85,7 @@ Public Class JobsDTests
                               Programa.Control(d, "txtDescripcion").Text = descripcion
                               Programa.Control(d, "txtFecha_liquidacion").Text = fin
                               Programa.Control(d, "txtTipo").Text = TIPO
-                              Programa.Control(d, "txtGrupo").Text = GRUPO
+                              Programa.Control(d, "txtGrupo").Text = grupo
                               Programa.Control(d, "txtFecha_retencion").Text = fin
                               Programa.Control(d, "txtLugar_retencion").Text = "CAPITAL"
                               Programa.Control(d, "txtFecha_pago").Text = fin
@@ -107,8 +112,8 @@ Public Class JobsDTests
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1").Rows.Count, String.Join(" | ", Programa.Mensajes))
     End Sub
-    ''' <summary>The liquidation of 2033/mes (made through the screen when missing), activated with the Activar button.</summary>
-    Private Shared Function Activar(mes As Integer) As Form
+    ''' <summary>Liquidation 2033/mes (number 1 unless given; made through the screen when the month has none), activated with the Activar button.</summary>
+    Private Shared Function Activar(mes As Integer, Optional liquidacion As Integer = 1) As Form
         Maestros()
         Dim f As Form
         If Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = " & mes).Rows.Count = 0 Then
@@ -120,7 +125,7 @@ Public Class JobsDTests
         Dim nodo = tv.Nodes(0).Nodes("2033").Nodes("2033/" & Format(mes, "00"))
         tv.SelectedNode = nodo
         f.GetType().GetMethod("LoadLV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {nodo})
-        CType(Programa.Control(f, "lv"), ListView).Items(0).Selected = True
+        CType(Programa.Control(f, "lv"), ListView).Items(liquidacion.ToString).Selected = True
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdActivar"), Button).PerformClick())
         Return f
     End Function
@@ -192,7 +197,7 @@ Public Class JobsDTests
     ''' <summary>The June liquidation, run once: SAC and the rounded amount come in.</summary>
     Private Shared Function Junio() As DataTable
         Maestros()
-        If Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 6").Rows.Count = 0 Then
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 6 AND LEGAJO = 8001").Rows.Count = 0 Then
             Activar(6)
             Liquidar()
         End If
@@ -606,11 +611,11 @@ Public Class JobsDTests
         Assert.AreEqual(20000D, CDec(pago.Rows(0)(0)))
     End Sub
 
-    ''' <summary>Answers the program's employee search (BuscarLegajo) with legajo 8001; False for other dialogs.</summary>
-    Private Shared Function BuscarLegajo8001(d As Form) As Boolean
+    ''' <summary>Answers the program's employee search (BuscarLegajo) with a legajo; False for other dialogs.</summary>
+    Private Shared Function BuscarLegajo(d As Form, Optional legajo As Long = 8001) As Boolean
         Select Case d.GetType().Name
             Case "frmBuscarLegajos1"
-                Programa.Control(d, "txtLegajo").Text = "8001"
+                Programa.Control(d, "txtLegajo").Text = legajo.ToString
                 CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
             Case "frmBuscarLegajos2"
                 CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
@@ -647,7 +652,7 @@ Public Class JobsDTests
         Ganancias2033()
         Dim f = Abrir("F649LiquidaciónAnualDeGananciasToolStripMenuItem", "frmMoimientosF649Anual")
         Programa.Control(f, "txtEjercicio").Text = "2033"
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 4, Sub(d) BuscarLegajo8001(d))
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 4, Sub(d) BuscarLegajo(d))
         Assert.AreEqual(1, CType(Programa.Control(f, "lvPendientes"), ListView).Items.Count, String.Join(" | ", Programa.Mensajes))
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
         Dim r = Programa.Consultar("SELECT * FROM F649 WHERE EJERCICIO = '2033' AND LEGAJO = 8001 AND TIPO = 1")
@@ -658,5 +663,28 @@ Public Class JobsDTests
         Assert.AreEqual(bruto, CDec(r.Rows(0)("REMUNERACION_BRUTA1")))
         Assert.AreEqual(jubilacion, CDec(r.Rows(0)("JU1")))
         Assert.AreEqual(Math.Round((bruto - jubilacion - 12000D) * 5D / 100D, 2, MidpointRounding.AwayFromZero), CDec(r.Rows(0)("IMPUESTO_DETERMINADO")))
+    End Sub
+
+    <Test>
+    Public Sub D23_F649Final_LiquidaAQuienSeVa()
+        ' June's liquidation number 2 for group 81 pays legajo 8002, who leaves on 30/06/2033
+        Activar(6)
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 6 AND LIQUIDACION = 2").Rows.Count = 0 Then NuevaLiquidacion(6, "FINAL JUNIO", "GRUPO 81")
+        Activar(6, 2)
+        Dim g = Liquidar()
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 6 AND LEGAJO = 8002").Rows.Count, Errores(g))
+        Ganancias2033()
+        Dim f = Abrir("F649LiquidaciónFinalDeGananciasToolStripMenuItem", "frmMovimientosF649Final")
+        Programa.Control(f, "txtPeriodo").Focus()
+        Programa.Control(f, "txtPeriodo").Text = "2033/06"
+        Programa.Control(f, "lvPendientes").Focus()
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 3, Sub(d) BuscarLegajo(d, 8002))
+        Assert.AreEqual(1, CType(Programa.Control(f, "lvPendientes"), ListView).Items.Count, String.Join(" | ", Programa.Mensajes))
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
+        Dim r = Programa.Consultar("SELECT * FROM F649 WHERE EJERCICIO = '2033' AND PERIODO = '2033/06' AND LEGAJO = 8002 AND TIPO = 2")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        ' basic and seniority of the June payslip; pension 11% of them, the SAC (60000) and 1234.57
+        Assert.AreEqual(120000D, CDec(r.Rows(0)("REMUNERACION_BRUTA1")))
+        Assert.AreEqual(19935.8D, CDec(r.Rows(0)("JU1")))
     End Sub
 End Class

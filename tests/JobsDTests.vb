@@ -687,4 +687,31 @@ Public Class JobsDTests
         Assert.AreEqual(120000D, CDec(r.Rows(0)("REMUNERACION_BRUTA1")))
         Assert.AreEqual(19935.8D, CDec(r.Rows(0)("JU1")))
     End Sub
+
+    <Test>
+    Public Sub D20_F1357Anual_LiquidaUnLegajo()
+        Junio()
+        Ganancias2033()
+        Dim f = Abrir("MovimientosF1357AToolStripMenuItem10", "frmMoimientosF1357A")
+        Programa.Control(f, "txtAnio").Text = "2033"
+        Programa.Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
+                          Sub(d)
+                              Select Case d.GetType().Name
+                                  Case "frmMovimientosF1357A_Pendientes1"
+                                      CType(Programa.Control(d, "optLegajo"), RadioButton).Checked = True
+                                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                  Case "frmMovimientosF1357A_Pendientes2"
+                                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                  Case Else
+                                      BuscarLegajo(d)
+                              End Select
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT * FROM F1357 WHERE ANIO = 2033 AND LEGAJO = 8001")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        ' the annual settlement (TIPO 1) covers the whole year
+        Assert.AreEqual(1, CInt(r.Rows(0)("TIPO")))
+        Assert.AreEqual(New Date(2033, 1, 1), CDate(r.Rows(0)("FECHA_DESDE")))
+        Assert.AreEqual(New Date(2033, 12, 31), CDate(r.Rows(0)("FECHA_HASTA")))
+        Assert.AreEqual(12, CInt(r.Rows(0)("MESES")))
+    End Sub
 End Class

@@ -626,9 +626,9 @@ Public Class JobsDTests
     End Function
 
     ''' <summary>
-    ''' The 2033 income-tax tables (Archivos > Ganancias): deduction caps, annual caps, the monthly
+    ''' The 2033 income-tax tables (Archivos > Ganancias): monthly deduction caps, annual caps, the monthly
     ''' personal deductions of table 1 (a non-taxable minimum of 1,000 a month, 12,000 for the
-    ''' year, nothing for family charges) and one scale row: 5% of all.
+    ''' year, nothing for family charges) and a scale of one row a month: 5% of all.
     ''' </summary>
     Private Shared Sub Ganancias2033()
         If Programa.Consultar("SELECT * FROM GANANCIAS_TOPES_ANUALES WHERE EJERCICIO = '2033'").Rows.Count > 0 Then Return
@@ -636,11 +636,11 @@ Public Class JobsDTests
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Dim t = cn.BeginTransaction()
-            oGANANCIAS_TOPES_DEDUCCIONES.INSERT(t, "2033/12", 5D, 5D, 0D, 0D, 0D, 0D)
             For mes = 1 To 12
+                oGANANCIAS_TOPES_DEDUCCIONES.INSERT(t, "2033/" & Format(mes, "00"), 5D, 5D, 0D, 0D, 0D, 0D)
                 oGANANCIAS_DEDUCCIONES.INSERT(t, "2033/" & Format(mes, "00"), 1, 1000D * mes, 0D, 0D, 0D, 0D, 0D)
+                oGANANCIAS_ESCALA90.INSERT(t, "2033/" & Format(mes, "00"), 1, 999999999D, 0D, 5D, 0D)
             Next
-            oGANANCIAS_ESCALA90.INSERT(t, "2033/12", 1, 999999999D, 0D, 5D, 0D)
             t.Commit()
         End Using
     End Sub
@@ -713,5 +713,20 @@ Public Class JobsDTests
         Assert.AreEqual(New Date(2033, 1, 1), CDate(r.Rows(0)("FECHA_DESDE")))
         Assert.AreEqual(New Date(2033, 12, 31), CDate(r.Rows(0)("FECHA_HASTA")))
         Assert.AreEqual(12, CInt(r.Rows(0)("MESES")))
+    End Sub
+
+    <Test>
+    Public Sub D21_F1357Final_DeQuienSeVaEnElMes()
+        Maestros()
+        Ganancias2033()
+        Dim f = Abrir("MovimientosF1357FToolStripMenuItem10", "frmMoimientosF1357F")
+        Programa.Control(f, "txtPeriodo").Text = "2033/06"
+        Programa.Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
+                          Sub(d) CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick())
+        ' legajo 8002 leaves on 30/06/2033: a final settlement up to June
+        Dim r = Programa.Consultar("SELECT * FROM F1357 WHERE ANIO = 2033 AND LEGAJO = 8002")
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(New Date(2033, 1, 1), CDate(r.Rows(0)("FECHA_DESDE")))
+        Assert.AreEqual(New Date(2033, 6, 30), CDate(r.Rows(0)("FECHA_HASTA")))
     End Sub
 End Class

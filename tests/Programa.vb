@@ -42,13 +42,6 @@ Public Module Programa
             BrimeLin.LIQUIDACION_ACTIVADO = 0
         End If
 
-        ' The payroll formula compiler references the libraries beside the exe (Application.StartupPath),
-        ' which under the test runner is the runner's folder: they are put there as the build puts them
-        ' beside SM.exe.
-        For Each dll In {"Melrilia Tipos SM.dll", "Melrilia Codigo Compartido SM.dll", "Melrilia Codigo Estatico Liquidacion SM.dll"}
-            File.Copy(Path.Combine(Path.GetDirectoryName(SM.Location), dll), Path.Combine(Application.StartupPath, dll), True)
-        Next
-
         menu = Formulario("frmMenu")
         menu.Show()
         Application.DoEvents()
@@ -88,16 +81,13 @@ Public Module Programa
 
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
-    ''' of the answers (OK/Yes when they run out) and its text goes to Mensajes; each other modal form
-    ''' goes to dialogo, once it is ready (not behind a message box of its own), which fills it and clicks its button.
+    ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes;
+    ''' each other modal form goes to dialogo once it is ready (not behind a message box of its own);
+    ''' dialogo fills it and clicks its button (after the tick, through BeginInvoke, so what that click opens is answered too).
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
         Dim vistos As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        ' Mono gives back the forms a modal dialog disabled only when the dialog closes, not when it
-        ' hides itself (as most of the program's dialogs end, where .NET gives them back): afterwards
-        ' the forms enabled before are enabled again, as .NET leaves them.
-        Dim habilitados = vistos.Where(Function(f) f.Enabled).ToList()
         Dim reloj As New Timer With {.Interval = 150}
         AddHandler reloj.Tick,
             Sub()
@@ -107,11 +97,16 @@ Public Module Programa
                     If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                         Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                         Dim r = If(pendientes.Count > 0, pendientes.Dequeue(), DialogResult.OK)
-                        Dim boton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = r OrElse (r = DialogResult.OK AndAlso b.DialogResult = DialogResult.Yes))
-                        If boton IsNot Nothing Then boton.PerformClick() Else f.DialogResult = r
+                        ' Mono's box buttons carry no DialogResult: they stand in the order of its MessageBoxButtons.
+                        Dim orden = CType(f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
+                        Dim resultados = {({DialogResult.OK}), ({DialogResult.OK, DialogResult.Cancel}), ({DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}),
+                                          ({DialogResult.Yes, DialogResult.No, DialogResult.Cancel}), ({DialogResult.Yes, DialogResult.No}), ({DialogResult.Retry, DialogResult.Cancel})}(orden)
+                        Dim i = Array.IndexOf(resultados, r)
+                        Dim botones = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
+                        botones(Math.Max(i, 0)).PerformClick()
                     ElseIf dialogo IsNot Nothing Then
                         ' Run after this tick returns: Mono's timer does not tick again while its
-                        ' handler runs, so message boxes the dialog opens would go unanswered.
+                        ' handler runs, so what the dialog's click opens would go unanswered.
                         Dim d = f
                         d.BeginInvoke(New Action(Sub() dialogo(d)))
                     End If
@@ -124,9 +119,6 @@ Public Module Programa
         Finally
             reloj.Stop()
             reloj.Dispose()
-            For Each f In habilitados.Where(Function(x) Not x.IsDisposed)
-                f.Enabled = True
-            Next
         End Try
     End Sub
 

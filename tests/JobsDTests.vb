@@ -729,4 +729,15 @@ Public Class JobsDTests
         Assert.AreEqual(New Date(2033, 1, 1), CDate(r.Rows(0)("FECHA_DESDE")))
         Assert.AreEqual(New Date(2033, 6, 30), CDate(r.Rows(0)("FECHA_HASTA")))
     End Sub
+
+    <Test>
+    Public Sub D28_LiquidacionWeb_SinNavegadorLoDiceElPrograma()
+        Maestros()
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "AplicacionWebLiquidacionGlobalToolStripMenuItem").PerformClick())
+        ' no browser engine here (WebView2 is Windows'): the screen opens and says so with its own message
+        Assert.IsNotNull(Programa.Hijo("frmLiquidacionWeb"))
+        StringAssert.Contains("WebView2RuntimeNotFoundException", String.Join(" | ", Programa.Mensajes))
+        Programa.Hijo("frmLiquidacionWeb").Close()
+    End Sub
 End Class

@@ -65,6 +65,14 @@ Public Class JobsDTests
         End Using
     End Sub
 
+    ''' <summary>The screens a test opened are closed when it ends, as the user leaves them.</summary>
+    <TearDown>
+    Public Sub CerrarPantallas()
+        For Each f In Programa.AbrirMenu().MdiChildren
+            f.Close()
+        Next
+    End Sub
+
     ''' <summary>Opens a Movimientos screen from frmMenu's item, as the user does.</summary>
     Private Shared Function Abrir(item As String, formulario As String) As Form
         Dim m = Programa.AbrirMenu()
@@ -112,6 +120,7 @@ Public Class JobsDTests
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1").Rows.Count, String.Join(" | ", Programa.Mensajes))
     End Sub
+
     ''' <summary>Liquidation 2033/mes (number 1 unless given; made through the screen when the month has none), activated with the Activar button.</summary>
     Private Shared Function Activar(mes As Integer, Optional liquidacion As Integer = 1) As Form
         Maestros()
@@ -124,7 +133,8 @@ Public Class JobsDTests
         Dim tv = CType(Programa.Control(f, "tv"), TreeView)
         Dim nodo = tv.Nodes(0).Nodes("2033").Nodes("2033/" & Format(mes, "00"))
         tv.SelectedNode = nodo
-        f.GetType().GetMethod("LoadLV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {nodo})
+        ' the month's node clicked: the form's own handler lists its liquidations
+        f.GetType().GetMethod("tv_NodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 1, 0, 0)})
         CType(Programa.Control(f, "lv"), ListView).Items(liquidacion.ToString).Selected = True
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdActivar"), Button).PerformClick())
         Return f

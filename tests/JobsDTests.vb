@@ -73,6 +73,15 @@ Public Class JobsDTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Programa.Ejecutar with each dialog filled after the helper's timer tick (through BeginInvoke):
+    ''' Mono's timer does not tick again while its handler runs, and these dialogs' buttons open
+    ''' message boxes and dialogs of their own that have to be answered too.
+    ''' </summary>
+    Private Shared Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
+        Programa.Ejecutar(accion, If(dialogo Is Nothing, Nothing, Sub(d) d.BeginInvoke(Sub() dialogo(d))), respuestas)
+    End Sub
+
     ''' <summary>Opens a Movimientos screen from frmMenu's item, as the user does.</summary>
     Private Shared Function Abrir(item As String, formulario As String) As Form
         Dim m = Programa.AbrirMenu()
@@ -87,7 +96,7 @@ Public Class JobsDTests
     Private Shared Function NuevaLiquidacion(mes As Integer, descripcion As String, Optional grupo As String = GRUPO) As Form
         Dim f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
         Dim fin = Format(DateSerial(2033, mes + 1, 0), "dd/MM/yyyy")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtPeriodo").Text = "2033/" & Format(mes, "00")
                               Programa.Control(d, "txtDescripcion").Text = descripcion
@@ -110,14 +119,14 @@ Public Class JobsDTests
         Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual(New Date(2033, 1, 31), CDate(r.Rows(0)("HASTA")))
 
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdModificar"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdModificar"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtDescripcion").Text = "ENERO 2033 BIS"
                               CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
                           End Sub)
         Assert.AreEqual("ENERO 2033 BIS", Programa.Consultar("SELECT DESCRIPCION FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1").Rows(0)(0), String.Join(" | ", Programa.Mensajes))
 
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 1").Rows.Count, String.Join(" | ", Programa.Mensajes))
     End Sub
 
@@ -136,7 +145,7 @@ Public Class JobsDTests
         ' the month's node clicked: the form's own handler lists its liquidations
         f.GetType().GetMethod("tv_NodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 1, 0, 0)})
         CType(Programa.Control(f, "lv"), ListView).Items(liquidacion.ToString).Selected = True
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdActivar"), Button).PerformClick())
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdActivar"), Button).PerformClick())
         Return f
     End Function
 
@@ -157,16 +166,16 @@ Public Class JobsDTests
         Activar(2)
         Dim f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
         Dim bloquear = CType(Programa.Control(f, "cmdBloquear"), Button)
-        Programa.Ejecutar(Sub() bloquear.PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Ejecutar(Sub() bloquear.PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
         Assert.IsTrue(CBool(Programa.Consultar("SELECT CERRADO FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 2").Rows(0)(0)))
-        Programa.Ejecutar(Sub() bloquear.PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Ejecutar(Sub() bloquear.PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
         Assert.IsFalse(CBool(Programa.Consultar("SELECT CERRADO FROM LIQUIDACIONES WHERE ANIO = 2033 AND MES = 2").Rows(0)(0)))
     End Sub
 
     ''' <summary>Movimientos > Liquidación global on the active liquidation: Liquidar.</summary>
     Private Shared Function Liquidar() As Form
         Dim f = Abrir("MovimientosLiquidacionGlobalToolStripMenuItem", "frmMovimientosLiquidacionGlobal")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdLiquidar"), Button).PerformClick())
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdLiquidar"), Button).PerformClick())
         Return f
     End Function
 
@@ -198,7 +207,7 @@ Public Class JobsDTests
         Dim f = Liquidar()
         Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 4").Rows.Count, Errores(f))
         ' not the current month: the program asks twice before deleting
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.Yes, DialogResult.OK})
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.Yes, DialogResult.OK})
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 4").Rows.Count)
         Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 4").Rows.Count)
         Assert.AreEqual("1", Programa.Control(f, "txtPendientes").Text)
@@ -277,7 +286,7 @@ Public Class JobsDTests
         Activar(7)
         Dim f = Abrir("MovimientosConceptosVariablesLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionConceptos")
         Pestania(f, "TabPagePorcentaje")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevoPorcentaje"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevoPorcentaje"), Button).PerformClick(),
                           Sub(d)
                               Codigo(d, 8003, "txtPorcentaje")
                               Programa.Control(d, "txtPorcentaje").Text = "12"
@@ -296,7 +305,7 @@ Public Class JobsDTests
     ''' <summary>Nuevo on a days/hours screen of the active period: legajo 8001 and a quantity.</summary>
     Private Shared Sub Registrar(item As String, formulario As String, cantidad As Integer)
         Dim f = Abrir(item, formulario)
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtLegajo").Focus()
                               Programa.Control(d, "txtLegajo").Text = "8001"
@@ -354,7 +363,7 @@ Public Class JobsDTests
         Programa.Control(f, "txtPeriodo").Focus()
         Programa.Control(f, "txtPeriodo").Text = "2033/09"
         Programa.Control(f, "dg").Focus()
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtLegajo").Focus()
                               Programa.Control(d, "txtLegajo").Text = "8001"
@@ -369,7 +378,7 @@ Public Class JobsDTests
         Assert.AreEqual(80, CInt(r.Rows(0)("TIPO")))
 
         Dim xlsx = IO.Path.Combine(Programa.Carpeta, "descuentos.xlsx")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdExportarExcel"), Button).PerformClick(), Sub(d) ElegirArchivo(d, xlsx))
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdExportarExcel"), Button).PerformClick(), Sub(d) ElegirArchivo(d, xlsx))
         Using libro As New ClosedXML.Excel.XLWorkbook(xlsx)
             Dim hoja = libro.Worksheet(1)
             Assert.AreEqual("PERIODO : 2033/09", hoja.Cell(7, 1).GetString())
@@ -385,7 +394,7 @@ Public Class JobsDTests
         Programa.Control(f, "txtCodigo").Focus()
         Programa.Control(f, "txtCodigo").Text = "8002"
         Pestania(f, "TabPagePorcentaje")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevoPorcentaje"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevoPorcentaje"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtLegajo").Focus()
                               Programa.Control(d, "txtLegajo").Text = "8001"
@@ -421,7 +430,7 @@ Public Class JobsDTests
         Programa.Control(f, "txtCodigo").Focus()
         Programa.Control(f, "txtCodigo").Text = "8002"
         Pestania(f, "TabPagePorcentaje")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdImportarPeriodoPorcentaje"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdImportarPeriodoPorcentaje"), Button).PerformClick(),
                           Sub(d) CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick())
         Dim p = Programa.Consultar("SELECT PORCENTAJE FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE ANIO = 2033 AND MES = 11 AND LEGAJO = 8001 AND CODIGO = 8002")
         Assert.AreEqual(1, p.Rows.Count, String.Join(" | ", Programa.Mensajes))
@@ -438,7 +447,7 @@ Public Class JobsDTests
         Programa.Control(f, "txtCodigo").Focus()
         Programa.Control(f, "txtCodigo").Text = "8006"
         Pestania(f, "TabPageCantidad")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdImportar_desde_tp"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdImportar_desde_tp"), Button).PerformClick(),
                           Sub(d)
                               Select Case d.GetType().Name
                                   Case "frmMovimientosPeriodosLiquidacionLegajosImportarTP"
@@ -462,11 +471,11 @@ Public Class JobsDTests
         Programa.Control(f, "txtCodigo").Focus()
         Programa.Control(f, "txtCodigo").Text = "8004"
         Pestania(f, "TabPageActivo")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregarGrupoActivo"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregarGrupoActivo"), Button).PerformClick(),
                           Sub(d)
                               Select Case d.GetType().Name
                                   Case "frmBuscarGrupoLegajos1"
-                                      ' the employees of area 80, all of them ticked in the list that follows
+                                      ' the employees of area 80, all of them ticked in the list its Aceptar opens
                                       Programa.Control(d, "txtCodigo_area_desde").Text = "80"
                                       Programa.Control(d, "txtCodigo_area_hasta").Text = "80"
                                       CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
@@ -492,7 +501,7 @@ Public Class JobsDTests
         Activar(12)
         Prestamo()
         Dim f = Abrir("PrestamosMacroDescuentosdelMesToolStripMenuItem", "frmMovimientosPrestamosMacro")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtPrestamo").Focus()
                               Programa.Control(d, "txtPrestamo").Text = "8001"
@@ -512,7 +521,7 @@ Public Class JobsDTests
     Public Sub D18_PrestamosMacro_ControlDeDescuentos()
         If Programa.Consultar("SELECT * FROM PLANILLAS_PRESTAMOS_MACRO WHERE ANIO = 2033 AND MES = 12").Rows.Count = 0 Then D17_PrestamosMacro_DescuentoDelMes()
         Dim f = Abrir("PrestamosBancoMacroControldeDescuentosToolStripMenuItem", "frmMovimientosPrestamosMacroControldeCuentas")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdBuscar"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdBuscar"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtPeriodo1").Text = "2033/12"
                               Programa.Control(d, "txtPeriodo2").Text = "2033/12"
@@ -522,7 +531,7 @@ Public Class JobsDTests
         Assert.AreEqual(1, filas.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual("0000008001", filas.Rows(0)("NUMERO_PRESTAMO"))
         Dim total = ""
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdResumir"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdResumir"), Button).PerformClick(),
                           Sub(d)
                               total = Programa.Control(d, "txtTotal_importe_descontado").Text
                               CType(Programa.Control(d, "cmdCerrar"), Button).PerformClick()
@@ -538,7 +547,7 @@ Public Class JobsDTests
         Programa.Control(f, "txtLegajo").Text = "8001"
         Programa.Control(f, "lvMenu").Focus()
         CType(Programa.Control(f, "lvMenu"), ListView).Items(0).Selected = True
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdCargar"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdCargar"), Button).PerformClick(),
                           Sub(d)
                               If d.GetType().Name = "frmMovimientosF572CargasFamiliares" Then
                                   CType(Programa.Control(d, "cmdAgregar"), Button).PerformClick()
@@ -573,7 +582,7 @@ Public Class JobsDTests
             End Using
         End If
         Dim txt = IO.Path.Combine(Programa.Carpeta, "prestadores.txt")
-        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "MovimientosPrestadores931ToolStripMenuItem").PerformClick(),
+        Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "MovimientosPrestadores931ToolStripMenuItem").PerformClick(),
                           Sub(d)
                               If d.GetType().Name = "frmMovimientosPrestadores931" Then
                                   Programa.Item(d, "CopiarTablaPrestadoresToolStripButton1").PerformClick()
@@ -596,7 +605,7 @@ Public Class JobsDTests
     Public Sub D26_PagosPorVentanilla_ListaDeAnticipos()
         Activar(9)
         Dim f = Abrir("MomvimientosPagosPorVentanillaToolStripMenuItem", "frmMovimientosPagosVentanilla")
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtDetalle").Text = "ANTICIPOS SETIEMBRE"
                               Programa.Control(d, "txtFecha_pago").Text = "15/09/2033"
@@ -608,7 +617,7 @@ Public Class JobsDTests
         Assert.AreEqual(1, lista.Rows.Count, String.Join(" | ", Programa.Mensajes))
         Assert.AreEqual(2, CInt(lista.Rows(0)("TIPO_PAGO")))
         ' the new list stays selected: an advance for legajo 8001
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregar"), Button).PerformClick(),
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregar"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtLegajo").Focus()
                               Programa.Control(d, "txtLegajo").Text = "8001"
@@ -662,9 +671,9 @@ Public Class JobsDTests
         Ganancias2033()
         Dim f = Abrir("F649LiquidaciónAnualDeGananciasToolStripMenuItem", "frmMoimientosF649Anual")
         Programa.Control(f, "txtEjercicio").Text = "2033"
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 4, Sub(d) BuscarLegajo(d))
+        Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 4, Sub(d) BuscarLegajo(d))
         Assert.AreEqual(1, CType(Programa.Control(f, "lvPendientes"), ListView).Items.Count, String.Join(" | ", Programa.Mensajes))
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
         Dim r = Programa.Consultar("SELECT * FROM F649 WHERE EJERCICIO = '2033' AND LEGAJO = 8001 AND TIPO = 1")
         Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
         ' the year's gross and pension as the payslips of 2033 hold them; 5% of gross - pension - 12,000
@@ -688,9 +697,9 @@ Public Class JobsDTests
         Programa.Control(f, "txtPeriodo").Focus()
         Programa.Control(f, "txtPeriodo").Text = "2033/06"
         Programa.Control(f, "lvPendientes").Focus()
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 3, Sub(d) BuscarLegajo(d, 8002))
+        Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 3, Sub(d) BuscarLegajo(d, 8002))
         Assert.AreEqual(1, CType(Programa.Control(f, "lvPendientes"), ListView).Items.Count, String.Join(" | ", Programa.Mensajes))
-        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
         Dim r = Programa.Consultar("SELECT * FROM F649 WHERE EJERCICIO = '2033' AND PERIODO = '2033/06' AND LEGAJO = 8002 AND TIPO = 2")
         Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
         ' basic and seniority of the June payslip; pension 11% of them, the SAC (60000) and 1234.57
@@ -704,7 +713,7 @@ Public Class JobsDTests
         Ganancias2033()
         Dim f = Abrir("MovimientosF1357AToolStripMenuItem10", "frmMoimientosF1357A")
         Programa.Control(f, "txtAnio").Text = "2033"
-        Programa.Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
                           Sub(d)
                               Select Case d.GetType().Name
                                   Case "frmMovimientosF1357A_Pendientes1"
@@ -731,7 +740,7 @@ Public Class JobsDTests
         Ganancias2033()
         Dim f = Abrir("MovimientosF1357FToolStripMenuItem10", "frmMoimientosF1357F")
         Programa.Control(f, "txtPeriodo").Text = "2033/06"
-        Programa.Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
+        Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
                           Sub(d) CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick())
         ' legajo 8002 leaves on 30/06/2033: a final settlement up to June
         Dim r = Programa.Consultar("SELECT * FROM F1357 WHERE ANIO = 2033 AND LEGAJO = 8002")
@@ -744,7 +753,7 @@ Public Class JobsDTests
     Public Sub D28_LiquidacionWeb_SinNavegadorLoDiceElPrograma()
         Maestros()
         Programa.Mensajes.Clear()
-        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "AplicacionWebLiquidacionGlobalToolStripMenuItem").PerformClick())
+        Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "AplicacionWebLiquidacionGlobalToolStripMenuItem").PerformClick())
         ' no browser engine here (WebView2 is Windows'): the screen opens and says so with its own message
         Assert.IsNotNull(Programa.Hijo("frmLiquidacionWeb"))
         StringAssert.Contains("WebView2RuntimeNotFoundException", String.Join(" | ", Programa.Mensajes))

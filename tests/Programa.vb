@@ -83,7 +83,7 @@ Public Module Programa
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
     ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes;
     ''' each other modal form goes to dialogo once it is ready (not behind a message box of its own);
-    ''' dialogo fills it and clicks its button (after the tick, through BeginInvoke, so what that click opens is answered too).
+    ''' dialogo fills it and clicks its button (through BeginInvoke when that click opens dialogs).
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
@@ -105,10 +105,7 @@ Public Module Programa
                         Dim botones = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
                         botones(Math.Max(i, 0)).PerformClick()
                     ElseIf dialogo IsNot Nothing Then
-                        ' Run after this tick returns: Mono's timer does not tick again while its
-                        ' handler runs, so what the dialog's click opens would go unanswered.
-                        Dim d = f
-                        d.BeginInvoke(New Action(Sub() dialogo(d)))
+                        dialogo(f)
                     End If
                 Next
             End Sub

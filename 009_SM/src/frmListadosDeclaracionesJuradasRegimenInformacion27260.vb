@@ -158,11 +158,7 @@ Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260
         If SaveDlg.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
         ' The company CUIT is kept as "99-99999999-9"; the file wants the eleven digits.
-        Dim CUIT_ORGANIZACION As String = New String(CStr(oORGANIZACION.SELECT_PARAMETROS_CUIT & "").Where(AddressOf Char.IsDigit).ToArray())
-        If CUIT_ORGANIZACION.Length <> 11 Then
-            MessageBox.Show("El CUIT de la organización no es válido. Revise los parámetros de la organización.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
+        Dim CUIT_ORGANIZACION As String = oORGANIZACION.SELECT_PARAMETROS_CUIT.Substring(0, 2) & oORGANIZACION.SELECT_PARAMETROS_CUIT.Substring(3, 8) & oORGANIZACION.SELECT_PARAMETROS_CUIT.Substring(12, 1)
         Dim NOMBRE As String = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
 
         Using sw As New StreamWriter(SaveDlg.FileName, False, System.Text.Encoding.ASCII)

@@ -184,11 +184,12 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
                 cm.ExecuteNonQuery()
             End Using
             Using cm As New SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (LEGAJO, CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) " &
-                                           "SELECT LEGAJO, @CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', NULL, @USUARIO " &
+                                           "SELECT LEGAJO, @CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, @F_ALTA, NULL, @USUARIO " &
                                            "FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA LCFV " &
                                            "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.Parameters.AddWithValue("@CODIGO_DESDE", Integer.Parse(f.txtCodigo.Text))
+                cm.Parameters.AddWithValue("@F_ALTA", Date.Now)
                 cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                 cm.ExecuteNonQuery()
             End Using

@@ -176,7 +176,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                     Try
                         grabo_ok = EXISTE_DEJOS(Short.Parse(lv.SelectedItems(0).SubItems(1).Text))
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If grabo_ok Then
                         lv.SelectedItems(0).SubItems(4).Text = "√"
@@ -186,7 +186,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                         Try
                             Call PackNTX()
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
 
                         oMessageBox.MostrarInformacion(dtTrab.Rows.Count.ToString + " han sido generados.", "LISTADOS > DECLARACION JURADA DEDOS")

@@ -279,10 +279,7 @@ Public Class frmMoimientosF1357F
         End If
 
         Dim SFD As New SaveFileDialog()
-        Try
-            SFD.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        Catch ex As Exception
-        End Try
+        SFD.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         SFD.DefaultExt = "TXT"
         ' Same name as the annual file, with the month in place of "00": year 2024, month 3 and
         ' sequence 0 give F1357.<CUIT>.20240300.0000.

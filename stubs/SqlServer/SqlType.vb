@@ -54,7 +54,6 @@ Public Class SqlType
     Public Shared ReadOnly Money As New SqlType(TKind.Money)
     Public Shared ReadOnly DateTime As New SqlType(TKind.DateTime)
     Public Shared ReadOnly [Date] As New SqlType(TKind.Date)
-    Public Shared ReadOnly NVarCharMax As New SqlType(TKind.NVarChar, -1)
     Public Shared ReadOnly VarBinaryMax As New SqlType(TKind.VarBinary, -1)
 
     Public Shared Function VarChar(length As Integer) As SqlType

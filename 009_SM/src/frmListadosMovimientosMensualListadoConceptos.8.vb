@@ -167,7 +167,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
 
     End Sub
     Private Sub MailToolStripButton1_Click(sender As Object, e As EventArgs) Handles MailToolStripButton1.Click
-        ' Int32.MinValue in PARAMETROS_SMTP_PORT means SMTP is not configured. The check runs
+        ' Int32.MinValue from SELECT_SMTP_PORT means SMTP is not configured. The check runs
         ' before the send dialog, so the user is not asked for a recipient first.
         If oPARAMETROS.SELECT_SMTP_PORT = Int32.MinValue Then
             MessageBox.Show("No se puede enviar por mail porque aún no se realizaó la configuración SMTP. Para completarla diríjase a Archivos y luego Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -207,7 +207,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
 #Region "EXPORTAR A EXCEL"
 
     ''' <summary>
-    ''' Exports the grid of one tab under its title (mExportarGrillaExcel). Export needs the same
+    ''' Exports the grid of one tab under its title (mListadosExcel). Export needs the same
     ''' print permission as the printed lists of this screen.
     ''' </summary>
     Private Sub ExportarExcel(ByVal titulo As String, ByVal dt As DataTable, ByVal dg As DataGridView)
@@ -218,7 +218,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             MessageBox.Show("No hay registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        ExportarGrillaExcel(Me, SaveDlg, titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text, "", titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text & ".XLSX", dt, dg)
+        ExportarGrilla(dg, dt, SaveDlg, titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text & ".XLSX", titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text, "")
     End Sub
 
     Private Sub cmdExportarExcelVigencia_Click(sender As Object, e As EventArgs) Handles cmdExportarExcelVigencia.Click

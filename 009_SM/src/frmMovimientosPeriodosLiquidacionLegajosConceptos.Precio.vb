@@ -76,12 +76,12 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 #End Region
 
     ''' <summary>
-    ''' Exports the grid of one tab to a workbook the user names (mExportarGrillaExcel), under the
+    ''' Exports the grid of one tab to a workbook the user names (mListadosExcel), under the
     ''' title and the period.
     ''' </summary>
     Private Sub ExportarExcel(ByVal titulo As String, ByVal dt As DataTable, ByVal dg As DataGridView)
         Dim filename As String = titulo & " PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00") & ".XLSX"
-        ExportarGrillaExcel(Me, SaveDlg, titulo, "PERIODO : " & txtPeriodo.Text, filename, dt, dg)
+        ExportarGrilla(dg, dt, SaveDlg, filename, titulo, "PERIODO : " & txtPeriodo.Text)
     End Sub
 
 End Class

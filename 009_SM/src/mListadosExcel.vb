@@ -1,9 +1,9 @@
 Imports BrimeLin
 
 ''' <summary>
-''' Writes a listing to a workbook, in the layout the listings of the Archivos tables use: company
-''' name, address and tax number on rows 1 to 3, the title on row 5, an optional subtitle on row
-''' 6, the column headers on row 7 and the data from row 8 on.
+''' Writes a grid or a table to a workbook the user names, in the program's listing layout
+''' (ClassExportarExcel): company name, address and tax number on rows 1 to 3, the title on row 5,
+''' the subtitle on row 6, the column headers and the data below them.
 ''' </summary>
 Friend Module mListadosExcel
 
@@ -17,34 +17,70 @@ Friend Module mListadosExcel
         Next
         columnas.Sort(Function(a, b) a.DisplayIndex.CompareTo(b.DisplayIndex))
 
-        Dim encabezados As New List(Of String)
-        For Each c As DataGridViewColumn In columnas
-            encabezados.Add(c.HeaderText)
+        Dim oExp As New ClassExportarExcel
+        For i As Integer = 0 To columnas.Count - 1
+            oExp.AgregarCampo("C" & i, columnas(i).HeaderText, "IZQUIERDA", False)
         Next
-        Return Exportar(SaveDlg, nombreArchivo, titulo, subtitulo, encabezados, dg.Rows.Count,
-                        Function(fila, columna) dg.Rows(fila).Cells(columnas(columna).Index).Value)
+        Return Exportar(SaveDlg, nombreArchivo, titulo, subtitulo, oExp, ValoresGrilla(dg, columnas))
+    End Function
+
+    ''' <summary>
+    ''' Writes every column of dg in column order (the grid export of the per-concept screens): the
+    ''' numeric columns of dt right-aligned, the decimal ones in the grid's format.
+    ''' </summary>
+    Friend Function ExportarGrilla(dg As DataGridView, dt As DataTable, SaveDlg As SaveFileDialog, nombreArchivo As String, titulo As String, subtitulo As String) As Boolean
+        Dim columnas As New List(Of DataGridViewColumn)
+        Dim oExp As New ClassExportarExcel
+        For Each c As DataGridViewColumn In dg.Columns
+            Dim tipo As Type = If(c.DataPropertyName <> "" AndAlso dt.Columns.Contains(c.DataPropertyName), dt.Columns(c.DataPropertyName).DataType, Nothing)
+            Dim decimales As Boolean = tipo Is GetType(Decimal) OrElse tipo Is GetType(Double) OrElse tipo Is GetType(Single)
+            Dim numero As Boolean = decimales OrElse tipo Is GetType(Integer) OrElse tipo Is GetType(Long) OrElse tipo Is GetType(Short)
+            oExp.AgregarCampo("C" & columnas.Count, c.HeaderText, If(numero, "DERECHA", "IZQUIERDA"), False, If(decimales, c.DefaultCellStyle.Format, ""))
+            columnas.Add(c)
+        Next
+        Return Exportar(SaveDlg, nombreArchivo, titulo, subtitulo, oExp, ValoresGrilla(dg, columnas))
     End Function
 
     ''' <summary>
     ''' Writes every column of dt, headed by its name with underscores read as spaces.
     ''' </summary>
     Friend Function ExportarTabla(dt As DataTable, SaveDlg As SaveFileDialog, nombreArchivo As String, titulo As String, subtitulo As String) As Boolean
-        Dim encabezados As New List(Of String)
+        Dim oExp As New ClassExportarExcel
         For Each c As DataColumn In dt.Columns
-            encabezados.Add(c.ColumnName.Replace("_", " "))
+            oExp.AgregarCampo(c.ColumnName, c.ColumnName.Replace("_", " "), "IZQUIERDA", False)
         Next
-        Return Exportar(SaveDlg, nombreArchivo, titulo, subtitulo, encabezados, dt.Rows.Count,
-                        Function(fila, columna) dt.Rows(fila)(columna))
+        Return Exportar(SaveDlg, nombreArchivo, titulo, subtitulo, oExp, dt)
     End Function
 
     ''' <summary>
-    ''' Asks for the file with SaveDlg (suggesting nombreArchivo in the documents folder), writes
-    ''' the sheet and opens the saved workbook. Returns False when the user cancels or the file
-    ''' cannot be saved.
+    ''' The grid's rows as a table with one column per listed grid column, C0, C1, … in list order.
+    ''' </summary>
+    Private Function ValoresGrilla(dg As DataGridView, columnas As List(Of DataGridViewColumn)) As DataTable
+        Dim dt As New DataTable
+        For i As Integer = 0 To columnas.Count - 1
+            dt.Columns.Add("C" & i, GetType(Object))
+        Next
+        For Each r As DataGridViewRow In dg.Rows
+            Dim fila As DataRow = dt.NewRow
+            For i As Integer = 0 To columnas.Count - 1
+                fila(i) = If(r.Cells(columnas(i).Index).Value, DBNull.Value)
+            Next
+            dt.Rows.Add(fila)
+        Next
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Asks for the file with SaveDlg (suggesting nombreArchivo, without the characters a file
+    ''' name cannot hold, in the documents folder), writes the sheet and opens the saved workbook.
+    ''' Returns False when the user cancels or the file cannot be saved.
     ''' </summary>
     Private Function Exportar(SaveDlg As SaveFileDialog, nombreArchivo As String, titulo As String, subtitulo As String,
-                              encabezados As List(Of String), filas As Integer, valor As Func(Of Integer, Integer, Object)) As Boolean
+                              oExp As ClassExportarExcel, dt As DataTable) As Boolean
 
+        For Each c As Char In IO.Path.GetInvalidFileNameChars()
+            nombreArchivo = nombreArchivo.Replace(c, "_"c)
+        Next
         SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
@@ -53,44 +89,10 @@ Friend Module mListadosExcel
 
         Dim sArch As String = SaveDlg.FileName
         Dim oExcel As New Microsoft.Office.Interop.Excel.Application
+        oExcel.DisplayAlerts = False
         Dim oBook As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = oBook.Worksheets(1)
-
-        oSheet.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
-        oSheet.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION
-        ' The leading apostrophe keeps the tax number as text.
-        oSheet.Cells(3, 1) = "'" & oORGANIZACION.SELECT_PARAMETROS_CUIT
-        oSheet.Cells(5, 1) = titulo
-        oSheet.Range(oSheet.Cells(5, 1), oSheet.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
-        If subtitulo <> "" Then oSheet.Cells(6, 1) = subtitulo
-
-        For i As Integer = 0 To encabezados.Count - 1
-            oSheet.Cells(7, i + 1) = encabezados(i)
-        Next
-        If encabezados.Count > 0 Then
-            With oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7, encabezados.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
-                With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
-                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
-                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
-                End With
-                With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
-                    .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
-                    .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
-                End With
-            End With
-        End If
-
-        For j As Integer = 0 To filas - 1
-            For i As Integer = 0 To encabezados.Count - 1
-                Dim v As Object = valor(j, i)
-                oSheet.Cells(8 + j, i + 1) = If(IsDBNull(v), Nothing, v)
-            Next
-        Next
-
-        If encabezados.Count > 0 Then
-            oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7 + filas, encabezados.Count)).Columns.AutoFit()
-        End If
+        oExp.Exportar(oSheet, titulo, subtitulo, "", dt, False)
 
         Dim bExportOK As Boolean
         Try

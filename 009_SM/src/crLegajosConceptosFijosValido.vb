@@ -1,5 +1,4 @@
 ' Report class of the layout crLegajosConceptosFijosValido.rpt (generated-class form; the layout itself is not in the tree).
-' Its parameter fields are those its callers set, by position in the order they are set.
 Public Class crLegajosConceptosFijosValido
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
@@ -32,21 +31,5 @@ Public Class crLegajosConceptosFijosValido
         Set(ByVal value As String)
             ' Do nothing
         End Set
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_NOMBRE_EMPRESA() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(0)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_CODIGO() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(1)
-        End Get
     End Property
 End Class

@@ -1,5 +1,4 @@
 ' Report class of the layout crReciboF1357.rpt (generated-class form; the layout itself is not in the tree).
-' Its parameter fields are those its callers set, by position in the order they are set.
 Public Class crReciboF1357
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
@@ -32,37 +31,5 @@ Public Class crReciboF1357
         Set(ByVal value As String)
             ' Do nothing
         End Set
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_FECHA() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(0)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_NOMBRE_EMPLEADOR() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(1)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_CUIT_EMPLEADOR() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(2)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_PERIODO() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(3)
-        End Get
     End Property
 End Class

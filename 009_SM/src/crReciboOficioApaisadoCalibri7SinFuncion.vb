@@ -1,5 +1,4 @@
 ' Report class of the layout crReciboOficioApaisadoCalibri7SinFuncion.rpt (generated-class form; the layout itself is not in the tree).
-' Its parameter fields are those its callers set, by position in the order they are set.
 Public Class crReciboOficioApaisadoCalibri7SinFuncion
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
@@ -32,37 +31,5 @@ Public Class crReciboOficioApaisadoCalibri7SinFuncion
         Set(ByVal value As String)
             ' Do nothing
         End Set
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_NOMBRE_EMPRESA() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(0)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_DIRECCION_EMPRESA() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(1)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_CUIT_EMPRESA() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(2)
-        End Get
-    End Property
-
-    <Global.System.ComponentModel.Browsable(False),  _
-     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
-    Public ReadOnly Property Parameter_TITULO_RECIBO_LEY() As Global.CrystalDecisions.Shared.IParameterField
-        Get
-            Return Me.DataDefinition.ParameterFields(3)
-        End Get
     End Property
 End Class

@@ -1,10 +1,9 @@
-Imports System.Data.SqlClient
 Imports BrimeLin
 Imports QuaneVan
 
 ''' <summary>
 ''' Exports one liquidation to a workbook laid out by a user template (cPlantillaLiquidacionXLSX), one row per receipt.
-''' Templates are kept as XML in PLANTILLAS_XLSX, one row per name. The columns are added with
+''' Templates are kept as XML in PLANTILLAS_XLSX, one row per name (mPlantillasXLSX). The columns are added with
 ''' the frmListadosMovimientosExportarLiquidacionXLSX_* dialogs and edited in the grid; the page, format and data options are on the
 ''' Propiedades tab.
 ''' </summary>
@@ -26,25 +25,11 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
             txtPeriodo.Text = PERIODO_LIQUIDACION_ACTIVO()
             txtPeriodo_LostFocus(sender, e)
         End If
-        CargarPlantillas()
+        CargarPlantillas(lvPlantillas)
         NuevaPlantilla()
     End Sub
 
 #Region "Plantillas"
-
-    Private Sub CargarPlantillas()
-        lvPlantillas.Items.Clear()
-        Dim dt As New DataTable
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
-            Using da As New SqlDataAdapter("SELECT NOMBRE FROM PLANTILLAS_XLSX ORDER BY NOMBRE", cn)
-                da.Fill(dt)
-            End Using
-        End Using
-        For Each dr As DataRow In dt.Rows
-            lvPlantillas.Items.Add(dr("NOMBRE").ToString, dr("NOMBRE").ToString, 0)
-        Next
-    End Sub
 
     Private Sub NuevaPlantilla()
         plantilla = New cPlantillaLiquidacionXLSX
@@ -56,14 +41,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
     ''' Loads the stored template of that name.
     ''' </summary>
     Private Sub AbrirPlantilla(nombre As String)
-        Dim xml As String = ""
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
-            Using cmd As New SqlCommand("SELECT PLANTILLA FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cn)
-                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
-                xml = cmd.ExecuteScalar().ToString
-            End Using
-        End Using
+        Dim xml As String = LeerPlantilla(nombre)
         Dim nueva As New cPlantillaLiquidacionXLSX
         Try
             nueva.LoadCadenaXML(xml)
@@ -138,23 +116,10 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
     ''' </summary>
     Private Sub GrabarPlantilla(nombre As String)
         LeerPropiedades()
-        Dim xml As String = plantilla.CodigoXML.OuterXml
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
-            Dim existe As Boolean
-            Using cmd As New SqlCommand("SELECT COUNT(*) FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cn)
-                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
-                existe = CInt(cmd.ExecuteScalar()) > 0
-            End Using
-            Using cmd As New SqlCommand(If(existe, "UPDATE PLANTILLAS_XLSX SET PLANTILLA = @PLANTILLA WHERE NOMBRE = @NOMBRE", "INSERT INTO PLANTILLAS_XLSX (NOMBRE, PLANTILLA) VALUES (@NOMBRE, @PLANTILLA)"), cn)
-                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
-                cmd.Parameters.AddWithValue("@PLANTILLA", xml)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        mPlantillasXLSX.GrabarPlantilla(nombre, plantilla.CodigoXML.OuterXml)
         nombre_plantilla = nombre
         PlantillaToolStripStatusLabel.Text = "Plantilla: " & nombre_plantilla
-        CargarPlantillas()
+        CargarPlantillas(lvPlantillas)
     End Sub
 
     Private Sub lvPlantillas_DoubleClick(sender As Object, e As EventArgs) Handles lvPlantillas.DoubleClick
@@ -199,34 +164,14 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
         If lvPlantillas.SelectedItems.Count = 0 Then Exit Sub
         Dim nombre As String = lvPlantillas.SelectedItems(0).Text
         If MessageBox.Show("¿Elimina la plantilla " & nombre & "?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
-            Using cmd As New SqlCommand("DELETE FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cn)
-                cmd.Parameters.AddWithValue("@NOMBRE", nombre)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        BorrarPlantilla(nombre)
         If nombre = nombre_plantilla Then NuevaPlantilla()
-        CargarPlantillas()
+        CargarPlantillas(lvPlantillas)
     End Sub
 
 #End Region
 
 #Region "Columnas"
-
-    ''' <summary>
-    ''' Adds a template column unless its CAMPO is already there (the table keys on CAMPO).
-    ''' </summary>
-    Private Function AgregarColumna(campo As String, leyenda As String, tipo As String, totaliza As Boolean) As DataRow
-        If plantilla.dtColumnas.Rows.Find(campo) IsNot Nothing Then Return Nothing
-        Dim r As DataRow = plantilla.dtColumnas.NewRow
-        r("CAMPO") = campo
-        r("LEYENDA") = leyenda
-        r("TIPO") = tipo
-        r("TOTALIZA") = totaliza
-        plantilla.dtColumnas.Rows.Add(r)
-        Return r
-    End Function
 
     ''' <summary>
     ''' The dialog lists employee fields and concepts; each checked item becomes a column keyed by
@@ -245,31 +190,12 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
                 ' "1 - Totaliza la columna" is the first entry of the combo.
                 Dim totaliza As Boolean = (.TotalizaToolStripButton.SelectedIndex = 0)
                 For Each lvi As ListViewItem In .lv.CheckedItems
-                    AgregarColumna(lvi.SubItems(1).Text, lvi.SubItems(2).Text, lvi.SubItems(3).Text, totaliza)
+                    AgregarColumna(plantilla.dtColumnas, lvi.SubItems(1).Text, lvi.SubItems(2).Text, lvi.SubItems(3).Text, totaliza)
                 Next
             End If
             .Dispose()
         End With
     End Sub
-
-    ''' <summary>
-    ''' The column names the TIPO_CONCEPTO handler knows, by concept type (oCONCEPTOS.TIPO_*).
-    ''' </summary>
-    Private Function CampoTipoConcepto(tipo As Integer) As String
-        Select Case tipo
-            Case oCONCEPTOS.TIPO_REMUNERATIVO : Return "TIPO_REMUNERATIVO"
-            Case oCONCEPTOS.TIPO_DESCUENTO : Return "TIPO_DESCUENTO"
-            Case oCONCEPTOS.TIPO_SAC : Return "TIPO_SAC"
-            Case oCONCEPTOS.TIPO_NO_REMUNERATIVO : Return "TIPO_NO_REMUNERATIVO"
-            Case oCONCEPTOS.TIPO_REDONDEO : Return "TIPO_REDONDEO"
-            Case oCONCEPTOS.TIPO_ASIGNACION_FAMILIAR : Return "TIPO_ASIGNACION_FAMILIAR"
-            Case oCONCEPTOS.TIPO_RETENCION : Return "TIPO_RETENCION"
-            Case oCONCEPTOS.TIPO_CONTRIBUCION : Return "TIPO_CONTRIBUCION"
-            Case oCONCEPTOS.TIPO_PROVISION_SAC : Return "TIPO_PROVISION_SAC"
-            Case oCONCEPTOS.TIPO_NETO : Return "TIPO_NETO"
-        End Select
-        Return "TIPO_OTRO"
-    End Function
 
     ''' <summary>
     ''' One column per concept of the chosen type, with the values ticked in the dialog.
@@ -281,7 +207,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
                 If Not (.chkMonto.Checked Or .chkImporte.Checked Or .chkPorcentaje.Checked Or .chkPrecio.Checked Or .chkCantidad.Checked) Then
                     MessageBox.Show("Seleccione al menos un valor de los conceptos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Else
-                    Dim r As DataRow = AgregarColumna(CampoTipoConcepto(CInt(.txtTipo.SelectedValue)), .txtTipo.Text, "TIPO_CONCEPTO", False)
+                    Dim r As DataRow = AgregarColumna(plantilla.dtColumnas, CampoTipoConcepto(CInt(.txtTipo.SelectedValue)), .txtTipo.Text, "TIPO_CONCEPTO", False)
                     If r IsNot Nothing Then
                         r("MONTO") = .chkMonto.Checked
                         r("IMPORTE") = .chkImporte.Checked
@@ -304,7 +230,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
         With frmListadosMovimientosExportarLiquidacionXLSX_AgregarCampoTotalTipo
             .ShowDialog()
             If Not .cancelado Then
-                AgregarColumna(.txtTipo.SelectedValue.ToString, .txtTipo.Text, "TOTAL_TIPO", .chkTotaliza.Checked)
+                AgregarColumna(plantilla.dtColumnas, .txtTipo.SelectedValue.ToString, .txtTipo.Text, "TOTAL_TIPO", .chkTotaliza.Checked)
             End If
             .Dispose()
         End With
@@ -314,7 +240,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
         With frmListadosMovimientosExportarLiquidacionXLSX_AgregarCampoCalculado
             .ShowDialog()
             If Not .cancelado Then
-                AgregarColumna(.txtTipo.SelectedValue.ToString, .txtTipo.Text, "CAMPO_CALCULADO", .chkTotaliza.Checked)
+                AgregarColumna(plantilla.dtColumnas, .txtTipo.SelectedValue.ToString, .txtTipo.Text, "CAMPO_CALCULADO", .chkTotaliza.Checked)
             End If
             .Dispose()
         End With
@@ -329,7 +255,7 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
         While plantilla.dtColumnas.Rows.Find("AUTOSUMA_" & n.ToString) IsNot Nothing
             n += 1
         End While
-        AgregarColumna("AUTOSUMA_" & n.ToString, "SUMA", "TIPO_AUTOSUMA", True)
+        AgregarColumna(plantilla.dtColumnas, "AUTOSUMA_" & n.ToString, "SUMA", "TIPO_AUTOSUMA", True)
     End Sub
 
     Private Sub cmdQuitar_Click(sender As Object, e As EventArgs) Handles cmdQuitar.Click
@@ -337,29 +263,12 @@ Public Class frmListadosMovimientosExportarLiquidacionXLSX
         plantilla.dtColumnas.Rows.RemoveAt(dgColumnas.CurrentRow.Index)
     End Sub
 
-    ''' <summary>
-    ''' Moves a template column one place; the column order is the order of the sheet.
-    ''' </summary>
-    Private Sub MoverColumna(desplazamiento As Integer)
-        If dgColumnas.CurrentRow Is Nothing Then Exit Sub
-        dgColumnas.EndEdit()
-        Dim i As Integer = dgColumnas.CurrentRow.Index
-        Dim j As Integer = i + desplazamiento
-        If j < 0 OrElse j >= plantilla.dtColumnas.Rows.Count Then Exit Sub
-        Dim r As DataRow = plantilla.dtColumnas.Rows(i)
-        Dim copia As DataRow = plantilla.dtColumnas.NewRow
-        copia.ItemArray = r.ItemArray
-        plantilla.dtColumnas.Rows.Remove(r)
-        plantilla.dtColumnas.Rows.InsertAt(copia, j)
-        dgColumnas.CurrentCell = dgColumnas.Rows(j).Cells(0)
-    End Sub
-
     Private Sub cmdSubir_Click(sender As Object, e As EventArgs) Handles cmdSubir.Click
-        MoverColumna(-1)
+        MoverColumna(dgColumnas, plantilla.dtColumnas, -1)
     End Sub
 
     Private Sub cmdBajar_Click(sender As Object, e As EventArgs) Handles cmdBajar.Click
-        MoverColumna(1)
+        MoverColumna(dgColumnas, plantilla.dtColumnas, 1)
     End Sub
 
     ''' <summary>

@@ -19,19 +19,13 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>Sets the line of every edge and inside line of the range.</summary>
-        Public Property LineStyle As Object
-            Get
-                Return Item(XlBordersIndex.xlEdgeTop).LineStyle
-            End Get
+        Public WriteOnly Property LineStyle As Object
             Set(value As Object)
                 Todos().LineStyle = value
             End Set
         End Property
 
-        Public Property ColorIndex As Object
-            Get
-                Return Item(XlBordersIndex.xlEdgeTop).ColorIndex
-            End Get
+        Public WriteOnly Property ColorIndex As Object
             Set(value As Object)
                 Todos().ColorIndex = value
             End Set
@@ -56,10 +50,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>xlContinuous (1) draws the line (thin unless Weight says otherwise);
         ''' xlLineStyleNone (-4142) removes it.</summary>
-        Public Property LineStyle As Object
-            Get
-                Return If(Estilo() = XLBorderStyleValues.None, -4142, 1)
-            End Get
+        Public WriteOnly Property LineStyle As Object
             Set(value As Object)
                 Select Case CInt(value)
                     Case 1
@@ -73,15 +64,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>xlHairline (1), xlThin (2), xlMedium (-4138) or xlThick (4); a weight draws
         ''' the line if there was none.</summary>
-        Public Property Weight As Object
-            Get
-                Select Case Estilo()
-                    Case XLBorderStyleValues.Hair : Return 1
-                    Case XLBorderStyleValues.Medium : Return -4138
-                    Case XLBorderStyleValues.Thick : Return 4
-                    Case Else : Return 2
-                End Select
-            End Get
+        Public WriteOnly Property Weight As Object
             Set(value As Object)
                 Select Case CInt(value)
                     Case 1 : Aplicar(XLBorderStyleValues.Hair)
@@ -95,10 +78,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>xlColorIndexAutomatic (-4105, also 0) is the automatic colour; 1 to 56 are
         ''' the palette colours.</summary>
-        Public Property ColorIndex As Object
-            Get
-                Return -4105
-            End Get
+        Public WriteOnly Property ColorIndex As Object
             Set(value As Object)
                 Dim n As Integer = CInt(value)
                 Dim color As XLColor
@@ -115,10 +95,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Tint of the line colour. Palette and automatic colours take no tint, so only
         ''' 0 is accepted.</summary>
-        Public Property TintAndShade As Object
-            Get
-                Return 0
-            End Get
+        Public WriteOnly Property TintAndShade As Object
             Set(value As Object)
                 If CDbl(value) <> 0 Then Throw New ArgumentException("El color de la línea no admite matiz.")
             End Set

@@ -13,10 +13,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
 
         ''' <summary>xlSolid / xlBoth (1) fill the cells solid; xlNone (-4142) removes the fill.</summary>
-        Public Property Pattern As Object
-            Get
-                Return If(_rango.Celda1.Style.Fill.PatternType = XLFillPatternValues.None, -4142, 1)
-            End Get
+        Public WriteOnly Property Pattern As Object
             Set(value As Object)
                 Select Case CInt(value)
                     Case 1 : _rango.AplicarEstilo(Sub(s) s.Fill.PatternType = XLFillPatternValues.Solid)
@@ -27,10 +24,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>xlAutomatic (-4105) gives the pattern the automatic (system) colour.</summary>
-        Public Property PatternColorIndex As Object
-            Get
-                Return -4105
-            End Get
+        Public WriteOnly Property PatternColorIndex As Object
             Set(value As Object)
                 If CInt(value) <> -4105 Then Throw New ArgumentException("Color de trama no válido: " & CStr(value))
                 _rango.AplicarEstilo(Sub(s) s.Fill.PatternColor = XLColor.FromIndex(64))
@@ -39,12 +33,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>A theme colour of the fill. Excel numbers them from xlThemeColorDark1 = 1,
         ''' which is the file format's theme colour 0 (Background 1).</summary>
-        Public Property ThemeColor As Object
-            Get
-                Dim color = _rango.Celda1.Style.Fill.BackgroundColor
-                If color.ColorType <> XLColorType.Theme Then Return Nothing
-                Return CInt(color.ThemeColor) + 1
-            End Get
+        Public WriteOnly Property ThemeColor As Object
             Set(value As Object)
                 Dim tema As ClosedXML.Excel.XLThemeColor = CType(CInt(value) - 1, ClosedXML.Excel.XLThemeColor)
                 Dim tono As Double = TonoActual()
@@ -53,10 +42,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>Lightens (positive) or darkens (negative) the fill's theme colour.</summary>
-        Public Property TintAndShade As Object
-            Get
-                Return TonoActual()
-            End Get
+        Public WriteOnly Property TintAndShade As Object
             Set(value As Object)
                 Dim color = _rango.Celda1.Style.Fill.BackgroundColor
                 If color.ColorType <> XLColorType.Theme Then Throw New InvalidOperationException("El relleno no tiene un color del tema.")
@@ -68,10 +54,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Tint of the pattern colour. The automatic pattern colour takes no tint, so
         ''' only 0 is accepted.</summary>
-        Public Property PatternTintAndShade As Object
-            Get
-                Return 0
-            End Get
+        Public WriteOnly Property PatternTintAndShade As Object
             Set(value As Object)
                 If CDbl(value) <> 0 Then Throw New ArgumentException("El color automático de la trama no admite matiz.")
             End Set

@@ -184,11 +184,12 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
                 cm.ExecuteNonQuery()
             End Using
             Using cm As New SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (LEGAJO, CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) " &
-                                           "SELECT LEGAJO, @CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', NULL, @USUARIO " &
+                                           "SELECT LEGAJO, @CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, @F_ALTA, NULL, @USUARIO " &
                                            "FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA LCFV " &
                                            "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.Parameters.AddWithValue("@CODIGO_DESDE", Integer.Parse(f.txtCodigo.Text))
+                cm.Parameters.AddWithValue("@F_ALTA", Date.Now)
                 cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                 cm.ExecuteNonQuery()
             End Using
@@ -206,7 +207,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
 #Region "EXPORTAR A EXCEL"
 
     ''' <summary>
-    ''' Exports the grid of one tab under its title (mExportarGrillaExcel). Export needs the same
+    ''' Exports the grid of one tab under its title (mListadosExcel). Export needs the same
     ''' print permission as the printed lists of this screen.
     ''' </summary>
     Private Sub ExportarExcel(ByVal titulo As String, ByVal dt As DataTable, ByVal dg As DataGridView)
@@ -217,7 +218,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             MessageBox.Show("No hay registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        ExportarGrillaExcel(Me, SaveDlg, titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text, "", titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text & ".XLSX", dt, dg)
+        ExportarGrilla(dg, dt, SaveDlg, titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text & ".XLSX", titulo & " " & txtCodigo.Text & " - " & txtDescripcion.Text, "")
     End Sub
 
     Private Sub cmdExportarExcelVigencia_Click(sender As Object, e As EventArgs) Handles cmdExportarExcelVigencia.Click

@@ -25,6 +25,9 @@ Public Module mTipos
     ''' Concept type (CONCEPTOS.TIPO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO). Codes 1 to 11 follow the receipt SQL
     ''' (1 and 3 remunerative, 2 deduction, 4 and 5 non-remunerative, 6 family allowance, 7 withholding, 10 net) and
     ''' the net formula M_CONCEPTOS.TMNT; the names the income-tax classes of each year use for their own cases follow.
+    ''' ClassGanancias, ClassGanancias2023 and ClassGanancias2024 name the same four types in the same places of their
+    ''' sums (added with contributions, subtracted, added with contributions, added without contributions): they stand
+    ''' for types 1, 2, 3 and 4.
     ''' </summary>
     Public Enum TiposConceptoENUM
         REMUNERATIVO = 1
@@ -38,19 +41,19 @@ Public Module mTipos
         Prima_SAC = 9
         No_Titulo = 10
         Otro_Titulo = 11
-        haber_remunerativo = 12
-        descuento_no_inmetiato = 13
-        basico = 14
+        haber_remunerativo = REMUNERATIVO
+        descuento_no_inmetiato = Sujeto_a_Aportes
+        basico = NO_REMUNERATIVO
         REMUNERATIVO_NO_DESCONTABLE = 15
         INFORMATIVO = 16
-        codigo_haber = 17
-        codigo_descuento = 18
-        codigo_haber_descuento = 19
-        codigo_predeterminado = 20
-        MAS = 21
-        MENOS = 22
-        COMPUTAR = 23
-        INFORMAR = 24
+        codigo_haber = REMUNERATIVO
+        codigo_descuento = DESCUENTO
+        codigo_haber_descuento = Sujeto_a_Aportes
+        codigo_predeterminado = NO_REMUNERATIVO
+        MAS = REMUNERATIVO
+        MENOS = DESCUENTO
+        COMPUTAR = Sujeto_a_Aportes
+        INFORMAR = NO_REMUNERATIVO
         HABER = 25
         Remunerativo_Con_Descuento_Ganancias = 26
         No_Remunerativo_Con_Descuento_Ganancias = 27

@@ -81,7 +81,8 @@ Public Module Programa
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
     ''' of the answers (OK/Yes when they run out) and its text goes to Mensajes; each other modal form
-    ''' goes to dialogo, which fills it and clicks its button.
+    ''' goes to dialogo, which fills it and clicks its button (the same dialogo gets every such form,
+    ''' nested ones too: it can tell them by Name).
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
@@ -89,6 +90,9 @@ Public Module Programa
         Dim reloj As New Timer With {.Interval = 150}
         AddHandler reloj.Tick,
             Sub()
+                For Each d In vistos.Where(Function(v) Not v.Visible).ToList()
+                    Rehabilitar(d)
+                Next
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
                     vistos.Add(f)
@@ -98,7 +102,9 @@ Public Module Programa
                         Dim boton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = r OrElse (r = DialogResult.OK AndAlso b.DialogResult = DialogResult.Yes))
                         If boton IsNot Nothing Then boton.PerformClick() Else f.DialogResult = r
                     ElseIf dialogo IsNot Nothing Then
-                        dialogo(f)
+                        ' Posted to the dialog's own loop, so that what dialogo opens in turn
+                        ' (message boxes, further dialogs) is answered by later ticks.
+                        f.BeginInvoke(dialogo, f)
                     End If
                 Next
             End Sub
@@ -109,8 +115,33 @@ Public Module Programa
         Finally
             reloj.Stop()
             reloj.Dispose()
+            For Each d In vistos.Where(Function(v) Not v.Visible).ToList()
+                Rehabilitar(d)
+            Next
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Mono's ShowDialog enables the forms it disabled again only when the dialog closes: a dialog
+    ''' that ends by hiding itself (as the program's dialogs do) leaves them disabled, where .NET
+    ''' enables them when ShowDialog returns. This does it for a dialog that has been hidden.
+    ''' </summary>
+    Private Sub Rehabilitar(d As Form)
+        Dim lista = TryCast(GetType(Form).GetField("disabled_by_showdialog", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d), ArrayList)
+        If lista Is Nothing Then Return
+        For Each c As Control In lista
+            c.Enabled = True
+        Next
+        lista.Clear()
+    End Sub
+
+    ''' <summary>A dialogo for Ejecutar that answers a file dialog (open or save) with a path.</summary>
+    Public Function ElegirArchivo(ruta As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                   CType(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
 
     ''' <summary>An MDI child of frmMenu by form name, once the menu has opened it.</summary>
     Public Function Hijo(nombre As String) As Form

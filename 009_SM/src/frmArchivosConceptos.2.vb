@@ -24,6 +24,8 @@ Partial Public Class frmArchivosConceptos
             ' it. This must run after InitializeComponent, which is what creates and attaches the
             ' page.
             TabPageDejos.Parent = Nothing
+            ' Its lists still bind (type 0, none), as the concept is saved and exported with them.
+            TabPageDejos.BindingContext = BindingContext
         End If
         'Agrega cualquier inicialización después de la llamada a InitializeComponent().
 

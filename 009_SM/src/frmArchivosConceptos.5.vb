@@ -192,7 +192,8 @@ Partial Public Class frmArchivosConceptos
 
             chkRedondear_monto.Checked = dr.Item("redondear_monto")
             txtTipo_dejos.SelectedValue = dr.Item("tipo_dejos")
-            txtTipo_sicoss.SelectedValue = dr.Item("tipo_sicoss")
+            ' CONCEPTOS.TIPO_SICOSS is a smallint, the list's codes are Byte (Mono matches by type).
+            txtTipo_sicoss.SelectedValue = CByte(dr.Item("tipo_sicoss"))
             chkSICOSS_tiporemt.Checked = dr.Item("sicoss_tiporemt").ToString
             chkSICOSS_Tiporem1.Checked = dr.Item("sicoss_tiporem1").ToString
             chkSICOSS_Tiporem2.Checked = dr.Item("sicoss_tiporem2").ToString

@@ -323,21 +323,23 @@ Partial Public Class frmArchivosConceptos
         txtFormula_porcentaje.Text = xml_concepto.ChildNodes.Item(6).InnerText
         txtFormula_precio.Text = xml_concepto.ChildNodes.Item(7).InnerText
         txtFormula_cantidad.Text = xml_concepto.ChildNodes.Item(8).InnerText
-        txtTipo.SelectedValue = CType(xml_concepto.ChildNodes.Item(9).InnerText, Integer)
+        ' SelectedValue finds the item only by a value of the list's own type (Byte codes, Integer
+        ' accounts): Mono's list controls compare with Equals, without converting.
+        txtTipo.SelectedValue = CByte(xml_concepto.ChildNodes.Item(9).InnerText)
         chkSAC.Checked = Boolean.Parse(xml_concepto.ChildNodes.Item(10).InnerText)
         chkRedondear_monto.Checked = Boolean.Parse(xml_concepto.ChildNodes.Item(11).InnerText)
 
         Dim CuentaFijo As String = xml_concepto.ChildNodes.Item(12).InnerText
-        ' An empty or unknown account code leaves the account unselected instead of failing the
-        ' import.
+        ' An empty or unknown account code selects the empty account entry (as Mostrar does), so
+        ' the concept saves without an account instead of failing the import.
         If CuentaFijo <> "" Then
             If oCUENTAS.EXISTE(Integer.Parse(CuentaFijo)) = True Then
-                txtCuenta.SelectedValue = CuentaFijo
+                txtCuenta.SelectedValue = Integer.Parse(CuentaFijo)
             Else
-                txtCuenta.SelectedIndex = -1
+                txtCuenta.SelectedValue = DBNull.Value
             End If
         Else
-            txtCuenta.SelectedIndex = -1
+            txtCuenta.SelectedValue = DBNull.Value
         End If
         txtDesde.Text = xml_concepto.ChildNodes.Item(13).InnerText
         txtHasta.Text = xml_concepto.ChildNodes.Item(14).InnerText
@@ -346,11 +348,11 @@ Partial Public Class frmArchivosConceptos
         chkPrint_precio.Checked = Boolean.Parse(xml_concepto.ChildNodes.Item(17).InnerText)
         txtResolucion.Text = xml_concepto.ChildNodes.Item(18).InnerText
         txtComentario.Text = xml_concepto.ChildNodes.Item(19).InnerText
-        txtTipo_dejos.SelectedValue = CType(xml_concepto.ChildNodes.Item(20).InnerText, Integer)
+        txtTipo_dejos.SelectedValue = CByte(xml_concepto.ChildNodes.Item(20).InnerText)
 
         Dim tipo_sicoss_codigo As Short = Short.Parse(xml_concepto.ChildNodes.Item(21).InnerText)
 
-        txtTipo_sicoss.SelectedValue = tipo_sicoss_codigo
+        txtTipo_sicoss.SelectedValue = CByte(tipo_sicoss_codigo)
 
         chkSICOSS_tiporemt.Checked = Boolean.Parse(xml_concepto.ChildNodes.Item(22).InnerText)
         chkSICOSS_Tiporem1.Checked = Boolean.Parse(xml_concepto.ChildNodes.Item(23).InnerText)
@@ -365,7 +367,7 @@ Partial Public Class frmArchivosConceptos
         chkSICOSS_Tiporem11.Checked = Boolean.Parse(xml_concepto.ChildNodes.Item(32).InnerText)
 
         Dim Tipo_ganancias As Integer = Integer.Parse(xml_concepto.ChildNodes.Item(33).InnerText)
-        txtTipo_ganancias.SelectedValue = Tipo_ganancias
+        txtTipo_ganancias.SelectedValue = CByte(Tipo_ganancias)
 
         Dim xml_lista As XmlNodeList
 

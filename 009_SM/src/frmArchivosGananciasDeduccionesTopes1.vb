@@ -95,7 +95,7 @@ Public Class frmArchivosGananciasDeduccionesTopes1
                 dtRow("descripcion_mes") = Format(dtRow("mes"), "00") & " - " & BrimeLin.oTIPOS_MES.SELECT_DESCRIPCION(CType(dtRow("mes"), Byte))
                 dtRow("cuotas_medicas") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_CUOTAS_MEDICAS(periodo)
                 dtRow("donaciones") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_DONACIONES(periodo)
-                dtRow("seguro_vida") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_DONACIONES(periodo)
+                dtRow("seguro_vida") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_SEGURO_VIDA(periodo)
                 dtRow("gastos_sepelio") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_SEPELIO(periodo)
                 dtRow("intereses_hipotecarios") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_HIPOTECARIOS(periodo)
                 dtRow("personal_domestico") = BrimeLin.oGANANCIAS_TOPES_DEDUCCIONES.SELECT_DOMESTICO(periodo)

@@ -16,7 +16,8 @@ Public Module mTipos
         oficioApaisadoCalibri7SinFuncion = 5
         oficioVerticalCalibri8 = 6
         a4ApaisadoCalibri8 = 7
-        NUEVO = 8
+        ' The newest layout (the last one INICIALIZA writes), which the receipts mailed as PDF use.
+        NUEVO = a4ApaisadoCalibri8
         FORMULARIO_CONTINUO = 9
     End Enum
 
@@ -481,9 +482,10 @@ Public Module mTipos
 
     ''' <summary>
     ''' Bank credit list layout (PARAMETROS.FORMATO_LISTA_ACREDITACION): frmListadosMovimientosArchivosLiquidacion takes
-    ''' 2 as the new layout.
+    ''' 2 as the new layout and any other value as the old one; Herramientas sets one or the other.
     ''' </summary>
     Public Enum TiposFormatoAcreditacionENUM
+        Viejo = 1
         Nuevo = 2
     End Enum
 

@@ -34,6 +34,7 @@ Public Module Programa
         GalveTor.oConfiguracionPathXMLs.Init()
         Melrilia_Logger.oLogger.PathLog = GalveTor.oConfiguracionPathXMLs.PATH
         GalveTor.oConfiguracionLocal.Init()
+        SM.GetType("SM.mDialogosOcultos").GetMethod("Vigilar").Invoke(Nothing, Nothing)
         SM.GetType("SM.Module1").GetMethod("SeleccionaEmpresa").Invoke(Nothing, Nothing)
         If Not BrimeLin.oLIQUIDACIONES.EXISTE_LIQUIDACIONES(BrimeLin.ANIO_ACTIVADO, BrimeLin.MES_ACTIVADO, BrimeLin.LIQUIDACION_ACTIVADO) Then
             BrimeLin.ANIO_ACTIVADO = 0
@@ -80,9 +81,11 @@ Public Module Programa
 
     ''' <summary>
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
-    ''' of the answers (OK/Yes when they run out) and its text goes to Mensajes; each other modal form
-    ''' goes to dialogo, which fills it and clicks its button (the same dialogo gets every such form,
-    ''' nested ones too: it can tell them by Name).
+    ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes;
+    ''' each other modal form goes to dialogo once it is ready (not behind a message box of its own);
+    ''' dialogo fills it and clicks its button. It runs posted to the dialog's own loop, so what its
+    ''' click opens (message boxes, further dialogs, nested ones too: dialogo tells them by Name) is
+    ''' answered in turn.
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
@@ -94,13 +97,18 @@ Public Module Programa
                     Rehabilitar(d)
                 Next
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+                    If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal OrElse Not f.Enabled Then Continue For
                     vistos.Add(f)
                     If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                         Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                         Dim r = If(pendientes.Count > 0, pendientes.Dequeue(), DialogResult.OK)
-                        Dim boton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = r OrElse (r = DialogResult.OK AndAlso b.DialogResult = DialogResult.Yes))
-                        If boton IsNot Nothing Then boton.PerformClick() Else f.DialogResult = r
+                        ' Mono's box buttons carry no DialogResult: they stand in the order of its MessageBoxButtons.
+                        Dim orden = CType(f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
+                        Dim resultados = {({DialogResult.OK}), ({DialogResult.OK, DialogResult.Cancel}), ({DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}),
+                                          ({DialogResult.Yes, DialogResult.No, DialogResult.Cancel}), ({DialogResult.Yes, DialogResult.No}), ({DialogResult.Retry, DialogResult.Cancel})}(orden)
+                        Dim i = Array.IndexOf(resultados, r)
+                        Dim botones = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
+                        botones(Math.Max(i, 0)).PerformClick()
                     ElseIf dialogo IsNot Nothing Then
                         ' Posted to the dialog's own loop, so that what dialogo opens in turn
                         ' (message boxes, further dialogs) is answered by later ticks.

@@ -11,9 +11,7 @@ Public Class JobsBTests
         Dim m = Programa.AbrirMenu()
         Programa.Ejecutar(Sub() Programa.Item(m, item).PerformClick())
         Dim f = Programa.Hijo(nombre)
-        If f Is Nothing Then ' TEMP until the menu handler exists
-            f = Programa.Formulario(nombre) : f.MdiParent = m : f.Show() : Application.DoEvents()
-        End If
+        Assert.IsNotNull(f, item & " opened no " & nombre)
         Return f
     End Function
 

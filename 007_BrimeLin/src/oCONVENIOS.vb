@@ -70,9 +70,9 @@ Public Class oCONVENIOS
          cnn.Open()
          Using cmm As New SqlClient.SqlCommand("SELECT DESCRIPCION FROM CONVENIOS WHERE CODIGO = @CODIGO", cnn)
             cmm.Parameters.AddWithValue("@CODIGO", Codigo)
-            ' If no row matches, ExecuteScalar returns Nothing and ToString throws
-            ' NullReferenceException. A NULL description comes back as an empty string.
-            SELECT_DESCRIPCION = cmm.ExecuteScalar.ToString
+            ' An unknown code (a convenio typed in Categorías) or a NULL description comes back
+            ' as an empty string.
+            SELECT_DESCRIPCION = Convert.ToString(cmm.ExecuteScalar)
          End Using
       End Using
    End Function

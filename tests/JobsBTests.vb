@@ -77,35 +77,42 @@ Public Class JobsBTests
         Assert.AreEqual({"BASICO JOBSB", "Math.Round(1500.5D * 2, 2)", "MONTO <> 0", "SI", "1"}, dt.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
     End Sub
 
-    <Test>
-    Public Sub B07_Convenios_Alta()
+    ''' <summary>Archivos > Convenios: a new convenio (SICOSS time unit: hours), saved through the screen.</summary>
+    Private Shared Function NuevoConvenio(codigo As Integer, descripcion As String) As Form
         Dim f = Abrir("ConveniosToolStripMenuItem", "frmArchivosConvenios")
         Clic(f, "cmdNuevo")
-        Programa.Control(f, "txtCodigo").Text = "20"
-        Programa.Control(f, "txtDescripcion").Text = "CONVENIO JOBSB"
+        Programa.Control(f, "txtCodigo").Text = codigo.ToString
+        Programa.Control(f, "txtDescripcion").Text = descripcion
         CType(Programa.Control(f, "txtSICOSS_Unidad_tiempo"), ComboBox).SelectedIndex = 2
         Clic(f, "cmdGrabar")
+        Return f
+    End Function
+
+    ''' <summary>Archivos > Categorías: a new category of a convenio, saved through the screen.</summary>
+    Private Shared Function NuevaCategoria(codigo As Integer, descripcion As String, convenio As String) As Form
+        Dim f = Abrir("CategoríasToolStripMenuItem", "frmArchivosCategorias")
+        Clic(f, "cmdNuevo")
+        Programa.Control(f, "txtCodigo").Text = codigo.ToString
+        Programa.Control(f, "txtDescripcion").Text = descripcion
+        Programa.Control(f, "txtBasico").Text = "123456,78"
+        Programa.Control(f, "txtCorrector").Text = "1"
+        Programa.Control(f, "txtTipo").Text = "PLANTA"
+        Programa.Control(f, "txtConvenio1").Text = convenio
+        Clic(f, "cmdGrabar")
+        Return f
+    End Function
+
+    <Test>
+    Public Sub B07_Convenios_Alta()
+        NuevoConvenio(20, "CONVENIO JOBSB")
         Assert.AreEqual({"El registro ha sido grabado."}, Programa.Mensajes.ToArray())
         Assert.AreEqual("CONVENIO JOBSB|2", String.Join("|", Programa.Consultar("SELECT DESCRIPCION, SICOSS_UNIDAD_TIEMPO FROM CONVENIOS WHERE CODIGO = 20").Rows(0).ItemArray))
     End Sub
 
     <Test>
     Public Sub B08_Categorias_Alta()
-        Dim c = Abrir("ConveniosToolStripMenuItem", "frmArchivosConvenios")
-        Clic(c, "cmdNuevo")
-        Programa.Control(c, "txtCodigo").Text = "21"
-        Programa.Control(c, "txtDescripcion").Text = "CONVENIO CATEGORIAS JOBSB"
-        CType(Programa.Control(c, "txtSICOSS_Unidad_tiempo"), ComboBox).SelectedIndex = 1
-        Clic(c, "cmdGrabar")
-        Dim f = Abrir("CategoríasToolStripMenuItem", "frmArchivosCategorias")
-        Clic(f, "cmdNuevo")
-        Programa.Control(f, "txtCodigo").Text = "21"
-        Programa.Control(f, "txtDescripcion").Text = "CATEGORIA JOBSB"
-        Programa.Control(f, "txtBasico").Text = "123456,78"
-        Programa.Control(f, "txtCorrector").Text = "1"
-        Programa.Control(f, "txtTipo").Text = "PLANTA"
-        Programa.Control(f, "txtConvenio1").Text = "21"
-        Clic(f, "cmdGrabar")
+        NuevoConvenio(21, "CONVENIO CATEGORIAS JOBSB")
+        NuevaCategoria(21, "CATEGORIA JOBSB", "21")
         Assert.AreEqual({"El registro ha sido grabado."}, Programa.Mensajes.ToArray())
         Dim r = Programa.Consultar("SELECT DESCRIPCION, BASICO, TIPO, CODIGO_CONVENIO FROM CATEGORIAS WHERE CODIGO = 21").Rows(0)
         Assert.AreEqual({"CATEGORIA JOBSB", 123456.78D, "PLANTA", 21}, {r(0), CDec(r(1)), r(2), CInt(r(3))})
@@ -422,5 +429,38 @@ Public Class JobsBTests
                           End Sub)
         Dim r = Programa.Consultar("SELECT NOMBRE, IMPORTE, ACTIVO FROM TABLA_PRESTADORES WHERE CUIT = '20220020038'").Rows(0)
         Assert.AreEqual({"PRESTADOR JOBSB", 15000D, False}, {r(0), CDec(r(1)), CBool(r(2))})
+    End Sub
+
+    <Test>
+    Public Sub Conceptos_FormulaQueNoCompila_NoSeGraba()
+        Dim f = Abrir("ArchivosConceptosToolStripMenuItem", "frmArchivosConceptos")
+        Clic(f, "cmdNuevo")
+        Programa.Control(f, "txtCodigo").Text = "2009"
+        Programa.Control(f, "txtDescripcion").Text = "MAL ESCRITO JOBSB"
+        CType(Programa.Control(f, "txtTipo"), ComboBox).SelectedValue = CByte(1)
+        CType(Programa.Control(f, "txtTipoConceptoTC"), ComboBox).SelectedIndex = 0
+        Programa.Control(f, "txtFormula_importe").Text = "1500 *"
+        Clic(f, "cmdGrabar")
+        StringAssert.EndsWith("En la fórmula del campo IMPORTE", Programa.Mensajes.Last())
+        Assert.IsNull(Valor("SELECT CODIGO FROM CONCEPTOS WHERE CODIGO = 2009"))
+    End Sub
+
+    <Test>
+    Public Sub Categorias_ConvenioInexistente_NoSeGraba()
+        NuevaCategoria(27, "SIN CONVENIO JOBSB", "49")
+        Assert.AreEqual({"Código de convenio inexistente."}, Programa.Mensajes.ToArray())
+        Assert.IsNull(Valor("SELECT CODIGO FROM CATEGORIAS WHERE CODIGO = 27"))
+    End Sub
+
+    <Test>
+    Public Sub Convenios_ConCategorias_NoSeBorra()
+        NuevoConvenio(28, "CONVENIO EN USO JOBSB")
+        NuevaCategoria(28, "CATEGORIA EN USO JOBSB", "28")
+        Dim f = Abrir("ConveniosToolStripMenuItem", "frmArchivosConvenios")
+        Dim dg = CType(Programa.Control(f, "dg"), DataGridView)
+        dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("dgcCodigo").Value) = 28).Cells(0)
+        Clic(f, "cmdBorrar")
+        Assert.AreEqual({"No puede eliminar el registro. Existen registros en Categorías que están relacionados."}, Programa.Mensajes.ToArray())
+        Assert.AreEqual("CONVENIO EN USO JOBSB", Valor("SELECT DESCRIPCION FROM CONVENIOS WHERE CODIGO = 28"))
     End Sub
 End Class

@@ -142,14 +142,6 @@ Public Class JobsCTests
         Return False
     End Function
 
-    ''' <summary>Answers a file dialog (open or save) with a path, as a user types it.</summary>
-    Private Shared Function Archivo(ruta As String) As Action(Of Form)
-        Return Sub(d)
-                   d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
-                   CType(d.AcceptButton, Button).PerformClick()
-               End Sub
-    End Function
-
     <Test>
     Public Sub C01_Legajos_AltaModificacionBusquedaFotoYBorrado()
         Dim f = AltaLegajo(5001, "PEREZ, ANA", 30111222)
@@ -173,7 +165,7 @@ Public Class JobsCTests
         Using bmp As New Drawing.Bitmap(8, 8)
             bmp.Save(foto, Drawing.Imaging.ImageFormat.Png)
         End Using
-        Ejecutar(Sub() Clic(f, "cmdCambiarImagen"), Archivo(foto))
+        Ejecutar(Sub() Clic(f, "cmdCambiarImagen"), ElegirArchivo(foto))
         Assert.IsFalse(IsDBNull(Programa.Consultar("SELECT FOTO FROM LEGAJOS WHERE LEGAJO = 5001").Rows(0)(0)))
 
         Ejecutar(Sub() Clic(f, "cmdBorrar"), respuestas:={DialogResult.Yes})

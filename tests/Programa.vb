@@ -83,7 +83,9 @@ Public Module Programa
     ''' Runs a user's action (a click) while answering what it opens: each message box gets the next
     ''' of the answers (its first button — OK/Yes — when they run out) and its text goes to Mensajes;
     ''' each other modal form goes to dialogo once it is ready (not behind a message box of its own);
-    ''' dialogo fills it and clicks its button (through BeginInvoke when that click opens dialogs).
+    ''' dialogo fills it and clicks its button. It runs posted to the dialog's own loop, so what its
+    ''' click opens (message boxes, further dialogs, nested ones too: dialogo tells them by Name) is
+    ''' answered in turn.
     ''' </summary>
     Public Sub Ejecutar(accion As Action, Optional dialogo As Action(Of Form) = Nothing, Optional respuestas As DialogResult() = Nothing)
         Dim pendientes As New Queue(Of DialogResult)(If(respuestas, {}))
@@ -91,6 +93,9 @@ Public Module Programa
         Dim reloj As New Timer With {.Interval = 150}
         AddHandler reloj.Tick,
             Sub()
+                For Each d In vistos.Where(Function(v) Not v.Visible).ToList()
+                    Rehabilitar(d)
+                Next
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If vistos.Contains(f) OrElse Not f.Visible OrElse Not f.Modal OrElse Not f.Enabled Then Continue For
                     vistos.Add(f)
@@ -105,7 +110,9 @@ Public Module Programa
                         Dim botones = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
                         botones(Math.Max(i, 0)).PerformClick()
                     ElseIf dialogo IsNot Nothing Then
-                        dialogo(f)
+                        ' Posted to the dialog's own loop, so that what dialogo opens in turn
+                        ' (message boxes, further dialogs) is answered by later ticks.
+                        f.BeginInvoke(dialogo, f)
                     End If
                 Next
             End Sub
@@ -116,8 +123,33 @@ Public Module Programa
         Finally
             reloj.Stop()
             reloj.Dispose()
+            For Each d In vistos.Where(Function(v) Not v.Visible).ToList()
+                Rehabilitar(d)
+            Next
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Mono's ShowDialog enables the forms it disabled again only when the dialog closes: a dialog
+    ''' that ends by hiding itself (as the program's dialogs do) leaves them disabled, where .NET
+    ''' enables them when ShowDialog returns. This does it for a dialog that has been hidden.
+    ''' </summary>
+    Private Sub Rehabilitar(d As Form)
+        Dim lista = TryCast(GetType(Form).GetField("disabled_by_showdialog", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d), ArrayList)
+        If lista Is Nothing Then Return
+        For Each c As Control In lista
+            c.Enabled = True
+        Next
+        lista.Clear()
+    End Sub
+
+    ''' <summary>A dialogo for Ejecutar that answers a file dialog (open or save) with a path.</summary>
+    Public Function ElegirArchivo(ruta As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                   CType(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
 
     ''' <summary>An MDI child of frmMenu by form name or class (some forms carry another Name), once the menu has opened it.</summary>
     Public Function Hijo(nombre As String) As Form

@@ -77,7 +77,8 @@ Public Class JobsCTests
         Programa.Control(f, "txtIngreso").Text = "01/03/2032"
         If egreso IsNot Nothing Then Programa.Control(f, "txtEgreso").Text = egreso
         CType(Programa.Control(f, "txtCondicion"), ComboBox).SelectedIndex = 0
-        CType(Programa.Control(f, "txtArea"), ComboBox).SelectedIndex = 0
+        Dim area = CType(Programa.Control(f, "txtArea"), ComboBox)
+        area.SelectedIndex = area.FindStringExact("50 - AREA PERSONAL C")
         CType(Programa.Control(f, "txtParticion"), ComboBox).SelectedIndex = 0
         CType(Programa.Control(f, "txtCodigo_situacion"), ComboBox).SelectedIndex = 0
         Ejecutar(Sub() Clic(f, "cmdBuscarLista_cr"),

@@ -132,6 +132,9 @@ Public Class Translator
             Case TypeOf stmt Is AlterTableAddTableElementStatement
                 plan.Kind = PlanKind.Ddl
                 AlterTableAdd(DirectCast(stmt, AlterTableAddTableElementStatement), plan)
+            Case TypeOf stmt Is AlterTableDropTableElementStatement
+                plan.Kind = PlanKind.Ddl
+                AlterTableDrop(DirectCast(stmt, AlterTableDropTableElementStatement), plan)
             Case TypeOf stmt Is DropTableStatement
                 plan.Kind = PlanKind.Ddl
                 DropTable(DirectCast(stmt, DropTableStatement), plan)
@@ -1156,6 +1159,25 @@ Public Class Translator
             plan.Steps.Add([Step]("CREATE UNIQUE INDEX " & Q(cname) & " ON " & Q(t.Name) & " (" & String.Join(", ", cols) & ")"))
             k += 1
             plan.Steps.Add([Step](ObjectRow(db.NextObjectId() + k, cname, If(u.IsPrimaryKey, "PK", "UQ"), t.ObjectId)))
+        Next
+    End Sub
+
+    ''' <summary>ALTER TABLE … DROP COLUMN: the column leaves the table and the catalog, the later ones move up.</summary>
+    Private Sub AlterTableDrop(s As AlterTableDropTableElementStatement, plan As Plan)
+        Dim t = db.GetTable(s.SchemaObjectName.BaseIdentifier.Value)
+        If t Is Nothing Then Throw Fail(4902, "Cannot find the object """ & s.SchemaObjectName.BaseIdentifier.Value & """ because it does not exist or you do not have permissions.")
+        Dim quedan = t.Columns.Select(Function(c) c.Name).ToList()
+        Dim tipo = TableElementType.NotSpecified
+        For Each el In s.AlterTableDropTableElements
+            ' An element without its keyword (DROP COLUMN a, b) is of the kind before it.
+            If el.TableElementType <> TableElementType.NotSpecified Then tipo = el.TableElementType
+            If tipo <> TableElementType.Column Then Throw Fail(40000, "Only columns are dropped by the SQL Server stand-in.")
+            Dim i = quedan.FindIndex(Function(n) String.Equals(n, el.Name.Value, StringComparison.OrdinalIgnoreCase))
+            If i < 0 Then Throw Fail(4924, "ALTER TABLE DROP COLUMN failed because column '" & el.Name.Value & "' does not exist in table '" & t.Name & "'.")
+            plan.Steps.Add([Step]("ALTER TABLE " & Q(t.Name) & " DROP COLUMN " & Q(quedan(i))))
+            plan.Steps.Add([Step]("DELETE FROM __tsql_columns WHERE table_name = " & Lit(t.Name) & " AND column_name = " & Lit(quedan(i))))
+            plan.Steps.Add([Step]("UPDATE __tsql_columns SET ordinal = ordinal - 1 WHERE table_name = " & Lit(t.Name) & " AND ordinal > " & (i + 1)))
+            quedan.RemoveAt(i)
         Next
     End Sub
 

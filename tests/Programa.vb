@@ -36,6 +36,7 @@ Public Module Programa
         GalveTor.oConfiguracionLocal.Init()
         SM.GetType("SM.mDialogosOcultos").GetMethod("Vigilar").Invoke(Nothing, Nothing)
         SM.GetType("SM.Module1").GetMethod("SeleccionaEmpresa").Invoke(Nothing, Nothing)
+        SM.GetType("SM.Module1").GetMethod("ActualizarBaseDeDatos").Invoke(Nothing, Nothing)
         If Not BrimeLin.oLIQUIDACIONES.EXISTE_LIQUIDACIONES(BrimeLin.ANIO_ACTIVADO, BrimeLin.MES_ACTIVADO, BrimeLin.LIQUIDACION_ACTIVADO) Then
             BrimeLin.ANIO_ACTIVADO = 0
             BrimeLin.MES_ACTIVADO = 0

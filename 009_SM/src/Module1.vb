@@ -34,6 +34,7 @@ Module Module1
             End If
 
             SeleccionaEmpresa()
+            ActualizarBaseDeDatos()
 
             If Not oLIQUIDACIONES.EXISTE_LIQUIDACIONES(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) Then
                 ANIO_ACTIVADO = 0
@@ -237,6 +238,35 @@ Module Module1
             End Using
         End Using
 
+    End Sub
+
+    ''' <summary>
+    ''' Brings the chosen database up to this program: in one transaction, runs in order the upgrade
+    ''' steps (VERSION*.vb) above the version the database records. A step that fails undoes them all.
+    ''' </summary>
+    Public Sub ActualizarBaseDeDatos()
+        Dim pasos As New SortedList(Of Integer, Action(Of SqlTransaction)) From {
+            {61, AddressOf ACTUALIZA61}, {62, AddressOf ACTUALIZA62}, {63, AddressOf ACTUALIZA63}, {65, AddressOf ACTUALIZA65}, {66, AddressOf ACTUALIZA66},
+            {1140, AddressOf ACTUALIZA1140}, {1141, AddressOf ACTUALIZA1141}, {1142, AddressOf ACTUALIZA1142}, {1143, AddressOf ACTUALIZA1143},
+            {1144, AddressOf ACTUALIZA1144}, {1145, AddressOf ACTUALIZA1145}, {1146, AddressOf ACTUALIZA1146}, {1147, AddressOf ACTUALIZA1147},
+            {1148, AddressOf ACTUALIZA1148}, {1149, AddressOf ACTUALIZA1149}, {1150, AddressOf ACTUALIZA1150}, {1151, AddressOf ACTUALIZA1151},
+            {1152, AddressOf ACTUALIZA1152}}
+
+        Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            oConnection.Open()
+            Dim oTransaction As SqlTransaction = oConnection.BeginTransaction
+            Try
+                Dim version As Integer = oVERSION.SELECT_VERSION(oTransaction)
+                For Each paso In pasos
+                    If paso.Key > version Then paso.Value.Invoke(oTransaction)
+                Next
+                oTransaction.Commit()
+            Catch ex As Exception
+                oTransaction.Rollback()
+                oLogger.e("Error al actualizar la base de datos.", ex, New StackFrame(True))
+                oMessageBox.MostrarExepcion("No se pudo actualizar la base de datos " & CONFIG_BASE_SUELDOS & ".", "Actualización de la base de datos", ex, "Solicite servicio técnico.")
+            End Try
+        End Using
     End Sub
 
     Public Sub AGREGAR_EMPRESAS_XML(nombreempresa As String, servidor As String, instancia As String, basesueldos As String, usuario As String, contrasenia As String, PathDejos As String)

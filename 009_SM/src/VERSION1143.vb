@@ -18,7 +18,7 @@ Module VERSION1143
         oVERSION.UPDATE_VERSION(trs, IdVersion, Fecha)
     End Sub
 
-    Private Sub TABLAS_GANANCIAS(ByVal trs As SqlClient.SqlTransaction)
+    Friend Sub TABLAS_GANANCIAS(ByVal trs As SqlClient.SqlTransaction)
 
         oGANANCIAS_TOPES_ANUALES.INSERT("2024", 5.0F)
 

@@ -6,6 +6,11 @@ Imports System.Data.SqlClient
 Partial Public Class frmMenu
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>The status bar: today's date, the company and the period chosen at start.</summary>
+    Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ActualizarBarraEstado()
+    End Sub
+
 #Region "ARCHIVOS"
 
     Private Sub ArchivosConceptosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchivosConceptosToolStripMenuItem.Click, ArchivosConceptosToolStripButton.Click
@@ -467,6 +472,24 @@ Partial Public Class frmMenu
 
     Private Sub ImportarTABLARG5076XLSXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarTABLARG5076XLSXToolStripMenuItem.Click
         ImportarTablaGanancias("TABLA_RG_5076.XLSX", AddressOf oTABLA_RG_5076.DELETE, AddressOf oTABLA_RG_5076.INSERT)
+    End Sub
+
+    ''' <summary>The income-tax tables of 2024 as of September 2024 (VERSION1143), reloaded without recording a version.</summary>
+    Private Sub ActualizacionTablasGanancias092024ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizacionTablasGanancias092024ToolStripMenuItem.Click
+        If MessageBox.Show("Este proceso reemplaza las tablas de Ganancias 2024 (deducciones, topes y escala) con las de 09/2024." & vbCrLf & vbCrLf & "Continúa?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+            Exit Sub
+        End If
+        Try
+            Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                oConnection.Open()
+                Dim oTransaction As SqlTransaction = oConnection.BeginTransaction
+                VERSION1143.TABLAS_GANANCIAS(oTransaction)
+                oTransaction.Commit()
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+        End Try
+        MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     ''' <summary>

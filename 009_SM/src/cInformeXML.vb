@@ -85,6 +85,42 @@ Public Class cInformeXML
         dtRecibos = New DataTable
     End Sub
 
+    ''' <summary>
+    ''' The template as LoadCadenaXML reads it (what the designer, frmInformesXMLDisenio, stores).
+    ''' </summary>
+    Public Function CadenaXML() As String
+        Dim doc As New XmlDocument
+        Dim informe As XmlNode = doc.AppendChild(doc.CreateElement("INFORME_XML"))
+        Elemento(informe, "VERSION", "1")
+        Elemento(informe, "TITULO", Titulo)
+        Dim lista As XmlNode = Elemento(informe, "PARAMETROS")
+        For Each p As cParametroInformeXML In Parametros
+            Elemento(Elemento(lista, "PARAMETRO"), "NOMBRE_CAMPO", p.Nombre_campo, "LEYENDA", p.Leyenda, "TIPO", p.Tipo, "OBLIGATORIO", If(p.Obligatorio, "1", "0"))
+        Next
+        lista = Elemento(informe, "COLUMNAS")
+        For Each c As cColumnaInformeXML In ColumnasInformeXML
+            Elemento(Elemento(lista, "COLUMNA"), "FORMULA", c.Formula, "TITULO1", c.Titulo1, "TITULO2", c.Titulo2, "TITULO3", c.Titulo3,
+                     "LONGITUD", c.Longitud.ToString, "FORMATO", c.Formato, "ALIN", c.Alin.ToString, "TOTALIZA", If(c.Totaliza, "1", "0"))
+        Next
+        lista = Elemento(informe, "CORTES")
+        For Each c As cCampoCorteXML In Cortes
+            Elemento(Elemento(lista, "CORTE"), "CAMPO", c.campo, "LEYENDA", c.leyenda, "IMPRIMIR_TITULO", If(c.Imprimir_titulo, "1", "0"))
+        Next
+        Return doc.OuterXml
+    End Function
+
+    ''' <summary>
+    ''' Adds a child element to padre, or with name/value pairs one child with text each; returns
+    ''' the one child or padre.
+    ''' </summary>
+    Private Shared Function Elemento(ByVal padre As XmlNode, ByVal ParamArray nombresValores() As String) As XmlNode
+        If nombresValores.Length = 1 Then Return padre.AppendChild(padre.OwnerDocument.CreateElement(nombresValores(0)))
+        For i As Integer = 0 To nombresValores.Length - 1 Step 2
+            padre.AppendChild(padre.OwnerDocument.CreateElement(nombresValores(i))).InnerText = nombresValores(i + 1)
+        Next
+        Return padre
+    End Function
+
     Private Shared Function Texto(ByVal nodo As XmlNode, ByVal nombre As String) As String
         Dim hijo As XmlNode = nodo.SelectSingleNode(nombre)
         If hijo Is Nothing Then Return ""

@@ -267,6 +267,17 @@ Partial Public Class frmMenu
         End With
     End Sub
 
+    Private Sub DiseniarReportesaMedidaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiseniarReportesaMedidaToolStripMenuItem.Click
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "LISTADOS", "IMPRIMIR REPORTES A MEDIDA") = False Then
+            Exit Sub
+        End If
+        With frmInformesXMLDisenio
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
     ''' <summary>
     ''' The caption says "por mes" (the item name says otherwise): the monthly list of judicial
     ''' withholdings.

@@ -41,6 +41,19 @@ Public Module mPlantillasReportes
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The XML of the stored template of that name (cInformeXML.LoadCadenaXML reads it).
+    ''' </summary>
+    Public Function SELECT_PLANTILLAS_REPORTES(nombre As String) As String
+        Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
+            Using cm As New SqlClient.SqlCommand("SELECT PLANTILLA FROM PLANTILLAS_REPORTE WHERE NOMBRE = @NOMBRE", cn)
+                cm.Parameters.AddWithValue("@NOMBRE", nombre)
+                Return cm.ExecuteScalar().ToString
+            End Using
+        End Using
+    End Function
+
     Public Function EXISTE_PLANTILLAS_REPORTES(nombre As String) As Boolean
         Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()

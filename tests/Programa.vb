@@ -23,6 +23,7 @@ Public Module Programa
 
     Public Function AbrirMenu() As Form
         If menu IsNot Nothing AndAlso Not menu.IsDisposed Then Return menu
+        SM.GetType("SM.Module1").GetProperty("GLOBAL_CURRENT_PROCESS_ID").SetValue(Nothing, Process.GetCurrentProcess().Id)
         StandIn.EnsureRunning()
         Carpeta = Path.Combine(Path.GetTempPath(), "sm-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Carpeta)

@@ -239,7 +239,7 @@ Module Module1
 
     End Sub
 
-    Public Sub AGREGAR_EMPRESAS_XML(nombreempresa As String, servidor As String, instancia As String, basesueldos As String, usuario As String, contrasenia As String, PathDejos As String)
+    Public Sub AGREGAR_EMPRESAS_XML(nombreempresa As String, servidor As String, instancia As String, basesueldos As String, usuario As String, contrasenia As String, PathDejos As String, PathGanancias As String, PathDocumentos As String)
         Dim oDocAppConfig As New XmlDocument
         oDocAppConfig.Load(oConfiguracionPathXMLs.PATH & "\CONFIGURACION.XML")
 
@@ -255,12 +255,12 @@ Module Module1
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("MES"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("LIQUIDACION"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("DEJOS")).AppendChild(oDocAppConfig.CreateTextNode(PathDejos))
-        oElementEntry.AppendChild(oDocAppConfig.CreateElement("PATH_GANANCIAS")).AppendChild(oDocAppConfig.CreateTextNode(PathDejos))
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("PATH_GANANCIAS")).AppendChild(oDocAppConfig.CreateTextNode(PathGanancias))
         ' Every element SeleccionaEmpresa reads, in the order of the migrated file (USUARIO last).
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("EMAIL"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("APPWEB_IP"))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("APPWEB_PORT"))
-        oElementEntry.AppendChild(oDocAppConfig.CreateElement("PATH_DOCUMENTOS"))
+        oElementEntry.AppendChild(oDocAppConfig.CreateElement("PATH_DOCUMENTOS")).AppendChild(oDocAppConfig.CreateTextNode(PathDocumentos))
         oElementEntry.AppendChild(oDocAppConfig.CreateElement("USUARIO")).AppendChild(oDocAppConfig.CreateTextNode(usuario))
 
         oNodoEmpresa.AppendChild(oElementEntry)

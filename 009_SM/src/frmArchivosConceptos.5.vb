@@ -55,6 +55,10 @@ Partial Public Class frmArchivosConceptos
         txtComentario.Text = ""
         txtTipo_ganancias.SelectedIndex = 0
         chkProrratear_ganacias.Checked = False
+        txtNombre_judicial.Text = ""
+        txtCuenta_judicial.Text = ""
+        txtCbu_judicial.Text = ""
+        txtTipoConceptoTC.SelectedIndex = -1
     End Sub
     Private Sub cmdNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
         If QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "ARCHIVOS", "CONCEPTOS") Then

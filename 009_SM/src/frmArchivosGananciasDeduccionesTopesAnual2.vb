@@ -43,8 +43,8 @@ Public Class frmArchivosGananciasDeduccionesTopesAnual2
     End Sub
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
-        Dim tope As Single
-        If Not Single.TryParse(txtTope_gastos_medicos.Text, tope) Then
+        Dim tope As Decimal
+        If Not Decimal.TryParse(txtTope_gastos_medicos.Text, tope) Then
             MessageBox.Show("Valor incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtTope_gastos_medicos.Focus()
             Exit Sub

@@ -19,9 +19,8 @@ Public Class frmExportarTrimestre
 
         Me.Top = 0 : Me.Left = 0
 
-        ' Integer division of the active month by 3, for example month 6 gives 6 \ 3 = 2, shown as
-        ' "02".
-        txtPeriodo.Text = Format(ANIO_ACTIVADO, "0000") & "/" & Format(MES_ACTIVADO \ 3, "00")
+        ' The active month's quarter, for example month 4 gives (4 - 1) \ 3 + 1 = 2, shown as "02".
+        txtPeriodo.Text = Format(ANIO_ACTIVADO, "0000") & "/" & Format((MES_ACTIVADO - 1) \ 3 + 1, "00")
 
         TipoRemporteToolStripDropDownButton.SelectedIndex = 0
 

@@ -148,7 +148,7 @@ Public Class frmSeleccionEmpresa
                     MessageBox.Show("Ya existe una Empresa con ese nombre.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 Else
-                    AGREGAR_EMPRESAS_XML(.txtNombreEmpresa.Text, .txtServidor.Text, .txtInstancia.Text, .txtBaseSueldos.Text, .txtUsuario.Text, .txtContrasena.Text, .txtPathDejos.Text)
+                    AGREGAR_EMPRESAS_XML(.txtNombreEmpresa.Text, .txtServidor.Text, .txtInstancia.Text, .txtBaseSueldos.Text, .txtUsuario.Text, .txtContrasena.Text, .txtPathDejos.Text, .txtPathGanancias.Text, .txtPathDocumentos.Text)
                 End If
             End If
             ' Disposing the default instance makes the next use of frmSeleccionEmpresasNuevo

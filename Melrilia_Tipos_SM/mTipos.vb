@@ -27,7 +27,8 @@ Public Module mTipos
     ''' the net formula M_CONCEPTOS.TMNT; the names the income-tax classes of each year use for their own cases follow.
     ''' ClassGanancias, ClassGanancias2023 and ClassGanancias2024 name the same four types in the same places of their
     ''' sums (added with contributions, subtracted, added with contributions, added without contributions): they stand
-    ''' for types 1, 2, 3 and 4.
+    ''' for types 1, 2, 3 and 4. The wizards' names stand for the types of what they store: a special additional (1),
+    ''' a non-remunerative allowance (4), a judicial withholding for alimony (7).
     ''' </summary>
     Public Enum TiposConceptoENUM
         REMUNERATIVO = 1
@@ -59,9 +60,9 @@ Public Module mTipos
         No_Remunerativo_Con_Descuento_Ganancias = 27
         No_Remunerativo_Con_Descuento_Ganacias_Anticipo_Jubilatorio = 28
         No_Remunerativo_Sin_Descuento_Ganancias = 29
-        AdicionalFijoImportes = 30
-        Variable_remunerativo = 31
-        CUOTA = 32
+        AdicionalFijoImportes = REMUNERATIVO
+        Variable_remunerativo = NO_REMUNERATIVO
+        CUOTA = Reintegro_Tickets
     End Enum
 
     ''' <summary>

@@ -766,13 +766,13 @@ Public Class frmContabilidadExportar
 
         Dim abrir_archivo As Integer = 1
         MessageBox.Show("El archivo ha sido generado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ' The workbook is closed and Excel quit before Process.Start, so the hidden Excel instance
+        ' The workbook is closed and Excel quit before AbrirArchivo, so the hidden Excel instance
         ' no longer holds the file when the default program opens it.
         workbook.Close()
         app.Quit()
         app = Nothing
         If abrir_archivo Then
-            Process.Start(archivo)
+            AbrirArchivo(archivo)
         End If
     End Sub
 

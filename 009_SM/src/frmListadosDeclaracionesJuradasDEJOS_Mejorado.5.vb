@@ -134,7 +134,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
 
             ' The file is only opened when SaveAs completed without an exception.
             If bOK Then
-                System.Diagnostics.Process.Start(sArch)
+                AbrirArchivo(sArch)
             End If
 
         End If

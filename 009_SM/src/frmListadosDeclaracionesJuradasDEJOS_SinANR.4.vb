@@ -332,7 +332,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             If bOK Then
-                System.Diagnostics.Process.Start(sArch)
+                AbrirArchivo(sArch)
             End If
 
         End If

@@ -700,7 +700,7 @@ Public Class frmListadosMovimientosEventos_licencias
 
         If Archivo_Creado Then
             ' Opens the saved file with its associated program, only after a successful save.
-            Process.Start(SaveFileName)
+            AbrirArchivo(SaveFileName)
         End If
     End Sub
 
@@ -850,7 +850,7 @@ Public Class frmListadosMovimientosEventos_licencias
         oApp = Nothing
 
         If Archivo_Creado Then
-            Process.Start(SaveFileName)
+            AbrirArchivo(SaveFileName)
         End If
     End Sub
 End Class

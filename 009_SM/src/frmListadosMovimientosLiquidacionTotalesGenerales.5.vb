@@ -362,9 +362,8 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             ' successful save.
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If ExcelOK Then
-                ' Process.Start opens the saved workbook with the program associated with its
-                ' extension.
-                Process.Start(sArchivo)
+                ' Opens the saved workbook with the program associated with its extension.
+                AbrirArchivo(sArchivo)
             End If
         End If
     End Sub

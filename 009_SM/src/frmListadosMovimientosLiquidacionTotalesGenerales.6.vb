@@ -588,7 +588,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             If ok Then
 
                 ' The file opens in whatever application Windows associates with its extension.
-                System.Diagnostics.Process.Start(sfilename)
+                AbrirArchivo(sfilename)
 
             End If
 

@@ -378,7 +378,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             xlApp = Nothing
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' Opens the saved file with the application associated with its extension.
-            If ok Then Process.Start(ARCHIVO)
+            If ok Then AbrirArchivo(ARCHIVO)
         End If
 
     End Sub

@@ -320,7 +320,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If bAbrirArchivo Then
                 ' Opens the saved file with the application Windows associates with .xlsx.
-                Process.Start(sEnunciado)
+                AbrirArchivo(sEnunciado)
             End If
         End If
     End Sub

@@ -792,7 +792,7 @@ Public Class frmMovimientosPagosVentanilla
                         xlWB = Nothing
                         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         If DEFECTO Then
-                            System.Diagnostics.Process.Start(NOMBRE_POR_DEFECTO)
+                            AbrirArchivo(NOMBRE_POR_DEFECTO)
                         End If
                     End If
                 End With

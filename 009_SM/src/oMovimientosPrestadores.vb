@@ -134,7 +134,7 @@ Public Class oMovimientosPrestadores
             app = Nothing
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Abrir Then
-                System.Diagnostics.Process.Start(ArchivoLibro)
+                AbrirArchivo(ArchivoLibro)
             End If
 
         End If

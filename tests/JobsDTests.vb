@@ -750,13 +750,12 @@ Public Class JobsDTests
     End Sub
 
     <Test>
-    Public Sub D28_LiquidacionWeb_SinNavegadorLoDiceElPrograma()
+    Public Sub D28_LiquidacionWeb_MuestraLaDireccionDeLaAplicacion()
         Maestros()
         Programa.Mensajes.Clear()
         Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "AplicacionWebLiquidacionGlobalToolStripMenuItem").PerformClick())
-        ' no browser engine here (WebView2 is Windows'): the screen opens and says so with its own message
-        Assert.IsNotNull(Programa.Hijo("frmLiquidacionWeb"))
-        StringAssert.Contains("WebView2RuntimeNotFoundException", String.Join(" | ", Programa.Mensajes))
+        ' no browser engine here (WebView2 is Windows'): the stand-in shows the address it was sent (APPWEB_IP:APPWEB_PORT)
+        Assert.AreEqual("http://127.0.0.1/MovimientosRecibos/LiquidacionGlobal", Programa.Control(Programa.Hijo("frmLiquidacionWeb"), "Navegador").Text, String.Join(" | ", Programa.Mensajes))
         Programa.Hijo("frmLiquidacionWeb").Close()
     End Sub
 End Class

@@ -68,6 +68,8 @@ Public Class JobsATests
                                           If Programa.Control(f, "txtNombreEmpresa").Enabled Then
                                               Programa.Control(f, "txtNombreEmpresa").Text = "A02 EMPRESA"
                                               Programa.Control(f, "txtContrasena").Text = clave
+                                              Programa.Control(f, "txtPathGanancias").Text = "/tmp/ganancias-a02"
+                                              Programa.Control(f, "txtPathDocumentos").Text = "/tmp/documentos-a02"
                                           Else
                                               Programa.Control(f, "txtPathDejos").Text = "/tmp/dejos-a02"
                                           End If
@@ -113,6 +115,7 @@ Public Class JobsATests
         Programa.Ejecutar(Sub() Programa.Item(sel, "ModificarToolStripMenuItem1").PerformClick(), datos)
         Dim a02 = Empresa("A02 EMPRESA")
         Assert.AreEqual("/tmp/dejos-a02", a02.SelectSingleNode("DEJOS").InnerText)
+        Assert.AreEqual("/tmp/ganancias-a02|/tmp/documentos-a02", a02.SelectSingleNode("PATH_GANANCIAS").InnerText & "|" & a02.SelectSingleNode("PATH_DOCUMENTOS").InnerText)
         Assert.AreEqual(clave, Fenix_Encripta_Lib.oEncripta.DesencriptaDES(a02.SelectSingleNode("CONTRASENIA").InnerText, Fenix_Encripta_Lib.oEncripta.KeyDES, Fenix_Encripta_Lib.oEncripta.KeyDES))
         Assert.AreEqual(2, Programa.Mensajes.Where(Function(m) m = "La conexión se ha realizado con éxito.").Count())
 

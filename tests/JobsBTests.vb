@@ -396,11 +396,11 @@ Public Class JobsBTests
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
                           Sub(d)
                               Programa.Control(d, "txtEjercicio").Text = "2031"
-                              Programa.Control(d, "txtTope_gastos_medicos").Text = "4500"
+                              Programa.Control(d, "txtTope_gastos_medicos").Text = "2345678,91"
                               Pulsar(d, "cmdGrabar")
                           End Sub)
         Assert.AreEqual({"El registro ha sido grabado."}, Programa.Mensajes.ToArray())
-        Assert.AreEqual(4500D, CDec(Valor("SELECT GASTOS_MEDICOS FROM GANANCIAS_TOPES_ANUALES WHERE EJERCICIO = '2031'")))
+        Assert.AreEqual(2345678.91D, CDec(Valor("SELECT GASTOS_MEDICOS FROM GANANCIAS_TOPES_ANUALES WHERE EJERCICIO = '2031'")))
     End Sub
 
     <Test>

@@ -241,7 +241,7 @@ Public Class JobsFGH2Tests
         DatosFGH.Clic(f, "cmdAyudaCodigo")
         DatosFGH.Clic(f, "cmdGrabar")
         StringAssert.StartsWith("Se guardó el concepto", Programa.Mensajes.Last(), String.Join(" | ", Programa.Mensajes))
-        Assert.AreEqual("RET.DEP.JUD.EXPTE 230|20|JUZGADO FGH2|230001", Valor("SELECT DESCRIPCION + '|' + FORMULA_PORCENTAJE + '|' + NOMBRE_JUDICIAL + '|' + CUENTA_JUDICIAL FROM CONCEPTOS WHERE CODIGO = 23040"))
+        Assert.AreEqual("RET.DEP.JUD.EXPTE 230|20|JUZGADO FGH2|230001|7", Valor("SELECT DESCRIPCION + '|' + FORMULA_PORCENTAJE + '|' + NOMBRE_JUDICIAL + '|' + CUENTA_JUDICIAL + '|' + CAST(TIPO AS VARCHAR) FROM CONCEPTOS WHERE CODIGO = 23040"))
         StringAssert.StartsWith("HIJOSN(1) * PRE(", Valor("SELECT FORMULA_PRECIO FROM CONCEPTOS WHERE CODIGO = 23040"))
         Assert.AreEqual("2038/03", Valor("SELECT DESDE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 23001 AND CODIGO = 23040"))
         Assert.AreEqual("0|1", String.Join("|", Programa.Consultar("SELECT GRUPO_FAMILIAR FROM LEGAJOS_FAMILIARES WHERE LEGAJO = 23001 ORDER BY NUMERO_DOCUMENTO").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))

@@ -579,7 +579,7 @@ Public Class JobsFGHTests
         Programa.Control(f, "txtDescripcion_concepto").Text = "SUMA NO REMUNERATIVA FGH"
         Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdGrabar"), Button).PerformClick())
         StringAssert.StartsWith("Se generó el concepto", Programa.Mensajes.Last())
-        Assert.AreEqual("SUMA NO REMUNERATIVA FGH|2035/03|PRECIO * CANTIDAD * PORCENTAJE / 100.00", Valor("SELECT DESCRIPCION + '|' + DESDE + '|' + FORMULA_MONTO FROM CONCEPTOS WHERE CODIGO = 14041"))
+        Assert.AreEqual("SUMA NO REMUNERATIVA FGH|2035/03|PRECIO * CANTIDAD * PORCENTAJE / 100.00|4", Valor("SELECT DESCRIPCION + '|' + DESDE + '|' + FORMULA_MONTO + '|' + CAST(TIPO AS VARCHAR) FROM CONCEPTOS WHERE CODIGO = 14041"))
     End Sub
 
     <Test>

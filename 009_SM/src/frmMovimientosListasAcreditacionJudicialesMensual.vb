@@ -32,6 +32,14 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             Return
         End If
 
+        Procesar(dg, bs, dsLista, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), 0)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the list of the month, or of its liquidation liquidacion when that is not 0 (the
+    ''' screen per liquidation, frmMovimientosListasAcreditacionJudiciales).
+    ''' </summary>
+    Friend Shared Sub Procesar(dg As DataGridView, bs As BindingSource, dsLista As DataSetMovimientosListaAcreditacionJudicialesPorLiquidacion, anio As Short, mes As Short, liquidacion As Short)
         Dim sSQL As String
         ' One row per employee and judicial concept, summed over every liquidation of the month.
         ' Concepts need a holder name plus an account or CBU. Totals of zero or less are dropped.
@@ -63,6 +71,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
          LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND
          CONCEPTOS.NOMBRE_JUDICIAL <> '' AND
          (CONCEPTOS.CUENTA_JUDICIAL <> '' OR CONCEPTOS.CBU_JUDICIAL <> '')
+         " & If(liquidacion <> 0, "AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = @LIQUIDACION", "") & "
          GROUP BY 
          LEGAJOS.LEGAJO,
          LEGAJOS.NOMBRE,
@@ -78,8 +87,9 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         dsLista.LISTA.Clear()
 
         Using da As New SqlClient.SqlDataAdapter(sSQL, CADENA_CONEXION_SQLSERVER)
-            da.SelectCommand.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
-            da.SelectCommand.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
+            da.SelectCommand.Parameters.AddWithValue("@ANIO", anio)
+            da.SelectCommand.Parameters.AddWithValue("@MES", mes)
+            da.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
             da.Fill(dsLista.LISTA)
         End Using
 
@@ -94,7 +104,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         ' Numbering goes through grid cells after the sort, so RENGLON follows the displayed name
         ' order, 1 to N.
         For i = 0 To dg.Rows.Count - 1
-            dg.Rows(i).Cells(Me.dgcRenglon.Name).Value = i + 1
+            dg.Rows(i).Cells("dgcRenglon").Value = i + 1
         Next
 
         ' Marks the RENGLON edits as unchanged, so the table carries no pending modifications into
@@ -117,24 +127,28 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             Exit Sub
         End If
 
+        ' The month is padded to two digits in the suggested file name.
+        ExportarTXT(Me, dg, dsLista, "LISTA JU MENSUAL - " & GetAnioPeriodo(txtPeriodo.Text) & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00"))
+    End Sub
+
+    Friend Shared Sub ExportarTXT(f As Form, dg As DataGridView, dsLista As DataSetMovimientosListaAcreditacionJudicialesPorLiquidacion, NombreArchivo As String)
         Dim fd As New SaveFileDialog
         fd.DefaultExt = "TXT"
         fd.Filter = "Archivo de Texto para MacroSueldo sin Encriptar (.TXT)|*.TXT"
-        ' The month is padded to two digits in the suggested file name.
-        fd.FileName = "LISTA JU MENSUAL - " & GetAnioPeriodo(txtPeriodo.Text) & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
+        fd.FileName = NombreArchivo
 
         If fd.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
         If fd.FileName = "" Then Exit Sub
 
-        Me.Cursor = Cursors.WaitCursor
-        GenerarNuevo(fd.FileName)
-        Me.Cursor = Cursors.Default
+        f.Cursor = Cursors.WaitCursor
+        GenerarNuevo(fd.FileName, dg, dsLista)
+        f.Cursor = Cursors.Default
 
         oMessageBox.MostrarInformacion("Proceso conclído.", "LISTADOS > MOVIMIENTOS > Lista de acreditación judiciales por liquidación.")
     End Sub
 
 
-    Private Sub GenerarNuevo(ByVal NombreArchivoTXT As String)
+    Private Shared Sub GenerarNuevo(ByVal NombreArchivoTXT As String, dg As DataGridView, dsLista As DataSetMovimientosListaAcreditacionJudicialesPorLiquidacion)
 
         ' Encoding.UTF8 writes a byte-order mark at the start of the file. False overwrites any
         ' existing file.
@@ -207,6 +221,14 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
     End Sub
 
     Private Sub GenerarXSLXToolStripButton1_Click(sender As Object, e As EventArgs) Handles GenerarXSLXToolStripButton1.Click
+        GenerarXLSX(Me, dg, "MES", Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00"))
+    End Sub
+
+    ''' <summary>
+    ''' The shown list as a workbook: "por" is MES or LIQUIDACION, lista the period as yyyy-mm or
+    ''' yyyy-mm-ll.
+    ''' </summary>
+    Friend Shared Sub GenerarXLSX(f As Form, dg As DataGridView, Por As String, Lista As String)
 
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS",
             "MOVIMIENTOS", "LISTAS DE ACREDITACION DE SUELDOS") = False Then
@@ -218,9 +240,9 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             Exit Sub
         End If
 
-        Dim AbrirArchivo As Boolean = True
+        Dim Guardado As Boolean = True
 
-        Dim NombreArchivo As String = "LISTA DE ACREDITACION JUDICIALES POR MES " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
+        Dim NombreArchivo As String = "LISTA DE ACREDITACION JUDICIALES POR " & Por & " " & Lista
 
         Dim r As New SaveFileDialog
         r.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
@@ -231,7 +253,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         If r.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
         NombreArchivo = r.FileName
 
-        Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        f.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Dim Aplicacion As New Excel.Application
         Dim Libro As Excel.Workbook = Aplicacion.Workbooks.Add()
         Dim Hoja As Excel.Worksheet = CType(Libro.Worksheets(1), Excel.Worksheet)
@@ -244,11 +266,11 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         ' number.
         Hoja.Cells(3, 1) = "'" & oORGANIZACION.SELECT_PARAMETROS_CUIT
 
-        Hoja.Cells(5, 1) = "LISTA DE ACREDITACION POR MES"
+        Hoja.Cells(5, 1) = "LISTA DE ACREDITACION POR " & Por
 
         Hoja.Range(Hoja.Cells(5, 1), Hoja.Cells(5, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
-        Hoja.Cells(8, 1) = "LISTA : " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
+        Hoja.Cells(8, 1) = "LISTA : " & Lista
 
         ' The header row is 9, so data starts at row 10. With 3 rows, data fills rows 10 to 12,
         ' and row 12 (c + Count) gets the closing bottom border.
@@ -305,13 +327,13 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         b2.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
 
         DirectCast(Hoja.Range(Hoja.Cells(c, 1), Hoja.Cells(c + dg.Rows.Count, Hoja.Columns.Count)), Excel.Range).Columns.AutoFit()
-        Me.Cursor = Cursors.Default
+        f.Cursor = Cursors.Default
 
         Try
             Libro.SaveAs(NombreArchivo)
-            AbrirArchivo = True
+            Guardado = True
         Catch ex As Exception
-            AbrirArchivo = False
+            Guardado = False
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -322,17 +344,20 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ' The file is opened only when SaveAs succeeded. The completion message appears either
         ' way.
-        If AbrirArchivo Then Process.Start(NombreArchivo)
+        If Guardado Then AbrirArchivo(NombreArchivo)
     End Sub
 
     Private Sub ImprimirToolStripButton1_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripButton1.Click
+        ' CInt drops leading zeros, so month 03 is passed as "3-" followed by the year.
+        Imprimir(Me, dg, dsLista, New crMovimientosListasAcreditacionJudicialesMensual(), CInt(GetMesPeriodo(txtPeriodo.Text)) & "-" & CInt(GetAnioPeriodo(txtPeriodo.Text)))
+    End Sub
+
+    Friend Shared Sub Imprimir(f As Form, dg As DataGridView, dsLista As DataSetMovimientosListaAcreditacionJudicialesPorLiquidacion, rpt As CrystalDecisions.CrystalReports.Engine.ReportClass, Periodo As String)
 
         If dg.Rows.Count = 0 Then
             MessageBox.Show("No ha registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-
-        Dim rpt As New crMovimientosListasAcreditacionJudicialesMensual()
 
         ' The report reads the whole dataset, so rows removed with Quitar are not printed.
         rpt.SetDataSource(dsLista)
@@ -343,14 +368,13 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         rpt.SetParameterValue("DIRECCION_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_DIRECCION)
         rpt.SetParameterValue("CUIT_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_CUIT)
 
-        ' CInt drops leading zeros, so month 03 is passed as "3-" followed by the year.
-        rpt.SetParameterValue("PERIODO", CInt(GetMesPeriodo(txtPeriodo.Text)) & "-" & CInt(GetAnioPeriodo(txtPeriodo.Text)))
+        rpt.SetParameterValue("PERIODO", Periodo)
 
         frmReportesViewer.WindowState = FormWindowState.Maximized
 
         frmReportesViewer.crv.ReportSource = rpt
 
-        frmReportesViewer.Text = Me.Text
+        frmReportesViewer.Text = f.Text
         frmReportesViewer.Show()
 
     End Sub
@@ -362,6 +386,10 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
     End Sub
 
     Private Sub QuitarToolStripButton1_Click(sender As Object, e As EventArgs) Handles QuitarToolStripButton1.Click
+        Quitar(dg, dsLista)
+    End Sub
+
+    Friend Shared Sub Quitar(dg As DataGridView, dsLista As DataSetMovimientosListaAcreditacionJudicialesPorLiquidacion)
 
         ' With no full-row selection, the current row is selected so a single click is enough to
         ' remove it.

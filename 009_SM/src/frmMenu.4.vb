@@ -279,6 +279,17 @@ Partial Public Class frmMenu
         End With
     End Sub
 
+    ''' <summary>
+    ''' The caption says "por liquidación": the judicial withholdings of one liquidation.
+    ''' </summary>
+    Private Sub ListadosExportarRetencionJudiciaMensuallNuevaBancaToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosExportarRetencionJudiciaMensuallNuevaBancaToolStripMenuItem11.Click
+        With frmMovimientosListasAcreditacionJudiciales
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
     Private Sub ExportaraSICOSS41ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportaraSICOSS41ToolStripMenuItem.Click
         If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "LISTADOS", "EXPORTAR A SICOSS") = False Then
             Exit Sub

@@ -290,6 +290,14 @@ Partial Public Class frmMenu
         End With
     End Sub
 
+    Private Sub ListadosMovimientosMensualPaogsVentanillaToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosMensualPaogsVentanillaToolStripMenuItem11.Click
+        With frmListados_movimientos_mensual_pagos
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
     Private Sub ExportaraSICOSS41ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportaraSICOSS41ToolStripMenuItem.Click
         If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "LISTADOS", "EXPORTAR A SICOSS") = False Then
             Exit Sub

@@ -16,12 +16,17 @@ Public Class frmMovimientosLiquidacionGlobal
 
     Dim MENSAJE_ERROR As String
     Dim TablaConceptos As New DataTable  ' Contendra los conceptos del legajo para grabar
-    Dim dtErrores As New DataTable
+    Friend dtErrores As New DataTable
     Dim dtExclusiones As DataTable
     Dim flag_liquidando As Boolean = False
     Dim cancelar As Boolean = False
     Dim max_neto As Decimal
     Dim calcular_ganancias As Boolean
+    ' The individual run (frmMovimientosLiquidacionIndividual) uses Liquidar on one employee: to show
+    ' his payslip without saving it (SoloCalcular), and to replace his saved payslip (Reemplazar).
+    Friend TablaConceptosLegajo As DataTable
+    Friend SoloCalcular As Boolean = False
+    Friend Reemplazar As Boolean = False
 
     Private Sub frmMovimientosLiquidacionGlobal_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -38,6 +43,21 @@ Public Class frmMovimientosLiquidacionGlobal
 
         Me.Panel1.Visible = True
         Me.Panel2.Visible = False
+
+        CargarLiquidacion()
+        Me.Refresh()
+
+        Me.Cursor = Cursors.WaitCursor
+        MostrarRecuento()
+        Me.Cursor = Cursors.Default
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads the active liquidation and builds the tables and parameters that Liquidar and
+    ''' GrabaRecibos read; the individual run calls it on a form it does not show.
+    ''' </summary>
+    Friend Sub CargarLiquidacion()
 
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
@@ -92,11 +112,6 @@ Public Class frmMovimientosLiquidacionGlobal
                 dr.Close()
             End Using
         End Using
-        Me.Refresh()
-
-        Me.Cursor = Cursors.WaitCursor
-        MostrarRecuento()
-        Me.Cursor = Cursors.Default
 
         ' This schema is built once; Liquidar clones it per employee. The column names must match
         ' those written in Liquidar and read in GrabaRecibos.
@@ -164,7 +179,7 @@ Public Class frmMovimientosLiquidacionGlobal
             End Using
         End Using
     End Function
-    Private Function EXISTE_PERIODO_RECIBOS_X_LEGAJO(legajo As Long) As Boolean
+    Friend Function EXISTE_PERIODO_RECIBOS_X_LEGAJO(legajo As Long) As Boolean
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
             Using cm As New SqlClient.SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS" &
@@ -279,11 +294,10 @@ Public Class frmMovimientosLiquidacionGlobal
 
     End Sub
 
-    Private Function Liquidar(legajo As Long) As Boolean
+    Friend Function Liquidar(legajo As Long) As Boolean
 
         Dim resultado As Boolean
         Dim Liquidados As New Collection
-        Dim TablaConceptosLegajo As DataTable
 
         Dim codigo_concepto2 As Long
         Dim incluir2 As Short
@@ -468,7 +482,7 @@ Public Class frmMovimientosLiquidacionGlobal
             ' The net must be strictly below the limit read at load; a net equal to max_neto is
             ' rejected.
             If NETO() < max_neto Then
-                GrabaRecibos(legajo, TablaConceptosLegajo)
+                If Not SoloCalcular Then GrabaRecibos(legajo, TablaConceptosLegajo)
                 resultado = True
             Else
                 ' carga tabla de errores
@@ -532,6 +546,9 @@ Public Class frmMovimientosLiquidacionGlobal
             ' outside it. Nothing below is kept until Commit. If an exception is thrown first,
             ' disposing the connection rolls back the uncommitted work.
             Dim trans As SqlTransaction = cn.BeginTransaction
+
+            ' The saved payslip goes in the same transaction as the new one.
+            If Reemplazar Then oLIQUIDACIONES_RECIBOS.DELETE_LIQUIDACIONES_RECIBOS(trans, ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO, legajo)
 
             ' inserta el maestro del recibo
             oLIQUIDACIONES_RECIBOS.INSERT_LIQUIDACIONES_RECIBOS(trans, _

@@ -168,6 +168,25 @@ Partial Public Class frmMenu
     End Sub
 
     ''' <summary>
+    ''' One employee's run of the active liquidation, behind the checks of the global run whose
+    ''' Liquidar it uses.
+    ''' </summary>
+    Private Sub MovimientosLiquidacionIndividualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MovimientosLiquidacionIndividualToolStripMenuItem.Click, LiquidarToolStripButton.Click
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "MOVIMIENTOS", "LIQUIDACION GLOBAL") = False Then
+            Exit Sub
+        End If
+        If ANIO_ACTIVADO = 0 Then
+            MessageBox.Show("No se encontro un período activo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        With frmMovimientosLiquidacionIndividual
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    ''' <summary>
     ''' The screen builds its grids only for an active period, so one is required, as for the
     ''' variable concepts by liquidation.
     ''' </summary>

@@ -51,7 +51,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/ws/WSSM.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:5001/WSSM.asmx")>  _
         Public ReadOnly Property SM_WSSM_WSSM() As String
             Get
                 Return CType(Me("SM_WSSM_WSSM"), String)

@@ -12,6 +12,9 @@ Public Class frmAyudaDescargaSetupSM
 
         Dim PATHTInstaladorSM As String = ""
         Dim NAMEInstaladorSM As String = ""
+        Dim URLInstaladores As String = ""
+        Dim USERInstaladores As String = ""
+        Dim PASSWORDInstaladores As String = ""
 
         Try
             Dim osmVersiones As New wsVERSION.VERSIONES
@@ -19,6 +22,9 @@ Public Class frmAyudaDescargaSetupSM
             osmVersiones.Url = GalveTor.oConfiguracionLocal.wsVERSION
             PATHTInstaladorSM = osmVersiones.PATHTInstaladorSM
             NAMEInstaladorSM = osmVersiones.NAMEInstaladorSM
+            URLInstaladores = osmVersiones.URLInstaladores
+            USERInstaladores = osmVersiones.USERInstaladores
+            PASSWORDInstaladores = osmVersiones.PASSWORDInstaladores
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             Me.cmdIniciarDescarga.Enabled = True
@@ -37,9 +43,9 @@ Public Class frmAyudaDescargaSetupSM
             Me.ProgressBar1.Visible = True
             Me.Label1.Visible = True
 
-            ftp = New ClassFTP("ftp://descargas.example",
-                               "usuario_ftp",
-                               "<FTP_PASSWORD>"
+            ftp = New ClassFTP(URLInstaladores,
+                               USERInstaladores,
+                               PASSWORDInstaladores
                                )
 
             Dim inv_fin As Boolean = False

@@ -38,7 +38,7 @@ Public Module StandIn
         End Try
     End Function
 
-    Private Function RepoRoot() As String
+    Friend Function RepoRoot() As String
         Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "stubs", "SqlServer"))
             d = d.Parent

@@ -4,14 +4,27 @@
 <TestFixture>
 Public Class DatabaseTests
 
+    ''' <summary>The settings of the program's own start (Programa.AbrirMenu), if it came first: given back at the end.</summary>
+    Private anterior As String()
+
     <OneTimeSetUp>
     Public Sub Conectar()
         StandIn.EnsureRunning()
+        anterior = {BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA, BrimeLin.Module1.CONFIG_BASE_SUELDOS, BrimeLin.Module1.CONFIG_USUARIO, BrimeLin.Module1.CONFIG_CONTRASENIA, BrimeLin.Module1.USUARIO}
         BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = StandIn.Servidor
         BrimeLin.Module1.CONFIG_BASE_SUELDOS = "SUELDOS_" & Guid.NewGuid().ToString("N")
         BrimeLin.Module1.CONFIG_USUARIO = "sa"
         BrimeLin.Module1.CONFIG_CONTRASENIA = "SmStandIn.2026"
         BrimeLin.Module1.USUARIO = "ADMIN"
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub Desconectar()
+        BrimeLin.Module1.CONFIG_SERVIDOR_INSTANCIA = anterior(0)
+        BrimeLin.Module1.CONFIG_BASE_SUELDOS = anterior(1)
+        BrimeLin.Module1.CONFIG_USUARIO = anterior(2)
+        BrimeLin.Module1.CONFIG_CONTRASENIA = anterior(3)
+        BrimeLin.Module1.USUARIO = anterior(4)
     End Sub
 
     <Test>

@@ -7,6 +7,18 @@ Imports System.Data.SqlClient
 <TestFixture>
 Public Class SqlServerTests
     Private db As String
+    ''' <summary>The database the program's tests use, given back after a test that points the program elsewhere.</summary>
+    Private suite As String
+
+    <SetUp>
+    Public Sub Recordar()
+        suite = BrimeLin.Module1.CONFIG_BASE_SUELDOS
+    End Sub
+
+    <TearDown>
+    Public Sub Devolver()
+        BrimeLin.Module1.CONFIG_BASE_SUELDOS = suite
+    End Sub
 
     <OneTimeSetUp>
     Public Sub Start()

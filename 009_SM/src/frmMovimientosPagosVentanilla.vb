@@ -239,92 +239,10 @@ Public Class frmMovimientosPagosVentanilla
                 ' Lists of type Macro check every legajo against its balance. Any other type goes
                 ' through the group, review and single-amount dialogs.
                 If oLIQUIDACIONES_PAGOS1.SELECT_TIPO_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), NRO_LISTA) = TiposPagoSueldoENUM.Macro Then
-                    Dim STR As New System.Text.StringBuilder
-                    dtListaErrores.Clear()
-                    With frmMovimientosCrMacro_agregar_grupo1
-                        .anio = GetAnioPeriodo(txtPeriodo.Text)
-                        .mes = GetMesPeriodo(txtPeriodo.Text)
-                        .liquidacion = GetLiquidacionPeriodo(txtPeriodo.Text)
-                        .Calculo = calculo
-                        .Valor = Valor
-                        .ShowDialog()
-                        If Not .cancelado Then
-                            ' The mode and value chosen in the dialog become the defaults for the
-                            ' next add.
-                            calculo = .Calculo
-                            Valor = .Valor
-                            Cursor = Cursors.WaitCursor
-                            frmProgreso.Show()
-                            frmProgreso.pb.Minimum = 0
-                            frmProgreso.pb.Maximum = .dtOutput.Rows.Count
-                            Dim cont As Integer = 0
-                            For Each DR As DataRow In .dtOutput.Rows
-                                Dim SALDO_DISPONIBLE As Decimal
-                                Dim SALDO_GENERADO As Decimal
-                                STR.Clear()
-                                ' Available balance is the legajo's net for the period minus what
-                                ' is already in LIQUIDACIONES_CR_MACRO2 for that legajo. A net of
-                                ' 80,000.00 with 20,000.00 already there leaves 60,000.00.
-                                SALDO_DISPONIBLE = oLIQUIDACIONES_RECIBOS.SELECT_NETO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), DR.Item("legajo")) - oLIQUIDACIONES_CR_MACRO2.SELECT_SUM(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), DR.Item("legajo"))
-                                ' calculo 2 means Valor is a fixed amount. Any other value treats
-                                ' Valor as a percentage of the available balance, so Valor 30 on
-                                ' 60,000.00 gives 18,000.00. The 100 case takes the balance as is.
-                                If calculo = 2 Then
-                                    SALDO_GENERADO = Valor
-                                Else
-                                    If .Valor <> 100 Then
-                                        SALDO_GENERADO = (SALDO_DISPONIBLE * Valor) / 100
-                                    Else
-                                        SALDO_GENERADO = SALDO_DISPONIBLE
-                                    End If
-                                End If
-
-                                ' Checks run in this order: duplicate, then zero amount, then
-                                ' amount above balance. Only the first failing check is recorded
-                                ' for each legajo.
-                                If oLIQUIDACIONES_PAGOS2.EXISTE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Int16.Parse(lv.SelectedItems(0).SubItems(1).Text), DR.Item("legajo")) Then
-                                    STR.Append("REGISTRO DUPLICADO" & vbNewLine)
-                                ElseIf SALDO_GENERADO = 0 Then
-                                    STR.Append("SIN SALDO")
-                                ElseIf SALDO_GENERADO > SALDO_DISPONIBLE Then
-                                    STR.Append("EL IMPORTE SUPERA EL SALDO" & vbNewLine)
-                                End If
-
-                                ' Legajos without errors are inserted one by one as the loop goes.
-                                ' Legajos with errors go to dtListaErrores instead, so one group
-                                ' run can leave the list partly filled.
-                                If STR.Length = 0 Then
-                                    oLIQUIDACIONES_PAGOS2.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Int16.Parse(lv.SelectedItems(0).SubItems(1).Text), DR.Item("legajo"), SALDO_GENERADO, .txtDescripcion_grupo.Text)
-                                Else
-                                    Dim DRERROR = dtListaErrores.NewDataTableListaAcreditacionErroresRow
-                                    DRERROR.item("legajo") = DR.Item("legajo")
-                                    DRERROR.item("nombre") = DR.Item("nombre")
-                                    DRERROR.item("numero_documento") = DR.Item("numero_documento")
-                                    DRERROR.item("errores") = STR.ToString
-                                    dtListaErrores.Rows.Add(DRERROR)
-                                End If
-                                cont = cont + 1
-                                frmProgreso.pb.Value = cont
-                            Next
-                            frmProgreso.Dispose()
-                            FillDataGridView(0)
-
-                            ' Count and total are refreshed in place instead of calling MOSTRAR,
-                            ' so the current list stays selected.
-                            lv.SelectedItems(0).SubItems(6).Text = CalculaCantidad(Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)).ToString
-                            lv.SelectedItems(0).SubItems(7).Text = Format(CalculaTotal(Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)), "#,##0.00")
-                            TOTALIZA()
-
-                            Cursor = Cursors.Default
-                            If dtListaErrores.Count = 0 Then
-                                MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                            Else
-                                MessageBox.Show("Se encontraron errores durante el proceso. Para ver la lista de errores haga click en el botón Ver Lista errores...", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                            End If
-
-                        End If
-                        .Dispose()
-                    End With
+                    AgregarGrupoMacro(Me, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), calculo, Valor, dtListaErrores,
+                                      Function(legajo) oLIQUIDACIONES_PAGOS2.EXISTE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), NRO_LISTA, legajo),
+                                      Sub(legajo, importe, grupo) oLIQUIDACIONES_PAGOS2.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), NRO_LISTA, legajo, importe, grupo),
+                                      AddressOf RefrescarLista)
                 Else
                     Dim STR As New System.Text.StringBuilder
                     dtListaErrores.Clear()
@@ -403,7 +321,101 @@ Public Class frmMovimientosPagosVentanilla
 
     End Sub
 
+    ''' <summary>
+    ''' The Banco Macro group add, shared with frmMovimientosAcreditacionesMacro: each legajo that
+    ''' frmMovimientosCrMacro_agregar_grupo1 picks gets its amount from its balance in the liquidation.
+    ''' existe and insertar act on the caller's list, refrescar shows it again (0: no row to stand on).
+    ''' </summary>
+    Friend Shared Sub AgregarGrupoMacro(frm As Form, anio As Int16, mes As Int16, liquidacion As Int16, ByRef calculo As Integer, ByRef Valor As Decimal, dtListaErrores As DataSetListaAcreditacionErrores.DataTableListaAcreditacionErroresDataTable, existe As Func(Of Long, Boolean), insertar As Action(Of Long, Decimal, String), refrescar As Action(Of Long))
+        Dim STR As New System.Text.StringBuilder
+        dtListaErrores.Clear()
+        With frmMovimientosCrMacro_agregar_grupo1
+            .anio = anio
+            .mes = mes
+            .liquidacion = liquidacion
+            .Calculo = calculo
+            .Valor = Valor
+            .ShowDialog()
+            If Not .cancelado Then
+                ' The mode and value chosen in the dialog become the defaults for the
+                ' next add.
+                calculo = .Calculo
+                Valor = .Valor
+                frm.Cursor = Cursors.WaitCursor
+                frmProgreso.Show()
+                frmProgreso.pb.Minimum = 0
+                frmProgreso.pb.Maximum = .dtOutput.Rows.Count
+                Dim cont As Integer = 0
+                For Each DR As DataRow In .dtOutput.Rows
+                    Dim SALDO_DISPONIBLE As Decimal
+                    Dim SALDO_GENERADO As Decimal
+                    STR.Clear()
+                    ' Available balance is the legajo's net for the period minus what
+                    ' is already in LIQUIDACIONES_CR_MACRO2 for that legajo. A net of
+                    ' 80,000.00 with 20,000.00 already there leaves 60,000.00.
+                    SALDO_DISPONIBLE = oLIQUIDACIONES_RECIBOS.SELECT_NETO(anio, mes, liquidacion, DR.Item("legajo")) - oLIQUIDACIONES_CR_MACRO2.SELECT_SUM(anio, mes, liquidacion, DR.Item("legajo"))
+                    ' calculo 2 means Valor is a fixed amount. Any other value treats
+                    ' Valor as a percentage of the available balance, so Valor 30 on
+                    ' 60,000.00 gives 18,000.00. The 100 case takes the balance as is.
+                    If calculo = 2 Then
+                        SALDO_GENERADO = Valor
+                    Else
+                        If .Valor <> 100 Then
+                            SALDO_GENERADO = (SALDO_DISPONIBLE * Valor) / 100
+                        Else
+                            SALDO_GENERADO = SALDO_DISPONIBLE
+                        End If
+                    End If
+
+                    ' Checks run in this order: duplicate, then zero amount, then
+                    ' amount above balance. Only the first failing check is recorded
+                    ' for each legajo.
+                    If existe(DR.Item("legajo")) Then
+                        STR.Append("REGISTRO DUPLICADO" & vbNewLine)
+                    ElseIf SALDO_GENERADO = 0 Then
+                        STR.Append("SIN SALDO")
+                    ElseIf SALDO_GENERADO > SALDO_DISPONIBLE Then
+                        STR.Append("EL IMPORTE SUPERA EL SALDO" & vbNewLine)
+                    End If
+
+                    ' Legajos without errors are inserted one by one as the loop goes.
+                    ' Legajos with errors go to dtListaErrores instead, so one group
+                    ' run can leave the list partly filled.
+                    If STR.Length = 0 Then
+                        insertar(DR.Item("legajo"), SALDO_GENERADO, .txtDescripcion_grupo.Text)
+                    Else
+                        Dim DRERROR = dtListaErrores.NewDataTableListaAcreditacionErroresRow
+                        DRERROR.item("legajo") = DR.Item("legajo")
+                        DRERROR.item("nombre") = DR.Item("nombre")
+                        DRERROR.item("numero_documento") = DR.Item("numero_documento")
+                        DRERROR.item("errores") = STR.ToString
+                        dtListaErrores.Rows.Add(DRERROR)
+                    End If
+                    cont = cont + 1
+                    frmProgreso.pb.Value = cont
+                Next
+                frmProgreso.Dispose()
+                refrescar(0)
+                frm.Cursor = Cursors.Default
+                If dtListaErrores.Count = 0 Then
+                    MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                Else
+                    MessageBox.Show("Se encontraron errores durante el proceso. Para ver la lista de errores haga click en el botón Ver Lista errores...", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                End If
+
+            End If
+            .Dispose()
+        End With
+    End Sub
+
     Private Sub cmdListaErrores_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdListaErrores.Click
+        MostrarErrores(dtListaErrores)
+    End Sub
+
+    ''' <summary>
+    ''' The errors of the last group add, in frmMovimientosCrMacroErrores (frmMovimientosAcreditacionesMacro's too).
+    ''' </summary>
+    Friend Shared Sub MostrarErrores(dtListaErrores As DataTable)
         With frmMovimientosCrMacroErrores
             .dg.DataSource = dtListaErrores
             .ShowDialog()
@@ -451,58 +463,10 @@ Public Class frmMovimientosPagosVentanilla
                 Dim NUMERO_LISTA = Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)
 
                 If oLIQUIDACIONES_PAGOS1.SELECT_TIPO_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), NUMERO_LISTA) = TiposPagoSueldoENUM.Macro Then
-                    With frmMovimientosCrNuevoLegajo
-                        .txtCalculo.SelectedIndex = calculo
-                        .txtValor.Text = Valor.ToString
-                        ' Preset to cancelled so that closing the dialog without confirming counts
-                        ' as cancel.
-                        .cancelado = True
-                        .txtLegajo1.Text = ""
-                        .txtLegajo2.Text = ""
-                        .txtLegajo1.Focus()
-                        .ShowDialog()
-                        If Not .cancelado Then
-                            Dim LEGAJO As Long = Long.Parse(.txtLegajo1.Text)
-                            Dim SALDO_DISPONIBLE As Decimal
-                            Dim SALDO_GENERADO As Decimal
-                            ' Same balance rule as the group add. txtCalculo.SelectedIndex shares
-                            ' its values with calculo, so the fixed-amount option has to stay at
-                            ' index 2.
-                            SALDO_DISPONIBLE = oLIQUIDACIONES_RECIBOS.SELECT_NETO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Long.Parse(.txtLegajo1.Text)) - oLIQUIDACIONES_CR_MACRO2.SELECT_SUM(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Long.Parse(.txtLegajo1.Text))
-                            If .txtCalculo.SelectedIndex = 2 Then
-                                SALDO_GENERADO = Decimal.Parse(.txtValor.Text)
-                            Else
-                                If Decimal.Parse(.txtValor.Text) <> 100 Then
-                                    SALDO_GENERADO = (SALDO_DISPONIBLE * Decimal.Parse(.txtValor.Text)) / 100
-                                Else
-                                    SALDO_GENERADO = SALDO_DISPONIBLE
-                                End If
-                            End If
-                            ' The order decides which message the user sees: zero net first, then
-                            ' zero balance, then excess over balance, then duplicate. Nothing is
-                            ' inserted unless all four pass.
-                            If oLIQUIDACIONES_RECIBOS.SELECT_NETO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Long.Parse(.txtLegajo1.Text)) = 0 Then
-                                MessageBox.Show("El Neto del legajo arrojó cero en esta liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            ElseIf SALDO_DISPONIBLE = 0 Then
-                                MessageBox.Show("El saldo disponible del legajo arrojó cero en esta liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            ElseIf SALDO_GENERADO > SALDO_DISPONIBLE Then
-                                MessageBox.Show("El importe indicado supera el saldo de $ " & Format(SALDO_DISPONIBLE, "0.00") & " disponible en esta liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            ElseIf oLIQUIDACIONES_PAGOS2.EXISTE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Int16.Parse(lv.SelectedItems(0).SubItems(1).Text), Long.Parse(.txtLegajo1.Text)) Then
-                                MessageBox.Show("Registro duplicado en esta lista.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            Else
-                                oLIQUIDACIONES_PAGOS2.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Int16.Parse(lv.SelectedItems(0).SubItems(1).Text), Long.Parse(.txtLegajo1.Text), SALDO_GENERADO, "AGREGADO INDIVIDUALMENTE")
-                                FillDataGridView(Long.Parse(.txtLegajo1.Text))
-                                lv.SelectedItems(0).SubItems(6).Text = CalculaCantidad(Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)).ToString
-                                lv.SelectedItems(0).SubItems(7).Text = Format(CalculaTotal(Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)), "#,##0.00")
-                                TOTALIZA()
-                                MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                                ' calculo and Valor are kept only after a successful insert, so a
-                                ' rejected entry does not change the defaults offered next time.
-                                calculo = .txtCalculo.SelectedIndex
-                                Valor = .txtValor.Text
-                            End If
-                        End If
-                    End With
+                    AgregarLegajoMacro(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), calculo, Valor,
+                                       Function(legajo) oLIQUIDACIONES_PAGOS2.EXISTE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), NUMERO_LISTA, legajo),
+                                       Sub(legajo, importe, grupo) oLIQUIDACIONES_PAGOS2.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), NUMERO_LISTA, legajo, importe, grupo),
+                                       AddressOf RefrescarLista)
                 Else
                     With frmMovimientos_pagos_por_ventanilla_anticipos
                         .txtLegajo.Text = ""
@@ -536,6 +500,74 @@ Public Class frmMovimientosPagosVentanilla
                 End If
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The Banco Macro add of one legajo (frmMovimientosCrNuevoLegajo), shared with
+    ''' frmMovimientosAcreditacionesMacro as AgregarGrupoMacro is.
+    ''' </summary>
+    Friend Shared Sub AgregarLegajoMacro(anio As Int16, mes As Int16, liquidacion As Int16, ByRef calculo As Integer, ByRef Valor As Decimal, existe As Func(Of Long, Boolean), insertar As Action(Of Long, Decimal, String), refrescar As Action(Of Long))
+        With frmMovimientosCrNuevoLegajo
+            .txtCalculo.SelectedIndex = calculo
+            .txtValor.Text = Valor.ToString
+            ' Preset to cancelled so that closing the dialog without confirming counts
+            ' as cancel.
+            .cancelado = True
+            .txtLegajo1.Text = ""
+            .txtLegajo2.Text = ""
+            .txtLegajo1.Focus()
+            .ShowDialog()
+            If Not .cancelado Then
+                Dim LEGAJO As Long = Long.Parse(.txtLegajo1.Text)
+                Dim SALDO_DISPONIBLE As Decimal
+                Dim SALDO_GENERADO As Decimal
+                ' Same balance rule as the group add. txtCalculo.SelectedIndex shares
+                ' its values with calculo, so the fixed-amount option has to stay at
+                ' index 2.
+                SALDO_DISPONIBLE = oLIQUIDACIONES_RECIBOS.SELECT_NETO(anio, mes, liquidacion, Long.Parse(.txtLegajo1.Text)) - oLIQUIDACIONES_CR_MACRO2.SELECT_SUM(anio, mes, liquidacion, Long.Parse(.txtLegajo1.Text))
+                If .txtCalculo.SelectedIndex = 2 Then
+                    SALDO_GENERADO = Decimal.Parse(.txtValor.Text)
+                Else
+                    If Decimal.Parse(.txtValor.Text) <> 100 Then
+                        SALDO_GENERADO = (SALDO_DISPONIBLE * Decimal.Parse(.txtValor.Text)) / 100
+                    Else
+                        SALDO_GENERADO = SALDO_DISPONIBLE
+                    End If
+                End If
+                ' The order decides which message the user sees: zero net first, then
+                ' zero balance, then excess over balance, then duplicate. Nothing is
+                ' inserted unless all four pass.
+                If oLIQUIDACIONES_RECIBOS.SELECT_NETO(anio, mes, liquidacion, Long.Parse(.txtLegajo1.Text)) = 0 Then
+                    MessageBox.Show("El Neto del legajo arrojó cero en esta liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ElseIf SALDO_DISPONIBLE = 0 Then
+                    MessageBox.Show("El saldo disponible del legajo arrojó cero en esta liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ElseIf SALDO_GENERADO > SALDO_DISPONIBLE Then
+                    MessageBox.Show("El importe indicado supera el saldo de $ " & Format(SALDO_DISPONIBLE, "0.00") & " disponible en esta liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ElseIf existe(LEGAJO) Then
+                    MessageBox.Show("Registro duplicado en esta lista.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Else
+                    insertar(LEGAJO, SALDO_GENERADO, "AGREGADO INDIVIDUALMENTE")
+                    refrescar(LEGAJO)
+                    MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                    ' calculo and Valor are kept only after a successful insert, so a
+                    ' rejected entry does not change the defaults offered next time.
+                    calculo = .txtCalculo.SelectedIndex
+                    Valor = .txtValor.Text
+                End If
+            End If
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' After a Macro add: the grid positioned on legajo (0: none), the list's count and total, the totals.
+    ''' </summary>
+    Private Sub RefrescarLista(legajo As Long)
+        FillDataGridView(legajo)
+        ' Count and total are refreshed in place instead of calling MOSTRAR,
+        ' so the current list stays selected.
+        lv.SelectedItems(0).SubItems(6).Text = CalculaCantidad(Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)).ToString
+        lv.SelectedItems(0).SubItems(7).Text = Format(CalculaTotal(Int16.Parse(lv.SelectedItems(0).SubItems(1).Text)), "#,##0.00")
+        TOTALIZA()
     End Sub
 
     Private Sub cmdQuitar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuitar.Click

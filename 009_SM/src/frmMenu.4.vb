@@ -205,6 +205,40 @@ Partial Public Class frmMenu
         End With
     End Sub
 
+    ''' <summary>
+    ''' The Banco Macro lists of the active liquidation: an active period is required, as for the
+    ''' payments by window made from the same screen.
+    ''' </summary>
+    Private Sub ListasDeAcreditaciónMacroSueldoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListasDeAcreditaciónMacroSueldoToolStripMenuItem.Click
+        If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "MOVIMIENTOS", "LISTAS DE ACREDITACION DE SUELDOS") = False Then
+            Exit Sub
+        End If
+        If ANIO_ACTIVADO = 0 Then
+            MessageBox.Show("No se encontro un período activo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        With frmMovimientosAcreditacionesMacro
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The providers' lists of the active period's month (no permission module names them).
+    ''' </summary>
+    Private Sub MovimientosListasAcreditacionPrestadoresToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MovimientosListasAcreditacionPrestadoresToolStripMenuItem11.Click
+        If ANIO_ACTIVADO = 0 Then
+            MessageBox.Show("No se encontro un período activo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        With frmMovimientosListasAcreditacionPrestadores
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
     Private Sub F572CargaDeFormulariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles F572CargaDeFormulariosToolStripMenuItem.Click
         If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "MOVIMIENTOS", "GANANCIAS - F.572 - CARGA DE FORMULARIOS") = False Then
             Exit Sub

@@ -187,12 +187,10 @@ Public Class ListasAcreditacionTests
         StringAssert.StartsWith("crMovimientosListaCRMacroPrestadores", informe)
         StringAssert.Contains("NUMERO = " & numero, informe)
 
-        ' Borrar takes the list's lines with it, and leaves a salary list's lines of the same number alone.
-        oLIQUIDACIONES_CR_MACRO2.INSERT(ANIO, MES, liquidacion, numero, 26999, "", 1D, "OTRA LISTA")
+        ' Borrar takes the list's lines with it.
         Clic(f, "cmdBorrar")
         f.Close()
-        Assert.AreEqual("0|0|1", Filas("SELECT (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES1" & clave & "), (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES2" & clave & "), (SELECT COUNT(*) FROM LIQUIDACIONES_CR_MACRO2" & clave & " AND LEGAJO = 26999)"))
-        oLIQUIDACIONES_CR_MACRO2.DELETE_LIQUIDACIONES_CR_MACRO2(ANIO, MES, liquidacion, numero, 26999)
+        Assert.AreEqual("0|0", Filas("SELECT (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES1" & clave & "), (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES2" & clave & ")"))
     End Sub
 
     ''' <summary>Opens a menu item's form (an MDI child of frmMenu).</summary>

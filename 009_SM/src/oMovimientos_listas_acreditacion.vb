@@ -93,7 +93,7 @@ Public Class oMovimientos_listas_acreditacion
     End Sub
 
     Public Shared Function NOMBRE_VIEJO(anio As Int16, mes As Int16, numero_lista As Int16, numero_convenio As Int32) As String
-        Return "LISTA_CR_" & Format(numero_convenio, "00000") & "-" & anio.ToString.Trim & "-" & Format(mes.ToString, "00") & "-" & Format(numero_lista, "00") + ".TXT"
+        Return "LISTA_CR_" & Format(numero_convenio, "00000") & "-" & anio.ToString.Trim & "-" & Format(mes, "00") & "-" & Format(numero_lista, "00") + ".TXT"
     End Function
     ''' <summary>
     ''' For agreement 42, month 3 and list 1, the parts are "00042", "03" and "01".
@@ -107,7 +107,7 @@ Public Class oMovimientos_listas_acreditacion
         Dim numero_convenio As Integer = oLIQUIDACIONES_CR_MACRO1.SELECT_NUMERO_CONVENIO(anio, mes, liquidacion, numero_lista)
         Dim p_Nro_convenio As String = Right("00000" + numero_convenio.ToString.Trim, 5)
 
-        Dim Nombre_archivo As String = NombreCarpeta + "\LISTA_CR_" & p_Nro_convenio & "-" & anio.ToString.Trim & "-" & Format(mes.ToString, "00") & "-" & Format(numero_lista, "00") + ".TXT"
+        Dim Nombre_archivo As String = NombreCarpeta + "\LISTA_CR_" & p_Nro_convenio & "-" & anio.ToString.Trim & "-" & Format(mes, "00") & "-" & Format(numero_lista, "00") + ".TXT"
 
         Dim SR As New StreamWriter(Nombre_archivo, False, Encoding.ASCII)
 

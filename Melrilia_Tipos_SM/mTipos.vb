@@ -67,7 +67,7 @@ Public Module mTipos
 
     ''' <summary>
     ''' Concept class for the municipal accounting export (CONCEPTOS.TIPO_CONCEPTO_TC). 0 to 16 are the rows of
-    ''' oTIPOS_CONCEPTO_TC.INICIALIZA in order (oContabilidadTrimestre reads 1 to 16); the assistants' own classes follow.
+    ''' oTIPOS_CONCEPTO_TC.INICIALIZA in order (oContabilidadTrimestre reads 1 to 16); the assistants' names stand for the rows they mean.
     ''' </summary>
     Public Enum TiposConceptoTCENUM
         NO_APLICA = 0
@@ -87,9 +87,9 @@ Public Module mTipos
         CONTRIBUCION_JUBILATORIA = 14
         CONTRIBUCION_OBRA_SOCIAL = 15
         OTRAS_CONTRUBICIONES = 16
-        RemuneracionNoBonificable = 17
-        Variable_no_nemunerativo = 18
-        NO_GRABA = 19
+        RemuneracionNoBonificable = OTROS_REMUNERATIVOS
+        Variable_no_nemunerativo = NO_REMUNERATIVOS
+        NO_GRABA = NO_APLICA
     End Enum
 
     ''' <summary>

@@ -141,6 +141,8 @@ Public Class ArreglosTests
         Dim monto = CDec(Valor("SELECT MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LEGAJO = 31001 AND CODIGO = 31040 AND ANIO = 2046"))
         Assert.AreEqual(2500.5D, monto)
         Assert.AreEqual(100000D + monto, CDec(Valor("SELECT NETO FROM LIQUIDACIONES_RECIBOS WHERE LEGAJO = 31001 AND ANIO = 2046")))
+        ' Its TC type is a row of TIPOS_CONCEPTO_TC (OTROS REMUNERATIVOS), so Conceptos and the quarterly TC file see it.
+        Assert.AreEqual("OTROS REMUNERATIVOS", Valor("SELECT T.DESCRIPCION FROM CONCEPTOS C JOIN TIPOS_CONCEPTO_TC T ON T.TIPO = C.TIPO_CONCEPTO_TC WHERE C.CODIGO = 31040"))
     End Sub
 
     <Test>

@@ -142,6 +142,11 @@ Public Class EventosTests
         f.Close()
         Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "CambiarAListaDeAcreditaciónFormatoViejoToolStripMenuItem").PerformClick(), Nothing)
         Assert.AreEqual(CByte(1), CByte(Programa.Consultar("SELECT FORMATO_LISTA_ACREDITACION FROM PARAMETROS").Rows(0)(0)), String.Join(" | ", Programa.Mensajes))
+        ' Listados por períodos > Listado por concepto is the monthly listing by concept.
+        Programa.Hijo("frmListadosMovimientosMensualListadoConceptos")?.Close()
+        f = Abrir("ListadoPorConceptoMensualToolStripMenuItem", "frmListadosMovimientosMensualListadoConceptos")
+        Assert.IsNotNull(f, String.Join(" | ", Programa.Mensajes))
+        f.Close()
     End Sub
 
     <Test>

@@ -187,10 +187,12 @@ Public Class ListasAcreditacionTests
         StringAssert.StartsWith("crMovimientosListaCRMacroPrestadores", informe)
         StringAssert.Contains("NUMERO = " & numero, informe)
 
-        ' Borrar takes the list's lines with it.
+        ' Borrar takes the list's lines with it, and leaves A1's salary list of the same number whole.
+        Dim sueldos = Filas("SELECT COUNT(*) FROM LIQUIDACIONES_CR_MACRO2" & clave)
+        Assert.AreNotEqual("0", sueldos)
         Clic(f, "cmdBorrar")
         f.Close()
-        Assert.AreEqual("0|0", Filas("SELECT (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES1" & clave & "), (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES2" & clave & ")"))
+        Assert.AreEqual("0|0|" & sueldos, Filas("SELECT (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES1" & clave & "), (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES2" & clave & "), (SELECT COUNT(*) FROM LIQUIDACIONES_CR_MACRO2" & clave & ")"))
     End Sub
 
     ''' <summary>Opens a menu item's form (an MDI child of frmMenu).</summary>

@@ -158,7 +158,7 @@ Public Class oLISTA_PAGO_PRESTADORES1
 #Region "DELETE"
 
    ''' <summary>
-   ''' Removes the header first, then its LIQUIDACIONES_CR_MACRO2 rows with the same key. Each
+   ''' Removes the header first, then its LISTA_PAGO_PRESTADORES2 rows with the same key. Each
    ''' statement completes on its own, so if the second one fails the header is already gone.
    ''' </summary>
    Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal anio As Int16, ByVal mes As Int16, ByVal numero As Int16)
@@ -177,7 +177,7 @@ Public Class oLISTA_PAGO_PRESTADORES1
             cmd.ExecuteNonQuery()
          End Using
 
-         sSQL = "DELETE LIQUIDACIONES_CR_MACRO2 WHERE ANIO = @ANIO AND MES = @MES AND NUMERO = @NUMERO"
+         sSQL = "DELETE LISTA_PAGO_PRESTADORES2 WHERE ANIO = @ANIO AND MES = @MES AND NUMERO = @NUMERO"
 
          Using cmd As New SqlClient.SqlCommand(sSQL, cnn)
 

@@ -388,7 +388,7 @@ Partial Public Class frmMenu
         End With
     End Sub
 
-    Private Sub ListadosMovimientosMensualesConceptosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosMensualesConceptosToolStripMenuItem.Click
+    Private Sub ListadosMovimientosMensualesConceptosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadosMovimientosMensualesConceptosToolStripMenuItem.Click, ListadoPorConceptoMensualToolStripMenuItem.Click
         If SELECT_SEGURIDAD_PERMISOS_USUARIO_INGRESO(USUARIO, "SUELDOS", "LISTADOS", "POR MES - LISTADOS POR CONCEPTO") = False Then
             Exit Sub
         End If

@@ -122,14 +122,10 @@ Public Class frmMovimientosListasAcreditacionPrestadores
         End With
     End Sub
 
-    ''' <summary>The list goes with its lines (removed through oLISTA_PAGO_PRESTADORES2, where they stand).</summary>
     Private Sub cmdBorrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBorrar.Click
         If lv.SelectedItems.Count Then
             If MessageBox.Show("Está seguro que desea eliminar el registro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Error, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.No Then
                 Try
-                    For Each r As DataGridViewRow In dg.Rows
-                        oLISTA_PAGO_PRESTADORES2.DELETE(anio, mes, NumeroLista(), r.Cells("dgcCuit").Value.ToString)
-                    Next
                     oLISTA_PAGO_PRESTADORES1.DELETE(Nothing, anio, mes, NumeroLista())
                     MOSTRAR()
                     MessageBox.Show("El registro ha sido eliminado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

@@ -7,7 +7,7 @@ Imports Newtonsoft.Json
 
 ''' <summary>
 ''' Header rows of monthly provider payment lists, keyed by (ANIO, MES, NUMERO). Their detail
-''' rows sit in LIQUIDACIONES_CR_MACRO2 under the same key.
+''' rows sit in LISTA_PAGO_PRESTADORES2 under the same key.
 ''' </summary>
 Public Class oLISTA_PAGO_PRESTADORES1
 

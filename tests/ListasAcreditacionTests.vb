@@ -195,6 +195,24 @@ Public Class ListasAcreditacionTests
         Assert.AreEqual("0|0|" & sueldos, Filas("SELECT (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES1" & clave & "), (SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES2" & clave & "), (SELECT COUNT(*) FROM LIQUIDACIONES_CR_MACRO2" & clave & ")"))
     End Sub
 
+    <Test>
+    Public Sub B2_ListaPrestadores_CuitDesconocido_LegajoInexistente()
+        Dim f = Abrir("MovimientosListasAcreditacionPrestadoresToolStripMenuItem11", "frmMovimientosListasAcreditacionPrestadores")
+        Clic(f, "cmdNuevo", Sub(d)
+                                Programa.Control(d, "txtDetalle").Text = "HONORARIOS DESCONOCIDO"
+                                CType(Programa.Control(d, "cmdAcetar"), Button).PerformClick()
+                            End Sub)
+        Dim numero = Lista(f)
+        Clic(f, "cmdAgregar", Sub(d)
+                                  Escribir(d, "txtCuit", "30709911550")
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                                  CType(Programa.Control(d, "cmdCancelar"), Button).PerformClick()
+                              End Sub)
+        f.Close()
+        Assert.AreEqual({"Legajo inexistente."}, Programa.Mensajes)
+        Assert.AreEqual("0", Filas("SELECT COUNT(*) FROM LISTA_PAGO_PRESTADORES2 WHERE ANIO = 2041 AND MES = 3 AND NUMERO = " & numero))
+    End Sub
+
     ''' <summary>Opens a menu item's form (an MDI child of frmMenu).</summary>
     Private Shared Function Abrir(item As String, formulario As String) As Form
         Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), item).PerformClick())

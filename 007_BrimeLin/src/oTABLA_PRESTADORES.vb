@@ -198,8 +198,8 @@ Public Class oTABLA_PRESTADORES
         End Using
     End Function
     ''' <summary>
-    ''' With several rows for the CUIT, the first one returned is used. A NULL NOMBRE gives an empty
-    ''' string, and a missing row makes ToString throw.
+    ''' With several rows for the CUIT, the first one returned is used. A NULL NOMBRE or a missing
+    ''' row gives an empty string.
     ''' </summary>
     Shared Function SELECT_NOMBRE(ByVal CUIT As String) As String
         Dim SQL As String = "SELECT NOMBRE FROM TABLA_PRESTADORES WHERE CUIT = @CUIT"
@@ -207,7 +207,7 @@ Public Class oTABLA_PRESTADORES
             cn.Open()
             Using cmd As New SqlClient.SqlCommand(SQL, cn)
                 cmd.Parameters.AddWithValue("@CUIT", CUIT)
-                Return cmd.ExecuteScalar.ToString
+                Return If(cmd.ExecuteScalar, "").ToString
             End Using
         End Using
     End Function

@@ -640,9 +640,6 @@ Public Class ClassConceptoLiquidacion
     ''' or 0.
     ''' </summary>
     Public Overridable Function Incluir() As Int16
-        If LEGAJO = 5541 And Codigo = 3 Then
-            Stop
-        End If
         Dim dr, dr2, dr3, dr4 As DataRow
         If _incluir <> Int16.MinValue Then Return _incluir
         If Not Activo() Then

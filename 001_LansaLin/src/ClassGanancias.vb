@@ -230,7 +230,7 @@ Public Class ClassGanancias
                   Case TiposConceptoENUM.descuento_no_inmetiato
                     remuneracion_con_descuento_no_habitual(mes) += .ValorMonto
                   Case TiposConceptoENUM.basico
-                    remuneracion_sin_descuento_no_habitual(mes) -= .ValorMonto
+                    remuneracion_sin_descuento_no_habitual(mes) += .ValorMonto
                 End Select
               Case TiposConceptoGananciaENUM.concepto_horas_extras_al_50
                 Select Case .tipo
@@ -393,16 +393,16 @@ Public Class ClassGanancias
               Case TiposConceptoGananciaENUM.concepto_premios_recompensas_o_estimulos_bonificables
                 Select Case CType(DR.Item("TIPO"), TiposConceptoENUM)
                   Case TiposConceptoENUM.haber_remunerativo
-                    remuneracion_material_didactico_empleadores(K) += CDec(DR.Item("MONTO"))
+                    remuneracion_material_didactico(K) += CDec(DR.Item("MONTO"))
                   Case TiposConceptoENUM.descuento
-                    remuneracion_material_didactico_empleadores(K) -= CDec(DR.Item("MONTO"))
+                    remuneracion_material_didactico(K) -= CDec(DR.Item("MONTO"))
                 End Select
               Case TiposConceptoGananciaENUM.concepto_premios_recompensas_o_estimulos_no_bonificable
                 Select Case CType(DR.Item("TIPO"), TiposConceptoENUM)
                   Case TiposConceptoENUM.haber_remunerativo
-                    remuneracion_material_didactico_exento_empleadores(K) += CDec(DR.Item("MONTO"))
+                    remuneracion_material_didactico_exento(K) += CDec(DR.Item("MONTO"))
                   Case TiposConceptoENUM.descuento
-                    remuneracion_material_didactico_exento_empleadores(K) -= CDec(DR.Item("MONTO"))
+                    remuneracion_material_didactico_exento(K) -= CDec(DR.Item("MONTO"))
                 End Select
               Case TiposConceptoGananciaENUM.concepto_horas_extras_al_50
                 Select Case CType(DR.Item("TIPO"), TiposConceptoENUM)
@@ -916,9 +916,9 @@ Public Class ClassGanancias
     _CONCEPTOS = oCONCEPTOS
     flag_optimizar_por_llamada_deduccion_incrementada = pflag_optimizar_por_llamada_deduccion_incrementada
 
-    ' Index 0 of every array is never used; months are 1 to 12. Only the arrays are reset here.
-    ' Scalar += totals such as deduccion_hijos, deduccion_conyuge, deduccion_familiar and
-    ' horas_extras_dias_habiles_acumuladas start at zero only on a new instance, as Impuesto uses.
+    ' Index 0 of every array is never used; months are 1 to 12. The arrays and the scalar +=
+    ' totals deduccion_hijos, deduccion_conyuge and deduccion_familiar are reset here;
+    ' horas_extras_dias_habiles_acumuladas is reset in Calcular_ganancias.
     For J = 1 To 12
       Me.remuneracion_con_descuento(J) = 0
       Me.remuneracion_sin_descuento_computable_sac_si(J) = 0
@@ -985,6 +985,9 @@ Public Class ClassGanancias
       Me.incrementoDeduccionEspecial(J) = 0
 
     Next
+    Me.deduccion_hijos = 0
+    Me.deduccion_conyuge = 0
+    Me.deduccion_familiar = 0
 
     ' Order matters. Receipts and other-employer data must be loaded before prorating.
     ' LeerDatosRecibos also fills dtLEGAJOS_F572_DEDUCCIONES_GENERALES, which
@@ -1011,8 +1014,7 @@ Public Class ClassGanancias
   End Function
   ''' <summary>
   ''' The function relies on every field having been loaded by Calcular.
-  ''' horas_extras_dias_habiles_acumuladas is added with += and not reset, so the overtime total is
-  ''' correct only on the first call per instance.
+  ''' horas_extras_dias_habiles_acumuladas is reset to zero here before it is added up with +=.
   ''' </summary>
   Public Function Calcular_ganancias() As Decimal
     Dim remuneracion_bruta_acumulada As Decimal = 0
@@ -1043,7 +1045,7 @@ Public Class ClassGanancias
         ' The provision is one twelfth of the month's gross, reduced by the share that own ju, os
         ' and gr take of gross plus SAC. For example, with gross 120000, no SAC, no other-employer
         ' amount and contributions of 20400 (17%), the provision is 10000 * 0.83 = 8300.
-        Me.remuneracion_provision_sac_con_descuento(K) = ((remuneracion_bruta + remuneracion_con_descuento_empleadores(K)) / 12) * (1 - (porcentaje_deducciones_con_descuento / 100))
+        Me.remuneracion_provision_sac_con_descuento(K) = (remuneracion_bruta / 12) * (1 - (porcentaje_deducciones_con_descuento / 100))
         Me.remuneracion_provision_sac_sin_descuento(K) = (remuneracion_sin_descuento_computable_sac_si(K) + remuneracion_sin_descuento_empleadores(K)) / 12
       End If
 
@@ -1058,14 +1060,14 @@ Public Class ClassGanancias
         Else
           If mes < 12 Then
             If K <= 6 Then
-              remuneracion_sac1 = remuneracion_sac_con_descuento(K)
+              remuneracion_sac1 = remuneracion_sac_con_descuento(K) + remuneracion_sac_empleadores(K)
               remuneracion_sac2 = remuneracion_sac_sin_descuento(K)
             Else
               remuneracion_sac1 = remuneracion_provision_sac_con_descuento(K)
               remuneracion_sac2 = remuneracion_provision_sac_sin_descuento(K)
             End If
           Else
-            remuneracion_sac1 = remuneracion_sac_con_descuento(K)
+            remuneracion_sac1 = remuneracion_sac_con_descuento(K) + remuneracion_sac_empleadores(K)
             remuneracion_sac2 = remuneracion_sac_sin_descuento(K)
           End If
         End If
@@ -1078,6 +1080,7 @@ Public Class ClassGanancias
     Next
     ' Only weekday overtime (own and other employers) is accumulated. This total must be ready
     ' before EstablecerTramoTablaDeEscala, which subtracts it when choosing the bracket.
+    Me.horas_extras_dias_habiles_acumuladas = 0
     For K = 1 To mes
       Me.horas_extras_dias_habiles_acumuladas += Me.horas_extras_dias_habiles(K) + Me.horas_extras_dias_habiles_empleadores(K)
     Next
@@ -1106,6 +1109,7 @@ Public Class ClassGanancias
       ' Pension-fund contributions are deducted once in full and again at 40%, so 1000 contributed
       ' removes 1400 from the net.
       deduccion_aportes_cajas_previsionales_exento += aportescajaprevision(K) * 0.4D
+      deduccion_alquiler_vivienda += gastosalquilervivienda(K)
       deduccion_indumentaria_trabajo += gastosindumentariatrabajo(K)
       deduccion_cuotas_medicas += cuotasmedicoasistenciales(K)
     Next
@@ -1158,7 +1162,7 @@ Public Class ClassGanancias
     Else
       deduccion_donaciones_tope = deduccion_donaciones
     End If
-    Dim remuneracion_neta_sujeta_impuesto_antes_deduccion_especial_incrementada As Decimal = deduccion_personal_domestico_aplica - deduccion_sepelio_aplica - deduccion_seguro_vida_aplica - deduccion_intereses_hipotecarios_aplica - deduccion_rodados - deduccion_aportes_capital_social - deduccion_aportes_cajas_previsionales - deduccion_aportes_cajas_previsionales_exento - deduccion_alquiler_vivienda - deduccion_indumentaria_trabajo - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual - deduccion_cuotas_medicas_tope - deduccion_donaciones_tope
+    Dim remuneracion_neta_sujeta_impuesto_antes_deduccion_especial_incrementada As Decimal = deduccion_personal_domestico_aplica + deduccion_sepelio_aplica + deduccion_seguro_vida_aplica + deduccion_intereses_hipotecarios_aplica + deduccion_rodados + deduccion_aportes_capital_social + deduccion_aportes_cajas_previsionales + deduccion_aportes_cajas_previsionales_exento + deduccion_alquiler_vivienda + deduccion_indumentaria_trabajo + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + deduccion_cuotas_medicas_tope + deduccion_donaciones_tope
 
     ' Personal deductions are scaled by 1.08333333333333, which is 13/12 rounded to 14 places. For
     ' example, 120000 becomes 129999.9999999996 instead of exactly 130000.
@@ -1332,19 +1336,23 @@ Public Class ClassGanancias
             Me.RESULTADO_REMUNERACION_SAC_1RACUOTA += Me.remuneracion_provision_sac_con_descuento(K) + Me.remuneracion_provision_sac_sin_descuento(K)
           Else
             Me.RESULTADO_REMUNERACION_SAC_1RACUOTA += Me.remuneracion_sac_con_descuento(K) + Me.remuneracion_sac_sin_descuento(K)
+            Me.RESULTADO_REMUNERACION_EMPLEADORES_SAC_1RACUOTA += Me.remuneracion_sac_empleadores(K)
           End If
         Else
           If mes < 12 Then
             Me.RESULTADO_REMUNERACION_SAC_2DACUOTA += Me.remuneracion_provision_sac_con_descuento(K) + Me.remuneracion_provision_sac_sin_descuento(K)
           Else
             Me.RESULTADO_REMUNERACION_SAC_2DACUOTA += Me.remuneracion_sac_con_descuento(K) + Me.remuneracion_sac_sin_descuento(K)
+            Me.RESULTADO_REMUNERACION_EMPLEADORES_SAC_2DACUOTA += Me.remuneracion_sac_empleadores(K)
           End If
         End If
       Else
         If K <= 6 Then
           Me.RESULTADO_REMUNERACION_SAC_1RACUOTA += Me.remuneracion_sac_con_descuento(K) + Me.remuneracion_sac_sin_descuento(K)
+          Me.RESULTADO_REMUNERACION_EMPLEADORES_SAC_1RACUOTA += Me.remuneracion_sac_empleadores(K)
         Else
           Me.RESULTADO_REMUNERACION_SAC_2DACUOTA += Me.remuneracion_sac_con_descuento(K) + Me.remuneracion_sac_sin_descuento(K)
+          Me.RESULTADO_REMUNERACION_EMPLEADORES_SAC_2DACUOTA += Me.remuneracion_sac_empleadores(K)
         End If
       End If
 
@@ -1378,7 +1386,7 @@ Public Class ClassGanancias
       Me.RESULTADO_DEDUCCION_PERSONAL_DOMESTICO += personaldomestico(K)
       Me.RESULTADO_DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR += gastosviaticos(K)
       Me.RESULTADO_DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO += gastosindumentariatrabajo(K)
-      Me.RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES = cuotasmedicoasistenciales(K)
+      Me.RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES += cuotasmedicoasistenciales(K)
     Next
     Me.RESULTADO_DEDUCCION_SEGURO_VIDA = Me.seguro_vida_contratado_anual
     Me.RESULTADO_DEDUCCION_PLAN_RETIRO_PRIVADO = Me.plan_retiro_privado_anual

@@ -355,16 +355,16 @@ Public Class ClassGanancias2021
                             Case TiposConceptoGananciaENUM.REMUNERACIÓN_MATERIAL_DIDACTICO
                                 Select Case CType(reader("TIPO"), TiposConceptoENUM)
                                     Case TiposConceptoENUM.NO_REMUNERATIVO
-                                        remuneracion_material_didactico_empleadores(m) = remuneracion_material_didactico_empleadores(m) + CType(reader("MONTO"), Decimal)
+                                        remuneracion_material_didactico(m) = remuneracion_material_didactico(m) + CType(reader("MONTO"), Decimal)
                                     Case TiposConceptoENUM.REINTEGRO_DESCUENTO
-                                        remuneracion_material_didactico_empleadores(m) = remuneracion_material_didactico_empleadores(m) - CType(reader("MONTO"), Decimal)
+                                        remuneracion_material_didactico(m) = remuneracion_material_didactico(m) - CType(reader("MONTO"), Decimal)
                                 End Select
                             Case TiposConceptoGananciaENUM.REMUNERACIÓN_MATERIAL_DIDACTICO_EXENTO
                                 Select Case CType(reader("TIPO"), TiposConceptoENUM)
                                     Case TiposConceptoENUM.NO_REMUNERATIVO
-                                        remuneracion_material_didactico_exento_empleadores(m) = remuneracion_material_didactico_exento_empleadores(m) + CType(reader("MONTO"), Decimal)
+                                        remuneracion_material_didactico_exento(m) = remuneracion_material_didactico_exento(m) + CType(reader("MONTO"), Decimal)
                                     Case TiposConceptoENUM.REINTEGRO_DESCUENTO
-                                        remuneracion_material_didactico_exento_empleadores(m) = remuneracion_material_didactico_exento_empleadores(m) - CType(reader("MONTO"), Decimal)
+                                        remuneracion_material_didactico_exento(m) = remuneracion_material_didactico_exento(m) - CType(reader("MONTO"), Decimal)
                                 End Select
                             Case TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_HABILES
                                 If CType(reader("TIPO"), TiposConceptoENUM) <> TiposConceptoENUM.REINTEGRO_DESCUENTO Then horas_extras_dias_habiles(m) = horas_extras_dias_habiles(m) + CType(reader("MONTO"), Decimal) Else horas_extras_dias_habiles(m) = horas_extras_dias_habiles(m) - CType(reader("MONTO"), Decimal)
@@ -963,7 +963,7 @@ Public Class ClassGanancias2021
         End If
 
         ' Llenar el tramo de la tabla de escala sin horas extras
-        If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
+        If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas > 0 Then
             Using con As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                 con.Open()
 
@@ -1241,7 +1241,7 @@ Public Class ClassGanancias2021
                         ' The provision is one twelfth of the month's pay with deductions. For
                         ' example, 120000 gives 10000 of provisional SAC for that month.
                         remuneracion_provision_sac_con_descuento(m) = remuneracion_con_descuento_mes / 12
-                        remuneracion_provision_sac_sin_descuento(m) = (remuneracion_sin_descuento_computable_sac(m) + remuneracion_con_descuento_empleadores(m) + remuneracion_sin_descuento_empleadores(m)) / 12
+                        remuneracion_provision_sac_sin_descuento(m) = (remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_empleadores(m)) / 12
                         sac_con_descuento_mes = remuneracion_provision_sac_con_descuento(m)
                         sac_sin_descuento_mes = remuneracion_provision_sac_sin_descuento(m)
                         Dim porcentaje_jubilacion_provision As Decimal
@@ -1281,7 +1281,7 @@ Public Class ClassGanancias2021
                     remuneracion_con_descuento_mes = remuneracion_con_descuento(m) + remuneracion_con_descuento_prorrateo_no_habitual(m) + horas_extras_dias_habiles(m) + horas_extras_dias_no_habiles(m) / 2 + remuneracion_con_descuento_empleadores(m) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(m) + horas_extras_dias_habiles_empleadores(m) + horas_extras_dias_no_habiles_empleadores(m) / 2
                     remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_no_habitual_empleadores(m)
                     remuneracion_provision_sac_con_descuento(m) = remuneracion_con_descuento_mes / 12
-                    remuneracion_provision_sac_sin_descuento(m) = (remuneracion_sin_descuento_computable_sac(m) + remuneracion_con_descuento_empleadores(m) + remuneracion_sin_descuento_empleadores(m)) / 12
+                    remuneracion_provision_sac_sin_descuento(m) = (remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_empleadores(m)) / 12
                     sac_con_descuento_mes = remuneracion_provision_sac_con_descuento(m)
                     sac_sin_descuento_mes = remuneracion_provision_sac_sin_descuento(m)
                     Dim porcentaje_jubilacion_provision As Decimal
@@ -1315,6 +1315,7 @@ Public Class ClassGanancias2021
         For m As Integer = 1 To mes
             remuneracion_por_horas_extras_dias_habiles_acumulada = remuneracion_por_horas_extras_dias_habiles_acumulada + horas_extras_dias_habiles(m) + horas_extras_dias_habiles_empleadores(m)
         Next
+        horas_extras_dias_habiles_acumuladas = remuneracion_por_horas_extras_dias_habiles_acumulada
 
         ' Consolidar los acumulados
         Dim cuotasmedicoasistencialesanual As Decimal = 0
@@ -1370,7 +1371,7 @@ Public Class ClassGanancias2021
         If cuotasmedicoasistencialesanual > ganancia_neta_para_maximos * 5 / 100 Then maximo_cuotas_medico_asistenciales = ganancia_neta_para_maximos * 5 / 100 Else maximo_cuotas_medico_asistenciales = cuotasmedicoasistencialesanual
         If donacionesfiscoanual > ganancia_neta_para_maximos * 5 / 100 Then maximo_donaciones = ganancia_neta_para_maximos * 5 / 100 Else maximo_donaciones = donacionesfiscoanual
 
-        deducciones_generales = personaldomesticoanualfinal - gastossepelioanualfinal - seguro_vida_contratado_anual_final - intereseshipotecariosanualfinal - gastosamortizacionrodadosanual - aportescapitalsocialanual - aportescajaprevisionanual - aportescajaprevisionanualcomputable - otras_deducciones_anual - gastosindumentariatrabajoanual - gastos_medicos_anual - cuota_partes_fondos_inversion_anual - plan_retiro_privado_anual - maximo_cuotas_medico_asistenciales - maximo_donaciones
+        deducciones_generales = personaldomesticoanualfinal + gastossepelioanualfinal + seguro_vida_contratado_anual_final + intereseshipotecariosanualfinal + gastosamortizacionrodadosanual + aportescapitalsocialanual + aportescajaprevisionanual + aportescajaprevisionanualcomputable + otras_deducciones_anual + gastosindumentariatrabajoanual + gastos_medicos_anual + cuota_partes_fondos_inversion_anual + plan_retiro_privado_anual + maximo_cuotas_medico_asistenciales + maximo_donaciones
 
         ' Must run before the increments are computed, because the December adjustment and the
         ' personal deductions use the accumulated totals it reads.
@@ -1380,7 +1381,7 @@ Public Class ClassGanancias2021
         Dim remuneracion_neta_mes_ley_20628 As Decimal
         ' Uses the _mes locals left by the accumulation loop, which hold month mes, together with
         ' the monthly shares of the personal deductions read earlier.
-        remuneracion_neta_mes_ley_20628 = remuneracion_con_descuento_mes + remuneracion_sin_descuento_mes + ju_mes - os_mes - gr_mes - otros_descuentos_mes - deduccion_minimo_prorrateo_mensual - deduccion_especial_prorrateo_mensual - deduccion_hijos_prorrateo_mensual - deduccion_conyuge_prorrateo_mensual - deduccion_familiar_prorrateo_mensuala
+        remuneracion_neta_mes_ley_20628 = remuneracion_con_descuento_mes + remuneracion_sin_descuento_mes - ju_mes - os_mes - gr_mes - otros_descuentos_mes - deduccion_minimo_prorrateo_mensual - deduccion_especial_prorrateo_mensual - deduccion_hijos_prorrateo_mensual - deduccion_conyuge_prorrateo_mensual - deduccion_familiar_prorrateo_mensuala
 
         Dim deduccion_especial_incrementada_uno_ley_20628 As Decimal = 0
         Dim deduccion_especial_incrementada_dos_ley_20628 As Decimal = 0
@@ -1439,14 +1440,7 @@ Public Class ClassGanancias2021
 
         ' EstablecerTramoTablaDeEscala reads this field to choose the bracket, so it must be set
         ' before that call.
-        remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_acumulada - ju_acumulada - os_acumulada - gr_acumulada - otros_descuentos_acumulados - deducciones_generales - deducciones_personales - deduccion_especial_incrementada_uno_ley_20628_acumulada - deduccion_especial_incrementada_dos_ley_20628_acumulada - deduccion_especial_incrementada_uno_ley_20628 - deduccion_especial_incrementada_dos_ley_20628
-
-        If mes = 12 Then
-            deduccion_especial_incrementada_uno_ley_20628_acumulada = deduccion_especial_incrementada_uno_ley_20628_acumulada + deduccion_especial_incrementada_uno_ley_20628_acumulada
-            deduccion_especial_incrementada_dos_ley_20628_acumulada = deduccion_especial_incrementada_dos_ley_20628_acumulada + deduccion_especial_incrementada_dos_ley_20628_acumulada
-            deduccion_especial_incrementada_uno_ley_20628 = deduccion_especial_incrementada_uno_ley_20628 + deduccion_especial_incrementada_uno_ley_20628
-            deduccion_especial_incrementada_dos_ley_20628 = deduccion_especial_incrementada_dos_ley_20628 + deduccion_especial_incrementada_dos_ley_20628
-        End If
+        remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_acumulada - ju_acumulada - os_acumulada - gr_acumulada - otros_descuentos_acumulados - deducciones_generales - deducciones_personales
 
         ' Establecer la tabla de la escala escala fiscal para hacer el cálculo de la retención
         EstablecerTramoTablaDeEscala()
@@ -1663,7 +1657,7 @@ Public Class ClassGanancias2021
         RESULTADO_DEDUCCION_FAMILIARES = deduccion_familiar
 
         RESULTADO_TOTAL_REMUNERACION_GRAVADA = RESULTADO_REMUNERACION_BRUTA + RESULTADO_REMUNERACION_BRUTA_EVENTUAL + RESULTADO_REMUNERACION_SAC_1RACUOTA + RESULTADO_REMUNERACION_SAC_2DACUOTA + RESULTADO_REMUNERACION_HORAS_EXTRAS + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO + RESULTADO_REMUNERACION_EMPLEADORES_BRUTA + RESULTADO_REMUNERACION_EMPLEADORES_BRUTA_EVENTUAL + RESULTADO_REMUNERACION_EMPLEADORES_SAC_1RACUOTA + RESULTADO_REMUNERACION_EMPLEADORES_SAC_2DACUOTA + RESULTADO_REMUNERACION_HORAS_EXTRAS_EMPLEADORES + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EMPLEADORES + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EMPLEADORES
-        RESULTADO_TOTAL_REMUNERACION_EXENTA = RESULTADO_REMUNERACION_EXENTO + RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EXENTO + RESULTADO_REMUNERACION_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EMPLEADORES + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EMPLEADORES + RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO + RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO
+        RESULTADO_TOTAL_REMUNERACION_EXENTA = RESULTADO_REMUNERACION_EXENTO + RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EXENTO + RESULTADO_REMUNERACION_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO + RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO
         RESULTADO_TOTAL_DEDUCCION_GENERAL = RESULTADO_DEDUCCION_JUBILACION + RESULTADO_DEDUCCION_OBRA_SOCIAL + RESULTADO_DEDUCCION_CUOTA_SINDICAL + RESULTADO_DEDUCCION_OTROS_DESCUENTOS + RESULTADO_DEDUCCION_JUBILACION_EMPLEADORES + RESULTADO_DEDUCCION_OBRA_SOCIAL_EMPLEADORES + RESULTADO_DEDUCCION_CUOTA_SINDICAL_EMPLEADORES + RESULTADO_DEDUCCION_OTROS_DESCUENTOS_EMPLEADORES + RESULTADO_DEDUCCION_SEGURO_VIDA + RESULTADO_DEDUCCION_PLAN_RETIRO_PRIVADO + RESULTADO_DEDUCCION_CUOTAPARTES_FONDOS_INVERSION + RESULTADO_DEDUCCION_GASTOS_SEPELIO + RESULTADO_DEDUCCION_GASTOS_AMORTIZACION_RODADOS + RESULTADO_DEDUCCION_DONACIONES_FISCO + RESULTADO_DEDUCCION_HONORARIOS_MEDICOS + RESULTADO_DEDUCCION_INTERESES_HIPOTECARIOS + RESULTADO_DEDUCCION_APORTES_CAPITAL_SOCIAL + RESULTADO_DEDUCCION_APORTES_CAJA_PREVISION + RESULTADO_DEDUCCION_ALQUILER_VIVIENDA + RESULTADO_DEDUCCION_PERSONAL_DOMESTICO + RESULTADO_DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR + RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES
         RESULTADO_TOTAL_DEDUCCION_PERSONAL = RESULTADO_DEDUCCION_GNI + RESULTADO_DEDUCCION_ESPECIAL + RESULTADO_DEDUCCION_ESPECIAL_UNO_LEY20628 + RESULTADO_DEDUCCION_ESPECIAL_DOS_LEY20628 + RESULTADO_DEDUCCION_ESPECIFICA + RESULTADO_DEDUCCION_FAMILIARES + RESULTADO_DEDUCCION_CONYUGE + RESULTADO_DEDUCCION_HIJOS
 

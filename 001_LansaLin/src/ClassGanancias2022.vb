@@ -267,7 +267,7 @@ Public Class ClassGanancias2022
                         Case mTipos.TiposConceptoENUM.NO_REMUNERATIVO
                            remuneracion_con_descuento_no_habitual(mes) += miconcepto.ValorMonto
                         Case mTipos.TiposConceptoENUM.INFORMATIVO
-                           remuneracion_sin_descuento_no_habitual(mes) -= miconcepto.ValorMonto
+                           remuneracion_sin_descuento_no_habitual(mes) += miconcepto.ValorMonto
                      End Select
                   Case mTipos.TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_HABILES
                      If miconcepto.tipo <> mTipos.TiposConceptoENUM.DESCUENTO Then
@@ -419,16 +419,16 @@ Public Class ClassGanancias2022
                      Case mTipos.TiposConceptoGananciaENUM.MATERIAL_DIDACTICO
                         Select Case miReader.Item("TIPO")
                            Case mTipos.TiposConceptoENUM.REMUNERATIVO
-                              remuneracion_material_didactico_empleadores(i) += miReader.Item("MONTO")
+                              remuneracion_material_didactico(i) += miReader.Item("MONTO")
                            Case mTipos.TiposConceptoENUM.DESCUENTO
-                              remuneracion_material_didactico_empleadores(i) -= miReader.Item("MONTO")
+                              remuneracion_material_didactico(i) -= miReader.Item("MONTO")
                         End Select
                      Case mTipos.TiposConceptoGananciaENUM.MATERIAL_DIDACTICO_EXENTO
                         Select Case miReader.Item("TIPO")
                            Case mTipos.TiposConceptoENUM.REMUNERATIVO
-                              remuneracion_material_didactico_exento_empleadores(i) += miReader.Item("MONTO")
+                              remuneracion_material_didactico_exento(i) += miReader.Item("MONTO")
                            Case mTipos.TiposConceptoENUM.DESCUENTO
-                              remuneracion_material_didactico_exento_empleadores(i) -= miReader.Item("MONTO")
+                              remuneracion_material_didactico_exento(i) -= miReader.Item("MONTO")
                         End Select
 
                      Case mTipos.TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_HABILES
@@ -740,6 +740,10 @@ Public Class ClassGanancias2022
       'LEE LA TABLA GANANCIAS_DEDUCCIONES CON EL PARÁMETRO EL MES, PARA LEER GNI, HIJOS, CONYUGE Y FAMILIARES
       '-----------------------------------------------------------------------------------------------
 
+
+      deduccion_hijos = 0
+      deduccion_conyuge = 0
+      deduccion_familiar = 0
 
       If tipo_liquidacion = mTipos.TiposLiquidacionGananciasENUM.AJUSTE Then
          mes_deducciones = 12
@@ -1111,7 +1115,7 @@ Public Class ClassGanancias2022
          porcentaje_escala90_con_horas_extras = 0
       End If
 
-      If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
+      If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas > 0 Then
          Using miconexion = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             miconexion.Open()
             Dim mi_consulta As String
@@ -1329,9 +1333,9 @@ Public Class ClassGanancias2022
 
             ' The provision is one twelfth of the month, reduced by that contribution share:
             ' 120000 / 12 * (1 - 0.17) = 8300.
-            remuneracion_provision_sac_con_descuento(i) = (remuneracion_net_gravada_mensual_propios + remuneracion_con_descuento_empleadores(i)) / 12 * (1 - (m1_factor_correccion_media_reaguinaldo / 100))
+            remuneracion_provision_sac_con_descuento(i) = (remuneracion_net_gravada_mensual_propios) / 12 * (1 - (m1_factor_correccion_media_reaguinaldo / 100))
             ' Pay without contributions gets no reduction, so 24000 gives a provision of 2000.
-            remuneracion_provision_sac_sin_descuento(i) = (remuneracion_sin_descuento_mensual_propia + remuneracion_sin_descuento_empleadores(i)) / 12
+            remuneracion_provision_sac_sin_descuento(i) = (remuneracion_sin_descuento_mensual_propia) / 12
          End If
 
          ' Chooses between the provision and the paid SAC for each month. Before June every month
@@ -1389,6 +1393,7 @@ Public Class ClassGanancias2022
       For i As Integer = 1 To mes
          remuneracion_movilidad_viaticos_gravada_acumuladas_t += horas_extras_dias_habiles(i) + horas_extras_dias_habiles_empleadores(i)
       Next
+      horas_extras_dias_habiles_acumuladas = remuneracion_movilidad_viaticos_gravada_acumuladas_t
 
       Dim gastos_medicos_mensual As Decimal
       Dim personal_domestico_mensual_tope As Decimal = 0
@@ -1420,6 +1425,7 @@ Public Class ClassGanancias2022
          ' This is an extra 40 % on top of the full contribution, so 10000 of contributions
          ' deducts 14000 in total.
          aportes_caja_prevision_mensual_decremento += aportescajaprevision(i) * 0.4D     'EL 40% DE LOS APORTES DE CAJA DE PREVISIÓN
+         gastos_alquileres_vivienda_sin_tope += gastosalquilervivienda(i)
          gastos_indumentaria_trabajo_sin_tope += gastosindumentariatrabajo(i)
          gastos_medicos_mensual += cuotasmedicoasistenciales(i)
       Next
@@ -1472,7 +1478,7 @@ Public Class ClassGanancias2022
       End If
 
 
-      deduccion_personal_total = personal_domestico_mensual_tope - gastos_sepelio_tope - seguro_vida_contratado_tope - intereses_hipotecarios_minimo_30_porciento - gastos_amortizacion_rodados_mensual - aporte_capital_social_mensual - aportes_caja_prevision_mensual - aportes_caja_prevision_mensual_decremento - gastos_alquileres_vivienda_sin_tope - gastos_indumentaria_trabajo_sin_tope - gastos_medicos_anual - cuota_partes_fondos_inversion_anual - plan_retiro_privado_anual - gastos_medicos_minimo_5_porciento - donaciones_fisco_minimo_5_porciento
+      deduccion_personal_total = personal_domestico_mensual_tope + gastos_sepelio_tope + seguro_vida_contratado_tope + intereses_hipotecarios_minimo_30_porciento + gastos_amortizacion_rodados_mensual + aporte_capital_social_mensual + aportes_caja_prevision_mensual + aportes_caja_prevision_mensual_decremento + gastos_alquileres_vivienda_sin_tope + gastos_indumentaria_trabajo_sin_tope + gastos_medicos_anual + cuota_partes_fondos_inversion_anual + plan_retiro_privado_anual + gastos_medicos_minimo_5_porciento + donaciones_fisco_minimo_5_porciento
       ' Reads the increments already stored for earlier months of the year. It relies on anio, mes
       ' and legajo having been set by Calcular.
       LeerDeduccionEspecialIncrementadaAcumuladaLey20628()
@@ -1798,7 +1804,7 @@ Public Class ClassGanancias2022
          RESULTADO_DEDUCCION_PERSONAL_DOMESTICO = RESULTADO_DEDUCCION_PERSONAL_DOMESTICO + personaldomestico(i)
          RESULTADO_DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR = RESULTADO_DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR + gastosviaticos(i)
          RESULTADO_DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO = RESULTADO_DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO + gastosindumentariatrabajo(i)
-         RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES = cuotasmedicoasistenciales(i)
+         RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES += cuotasmedicoasistenciales(i)
 
 
       Next
@@ -1833,24 +1839,25 @@ Public Class ClassGanancias2022
       'CALCULA EL IMPUESTO DETERMINADO EN MODALIDAD MENSUAL
       Dim myGanancia As New ClassGanancias()
       Dim DeterminarPorUnaVezResultado As Decimal = myGanancia.Calcular(legajo, anio, mes, mTipos.TiposLiquidacionGananciasENUM.MENSUAL, oCONCEPTOS, False)
+      Dim impuestoDeterminado As Decimal = myGanancia.RESULTADO_IMPUESTO_DETERMINADO
       myGanancia = Nothing
-      Return RESULTADO_IMPUESTO_DETERMINADO
+      Return impuestoDeterminado
    End Function
 
    Public Function IncrementoDeduccionEspecialUnoMensualLey20628(ByVal legajo As Int64, ByVal anio As Int16, ByVal mes As Int16) As Decimal
       'EVITA UNA LLAMADA MÁS DE GANANCIA.Calcular, YA QUE ES LO ÚLTIMO QUE CALCULA EN LA MODALIDAD MENSUAL
-      Dim myGanancia As New ClassGanancias()
+      Dim myGanancia As New ClassGanancias2022()
       Dim DeterminarPorUnaVezResultado As Decimal = myGanancia.Calcular(legajo, anio, mes, mTipos.TiposLiquidacionGananciasENUM.MENSUAL, Nothing, True)
-      Dim incrementoDeduccionEspecialUnoLey20628 As Decimal = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
+      Dim incrementoDeduccionEspecialUnoLey20628 As Decimal = myGanancia.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
       myGanancia = Nothing
       Return incrementoDeduccionEspecialUnoLey20628
 
    End Function
    Public Function IncrementoDeduccionEspecialDosMensualLey20628(ByVal legajo As Int64, ByVal anio As Int16, ByVal mes As Int16) As Decimal
       'EVITA UNA LLAMADA MÁS DE GANANCIA.Calcular YA QUE ES LO ÚLTIMO QUE CALCULA EN LA MODALIDAD MENSUAL
-      Dim myGanancia As New ClassGanancias()
+      Dim myGanancia As New ClassGanancias2022()
       Dim DeterminarPorUnaVezResultado As Decimal = myGanancia.Calcular(legajo, anio, mes, mTipos.TiposLiquidacionGananciasENUM.MENSUAL, Nothing, True)
-      Dim incrementoDeduccionEspecialDosLey20628 As Decimal = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
+      Dim incrementoDeduccionEspecialDosLey20628 As Decimal = myGanancia.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
       myGanancia = Nothing
       Return incrementoDeduccionEspecialDosLey20628
 

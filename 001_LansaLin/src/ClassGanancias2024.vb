@@ -266,7 +266,7 @@ Public Class ClassGanancias2024
                         Case TiposConceptoENUM.COMPUTAR
                            Me.remuneracion_con_descuento_no_habitual(Me.mes) += oCONCEPTO_leer_recibo.ValorMonto
                         Case TiposConceptoENUM.INFORMAR
-                           Me.remuneracion_sin_descuento_no_habitual(Me.mes) -= oCONCEPTO_leer_recibo.ValorMonto
+                           Me.remuneracion_sin_descuento_no_habitual(Me.mes) += oCONCEPTO_leer_recibo.ValorMonto
                      End Select
                   Case TiposConceptoGananciaENUM.HORAS_EXTRAS_GRAVADAS
                      Select Case oCONCEPTO_leer_recibo.tipo
@@ -428,16 +428,16 @@ Public Class ClassGanancias2024
                      Case TiposConceptoGananciaENUM.MATERIAL_DIDACTICO
                         Select Case CType(Lectorrecibo_concepto_sql("TIPO"), TiposConceptoENUM)
                            Case TiposConceptoENUM.MAS
-                              Me.remuneracion_material_didactico_empleadores(mes_leer_recibo) += CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
+                              Me.remuneracion_material_didactico(mes_leer_recibo) += CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
                            Case TiposConceptoENUM.MENOS
-                              Me.remuneracion_material_didactico_empleadores(mes_leer_recibo) -= CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
+                              Me.remuneracion_material_didactico(mes_leer_recibo) -= CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
                         End Select
                      Case TiposConceptoGananciaENUM.MATERIAL_DIDACTICO_EXENTO
                         Select Case CType(Lectorrecibo_concepto_sql("TIPO"), TiposConceptoENUM)
                            Case TiposConceptoENUM.MAS
-                              Me.remuneracion_material_didactico_exento_empleadores(mes_leer_recibo) += CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
+                              Me.remuneracion_material_didactico_exento(mes_leer_recibo) += CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
                            Case TiposConceptoENUM.MENOS
-                              Me.remuneracion_material_didactico_exento_empleadores(mes_leer_recibo) -= CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
+                              Me.remuneracion_material_didactico_exento(mes_leer_recibo) -= CType(Lectorrecibo_concepto_sql("MONTO"), Decimal)
                         End Select
                      Case TiposConceptoGananciaENUM.HORAS_EXTRAS_GRAVADAS
                         Select Case CType(Lectorrecibo_concepto_sql("TIPO"), TiposConceptoENUM)
@@ -1037,12 +1037,13 @@ Public Class ClassGanancias2024
          ' With no positive income both rates are 0. The bracket amount and start used for the tax
          ' are left as they were, but the tax is set to 0 in that case anyway.
          Me.porcentaje_escala90_con_horas_extras = 0
+         Me.porcentaje_escala90_sin_con_horas_extras = 0
       End If
 
       ' This bracket drives the tax: the lookup uses net income minus accumulated working-day
       ' overtime. The earlier lookup on the full net only feeds RESULTADO_IMPUESTO_ALICUOTA_90. If
       ' no row meets both conditions, Read returns False and reading MONTO throws.
-      If Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
+      If Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - Me.horas_extras_dias_habiles_acumuladas > 0 Then
          Using Cadena_sql As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Cadena_sql.Open()
 
@@ -1160,6 +1161,9 @@ Public Class ClassGanancias2024
       Call CalcularProrrateosConceptosNoHabituales()
 
       'Deducciones personales
+      Me.deduccion_hijos = 0
+      Me.deduccion_conyuge = 0
+      Me.deduccion_familiar = 0
       Call LeerDeduccionesPersonales()
 
       'Monto-TOPE de las Deducciones generales
@@ -1245,7 +1249,7 @@ Public Class ClassGanancias2024
             ' Monthly SAC provision is one twelfth of the month's pay, net of the contribution
             ' percentage. Example with no other-employer amounts: 120,000 / 12 * (1 - 17 / 100) =
             ' 8,300.
-            Me.remuneracion_provision_sac_con_descuento(mes_leer_recibo) = (acumulado_brutos + Me.remuneracion_con_descuento_empleadores(mes_leer_recibo)) / 12 * (1 - multiplicador_porcentaje_mensuales_sac / 100)
+            Me.remuneracion_provision_sac_con_descuento(mes_leer_recibo) = acumulado_brutos / 12 * (1 - multiplicador_porcentaje_mensuales_sac / 100)
 
             ' The provision without discount covers only the SAC-computable informed amounts plus
             ' other employers' amounts without discount.
@@ -1286,6 +1290,7 @@ Public Class ClassGanancias2024
       Next
 
       'Horas extras
+      Me.horas_extras_dias_habiles_acumuladas = 0
       For mes_leer_recibo As Integer = 1 To Me.mes
          ' Working-day overtime from this employer and others is summed so the bracket can be
          ' found without it.
@@ -1314,7 +1319,7 @@ Public Class ClassGanancias2024
          deduccion_GastosAmortizacionRodados += Me.gastosamortizacionrodados(mes_leer_recibo)
          Deduccion_AportesCapitalSocial += Me.aportescapitalsocial(mes_leer_recibo)
          Deduccion_AportesCajaPrevision += Me.aportescajaprevision(mes_leer_recibo)
-         deduccion_GastosBarrioCerrado += Me.aportescajaprevision(mes_leer_recibo) * 0.4D
+         deduccion_GastosBarrioCerrado += Me.gastosalquilervivienda(mes_leer_recibo) * 0.4D
          deduccion_GastosIndumentaria += Me.gastosindumentariatrabajo(mes_leer_recibo)
          deduccion_GastosMedicos += Me.cuotasmedicoasistenciales(mes_leer_recibo)
       Next
@@ -1612,7 +1617,7 @@ Public Class ClassGanancias2024
       Me.RESULTADO_DEDUCCION_FAMILIARES = Me.deduccion_familiar
       Me.RESULTADO_TOTAL_REMUNERACION_GRAVADA = Me.RESULTADO_REMUNERACION_BRUTA + Me.RESULTADO_REMUNERACION_BRUTA_EVENTUAL + Me.RESULTADO_REMUNERACION_SAC_1RACUOTA + Me.RESULTADO_REMUNERACION_SAC_2DACUOTA + Me.RESULTADO_REMUNERACION_HORAS_EXTRAS + Me.RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS + Me.RESULTADO_REMUNERACION_MATERIAL_DIDACTICO + Me.RESULTADO_REMUNERACION_EMPLEADORES_BRUTA + Me.RESULTADO_REMUNERACION_EMPLEADORES_BRUTA_EVENTUAL + Me.RESULTADO_REMUNERACION_EMPLEADORES_SAC_1RACUOTA + Me.RESULTADO_REMUNERACION_EMPLEADORES_SAC_2DACUOTA + Me.RESULTADO_REMUNERACION_HORAS_EXTRAS_EMPLEADORES + Me.RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EMPLEADORES + Me.RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EMPLEADORES
 
-      Me.RESULTADO_TOTAL_REMUNERACION_EXENTA = Me.RESULTADO_REMUNERACION_EXENTO + Me.RESULTADO_REMUNERACION_EXENTO_EMPLEADORES + Me.RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO_EMPLEADORES + Me.RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EMPLEADORES + Me.RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EMPLEADORES
+      Me.RESULTADO_TOTAL_REMUNERACION_EXENTA = Me.RESULTADO_REMUNERACION_EXENTO + Me.RESULTADO_REMUNERACION_EXENTO_EMPLEADORES + Me.RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO_EMPLEADORES + Me.RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO_EMPLEADORES + Me.RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EXENTO_EMPLEADORES
 
       Me.RESULTADO_TOTAL_DEDUCCION_GENERAL = Me.RESULTADO_DEDUCCION_JUBILACION + Me.RESULTADO_DEDUCCION_OBRA_SOCIAL + Me.RESULTADO_DEDUCCION_CUOTA_SINDICAL + Me.RESULTADO_DEDUCCION_OTROS_DESCUENTOS + Me.RESULTADO_DEDUCCION_JUBILACION_EMPLEADORES + Me.RESULTADO_DEDUCCION_OBRA_SOCIAL_EMPLEADORES + Me.RESULTADO_DEDUCCION_CUOTA_SINDICAL_EMPLEADORES + Me.RESULTADO_DEDUCCION_OTROS_DESCUENTOS_EMPLEADORES + Me.RESULTADO_DEDUCCION_SEGURO_VIDA + Me.RESULTADO_DEDUCCION_PLAN_RETIRO_PRIVADO + Me.RESULTADO_DEDUCCION_CUOTAPARTES_FONDOS_INVERSION + Me.RESULTADO_DEDUCCION_GASTOS_SEPELIO + Me.RESULTADO_DEDUCCION_GASTOS_AMORTIZACION_RODADOS + Me.RESULTADO_DEDUCCION_DONACIONES_FISCO + Me.RESULTADO_DEDUCCION_HONORARIOS_MEDICOS + Me.RESULTADO_DEDUCCION_INTERESES_HIPOTECARIOS + Me.RESULTADO_DEDUCCION_APORTES_CAPITAL_SOCIAL + Me.RESULTADO_DEDUCCION_APORTES_CAJA_PREVISION + Me.RESULTADO_DEDUCCION_ALQUILER_VIVIENDA + Me.RESULTADO_DEDUCCION_PERSONAL_DOMESTICO + Me.RESULTADO_DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR + Me.RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES
 
@@ -1630,8 +1635,9 @@ Public Class ClassGanancias2024
 
       Dim iacumulado As Decimal = oGanancias.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.MENSUAL, oCONCEPTOS, False)
 
+      Dim impuesto_resultado As Decimal = oGanancias.RESULTADO_IMPUESTO_DETERMINADO
       oGanancias = Nothing
-      Return Me.RESULTADO_IMPUESTO_DETERMINADO
+      Return impuesto_resultado
 
    End Function
 

@@ -245,7 +245,7 @@ Public Class ClassGananciasANTES
                                 Case Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.REMUNERATIVO
                                     remuneracion_con_descuento_no_habitual(mes) += concepto_liquidacion.ValorMonto
                                 Case Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.NO_REMUNERATIVO
-                                    remuneracion_sin_descuento_no_habitual(mes) -= concepto_liquidacion.ValorMonto
+                                    remuneracion_sin_descuento_no_habitual(mes) += concepto_liquidacion.ValorMonto
                             End Select
                         Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACIONES_HORAS_EXTRAS_DIAS_HABILES
                             If concepto_liquidacion.tipo <> Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.DESCUENTO Then
@@ -398,16 +398,16 @@ Public Class ClassGananciasANTES
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACIONES_MATERIAL_DIDACTICO
                                 Select Case rs_liquidaciones_recibos_conceptos_Ganancia.Item("TIPO")
                                     Case Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.HABER
-                                        remuneracion_material_didactico_empleadores(Mes_aux) += rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
+                                        remuneracion_material_didactico(Mes_aux) += rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
                                     Case Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.DESCUENTO
-                                        remuneracion_material_didactico_empleadores(Mes_aux) -= rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
+                                        remuneracion_material_didactico(Mes_aux) -= rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
                                 End Select
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACIONES_MATERIAL_DIDACTICO_EXENTO
                                 Select Case rs_liquidaciones_recibos_conceptos_Ganancia.Item("TIPO")
                                     Case Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.HABER
-                                        remuneracion_material_didactico_exento_empleadores(Mes_aux) += rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
+                                        remuneracion_material_didactico_exento(Mes_aux) += rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
                                     Case Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.DESCUENTO
-                                        remuneracion_material_didactico_exento_empleadores(Mes_aux) -= rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
+                                        remuneracion_material_didactico_exento(Mes_aux) -= rs_liquidaciones_recibos_conceptos_Ganancia.Item("MONTO")
                                 End Select
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACIONES_HORAS_EXTRAS_DIAS_HABILES
                                 If rs_liquidaciones_recibos_conceptos_Ganancia.Item("TIPO") <> Melrilia_Tipos_SM.mTipos.TiposConceptoENUM.DESCUENTO Then
@@ -753,6 +753,10 @@ Public Class ClassGananciasANTES
             deduccion_minimo_prorrateo_mensual = deduccion_minimo / mes
             deduccion_especial_prorrateo_mensual = deduccion_especial / mes
 
+            deduccion_hijos = 0
+            deduccion_conyuge = 0
+            deduccion_familiar = 0
+
             Using cmd As New SqlCommand("SELECT * FROM LEGAJOS_F572_DEDUCCIONES_FAMILIA " &
                                         "WHERE LEGAJO = " & Me.legajo & " AND " &
                                         "EJERCICIO = '" & LTrim$(Str$(Me.anio)) & "' AND " &
@@ -1082,7 +1086,7 @@ Public Class ClassGananciasANTES
         Else
             porcentaje_escala90_con_horas_extras = 0
         End If
-        If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
+        If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas > 0 Then
             Using cnx As New SqlConnection(BrimeLin.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 cnx.Open()
                 Dim str As String
@@ -1500,6 +1504,7 @@ Public Class ClassGananciasANTES
         For T = 1 To mes
             horas_extras_dias_habiles_todos_los_meses = horas_extras_dias_habiles_todos_los_meses + horas_extras_dias_habiles(T) + horas_extras_dias_habiles_empleadores(T)
         Next
+        horas_extras_dias_habiles_acumuladas = horas_extras_dias_habiles_todos_los_meses
 
         Dim cuotas_medicoasistenciales_anual As Decimal
         Dim donaciones_fisco_anual As Decimal
@@ -1970,8 +1975,8 @@ Public Class ClassGananciasANTES
 
         RESULTADO_TOTAL_REMUNERACION_EXENTA = RESULTADO_REMUNERACION_EXENTO + RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO +
         RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO + RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EXENTO + RESULTADO_REMUNERACION_EXENTO_EMPLEADORES +
-        RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EMPLEADORES +
-        RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EMPLEADORES + RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO + RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO
+        RESULTADO_REMUNERACION_HORAS_EXTRAS_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO_EMPLEADORES +
+        RESULTADO_REMUNERACION_MATERIAL_DIDACTICO_EXENTO_EMPLEADORES + RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO + RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO
 
         RESULTADO_TOTAL_DEDUCCION_GENERAL = RESULTADO_DEDUCCION_JUBILACION + RESULTADO_DEDUCCION_OBRA_SOCIAL + RESULTADO_DEDUCCION_CUOTA_SINDICAL + RESULTADO_DEDUCCION_OTROS_DESCUENTOS + RESULTADO_DEDUCCION_JUBILACION_EMPLEADORES +
         RESULTADO_DEDUCCION_OBRA_SOCIAL_EMPLEADORES + RESULTADO_DEDUCCION_CUOTA_SINDICAL_EMPLEADORES + RESULTADO_DEDUCCION_OTROS_DESCUENTOS_EMPLEADORES + RESULTADO_DEDUCCION_SEGURO_VIDA +
@@ -2000,29 +2005,30 @@ Public Class ClassGananciasANTES
         Dim objGanancia As New LansaLin.ClassGanancias
         Dim retencion_ganancias_del_mes As Decimal
         retencion_ganancias_del_mes = objGanancia.Calcular(legajo, anio, mes, Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.ANUAL, oCONCEPTOS, False)
+        Dim impuesto_determinado_anual As Decimal = objGanancia.RESULTADO_IMPUESTO_DETERMINADO
         objGanancia = Nothing
-        Return (RESULTADO_IMPUESTO_DETERMINADO)
+        Return (impuesto_determinado_anual)
     End Function
 
     ''' <summary>
-    ''' Runs ClassGanancias.Calcular for one month with no in-memory items and the flag that skips
-    ''' general deductions and withholdings. It then returns this instance's increase field.
+    ''' Runs ClassGananciasANTES.Calcular for one month with no in-memory items and the flag that
+    ''' skips general deductions and withholdings, then returns the increase computed by that object.
     ''' </summary>
     Public Function IncrementoDeduccionEspecialUnoMensualLey20628(ByVal legajo As Int64, ByVal anio As Int16, ByVal mes As Int16) As Decimal
         Dim incremento_deduccion_especial_uno_ley20628 As Decimal
-        Dim objGanancia As New LansaLin.ClassGanancias
+        Dim objGanancia As New LansaLin.ClassGananciasANTES
         Dim retencion_ganancias_del_mes As Decimal
         retencion_ganancias_del_mes = objGanancia.Calcular(legajo, anio, mes, Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.ANUAL, Nothing, True)
-        incremento_deduccion_especial_uno_ley20628 = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
+        incremento_deduccion_especial_uno_ley20628 = objGanancia.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
         objGanancia = Nothing
         Return (incremento_deduccion_especial_uno_ley20628)
     End Function
     Public Function IncrementoDeduccionEspecialDosMensualLey20628(ByVal legajo As Int64, ByVal anio As Int16, ByVal mes As Int16) As Decimal
         Dim incremento_deduccion_especial_dos_ley20628 As Decimal
-        Dim objGanancia As New LansaLin.ClassGanancias
+        Dim objGanancia As New LansaLin.ClassGananciasANTES
         Dim retencion_ganancias_del_mes As Decimal
         retencion_ganancias_del_mes = objGanancia.Calcular(legajo, anio, mes, Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.ANUAL, Nothing, True)
-        incremento_deduccion_especial_dos_ley20628 = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
+        incremento_deduccion_especial_dos_ley20628 = objGanancia.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
         objGanancia = Nothing
         Return (incremento_deduccion_especial_dos_ley20628)
     End Function

@@ -112,7 +112,7 @@ Public Module M_CONCEPTOS
 
     TPCON = 0
 
-    Dim SqlConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+    Using SqlConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
     SqlConnection.Open()
 
     ' Periods compare as text in the form year, slash, two-digit month. STR pads the year with
@@ -143,6 +143,7 @@ Public Module M_CONCEPTOS
     End If
 
     SqlDataReader.Close()
+    End Using
 
   End Function
 
@@ -165,7 +166,7 @@ Public Module M_CONCEPTOS
                           ByVal hasta As String) As Decimal
     TPTIPO = 0
 
-    Dim SqlConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+    Using SqlConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
     SqlConnection.Open()
 
     ' Same period rule as TPCON. tipo is sent as its Byte value.
@@ -192,6 +193,7 @@ Public Module M_CONCEPTOS
     End If
 
     SqlDataReader.Close()
+    End Using
 
   End Function
 

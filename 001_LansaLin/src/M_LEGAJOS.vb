@@ -773,7 +773,7 @@ Public Module M_LEGAJOS
                                                AndAlso Not (CDate(row("ALTA")) > udtFechaCorte)
                                             Select row
 
-            Dim intEdad As Short = BrareTor.oCodigo.CalculaEdad(CDate(drowFamiliar("NACIMIENTO")), M_PERIODO.LIQD)
+            Dim intEdad As Short = If(drowFamiliar.IsNull("NACIMIENTO"), CShort(0), CShort(BrareTor.oCodigo.CalculaEdad(CDate(drowFamiliar("NACIMIENTO")), M_PERIODO.LIQD)))
             Dim intAnio As Short = CShort(drowFamiliar("ANIO_LECTIVO"))
             Dim byteConstancia As Byte = CByte(drowFamiliar("TIPO_CONSTANCIA_ESCOLAR"))
 
@@ -1327,7 +1327,7 @@ Public Module M_LEGAJOS
 
         SAC = 0
 
-        Dim cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         cn.Open()
 
         Dim cmd As SqlClient.SqlCommand
@@ -1422,6 +1422,7 @@ Public Module M_LEGAJOS
         Else
             SAC = CDec((sac_sueldo * 30) / 360)
         End If
+        End Using
     End Function
 
     Public Function SACRE() As Decimal
@@ -1555,7 +1556,7 @@ Public Module M_LEGAJOS
             ' Example: the chosen month holds 100000 of types 1 and 2 plus 20000 of type 4. Over
             ' 150 days the result is 100000 × 150 / 360 ≈ 41666.67.
             If (factorMes >= 30) Then
-                resultado = CDec((CSng(dayOffMonthValueNonRemunerative) * factorMes) / 360)
+                resultado = CDec((dayOffMonthValueNonRemunerative * CDec(factorMes)) / 360)
             Else
                 resultado = CDec((dayOffMonthValueNonRemunerative * 30) / 360)
             End If
@@ -1696,7 +1697,7 @@ Public Module M_LEGAJOS
             Next
 
             If (factorMes >= 30) Then
-                resultado = CDec((CSng(dayOffMonthValueNonRemunerative) * factorMes) / 360)
+                resultado = CDec((dayOffMonthValueNonRemunerative * CDec(factorMes)) / 360)
             Else
                 resultado = CDec((dayOffMonthValueNonRemunerative * 30) / 360)
             End If
@@ -1716,7 +1717,7 @@ Public Module M_LEGAJOS
 
         SACNRI = 0
 
-        Dim cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         cn.Open()
 
         Dim cmd As SqlClient.SqlCommand
@@ -1813,6 +1814,7 @@ Public Module M_LEGAJOS
         Else
             SACNRI = CDec((sac_sueldoNR * 30) / 360)
         End If
+        End Using
 
     End Function
 
@@ -1834,7 +1836,7 @@ Public Module M_LEGAJOS
     Public Function RESAC(pAnio As Short, semestre As Byte) As Decimal
         RESAC = 0
 
-        Dim cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         cn.Open()
 
 
@@ -1912,6 +1914,7 @@ Public Module M_LEGAJOS
         Next
 
         RESAC = CDec(sac_sueldoNR)
+        End Using
 
     End Function
 
@@ -1930,7 +1933,7 @@ Public Module M_LEGAJOS
     Public Function NRSAC(pAnio As Short, semestre As Byte) As Decimal
         NRSAC = 0
 
-        Dim cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         cn.Open()
 
         Dim cmd As SqlClient.SqlCommand
@@ -2003,6 +2006,7 @@ Public Module M_LEGAJOS
             End If
         Next
         NRSAC = CDec(sac_sueldoNR)
+        End Using
     End Function
 
     Public Function PRMACRO() As Decimal

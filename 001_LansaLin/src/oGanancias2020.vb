@@ -463,9 +463,9 @@ Public Class oGanancias2020
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_MOVILIDAD_VIATICOS_EXENTO
                                 If CByte(Rx("TIPO")) = Melrilia_Tipos_SM.mTipos.TiposConceptoLiquidacionENUM.REMUNERACION Then REMUNERACION_MOVILIDAD_VIATICOS_EXENTO(i) += CDec(Rx("MONTO"))
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_MATERIAL_DIDACTICO
-                                If CByte(Rx("TIPO")) = Melrilia_Tipos_SM.mTipos.TiposConceptoLiquidacionENUM.REMUNERACION Then REMUNERACION_MATERIAL_DIDACTICO_EMPLEADORES(i) += CDec(Rx("MONTO"))
+                                If CByte(Rx("TIPO")) = Melrilia_Tipos_SM.mTipos.TiposConceptoLiquidacionENUM.REMUNERACION Then REMUNERACION_MATERIAL_DIDACTICO(i) += CDec(Rx("MONTO"))
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_MATERIAL_DIDACTICO_EXENTO
-                                If CByte(Rx("TIPO")) = Melrilia_Tipos_SM.mTipos.TiposConceptoLiquidacionENUM.REMUNERACION Then REMUNERACION_MATERIAL_DIDACTICO_EXENTO_EMPLEADORES(i) += CDec(Rx("MONTO"))
+                                If CByte(Rx("TIPO")) = Melrilia_Tipos_SM.mTipos.TiposConceptoLiquidacionENUM.REMUNERACION Then REMUNERACION_MATERIAL_DIDACTICO_EXENTO(i) += CDec(Rx("MONTO"))
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_HORAS_EXTRAS
                                 If CByte(Rx("TIPO")) = Melrilia_Tipos_SM.mTipos.TiposConceptoLiquidacionENUM.DESCUENTO Then REMUNERACION_HORAS_EXTRAS(i) -= CDec(Rx("MONTO")) Else REMUNERACION_HORAS_EXTRAS(i) += CDec(Rx("MONTO"))
                             Case Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_HORAS_EXTRAS_EXENTO
@@ -1144,9 +1144,15 @@ Public Class oGanancias2020
 
         End If
 
-        ' Only these items reduce the cumulative taxable income. Amortizacion rodados, the two
-        ' aportes, alquiler, viaticos and indumentaria are subtracted only in the 5% base above.
+        ' Only these items reduce the cumulative taxable income, including amortizacion rodados,
+        ' the two aportes, alquiler, viaticos and indumentaria.
         Dim DEDUCCION_GENERAL As Decimal = DEDUCCION_GASTOS_SEPELIO_PROCESO +
+            DEDUCCION_GASTOS_AMORTIZACION_RODADOS_PROCESO +
+            DEDUCCION_APORTES_CAPITAL_SOCIAL_PROCESO +
+            DEDUCCION_APORTES_CAJA_PREVISION_PROCESO +
+            DEDUCCION_ALQUILER_VIVIENDA_PROCESO +
+            DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR_PROCESO +
+            DEDUCCION_INDUMENTARIA +
             DEDUCCION_INTERESES_HIPOTECARIOS_PROCESO +
             DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES_PROCESO +
             DEDUCCION_PERSONAL_DOMESTICO_PROCESO +
@@ -1378,7 +1384,7 @@ Public Class oGanancias2020
         Dim MONTO_CALCULO_ANUALIZADO_ACUMULADO_EXCEDENTE As Decimal = 0
         Dim IMPUESTO_POR_PERIODO_ANUALIZADO_ACUMULADO As Decimal
 
-        If GANANCIA_NETA_SUJETA_RETENCION > 0 Then
+        If GANANCIA_NETA_SUJETA_RETENCION - REMUNERACION_HORAS_EXTRAS_ACUMULADA > 0 Then
             Using conn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 conn.Open()
                 ' The same range lookup as the tax calculation below; only the rate is kept, for

@@ -12,7 +12,7 @@ Public Module Module1
             ' Periods are compared as yyyyMM text. The month is zero-padded so text order matches
             ' calendar order; for example, 2023 and 3 become 202303. SUM gives NULL when no row
             ' matches, and that case falls through to 0 below.
-            Using oComando As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT SUM(MONTO) AS SUMA FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LEGAJO = @legajo AND CODIGO = @codigo AND LTRIM(CSTR(ANIO)) + RIGHT('00' + LTRIM(MES),2) >= @periodo_desde AND LTRIM(CSTR(ANIO)) + RIGHT('00' + LTRIM(MES),2) <= @periodo_hasta", oConexion)
+            Using oComando As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT SUM(MONTO) AS SUMA FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LEGAJO = @legajo AND CODIGO = @codigo AND LTRIM(STR(ANIO)) + RIGHT('00' + LTRIM(MES),2) >= @periodo_desde AND LTRIM(STR(ANIO)) + RIGHT('00' + LTRIM(MES),2) <= @periodo_hasta", oConexion)
                 oComando.Parameters.AddWithValue("@legajo", legajo)
                 oComando.Parameters.AddWithValue("@codigo", codigo)
                 oComando.Parameters.AddWithValue("@periodo_desde", anio_desde.ToString & Format(mes_desde, "00"))

@@ -139,9 +139,10 @@ Public Module mGanancias
                     Select Case dr.Item("parentesco").ToString
                         Case "HIJO"
                             Dim deduccion_inicial As Decimal = 0
-                            ' Only the month of fecha_alta and fecha_baja is used; their year is
-                            ' never compared with anio_fiscal.
+                            ' An alta in an earlier year counts from January; otherwise only the
+                            ' month of fecha_alta and fecha_baja is used.
                             Dim mes_alta As Integer = Month(dr.Item("fecha_alta"))
+                            If Year(dr.Item("fecha_alta")) < anio_fiscal Then mes_alta = 1
                             ' The table value is treated as accumulated from January, so
                             ' value(baja) minus value(alta-1) covers months alta through baja. For
                             ' example, alta in April with baja capped at June gives June minus
@@ -172,6 +173,7 @@ Public Module mGanancias
                         Case "CONYUGE"
                             Dim deduccion_inicial As Decimal = 0
                             Dim mes_alta As Integer = Month(dr.Item("fecha_alta"))
+                            If Year(dr.Item("fecha_alta")) < anio_fiscal Then mes_alta = 1
                             If mes_alta > 1 Then
                                 Using cm1 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @periodo", cn)
                                     cm1.Parameters.AddWithValue("@periodo", anio_fiscal.ToString & "/" & Format(mes_alta - 1, "00"))
@@ -197,6 +199,7 @@ Public Module mGanancias
                         Case Else
                             Dim deduccion_inicial As Decimal = 0
                             Dim mes_alta As Integer = Month(dr.Item("fecha_alta"))
+                            If Year(dr.Item("fecha_alta")) < anio_fiscal Then mes_alta = 1
                             If mes_alta > 1 Then
                                 Using cm1 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @periodo", cn)
                                     cm1.Parameters.AddWithValue("@periodo", anio_fiscal.ToString & "/" & Format(mes_alta - 1, "00"))

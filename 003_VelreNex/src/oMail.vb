@@ -67,18 +67,21 @@ Public Class oMail
 
         ' adjuntos must not be Nothing; pass an empty array for no attachments. A path that
         ' can't be opened throws before anything is sent.
-        For Each adj_name As String In adjuntos
-            Mail.Attachments.Add(New Attachment(adj_name))
-        Next
-        ' Asks the recipient's mail client to send a read receipt back to the sender address.
-        Mail.Headers.Add("Disposition-Notification-To", smtp_mail)
+        Try
+            For Each adj_name As String In adjuntos
+                Mail.Attachments.Add(New Attachment(adj_name))
+            Next
+            ' Asks the recipient's mail client to send a read receipt back to the sender address.
+            Mail.Headers.Add("Disposition-Notification-To", smtp_mail)
 
-        Smtp_Client.Send(Mail)
-        Smtp_Client.Dispose()
-        Mail.Dispose()
+            Smtp_Client.Send(Mail)
+        Finally
+            Smtp_Client.Dispose()
+            Mail.Dispose()
 
-        Smtp_Client = Nothing
-        Mail = Nothing
+            Smtp_Client = Nothing
+            Mail = Nothing
+        End Try
     End Sub
 
     ''' <summary>

@@ -386,6 +386,10 @@ Public Class oConfiguracionLocal
 
         Set(value As VB.Collection)
             Dim nodoEmpresas As Xml.XmlNode = XmlConfiguracion.SelectSingleNode("//EMPRESAS")
+            Dim anteriores As New System.Collections.Generic.Dictionary(Of String, Xml.XmlNode)
+            For Each anterior As Xml.XmlNode In nodoEmpresas.ChildNodes
+                If anterior.Attributes IsNot Nothing AndAlso anterior.Attributes.GetNamedItem("ID") IsNot Nothing Then anteriores(anterior.Attributes.GetNamedItem("ID").InnerText) = anterior
+            Next
             nodoEmpresas.RemoveAll()
             For Each empresaEnum As ClassConguracionEmpresa In value
                 Dim empresa As Xml.XmlElement
@@ -402,6 +406,11 @@ Public Class oConfiguracionLocal
                 empresa.AppendChild(XmlConfiguracion.CreateElement("DEJOS")).AppendChild(XmlConfiguracion.CreateTextNode(empresaEnum.dejos))
                 empresa.AppendChild(XmlConfiguracion.CreateElement("PATH_GANANCIAS")).AppendChild(XmlConfiguracion.CreateTextNode(empresaEnum.path_ganancias))
                 empresa.AppendChild(XmlConfiguracion.CreateElement("EMAIL")).AppendChild(XmlConfiguracion.CreateTextNode(empresaEnum.email))
+                If anteriores.ContainsKey(CStr(empresaEnum.id)) Then
+                    For Each hijo As Xml.XmlNode In anteriores(CStr(empresaEnum.id)).ChildNodes
+                        If hijo.NodeType = Xml.XmlNodeType.Element AndAlso empresa.SelectSingleNode(hijo.Name) Is Nothing Then empresa.AppendChild(hijo.CloneNode(True))
+                    Next
+                End If
                 nodoEmpresas.AppendChild(empresa)
 
             Next

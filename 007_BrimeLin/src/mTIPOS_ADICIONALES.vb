@@ -140,7 +140,7 @@ Public Class oTIPOS_CONCEPTO_SICOSS
   Public Shared Sub INICIALIZA(trs As SqlTransaction)
     Using cn = New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
       cn.Open()
-      Using cmd = New SqlCommand("DELETE TIPOS_CONCEPTO_SICOSS", cn)
+      Using cmd = New SqlCommand("DELETE TIPOS_CONCEPTO_SICOSS", trs.Connection, trs)
         cmd.ExecuteNonQuery()
       End Using
     End Using

@@ -396,7 +396,7 @@ Public Class oCONCEPTOS
    Public Shared Sub DELETE_CONCEPTOS(ByVal trs As SqlTransaction, ByVal codigo As Long)
 
 
-      Dim sqlConnection1 As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+      Using sqlConnection1 As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
       sqlConnection1.Open()
 
       Dim command As New SqlCommand("DELETE FROM CONCEPTOS WHERE CODIGO = " & codigo, trs.Connection, trs)
@@ -409,6 +409,7 @@ Public Class oCONCEPTOS
       command3.ExecuteNonQuery()
 
       sqlConnection1.Close()
+      End Using
    End Sub
 
    ''' <summary>
@@ -462,7 +463,7 @@ Public Class oCONCEPTOS
 
          Cn.Open()
 
-         Using Cm As New SqlCommand("DELETE FROM CONCEPTOS_BACKUP1 WHERE REGISTRO = @REGISTRO", Cn)
+         Using Cm As New SqlCommand("DELETE FROM BACKUP_CONCEPTOS1 WHERE REGISTRO = @REGISTRO", Cn)
             Cm.Parameters.AddWithValue("@REGISTRO", registro)
             Cm.ExecuteNonQuery()
          End Using

@@ -81,11 +81,11 @@ Public Class oCUENTAS
     ''' Returns an empty string when the code has no row; only the first row is read.
     ''' </summary>
     Public Shared Function SELECT_DESCRIPCION(codigo As Integer) As String
-        Dim cnn = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cnn = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         Dim sql = "SELECT DESCRIPCION FROM CUENTAS WHERE CODIGO = " & codigo
         Dim cmd = New SqlClient.SqlCommand(sql, cnn)
         cnn.Open()
-        Dim reader = cmd.ExecuteReader
+        Using reader = cmd.ExecuteReader
         If reader.Read Then
             Dim value = reader("descripcion").ToString
             reader.Close()
@@ -96,6 +96,8 @@ Public Class oCUENTAS
             cnn.Close()
             Return ""
         End If
+        End Using
+        End Using
     End Function
 
 End Class

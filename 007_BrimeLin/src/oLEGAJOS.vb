@@ -191,11 +191,12 @@ Public Class oLEGAJOS
     ''' behave the same way.
     ''' </summary>
     Public Shared Function SELECT_NOMBRE(Legajo As Long) As String
-        Dim cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-        Dim cmd As New SqlCommand("SELECT NOMBRE FROM LEGAJOS WHERE LEGAJO = " & Legajo, cn)
-        cn.Open()
-        SELECT_NOMBRE = cmd.ExecuteScalar
-        cn.Close()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            Dim cmd As New SqlCommand("SELECT NOMBRE FROM LEGAJOS WHERE LEGAJO = " & Legajo, cn)
+            cn.Open()
+            SELECT_NOMBRE = cmd.ExecuteScalar
+            cn.Close()
+        End Using
     End Function
     Public Shared Function SELECT_CUIL(Legajo As Long) As String
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -827,7 +828,7 @@ Public Class oLEGAJOS
             Dim RD As SqlDataReader = cmd1.ExecuteReader
             RD.Read()
             ingreso = RD("ingreso")
-            egreso = RD("egreso")
+            If Not IsDBNull(RD("egreso")) Then egreso = RD("egreso")
             ' The reader must be closed before cmd2 runs. cmd2 shares trs.Connection, and without
             ' MARS a connection holds only one open reader at a time.
             RD.Close()

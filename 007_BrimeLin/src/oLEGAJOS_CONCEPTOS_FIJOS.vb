@@ -38,8 +38,11 @@ Public Class oLEGAJOS_CONCEPTOS_FIJOS
         comando.Parameters.AddWithValue("@USUARIO", USUARIO)
         conexion.Open()
         ' Any SqlException raised here, such as a timeout, reaches the caller unhandled.
-        comando.ExecuteNonQuery()
-        conexion.Close()
+        Try
+            comando.ExecuteNonQuery()
+        Finally
+            conexion.Close()
+        End Try
     End Sub
 
     Public Shared Function EXISTE_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA(ByVal legajo As Long, ByVal codigo As Integer) As Boolean
@@ -49,10 +52,13 @@ Public Class oLEGAJOS_CONCEPTOS_FIJOS
         comando.Parameters.AddWithValue("@LEGAJO", legajo)
         comando.Parameters.AddWithValue("@CODIGO", codigo)
         conexion.Open()
-        ' COUNT(*) always yields one row, so a pair with no match gives 0 and the function returns
-        ' False rather than failing. The Object result is converted to Long implicitly.
-        existe = comando.ExecuteScalar
-        conexion.Close()
+        Try
+            ' COUNT(*) always yields one row, so a pair with no match gives 0 and the function returns
+            ' False rather than failing. The Object result is converted to Long implicitly.
+            existe = comando.ExecuteScalar
+        Finally
+            conexion.Close()
+        End Try
         ' Returns True for one matching row or several, so it cannot distinguish a single row from
         ' duplicates.
         Return existe > 0
@@ -186,8 +192,11 @@ Public Class oLEGAJOS_CONCEPTOS_FIJOS
         comando.Parameters.AddWithValue("@LEGAJO", legajo)
         comando.Parameters.AddWithValue("@CODIGO", codigo)
         conexion.Open()
-        comando.ExecuteNonQuery()
-        conexion.Close()
+        Try
+            comando.ExecuteNonQuery()
+        Finally
+            conexion.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -495,8 +504,11 @@ Public Class oLEGAJOS_CONCEPTOS_FIJOS
         comando.Parameters.AddWithValue("@LEGAJO", legajo)
         comando.Parameters.AddWithValue("@CODIGO", codigo)
         conexion.Open()
-        comando.ExecuteNonQuery()
-        conexion.Close()
+        Try
+            comando.ExecuteNonQuery()
+        Finally
+            conexion.Close()
+        End Try
     End Sub
 
 
@@ -553,8 +565,11 @@ Public Class oLEGAJOS_CONCEPTOS_FIJOS
         comando.Parameters.AddWithValue("@F_ALTA", f_alta)
         comando.Parameters.AddWithValue("@USUARIO", USUARIO)
         conexion.Open()
-        comando.ExecuteNonQuery()
-        conexion.Close()
+        Try
+            comando.ExecuteNonQuery()
+        Finally
+            conexion.Close()
+        End Try
     End Sub
 
     ''' <summary>

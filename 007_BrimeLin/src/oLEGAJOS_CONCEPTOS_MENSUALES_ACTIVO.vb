@@ -34,8 +34,8 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_ACTIVO
     ''' arguments.
     ''' </summary>
     Public Shared Sub INSERT_LEGAJOS_CONCEPTOS_MENSUALES_ACTIVO(ByVal legajo As Long, ByVal anio As Short, ByVal mes As Short, ByVal codigo As Integer, ByVal activo As Boolean, ByVal comentarios As String, ByVal f_alta As Date)
-        Dim DB As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-        Dim COMANDO As New SqlClient.SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_MENSUALES_ACTIVO " &
+        Using DB As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using COMANDO As New SqlClient.SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_MENSUALES_ACTIVO " &
                                                 "(LEGAJO,ANIO,MES,CODIGO,DESCRIPCION,ACTIVO,COMENTARIOS,F_ALTA,USUARIO) VALUES" &
                                                 "(@LEGAJO,@ANIO,@MES,@CODIGO,@DESCRIPCION,@ACTIVO,@COMENTARIOS,@F_ALTA,@USUARIO)", DB)
         With COMANDO.Parameters
@@ -55,6 +55,8 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_ACTIVO
         DB.Open()
         COMANDO.ExecuteNonQuery()
         DB.Close()
+        End Using
+        End Using
     End Sub
     ''' <summary>
     ''' Rewrites description, flag, comments, modification date and user, and never the key columns.

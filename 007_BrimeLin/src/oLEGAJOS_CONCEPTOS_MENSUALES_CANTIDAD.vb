@@ -28,10 +28,15 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_CANTIDAD
         cmd.Parameters.AddWithValue("@MES", mes)
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
-        cnn.Open()
-        ' COUNT(*) comes back as an Integer and widens into the Int64 without loss.
-        count = cmd.ExecuteScalar()
-        cnn.Close()
+        Try
+            cnn.Open()
+            ' COUNT(*) comes back as an Integer and widens into the Int64 without loss.
+            count = cmd.ExecuteScalar()
+            cnn.Close()
+        Finally
+            cmd.Dispose()
+            cnn.Dispose()
+        End Try
 
         Return (count > 0)
 
@@ -61,9 +66,14 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_CANTIDAD
         ' The user comes from USUARIO as it stands at call time, not from a parameter.
         cmd.Parameters.AddWithValue("@USUARIO", USUARIO)
 
-        cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cnn.Open()
+            cmd.ExecuteNonQuery()
+            cnn.Close()
+        Finally
+            cmd.Dispose()
+            cnn.Dispose()
+        End Try
 
     End Sub
 
@@ -120,9 +130,14 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_CANTIDAD
         cmd.Parameters.AddWithValue("@MES", mes)
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
-        cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cnn.Open()
+            cmd.ExecuteNonQuery()
+            cnn.Close()
+        Finally
+            cmd.Dispose()
+            cnn.Dispose()
+        End Try
 
     End Sub
 

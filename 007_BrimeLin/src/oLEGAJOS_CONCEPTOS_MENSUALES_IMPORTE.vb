@@ -27,9 +27,12 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_IMPORTE
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
         cnn.Open()
-        ' The Integer from COUNT(*) widens into the Int64 without loss.
-        count = cmd.ExecuteScalar()
-        cnn.Close()
+        Try
+            ' The Integer from COUNT(*) widens into the Int64 without loss.
+            count = cmd.ExecuteScalar()
+        Finally
+            cnn.Close()
+        End Try
 
         Return (count > 0)
 
@@ -58,13 +61,16 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_IMPORTE
         ' comentarios must not be Nothing. That parameter would not be sent, and the statement
         ' would fail.
         cmd.Parameters.AddWithValue("@COMENTARIOS", comentarios)
-        cmd.Parameters.AddWithValue("@F_ALTA", Date.Now)
+        cmd.Parameters.AddWithValue("@F_ALTA", f_alta)
         ' USUARIO is read when the call runs, not passed in.
         cmd.Parameters.AddWithValue("@USUARIO", USUARIO)
 
         cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 
@@ -86,7 +92,7 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_IMPORTE
                 cmd.Parameters.AddWithValue("@DESCRIPCION", oCONCEPTOS.SELECT_DESCRIPCION(codigo))
                 cmd.Parameters.AddWithValue("@IMPORTE", importe)
                 cmd.Parameters.AddWithValue("@COMENTARIOS", comentarios)
-                cmd.Parameters.AddWithValue("@F_MODI", Date.Now)
+                cmd.Parameters.AddWithValue("@F_MODI", f_modi)
                 cmd.Parameters.AddWithValue("@USUARIO", USUARIO)
                 ' Parameters are bound by name, so this order need not match the SQL.
                 cmd.Parameters.AddWithValue("@LEGAJO", legajo)
@@ -119,8 +125,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_IMPORTE
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
         cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 

@@ -53,8 +53,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_INCLUIR
             .AddWithValue("@USUARIO", USUARIO)
         End With
         DB.Open()
-        COMANDO.ExecuteNonQuery()
-        DB.Close()
+        Try
+            COMANDO.ExecuteNonQuery()
+        Finally
+            DB.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Only the non-key columns are rewritten, and the key itself cannot be changed through this
@@ -103,7 +106,10 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_INCLUIR
             .AddWithValue("@CODIGO", codigo)
         End With
         DB.Open()
-        COMANDO.ExecuteNonQuery()
-        DB.Close()
+        Try
+            COMANDO.ExecuteNonQuery()
+        Finally
+            DB.Close()
+        End Try
     End Sub
 End Class

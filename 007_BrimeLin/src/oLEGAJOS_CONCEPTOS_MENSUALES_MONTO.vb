@@ -55,8 +55,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_MONTO
             .AddWithValue("@USUARIO", USUARIO)
         End With
         DB.Open()
-        COMANDO.ExecuteNonQuery()
-        DB.Close()
+        Try
+            COMANDO.ExecuteNonQuery()
+        Finally
+            DB.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Rewrites description, amount, comments, modification date and user for one key. The key
@@ -107,7 +110,10 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_MONTO
             .AddWithValue("@CODIGO", codigo)
         End With
         DB.Open()
-        COMANDO.ExecuteNonQuery()
-        DB.Close()
+        Try
+            COMANDO.ExecuteNonQuery()
+        Finally
+            DB.Close()
+        End Try
     End Sub
 End Class

@@ -38,8 +38,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_PORCENTAJE
         cmd.Parameters.AddWithValue("@USUARIO", USUARIO)
 
         cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 
@@ -119,8 +122,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_PORCENTAJE
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
         cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 

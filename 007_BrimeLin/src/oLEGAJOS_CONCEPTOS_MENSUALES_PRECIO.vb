@@ -28,9 +28,12 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_PRECIO
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
         cnn.Open()
-        ' The COUNT(*) result is an Integer and fits the Int64 unchanged.
-        count = cmd.ExecuteScalar()
-        cnn.Close()
+        Try
+            ' The COUNT(*) result is an Integer and fits the Int64 unchanged.
+            count = cmd.ExecuteScalar()
+        Finally
+            cnn.Close()
+        End Try
 
         Return (count > 0)
 
@@ -64,8 +67,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_PRECIO
         cmd.Parameters.AddWithValue("@USUARIO", USUARIO)
 
         cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 
@@ -120,8 +126,11 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_PRECIO
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
         cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 

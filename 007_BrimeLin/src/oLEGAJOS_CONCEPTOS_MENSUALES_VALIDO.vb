@@ -27,10 +27,13 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_VALIDO
         cmd.Parameters.AddWithValue("@MES", mes)
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
-        cnn.Open()
-        ' COUNT(*) arrives as an Integer and widens to Int64.
-        count = cmd.ExecuteScalar()
-        cnn.Close()
+        Try
+            cnn.Open()
+            ' COUNT(*) arrives as an Integer and widens to Int64.
+            count = cmd.ExecuteScalar()
+        Finally
+            cnn.Close()
+        End Try
 
         Return (count > 0)
 
@@ -61,9 +64,12 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_VALIDO
         ' The stored user is the value of USUARIO when the call runs.
         cmd.Parameters.AddWithValue("@USUARIO", USUARIO)
 
-        cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cnn.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 
@@ -116,9 +122,12 @@ Public Class oLEGAJOS_CONCEPTOS_MENSUALES_VALIDO
         cmd.Parameters.AddWithValue("@MES", mes)
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
 
-        cnn.Open()
-        cmd.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cnn.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 

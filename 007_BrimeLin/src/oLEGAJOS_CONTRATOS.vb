@@ -173,9 +173,9 @@ Public Class oLEGAJOS_CONTRATOS
     Public Shared Function SELECT_ACTIVO(ByVal legajo As Int64) As Integer
         Using cnn_sql As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cnn_sql.Open()
-            ' There is no ORDER BY, so when several rows have VIGENTE = 1 the one returned is
+            ' There is no ORDER BY, so when several rows have ACTIVO = 1 the one returned is
             ' whichever the server reads first. Returns 0 when no row matches.
-            Using cmd_sql As SqlCommand = New SqlCommand("SELECT REGISTRO FROM LEGAJOS_CONTRATOS WHERE LEGAJO = @LEGAJO AND VIGENTE = 1", cnn_sql)
+            Using cmd_sql As SqlCommand = New SqlCommand("SELECT REGISTRO FROM LEGAJOS_CONTRATOS WHERE LEGAJO = @LEGAJO AND ACTIVO = 1", cnn_sql)
                 cmd_sql.Parameters.AddWithValue("@LEGAJO", legajo)
                 Dim rd_sql As SqlDataReader = cmd_sql.ExecuteReader()
                 If rd_sql.Read Then

@@ -61,7 +61,7 @@ Public Class oLEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO
         Using cmd As New SqlCommand("SELECT COMENTARIOS FROM LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO WHERE LEGAJO = @LEGAJO AND EJERCICIO = @EJERCICIO", cnn)
           cmd.Parameters.AddWithValue("@LEGAJO", legajo)
           cmd.Parameters.AddWithValue("@EJERCICIO", ejercicio)
-          Return cmd.ExecuteScalar().ToString
+          Return Convert.ToString(cmd.ExecuteScalar())
         End Using
       End Using
     End Get

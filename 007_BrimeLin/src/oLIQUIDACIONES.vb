@@ -27,10 +27,11 @@ Public Class oLIQUIDACIONES
 
     Using con As New SqlConnection(CADENA_CONEXION_SQLSERVER())
       con.Open()
+      Dim trs As SqlTransaction = con.BeginTransaction()
 
       ' MAX is NULL when the month has no runs. That case starts numbering at 1; otherwise the
       ' highest number plus one is used (runs 1, 2 and 3 give 4).
-      Using cmd As New SqlCommand("SELECT MAX(LIQUIDACION) FROM LIQUIDACIONES WHERE ANIO = @ANIO AND MES = @MES", con)
+      Using cmd As New SqlCommand("SELECT MAX(LIQUIDACION) FROM LIQUIDACIONES WITH (UPDLOCK, HOLDLOCK) WHERE ANIO = @ANIO AND MES = @MES", con, trs)
         cmd.Parameters.AddWithValue("@ANIO", anio)
         cmd.Parameters.AddWithValue("@MES", mes)
         Dim dr As SqlDataReader = cmd.ExecuteReader()
@@ -51,7 +52,7 @@ Public Class oLIQUIDACIONES
         dr.Close()
       End Using
 
-      Using cmd As New SqlCommand("INSERT INTO LIQUIDACIONES (ANIO, MES, LIQUIDACION, DESCRIPCION, FECHA_LIQUIDACION, TIPO, GRUPO, FECHA_RETENCION, LUGAR_RETENCION, COMENTARIOS, CERRADO, CLASE, DESDE, HASTA, FECHA_PAGO) VALUES (@ANIO, @MES, @LIQUIDACION, @DESCRIPCION, @FECHA_LIQUIDACION, @TIPO, @GRUPO, @FECHA_RETENCION, @LUGAR_RETENCION, @COMENTARIOS, @CERRADO, @CLASE, @DESDE, @HASTA, @FECHA_PAGO)", con)
+      Using cmd As New SqlCommand("INSERT INTO LIQUIDACIONES (ANIO, MES, LIQUIDACION, DESCRIPCION, FECHA_LIQUIDACION, TIPO, GRUPO, FECHA_RETENCION, LUGAR_RETENCION, COMENTARIOS, CERRADO, CLASE, DESDE, HASTA, FECHA_PAGO) VALUES (@ANIO, @MES, @LIQUIDACION, @DESCRIPCION, @FECHA_LIQUIDACION, @TIPO, @GRUPO, @FECHA_RETENCION, @LUGAR_RETENCION, @COMENTARIOS, @CERRADO, @CLASE, @DESDE, @HASTA, @FECHA_PAGO)", con, trs)
         ' Parameters are matched by name, so the order they are added in need not follow the
         ' column list.
         cmd.Parameters.AddWithValue("@anio", anio)
@@ -82,6 +83,7 @@ Public Class oLIQUIDACIONES
         End If
         cmd.ExecuteNonQuery()
       End Using
+      trs.Commit()
       con.Close()
     End Using
 
@@ -109,7 +111,7 @@ Public Class oLIQUIDACIONES
                            ByVal hasta As Date,
                             ByVal fecha_pago As Date)
 
-    Dim oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+    Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER())
     Dim oCommand As New SqlCommand("UPDATE LIQUIDACIONES SET DESCRIPCION = @DESCRIPCION, FECHA_LIQUIDACION = @FECHA_LIQUIDACION, TIPO = @TIPO, GRUPO = @GRUPO, FECHA_RETENCION = @FECHA_RETENCION, LUGAR_RETENCION = @LUGAR_RETENCION, COMENTARIOS = @COMENTARIOS, CERRADO = @CERRADO, CLASE = @CLASE, DESDE = @DESDE, HASTA = @HASTA, FECHA_PAGO = @FECHA_PAGO WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION", oConnection)
     oCommand.Parameters.AddWithValue("@anio", anio)
     oCommand.Parameters.AddWithValue("@mes", mes)
@@ -138,6 +140,7 @@ Public Class oLIQUIDACIONES
     oConnection.Open()
     oCommand.ExecuteNonQuery()
     oConnection.Close()
+    End Using
   End Sub
 
   ''' <summary>
@@ -284,11 +287,10 @@ Public Class oLIQUIDACIONES
         cmd.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
         ' The reader is not closed explicitly here; disposing the connection releases it.
         Dim dr As SqlDataReader = cmd.ExecuteReader()
-        dr.Read()
 
         ' Item finds the column by name, and the lookup falls back to a case-insensitive match, so
         ' the lower-case name resolves. A NULL date comes back as the default Date.
-        If Not IsDBNull(dr.Item("fecha_liquidacion")) Then
+        If dr.Read() AndAlso Not IsDBNull(dr.Item("fecha_liquidacion")) Then
           dReturn = dr.Item("fecha_liquidacion")
         Else
           dReturn = Nothing
@@ -367,7 +369,7 @@ Public Class oLIQUIDACIONES
         cmd.Parameters.AddWithValue("@MES", mes)
         cmd.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
         ' ToString turns a NULL column into an empty string instead of Nothing.
-        sReturn = cmd.ExecuteScalar().ToString
+        sReturn = Convert.ToString(cmd.ExecuteScalar())
 
       End Using
     End Using
@@ -592,7 +594,7 @@ Public Class oLIQUIDACIONES
 
 
         ' ToString turns a NULL address into an empty string.
-        sReturn = cmd.ExecuteScalar.ToString
+        sReturn = Convert.ToString(cmd.ExecuteScalar)
 
       End Using
     End Using

@@ -2,8 +2,8 @@ Imports Melrilia_Tipos_SM.mTipos
 
 ''' <summary>
 ''' Header rows of a bank salary payment list, keyed by ANIO, MES, LIQUIDACION and NUMERO. Every
-''' method opens and disposes its own connection, so no two calls here share a transaction, and a
-''' caller cannot group them into one.
+''' method except DELETE given a transaction opens and disposes its own connection, so those calls
+''' share no transaction, and a caller cannot group them into one.
 ''' </summary>
 Public Class oLIQUIDACIONES_CR_MACRO1
     ''' <summary>
@@ -120,8 +120,9 @@ Public Class oLIQUIDACIONES_CR_MACRO1
     End Sub
     ''' <summary>
     ''' Removes the header first, then every line in LIQUIDACIONES_CR_MACRO2 for the same list. The
-    ''' two deletes run as separate commands on a connection opened here, so each one commits on its
-    ''' own. If the second delete fails, the header is already gone and the lines remain.
+    ''' two deletes run as separate commands. With trs they run on its connection inside that
+    ''' transaction; with Nothing they run on a connection opened here, so each one commits on its
+    ''' own, and if the second delete fails, the header is already gone and the lines remain.
     ''' </summary>
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction,
                              ByVal anio As Int16,
@@ -129,13 +130,14 @@ Public Class oLIQUIDACIONES_CR_MACRO1
                              ByVal liquidacion As Int16,
                              ByVal numero As Int16)
 
-        Using sqlcon As SqlClient.SqlConnection = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            sqlcon.Open()
+        Using sqlconPropia As SqlClient.SqlConnection = If(trs Is Nothing, New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue)), Nothing)
+            If trs Is Nothing Then sqlconPropia.Open()
+            Dim sqlcon As SqlClient.SqlConnection = If(trs Is Nothing, sqlconPropia, trs.Connection)
             Using sqlcom As SqlClient.SqlCommand = New SqlClient.SqlCommand("DELETE LIQUIDACIONES_CR_MACRO1 " &
                                               "WHERE ANIO = @ANIO" &
                                               " AND MES = @MES" &
                                               " AND LIQUIDACION = @LIQUIDACION" &
-                                              " AND NUMERO = @NUMERO", sqlcon)
+                                              " AND NUMERO = @NUMERO", sqlcon, trs)
                 sqlcom.Parameters.AddWithValue("@ANIO", anio)
                 sqlcom.Parameters.AddWithValue("@MES", mes)
                 sqlcom.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
@@ -149,7 +151,7 @@ Public Class oLIQUIDACIONES_CR_MACRO1
                                         "WHERE ANIO = @ANIO" &
                                         " AND MES = @MES" &
                                         " AND LIQUIDACION = @LIQUIDACION" &
-                                        " AND NUMERO = @NUMERO", sqlcon)
+                                        " AND NUMERO = @NUMERO", sqlcon, trs)
                 sqlcomM2.Parameters.AddWithValue("@ANIO", anio)
                 sqlcomM2.Parameters.AddWithValue("@MES", mes)
                 sqlcomM2.Parameters.AddWithValue("@LIQUIDACION", liquidacion)

@@ -7,13 +7,15 @@ Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD
     ''' </summary>
     Public Shared Function EXISTE(anio As Short, mes As Short, liquidacion As Short, legajo As Long, codigo As Integer) As Boolean
         Dim cant As Long
-        Dim cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-        Dim cmd As New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD" &
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cmd As New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD" &
                                   " WHERE ANIO = " & CStr(anio) & " AND MES = " & CStr(mes) & " AND LIQUIDACION = " & CStr(liquidacion) &
                                   " AND LEGAJO = " & legajo & " AND CODIGO = " & codigo, cn)
         cn.Open()
         cant = CLng(cmd.ExecuteScalar())
         cn.Close()
+        End Using
+        End Using
         Return (cant > 0)
     End Function
     Public Shared Sub INSERT(trs As SqlTransaction, anio As Short, mes As Short, liquidacion As Short, legajo As Long, codigo As Integer,

@@ -6,7 +6,7 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 	''' This counts on a separate connection outside any caller transaction. Zero rows give False.
 	''' </summary>
 	Public Shared Function EXISTE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO(anio As Short, mes As Short, liquidacion As Short, legajo As Long, codigo As Integer) As Boolean
-		Dim cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+		Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 		Dim cm As New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO AND CODIGO = @CODIGO", cn)
 		cm.Parameters.AddWithValue("@ANIO", anio)
 		cm.Parameters.AddWithValue("@MES", mes)
@@ -18,6 +18,7 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 		resultado = CType(cm.ExecuteScalar, Long)
 		cn.Close()
 		Return resultado > 0
+		End Using
 	End Function
 	''' <summary>
 	''' The insert runs on trs.Connection within trs, so trs must not be Nothing, and the row is

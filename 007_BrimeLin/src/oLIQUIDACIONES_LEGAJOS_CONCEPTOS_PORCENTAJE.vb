@@ -47,8 +47,8 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 	''' returns True.
 	''' </summary>
 	Public Shared Function EXISTE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE(anio As Short, mes As Short, liquidacion As Short, legajo As Long, codigo As Integer) As Boolean
-		Dim cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-		Dim cm As New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO AND CODIGO = @CODIGO", cn)
+		Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+		Using cm As New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO AND CODIGO = @CODIGO", cn)
 		cm.Parameters.AddWithValue("@ANIO", anio)
 		cm.Parameters.AddWithValue("@MES", mes)
 		cm.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
@@ -59,6 +59,8 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 		resultado = CType(cm.ExecuteScalar, Long)
 		cn.Close()
 		Return resultado > 0
+		End Using
+		End Using
 	End Function
 	''' <summary>
 	''' This deletes on the full key within trs, so a rollback restores the entry. A missing key is

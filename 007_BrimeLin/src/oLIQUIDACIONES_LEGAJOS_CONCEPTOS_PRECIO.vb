@@ -7,7 +7,7 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 	''' row matches all five key columns.
 	''' </summary>
 	Public Shared Function EXISTE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO(anio As Short, mes As Short, liquidacion As Short, legajo As Long, codigo As Integer) As Boolean
-		Dim cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+		Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
 		Dim cm As New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO AND CODIGO = @CODIGO", cn)
 		cm.Parameters.AddWithValue("@ANIO", anio)
 		cm.Parameters.AddWithValue("@MES", mes)
@@ -19,6 +19,7 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 		resultado = CType(cm.ExecuteScalar, Long)
 		cn.Close()
 		Return resultado > 0
+		End Using
 	End Function
 	''' <summary>
 	''' This must run inside an open trs, and the insert persists only when the caller commits.

@@ -15,8 +15,11 @@ Partial Public Class oLIQUIDACIONES_LEGAJOS_CONCEPTOS
 		cm.Parameters.AddWithValue("@CODIGO", codigo)
 		Dim resultado As Long
 		cn.Open()
-		resultado = CType(cm.ExecuteScalar, Long)
-		cn.Close()
+		Try
+			resultado = CType(cm.ExecuteScalar, Long)
+		Finally
+			cn.Close()
+		End Try
 		Return resultado > 0
 	End Function
 	''' <summary>

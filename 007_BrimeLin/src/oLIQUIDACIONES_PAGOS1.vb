@@ -48,18 +48,16 @@ Public Class oLIQUIDACIONES_PAGOS1
 
     ''' <summary>
     ''' Deletes the header first, then every employee row of the batch. Both statements run on the
-    ''' connection this method opens and commit one at a time.
+    ''' caller's transaction and commit or roll back with it.
     ''' </summary>
     Public Shared Sub DELETE(trs As SqlTransaction, anio As Short, mes As Short, liquidacion As Short, numero As Short)
-        Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cnn.Open()
-            Using cmd As New SqlCommand("DELETE LIQUIDACIONES_PAGOS1 WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND NUMERO = " & numero, cnn)
+        Dim cnn As SqlConnection = trs.Connection
+            Using cmd As New SqlCommand("DELETE LIQUIDACIONES_PAGOS1 WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND NUMERO = " & numero, cnn, trs)
                 cmd.ExecuteNonQuery()
             End Using
-            Using cmd As New SqlCommand("DELETE LIQUIDACIONES_PAGOS2 WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND NUMERO = " & numero, cnn)
+            Using cmd As New SqlCommand("DELETE LIQUIDACIONES_PAGOS2 WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND NUMERO = " & numero, cnn, trs)
                 cmd.ExecuteNonQuery()
             End Using
-        End Using
     End Sub
 
     Public Shared Function EXISTE(anio As Short, mes As Short, liquidacion As Short, numero As Short) As Boolean

@@ -208,6 +208,7 @@ Public Class frmMovimientosPagosVentanilla
                             Using TR As SqlClient.SqlTransaction = CN.BeginTransaction
                                 Try
                                     oLIQUIDACIONES_PAGOS1.DELETE(TR, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Int16.Parse(lv.SelectedItems(0).SubItems(1).Text))
+                                    TR.Commit()
                                 Catch EX As Exception
                                     Try
                                         TR.Rollback()

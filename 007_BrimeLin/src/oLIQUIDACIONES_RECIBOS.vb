@@ -493,8 +493,8 @@ Public Class oLIQUIDACIONES_RECIBOS
             cnn.Open()
 
             ' Adds NETO over every liquidacion of the month. With no receipts, SUM yields
-            ' NULL, which cannot be converted to Decimal and throws.
-            Using cmd As New SqlCommand("SELECT SUM(NETO) FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LEGAJO = " & legajo, cnn)
+            ' NULL, which ISNULL turns into 0.
+            Using cmd As New SqlCommand("SELECT ISNULL(SUM(NETO), 0) FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LEGAJO = " & legajo, cnn)
                 resultado = cmd.ExecuteScalar
             End Using
         End Using

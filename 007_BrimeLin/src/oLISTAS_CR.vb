@@ -59,14 +59,16 @@ Public Class oLISTAS_CR
 
 
     Public Shared Function SELECT_DESCRIPCION(codigo As Short) As String
-        Dim cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-        Dim cm As New SqlCommand("SELECT DESCRIPCION FROM LISTAS_CR WHERE CODIGO = @CODIGO", cn)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using cm As New SqlCommand("SELECT DESCRIPCION FROM LISTAS_CR WHERE CODIGO = @CODIGO", cn)
         cm.Parameters.AddWithValue("@CODIGO", codigo)
         cn.Open()
         ' ExecuteScalar gives Nothing when no row has this CODIGO, and the function then returns
         ' Nothing.
         SELECT_DESCRIPCION = cm.ExecuteScalar
         cn.Close()
+        End Using
+        End Using
     End Function
 
     Public Shared Function FormatCodigoCategoria(codigo As String) As String

@@ -129,18 +129,14 @@ Public Class oSEGURIDAD_MODULOS
             cmd.Parameters.AddWithValue("@MODULO", modulo)
             cmd.ExecuteNonQuery()
         End Using
-        ' This delete runs on a separate connection, not on trs. It takes effect on its own,
-        ' whether or not trs later commits.
-        Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cnn.Open()
-            ' DELETE without FROM is valid T-SQL. It removes the permission rows of every group
-            ' for this module.
-            Using cmd As New SqlCommand("DELETE SEGURIDAD_PERMISOS WHERE SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO", cnn)
-                cmd.Parameters.AddWithValue("@SISTEMA", sistema)
-                cmd.Parameters.AddWithValue("@MENU", menu)
-                cmd.Parameters.AddWithValue("@MODULO", modulo)
-                cmd.ExecuteNonQuery()
-            End Using
+        ' This delete runs on trs, so it commits or rolls back together with the module row.
+        ' DELETE without FROM is valid T-SQL. It removes the permission rows of every group
+        ' for this module.
+        Using cmd As New SqlCommand("DELETE SEGURIDAD_PERMISOS WHERE SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO", trs.Connection, trs)
+            cmd.Parameters.AddWithValue("@SISTEMA", sistema)
+            cmd.Parameters.AddWithValue("@MENU", menu)
+            cmd.Parameters.AddWithValue("@MODULO", modulo)
+            cmd.ExecuteNonQuery()
         End Using
     End Sub
 End Class

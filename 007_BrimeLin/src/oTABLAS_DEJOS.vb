@@ -25,8 +25,11 @@ Public Class oTABLAS_DEJOS
         Dim comando As New SqlCommand("SELECT [DESC] FROM TAB_PORC WHERE CODIGO = @CODIGO", adaptador)
         comando.Parameters.AddWithValue("@CODIGO", codigo)
         adaptador.Open()
-        DESC = comando.ExecuteScalar
-        adaptador.Close()
+        Try
+            DESC = comando.ExecuteScalar
+        Finally
+            adaptador.Close()
+        End Try
     End Function
 
 End Class

@@ -36,7 +36,7 @@ Public Class oTIPOS_CONCEPTO_TC
         End Using
     End Sub
 
-    Public Shared Function SELECT_DESCRIPCION(tipo As mTipos.TiposBajaENUM) As String
+    Public Shared Function SELECT_DESCRIPCION(tipo As mTipos.TiposConceptoTCENUM) As String
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
             Using cmd As New SqlCommand("SELECT DESCRIPCION FROM TIPOS_CONCEPTO_TC WHERE TIPO = @TIPO", cnn)

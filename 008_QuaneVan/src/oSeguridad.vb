@@ -39,6 +39,7 @@ Public Class oSeguridad
                 Else
                     ' Cancelling leaves the loop with Ok still False, and this is the only way
                     ' Login returns False without an exception.
+                    f.Dispose()
                     Exit While
                 End If
 

@@ -17,7 +17,12 @@ Public Class frmBuscarFuncionDejos2
 
 #Region " FORM events "
 
+    Private Sub frmBuscarFuncionDejos2_VisibleChanged(sender As Object, e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then Cancelado = True
+    End Sub
+
     Private Sub cmdAceptar_Click(sender As Object, e As System.EventArgs) Handles cmdAceptar.Click
+        If dg.CurrentRow Is Nothing Then Return
         Cancelado = False
         ' The code is in the first column and must fit Int16.
         Codigo = Int16.Parse(dg.CurrentRow.Cells(0).Value.ToString)

@@ -19,15 +19,17 @@ Public Class frmBuscarRangosSituacion
         ' Cleared first, because an empty description is what cmdAceptar reads as a nonexistent
         ' code.
         txtDescripcion_desde.Text = ""
-        If (IsNumeric(txtCodigo_desde.Text)) Then
-            txtDescripcion_desde.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(Short.Parse(txtCodigo_desde.Text))
+        Dim codigo As Short
+        If (Short.TryParse(txtCodigo_desde.Text, codigo)) Then
+            txtDescripcion_desde.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(codigo)
         End If
     End Sub
 
     Private Sub txtCodigo_hasta_LostFocus(sender As Object, e As System.EventArgs) Handles txtCodigo_hasta.LostFocus
         txtDescripcion_hasta.Text = ""
-        If (IsNumeric(txtCodigo_hasta.Text)) Then
-            txtDescripcion_hasta.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(Short.Parse(txtCodigo_hasta.Text))
+        Dim codigo As Short
+        If (Short.TryParse(txtCodigo_hasta.Text, codigo)) Then
+            txtDescripcion_hasta.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(codigo)
         End If
 
     End Sub

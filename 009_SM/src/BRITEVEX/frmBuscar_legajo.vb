@@ -177,16 +177,16 @@ Public Class frmBuscar_legajo
         ' "12345678" + "9" = "20123456789". There is only a leading %, so the stored CUIL must end
         ' with these digits.
         If txtCuil.Text <> "  -        -" Then Folder += " AND CUIL LIKE '%" + Strings.Left(txtCuil.Text, 2) + Mid(txtCuil.Text, 4, 8) + Strings.Right(txtCuil.Text, 1) + "'"
-        If txtCodigo_situacion_revista.Text <> "" Then Folder += " AND DESCRIPCION_TIPO_SITUACION_REVISTA LIKE '%" & EscaparFiltro(txtCodigo_situacion_revista.Text) & "%'"
+        If txtCodigo_situacion_revista.Text <> "" Then Folder += " AND DESCRIPCION_SITUACION_REVISTA LIKE '%" & EscaparFiltro(txtCodigo_situacion_revista.Text) & "%'"
         If txtCodigo_condicion.Text <> "" Then Folder += " AND DESCRIPCION_CONDICION LIKE '%" & EscaparFiltro(txtCodigo_condicion.Text) & "%'"
         If txtFuncion.Text <> "" Then Folder += " AND FUNCION LIKE '%" & EscaparFiltro(txtFuncion.Text) & "%'"
         If txtCodigo_categoria.Text <> "" Then Folder += " AND DESCRIPCION_CATEGORIA LIKE '%" & EscaparFiltro(txtCodigo_categoria.Text) & "%'"
 
-        ' Dates are sent as yyyyMMdd text, so 15/03/2020 becomes '20200315'.
-        If Ingreso_desde <> Nothing Then Folder += " AND FECHA_INGRESO >= '" & Format(Ingreso_desde, "yyyyMMdd") & "'"
-        If Ingreso_hasta <> Nothing Then Folder += " AND FECHA_INGRESO <= '" & Format(Ingreso_hasta, "yyyyMMdd") & "'"
-        If Egreso_desde <> Nothing Then Folder += " AND FECHA_EGRESO >= '" & Format(Egreso_desde, "yyyyMMdd") & "'"
-        If Egreso_hasta <> Nothing Then Folder += " AND FECHA_EGRESO <= '" & Format(Egreso_hasta, "yyyyMMdd") & "'"
+        ' Dates are sent as yyyy-MM-dd text, so 15/03/2020 becomes '2020-03-15'.
+        If Ingreso_desde <> Nothing Then Folder += " AND INGRESO >= '" & Format(Ingreso_desde, "yyyy-MM-dd") & "'"
+        If Ingreso_hasta <> Nothing Then Folder += " AND INGRESO <= '" & Format(Ingreso_hasta, "yyyy-MM-dd") & "'"
+        If Egreso_desde <> Nothing Then Folder += " AND EGRESO >= '" & Format(Egreso_desde, "yyyy-MM-dd") & "'"
+        If Egreso_hasta <> Nothing Then Folder += " AND EGRESO <= '" & Format(Egreso_hasta, "yyyy-MM-dd") & "'"
 
         ' AND binds tighter than OR here, and the check boxes become constants. Only Activos
         ' checked gives "ACTIVO = 1 AND 1 = 1 OR ACTIVO = 0 AND 1 = 0", so only active rows. When

@@ -95,11 +95,25 @@ Public Class frmBuscar_prestadores
         ' Single quotes are doubled so the filter expression stays valid; O'HARA becomes
         ' TEXTO_BUSCAR LIKE '%O''HARA%'. Empty text gives LIKE '%%', which shows every row whose
         ' TEXTO_BUSCAR is not null.
-        Dim F As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim F As String = "TEXTO_BUSCAR LIKE '%" & EscaparLike(txtBuscar.Text) & "%'"
 
         bsREGISTROS.Filter = F
 
     End Sub
+
+    Private Function EscaparLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            ElseIf c = "'"c Then
+                sb.Append("''")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
 
     Private Sub chkActivos_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Filtro()

@@ -63,8 +63,9 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
             Return False
         End If
 
-        ' The existence check below runs only after the code text passes IsNumeric.
-        If Not IsNumeric(Me.txtCodigo.Text) Then
+        ' The existence check below runs only after the code text parses as an Integer.
+        Dim codigoValido As Integer
+        If Not Integer.TryParse(Me.txtCodigo.Text, codigoValido) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo.Focus()
             Return False
@@ -192,6 +193,11 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         '   valida datos
         '
         If Not ValidaDatos() Then Exit Sub
+
+        If Me.dgActivo.CurrentRow Is Nothing Then
+            MessageBox.Show("No ha seleccionado el/los legajos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         With frmLegajosConceptosMensualesPorCodigoActivo
             .anio = GetAnioPeriodo(Me.txtPeriodo.Text)

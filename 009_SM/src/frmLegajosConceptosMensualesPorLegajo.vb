@@ -161,7 +161,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         Limpiar()
 
         ' The name is looked up only when the text is numeric.
-        If IsNumeric(txtLegajo.Text) Then
+        If Long.TryParse(txtLegajo.Text, Nothing) Then
             Me.txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(Long.Parse(Me.txtLegajo.Text))
         End If
     End Sub
@@ -186,7 +186,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         Limpiar()
         Me.txtDescripcion.Text = ""
 
-        If IsNumeric(Me.txtCodigo.Text) Then
+        If Integer.TryParse(Me.txtCodigo.Text, Nothing) Then
             Me.txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(Me.txtCodigo.Text))
             FillActivo()
             FillImporte()

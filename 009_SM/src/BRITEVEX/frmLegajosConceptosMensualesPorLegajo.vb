@@ -275,7 +275,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
         If ValidaDatos() = False Then Exit Sub
 
-        If IsNothing(dgImporte.CurrentRow) = True Then
+        If IsNothing(dgImporte.CurrentRow) = True OrElse dgImporte.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -308,8 +308,13 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
                 ' Months between the two ends, counted inclusively: from month 11 of one year to
                 ' month 2 of the next, DateDiff gives 3 and total is 4. If Hasta is earlier than
-                ' Desde, total is zero or less and the loop updates nothing.
+                ' Desde, the range is counted from Hasta up to Desde instead.
                 total = DateDiff(DateInterval.Month, DateSerial(AnioDesde, MesDesde, 1), DateSerial(AnioHasta, MesHasta, 1)) + 1
+                If total < 1 Then
+                    AnioDesde = AnioHasta
+                    MesDesde = MesHasta
+                    total = 2 - total
+                End If
 
                 Try
                     For i As Integer = 1 To total
@@ -363,7 +368,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
         If ValidaDatos() = False Then Exit Sub
 
-        If IsNothing(dgCantidad.CurrentRow) = True Then
+        If IsNothing(dgCantidad.CurrentRow) = True OrElse dgCantidad.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -390,6 +395,11 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                     MesHasta = GetMesPeriodo(.txtHasta.Text)
 
                     total = DateDiff(DateInterval.Month, DateSerial(AnioDesde, MesDesde, 1), DateSerial(AnioHasta, MesHasta, 1)) + 1
+                    If total < 1 Then
+                        AnioDesde = AnioHasta
+                        MesDesde = MesHasta
+                        total = 2 - total
+                    End If
 
                     For i As Integer = 1 To total
                         Dim nuevoAnio As Short

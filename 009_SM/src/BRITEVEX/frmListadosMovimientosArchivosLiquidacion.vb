@@ -15,6 +15,7 @@ Imports Fenix_Mensajes_Pantalla
 ''' </summary>
 Public Class frmListadosMovimientosArchivosLiquidacion
   Dim periodo_mostrado As String = ""
+  Dim periodo_valido As Boolean = False
 
   ''' <summary>
   ''' FolderBrowserDlg is declared in the designer but never created there, so it is built here.
@@ -80,6 +81,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
   ''' </summary>
   Private Sub ExportarToolStripButton_Click(sender As Object, e As System.EventArgs) Handles ExportarToolStripButton.Click
     Mostrar()
+    If Not periodo_valido Then Exit Sub
     If oPARAMETROS.SELECT_PARAMETROS_FORMATO_RECIBO() = 0 Then
       MessageBox.Show("Configure el formato que se debe utilizar por Archivos->Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
@@ -108,8 +110,8 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     RPT.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
     RPT.SetParameterValue("DIRECCION_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_DIRECCION())
     RPT.SetParameterValue("CUIT_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_CUIT())
-    RPT.SetParameterValue("ANIO", ANIO_ACTIVADO)
-    RPT.SetParameterValue("MES", MES_ACTIVADO)
+    RPT.SetParameterValue("ANIO", GetAnioPeriodo(txtPeriodo.Text))
+    RPT.SetParameterValue("MES", GetMesPeriodo(txtPeriodo.Text))
     RPT.SetParameterValue("LIQUIDACION", GetLiquidacionPeriodo(txtPeriodo.Text))
 
     Dim DiskFileDestinationOptions As New DiskFileDestinationOptions
@@ -122,9 +124,12 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     ExportOptions.ExportFormatType = ExportFormatType.PortableDocFormat
     ExportOptions.DestinationOptions = DiskFileDestinationOptions
     ExportOptions.FormatOptions = PdfRtfWordFormatOptions
-    RPT.Export()
-    ' Close releases the report document before the next one is built.
-    RPT.Close()
+    Try
+      RPT.Export()
+    Finally
+      ' Close releases the report document before the next one is built.
+      RPT.Close()
+    End Try
 
     Dim RPT2 As New crTotalesGeneralesLiquidacion
     RPT2.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
@@ -145,8 +150,11 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     ExportOptions2.ExportFormatType = ExportFormatType.PortableDocFormat
     ExportOptions2.DestinationOptions = DiskFileDestinationOptions
     ExportOptions2.FormatOptions = PdfRtfWordFormatOptions
-    RPT2.Export()
-    RPT2.Close()
+    Try
+      RPT2.Export()
+    Finally
+      RPT2.Close()
+    End Try
   End Sub
 
   ''' <summary>
@@ -178,8 +186,11 @@ Public Class frmListadosMovimientosArchivosLiquidacion
       ExportOptions2.ExportFormatType = ExportFormatType.PortableDocFormat
       ExportOptions2.DestinationOptions = DiskFileDestinationOptions
       ExportOptions2.FormatOptions = PdfRtfWordFormatOptions
-      RPT2.Export()
-      RPT2.Close()
+      Try
+        RPT2.Export()
+      Finally
+        RPT2.Close()
+      End Try
 
     End If
   End Sub
@@ -200,8 +211,11 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     ExportOptions2.ExportFormatType = ExportFormatType.PortableDocFormat
     ExportOptions2.DestinationOptions = DiskFileDestinationOptions
     ExportOptions2.FormatOptions = PdfRtfWordFormatOptions
-    RPT2.Export()
-    RPT2.Close()
+    Try
+      RPT2.Export()
+    Finally
+      RPT2.Close()
+    End Try
   End Sub
 
   Private Sub GenerarMaestroLiquidacionPDFs(ByVal PathArchivos As String)
@@ -216,8 +230,11 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     ExportOptions2.ExportFormatType = ExportFormatType.PortableDocFormat
     ExportOptions2.DestinationOptions = DiskFileDestinationOptions
     ExportOptions2.FormatOptions = PdfRtfWordFormatOptions
-    RPT2.Export()
-    RPT2.Close()
+    Try
+      RPT2.Export()
+    Finally
+      RPT2.Close()
+    End Try
   End Sub
 
   ''' <summary>
@@ -247,8 +264,11 @@ Public Class frmListadosMovimientosArchivosLiquidacion
       ExportOptions2.ExportFormatType = ExportFormatType.PortableDocFormat
       ExportOptions2.DestinationOptions = DiskFileDestinationOptions
       ExportOptions2.FormatOptions = PdfRtfWordFormatOptions
-      RPT2.Export()
-      RPT2.Close()
+      Try
+        RPT2.Export()
+      Finally
+        RPT2.Close()
+      End Try
     End If
   End Sub
 
@@ -296,8 +316,11 @@ Public Class frmListadosMovimientosArchivosLiquidacion
           ExportOptions2.ExportFormatType = ExportFormatType.PortableDocFormat
           ExportOptions2.DestinationOptions = DiskFileDestinationOptions
           ExportOptions2.FormatOptions = PdfRtfWordFormatOptions
-          RPT.Export()
-          RPT.Close()
+          Try
+            RPT.Export()
+          Finally
+            RPT.Close()
+          End Try
         Next
       End Using
     End Using
@@ -313,6 +336,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
   ''' </summary>
   Private Sub MailToolStripButton1_Click(sender As Object, e As EventArgs) Handles MailToolStripButton1.Click
     Mostrar()
+    If Not periodo_valido Then Exit Sub
     If oPARAMETROS.SELECT_PARAMETROS_FORMATO_RECIBO() = 0 Then
       MessageBox.Show("Configure el formato que se debe utilizar por Archivos->Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
@@ -436,9 +460,12 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     Catch ex As Exception
       Dim sintaxis As String = ""
       oMessageBox.MostrarExepcion("Error durante el procesamiento...", "CONTABILIDAD > EXPORTAR", ex, sintaxis)
+      Me.Cursor = Cursors.Default
+      ProgresoToolStripProgressBar.Visible = False
+      ProgresoStatusStrip1.Visible = False
       Return False
     End Try
-    ' The progress UI and cursor are restored only on this success path.
+    ' The progress UI and cursor are restored on this success path as well as after a failure.
     ProcesoToolStripStatusLabel2.Text = ""
     Me.Cursor = Cursors.Default
     ProgresoToolStripProgressBar.Visible = False
@@ -448,9 +475,10 @@ Public Class frmListadosMovimientosArchivosLiquidacion
 
   ''' <summary>
   ''' Validates the period text and checks that the liquidation exists in LIQUIDACIONES. Either
-  ''' failure is reported to the user or just exits. Nothing is returned to the caller.
+  ''' failure is reported to the user or just exits. periodo_valido tells the callers whether both passed.
   ''' </summary>
   Private Sub Mostrar()
+    periodo_valido = False
     If PeriodoOk(txtPeriodo.Text) = False Then
       Exit Sub
     Else
@@ -468,6 +496,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
         MessageBox.Show("No se encontraron movimientos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Exit Sub
       End If
+      periodo_valido = True
       ' Focuses the period box and sends TAB so focus moves on to the next control.
       txtPeriodo.Focus()
       SendKeys.Send("{TAB}")

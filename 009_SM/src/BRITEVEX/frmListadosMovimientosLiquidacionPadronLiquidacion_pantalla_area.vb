@@ -12,6 +12,7 @@ Public Class frmListadosMovimientosLiquidacionPadronLiquidacion_pantalla_area
         ' so the grid is emptied first and stays empty while nothing is selected.
         dg.DataSource = Nothing
         If lv.SelectedItems.Count = 0 Then
+            RegistrosToolStripStatusLabel.Text = "Registros: 0"
             Exit Sub
         End If
         Dim lvw As ListViewItem

@@ -97,8 +97,9 @@ Public Class frmMovimientosF572DeduccionesGenerales
                     .txtDomicilio.Text = dg.CurrentRow.Cells.Item("dgcDomicilio").Value.ToString
                     ' Written as plain "0.00" text so that Decimal.Parse can read it back on save.
                     .txtMonto.Text = Format(CDec(dg.CurrentRow.Cells.Item("dgcMonto").Value), "0.00")
-                    ' CDate reads this text back on save using the current culture.
-                    .txtFecha.Text = Format(CDate(dg.CurrentRow.Cells.Item("dgcFecha").Value), "dd/MM/yyyy")
+                    ' CDate reads this text back on save using the current culture, so day and
+                    ' month are written in that culture's order, two digits each to fit the mask.
+                    .txtFecha.Text = Format(CDate(dg.CurrentRow.Cells.Item("dgcFecha").Value), If(Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.StartsWith("M"), "MM/dd/yyyy", "dd/MM/yyyy"))
                     .txtComentarios.Text = dg.CurrentRow.Cells.Item("dgcComentarios").Value.ToString
                     .ShowDialog()
                     If Not .cancelado Then

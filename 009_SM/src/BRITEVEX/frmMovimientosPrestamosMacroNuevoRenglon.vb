@@ -162,9 +162,10 @@ Public Class frmMovimientosPrestamosMacroNuevoRenglon
     End Sub
 
     Private Sub txtLegajo_pagador1_LostFocus(sender As Object, e As EventArgs) Handles txtLegajo_pagador1.LostFocus
+        Dim legajo As Long
         txtLegajo_pagador2.Text = ""
-        If IsNumeric(txtLegajo_pagador1.Text) Then
-            txtLegajo_pagador2.Text = oLEGAJOS.SELECT_NOMBRE(Long.Parse(txtLegajo_pagador1.Text))
+        If Long.TryParse(txtLegajo_pagador1.Text, legajo) Then
+            txtLegajo_pagador2.Text = oLEGAJOS.SELECT_NOMBRE(legajo)
         End If
     End Sub
 

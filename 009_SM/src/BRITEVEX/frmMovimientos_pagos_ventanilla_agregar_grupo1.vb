@@ -314,7 +314,7 @@ Public Class frmMovimientos_pagos_ventanilla_agregar_grupo1
 
 
     Private Sub txtDescripcion_grupo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDescripcion_grupo.KeyPress
-        KeyPressed(e, KeyPressedEnum.Entero)
+        KeyPressed(e, KeyPressedEnum.Otros)
     End Sub
 
     Private Sub cmdBuscarAreaDesde_Click(sender As Object, e As EventArgs) Handles cmdBuscarAreaDesde.Click

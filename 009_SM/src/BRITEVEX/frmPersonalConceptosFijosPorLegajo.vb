@@ -411,7 +411,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
     End Sub
 
     Private Sub txtLegajo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLegajo.KeyPress
-        ' KeyPress is not raised for pasted text, so the entry is still tested with IsNumeric
+        ' KeyPress is not raised for pasted text, so the entry is still tested with Long.TryParse
         ' before it is used.
         KeyPressed(e, KeyPressedEnum.Entero)
     End Sub
@@ -421,7 +421,8 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
         ' grids empty instead of still showing the previous employee's items.
         Limpiar()
         txtNombre.Text = ""
-        If IsNumeric(txtLegajo.Text) Then
+        Dim legajo As Long
+        If Long.TryParse(txtLegajo.Text, legajo) Then
             ' This runs on every focus loss, even when the number has not changed, so the name and
             ' all eight tables are fetched again each time.
             txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(Long.Parse(txtLegajo.Text))
@@ -445,7 +446,8 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
 
         ' Empty text is not numeric, so it stops here with "Legajo inválido." before any lookup is
         ' made.
-        If Not IsNumeric(txtLegajo.Text) Then
+        Dim legajo As Long
+        If Not Long.TryParse(txtLegajo.Text, legajo) Then
             MessageBox.Show("Legajo inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()
             ValidaDatos = False

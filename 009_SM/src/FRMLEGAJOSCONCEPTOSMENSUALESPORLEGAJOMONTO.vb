@@ -29,6 +29,11 @@ Public Class frmLegajosConceptosMensualesPorLegajoMonto
             txtDesde.Focus()
             Exit Sub
         End If
+        If txtDesde.Enabled AndAlso (Not PeriodoOk(txtHasta.Text) OrElse txtHasta.Text < txtDesde.Text) Then
+            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtHasta.Focus()
+            Exit Sub
+        End If
         If Not IsNumeric(txtMonto.Text) Then
             MessageBox.Show("No es un valor válido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtMonto.Focus()
@@ -41,6 +46,10 @@ Public Class frmLegajosConceptosMensualesPorLegajoMonto
         Dim hastaM As Short
         '
         If txtDesde.Enabled Then
+            desdeA = GetAnioPeriodo(txtDesde.Text)
+            desdeM = GetMesPeriodo(txtDesde.Text)
+            hastaA = GetAnioPeriodo(txtHasta.Text)
+            hastaM = GetMesPeriodo(txtHasta.Text)
             ' Both ends count: from 2023/11 to 2024/02 DateDiff gives 3, plus 1 makes 4 months.
             Dim cantMeses As Short = DateDiff(Microsoft.VisualBasic.DateInterval.Month, DateSerial(desdeA, desdeM, 1), DateSerial(hastaA, hastaM, 1)) + 1
             For i As Int16 = 1 To cantMeses

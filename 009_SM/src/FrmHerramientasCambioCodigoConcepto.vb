@@ -75,6 +75,7 @@ Public Class frmHerramientasCambioCodigoConcepto
 
         Me.Cursor = Cursors.WaitCursor
 
+        Try
         Using dbase As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             dbase.Open()
 
@@ -109,6 +110,15 @@ Public Class frmHerramientasCambioCodigoConcepto
             sdt.Commit()
 
         End Using
+        Catch ex As Exception
+            ' Closing the connection without a commit rolls the transaction back, so no item stays ticked.
+            For Each l As ListViewItem In lv.Items
+                l.Checked = False
+            Next
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         Me.Cursor = Cursors.Default
 

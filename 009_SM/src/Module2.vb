@@ -62,7 +62,7 @@ Module Module2
         Centenas(7) = "setecientos"
         Centenas(8) = "ochocientos"
         Centenas(9) = "novecientos"
-        Sep_Decimal = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+        Sep_Decimal = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         ' Rounds to two decimals. For example, 1234.5 becomes "1234.50", giving "mil doscientos
         ' treinta y cuatro con 50/100 .-".
         SDecimal = Format(Numero, "0.00")

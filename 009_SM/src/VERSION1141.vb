@@ -50,7 +50,7 @@ Module VERSION1141
         'TOPES DEDUCCIONES
         '*****************************************************************************************
         For MES As Integer = 1 To 12
-            oGANANCIAS_TOPES_DEDUCCIONES.INSERT(trs, "2023/" & Format(MES, "00"), 5, 5, ((24000D / 12) * MES), ((996.12D / 12) * MES), 20000, ((252564.84D / 12) * MES))
+            oGANANCIAS_TOPES_DEDUCCIONES.INSERT(trs, "2024/" & Format(MES, "00"), 5, 5, ((24000D / 12) * MES), ((996.12D / 12) * MES), 20000, ((252564.84D / 12) * MES))
         Next
 
         'Escala ART. 90 LCT Anual

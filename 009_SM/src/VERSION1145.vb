@@ -12,7 +12,7 @@ Module VERSION1145
     Public Sub ACTUALIZA1145(ByVal trs As SqlTransaction)
 
         Dim _VERSION As Integer = 1145
-        Dim _FECHA As New Date(2024, 1, 27)
+        Dim _FECHA As New Date(2025, 1, 27)
         Dim _NOTA As String = "Nueva tabla de trampos de imposición 2025."
 
         'Generacion de tablas y actualizaciones previas

@@ -216,6 +216,8 @@ Public Class cPlantillaLiquidacionXLSX
         If CampoGroupOrderBy <> "" Then CampoGroupOrderBy = Left(CampoGroupOrderBy, CampoGroupOrderBy.Length - 2)
 
         Try
+
+        Try
             ' Rows are sorted by group first, then by order, so each group's rows are
             ' consecutive. The loop below opens a new sheet at every change of group value, so
             ' a group that was not consecutive would come back as a second sheet with the same
@@ -305,9 +307,11 @@ Public Class cPlantillaLiquidacionXLSX
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        xlWorkBook.Close()
-        xlXLSX.Quit()
-        xlXLSX = Nothing
+        Finally
+            xlWorkBook.Close(False)
+            xlXLSX.Quit()
+            xlXLSX = Nothing
+        End Try
 
     End Sub
 
@@ -322,7 +326,7 @@ Public Class cPlantillaLiquidacionXLSX
                 ' The row after the last data row gets a SUM running from renglon rows up to
                 ' the row above it. Example: headers in row 9 and 5 data rows (10 to 14) put
                 ' the total in row 15, referencing R[-5]C to R[-1]C, which is rows 10 to 14.
-                xlSheet.Range(xlSheet.Cells(fila_titulos + renglon + 1, i + 1), xlSheet.Cells(fila_titulos + renglon + 1, i + 1)).FormulaR1C1 = "=SUM(R[-" + CType(renglon, String) + "]C:R[-1]C"
+                xlSheet.Range(xlSheet.Cells(fila_titulos + renglon + 1, i + 1), xlSheet.Cells(fila_titulos + renglon + 1, i + 1)).FormulaR1C1 = "=SUM(R[-" + CType(renglon, String) + "]C:R[-1]C)"
             End If
         Next
         ' renglon is ByRef. When any column totals, callers count the totals row as one more

@@ -231,6 +231,8 @@ Public Class cPlantillaSumarizadoXLSX
 
         m_ExcelWorkbook = m_ExcelApp.Workbooks.Add
 
+        Try
+
 
         Dim renglon As Integer = 0
         Dim fila_titulos As Integer = 0
@@ -306,7 +308,7 @@ Public Class cPlantillaSumarizadoXLSX
                             GrabarXLSX_CalcularTotalesFila(m_ExcelWorksheet, dtDatosColumna, fila_titulos, renglon, totaliza_filas)
                         End If
 
-                        GrabarXLSX_Formateo(m_ExcelWorksheet, dtOutput, dtDatosColumna, fila_titulos, renglon, totaliza_columnas, totales_fila)
+                        GrabarXLSX_Formateo(m_ExcelWorksheet, dtOutput, dtDatosColumna, fila_titulos, renglon, totaliza_columnas, totaliza_filas)
 
 
                         n += 1
@@ -381,8 +383,10 @@ Public Class cPlantillaSumarizadoXLSX
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        m_ExcelWorkbook.Close()
+        Finally
+        m_ExcelWorkbook.Close(False)
         m_ExcelApp.Quit()
+        End Try
 
         m_ExcelApp = Nothing
 
@@ -600,7 +604,7 @@ Public Class cPlantillaSumarizadoXLSX
         End If
 
         With xlSheet.Range(xlSheet.Cells(fila_titulos, 1), xlSheet.Cells(fila_titulos, ultima_columna))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
@@ -726,7 +730,7 @@ Public Class cPlantillaSumarizadoXLSX
             "(CASE WHEN RIGHT('00' + LTRIM(STR(MONTH(LIQUIDACIONES.HASTA))),2) + RIGHT('00' + LTRIM(STR(DAY(LIQUIDACIONES.HASTA))),2) >= RIGHT('00' + LTRIM(STR(MONTH(LEGAJOS.NACIMIENTO))),2) + RIGHT('00' + LTRIM(STR(DAY(LEGAJOS.NACIMIENTO))),2) THEN " &
             "DATEDIFF(YEAR,LEGAJOS.NACIMIENTO, LIQUIDACIONES.HASTA) ELSE DATEDIFF(YEAR,LEGAJOS.NACIMIENTO, LIQUIDACIONES.HASTA) -1 END) ELSE -1 END AS EDAD, " &
             "CASE WHEN RIGHT('00' + LTRIM(STR(MONTH(LIQUIDACIONES.HASTA))),2) + RIGHT('00' + LTRIM(STR(DAY(LIQUIDACIONES.HASTA))),2) >= RIGHT('00' + LTRIM(STR(MONTH(LEGAJOS.INGRESO))),2) + RIGHT('00' + LTRIM(STR(DAY(LEGAJOS.INGRESO))),2) THEN " &
-            "DATEDIFF(YEAR,LEGAJOS.INGRESO, LIQUIDACIONES.HASTA) " &
+            "DATEDIFF(YEAR,LEGAJOS.INGRESO, LIQUIDACIONES.HASTA) + LEGAJOS.ANTIGUEDAD_ACUMULADA " &
             "ELSE DATEDIFF(YEAR,LEGAJOS.INGRESO, LIQUIDACIONES.HASTA) - 1 + LEGAJOS.ANTIGUEDAD_ACUMULADA END AS ANTIGUEDAD, " &
             "0 AS DIAS_TRABAJADOS " &
             "FROM LEGAJOS INNER JOIN SITUACIONES_REVISTA ON SITUACIONES_REVISTA.CODIGO = LEGAJOS.CODIGO_SITUACION " &

@@ -32,6 +32,10 @@ Namespace Microsoft.Office.Interop.Excel
         xlHAlignRight = -4152
     End Enum
 
+    Public Enum XlVAlign
+        xlVAlignTop = -4160
+    End Enum
+
     Public Enum XlTopBottom
         xlTop10Top = 1
     End Enum

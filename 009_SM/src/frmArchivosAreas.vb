@@ -293,6 +293,7 @@ Public Class frmArchivosAreas
     End Sub
 
     Private Sub cmdAgregarParticion_Click(sender As Object, e As EventArgs) Handles cmdAgregarParticion.Click
+        If codigo = 0 Then Return
         ' Uses the form's default instance. Disposing it below makes the next access create a
         ' fresh dialog with empty boxes.
         Dim f As frmArchivosAreasParticiones = frmArchivosAreasParticiones
@@ -378,12 +379,12 @@ Public Class frmArchivosAreas
                 OFD.Filter = "Archivo de mapa de bits .BMP|*.bmp"
                 If OFD.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
 
-                    Dim MyFs As FileStream = New FileStream(OFD.FileName, FileMode.Open)
+                    Dim MyFs As FileStream = New FileStream(OFD.FileName, FileMode.Open, FileAccess.Read)
 
                     Dim MyFi As FileInfo = New FileInfo(OFD.FileName)
 
                     Dim MyTamaño As Long = MyFi.Length
-                    Dim MyArray(CType(MyTamaño, Integer)) As Byte
+                    Dim MyArray(CType(MyTamaño, Integer) - 1) As Byte
 
                     MyFs.Read(MyArray, 0, CType(MyTamaño, Integer))
                     MyFs.Close()

@@ -35,7 +35,7 @@ Public Class frmArchivosCategorias
 
 
     Private Sub frmArchivosCategorias_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso Panel2.Visible Then
             cmdGrabar_Click(sender, e)
         End If
     End Sub
@@ -44,8 +44,8 @@ Public Class frmArchivosCategorias
         ' StartPosition is Manual, so these values place the form at the top-left corner.
         Me.Top = 0
         Me.Left = 0
-        FillGrid()
         CargaTipos()
+        FillGrid()
     End Sub
 
     Private Sub CargaTipos()

@@ -141,7 +141,7 @@ Partial Public Class frmArchivosConceptos
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
         ' Pads to four digits, so 7 becomes "0007". A code that already has four or more digits is
         ' left as its own digits.
-        If IsNumeric(txtCodigo.Text) Then txtCodigo.Text = Format(Short.Parse(txtCodigo.Text), "0000")
+        If IsNumeric(txtCodigo.Text) Then txtCodigo.Text = Format(Long.Parse(txtCodigo.Text), "0000")
     End Sub
 
 End Class

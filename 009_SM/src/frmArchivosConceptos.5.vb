@@ -379,7 +379,7 @@ Partial Public Class frmArchivosConceptos
 
     Private Function ValidaMonto() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Long.Parse(txtCodigo.Text), txtDescripcion.Text, txtTipo.SelectedValue, txtTipo_dejos.SelectedValue, txtCuenta.SelectedValue, chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, txtFormula_monto.Text, "SI", "SI", "0.00", "0.00", "0.00", txtFormula_cantidad.Text, chkSAC.Checked, True, 0, txtMensaje_valido.Text, 0, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Long.Parse(txtCodigo.Text), txtDescripcion.Text, txtTipo.SelectedValue, txtTipo_dejos.SelectedValue, txtCuenta.SelectedValue, chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, txtFormula_monto.Text, "SI", "SI", "0.00", "0.00", "0.00", "0.00", chkSAC.Checked, True, 0, txtMensaje_valido.Text, 0, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim resultado As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()

@@ -33,8 +33,10 @@ Partial Public Class frmArchivosConceptos
                     End Using
                 End Using
             End Using
+            Dim cabeceraInsertada As Boolean = False
             Try
                 oCONCEPTOS.INSERT_CONCEPTOS_BACKUP1(Registro + 1, frm.txtNombre.Text, frm.txtComentarios.Text)
+                cabeceraInsertada = True
                 Using cnx As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cnx.Open()
                     ' The column order here must match the restore INSERT, because columns are
@@ -47,6 +49,19 @@ Partial Public Class frmArchivosConceptos
                 MessageBox.Show("Se han copiado los conceptos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If cabeceraInsertada Then
+                    Try
+                        Using cnx As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                            cnx.Open()
+                            Using cmd As New SqlCommand("DELETE FROM BACKUP_CONCEPTOS1 WHERE REGISTRO = @REGISTRO", cnx)
+                                cmd.Parameters.AddWithValue("@REGISTRO", Registro + 1)
+                                cmd.ExecuteNonQuery()
+                            End Using
+                        End Using
+                    Catch ex2 As Exception
+                        MessageBox.Show(ex2.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End Try
+                End If
             End Try
         End If
         ' Disposing the default instance makes the next access create a fresh dialog, so the
@@ -77,7 +92,7 @@ Partial Public Class frmArchivosConceptos
         For Each row As DataRow In dt.Rows
             With frm.lv.Items.Add("")
                 .SubItems.Add(row("registro").ToString)
-                .SubItems.Add(Format(row("fecha"), "dd/MM/yyyy hh:mm:ss"))
+                .SubItems.Add(Format(row("fecha"), "dd/MM/yyyy HH:mm:ss"))
                 .SubItems.Add(row("nombre").ToString)
                 .SubItems.Add(row("comentarios").ToString)
             End With

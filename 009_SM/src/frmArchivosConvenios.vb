@@ -156,7 +156,7 @@ Public Class frmArchivosConvenios
     End Sub
 
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
-        If IsNumeric(txtCodigo.Text) = False Then
+        If IsNumeric(txtCodigo.Text) = False OrElse Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub

@@ -118,6 +118,7 @@ Public Class frmArchivosCuentas
     Private Sub Limpiar()
         txtCodigo.Text = ""
         txtDescripcion.Text = ""
+        txtTipo_imputacion.SelectedIndex = 0
     End Sub
 
     Private Sub Mostrar()

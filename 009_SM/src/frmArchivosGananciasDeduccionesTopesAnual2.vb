@@ -11,7 +11,7 @@ Public Class frmArchivosGananciasDeduccionesTopesAnual2
     ''' Callers read this after the dialog hides: True after Cancel, False only after a successful
     ''' save.
     ''' </summary>
-    Public cancelado As Boolean
+    Public cancelado As Boolean = True
     ''' <summary>
     ''' Empty means a new record; a year here switches the dialog to editing that year.
     ''' </summary>

@@ -13,6 +13,7 @@ Public Class frmArchivosGruposLiquidacion
     Private Sub frmArchivosFunciones_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Top = 0
         Me.Left = 0
+        Me.KeyPreview = True
 
         FillGrid()
     End Sub
@@ -41,7 +42,7 @@ Public Class frmArchivosGruposLiquidacion
     ''' F12 works as the Grabar button.
     ''' </summary>
     Private Sub frmArchivosFunciones_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso Panel2.Visible Then
             cmdGrabar_Click(sender, e)
         End If
     End Sub
@@ -71,6 +72,9 @@ Public Class frmArchivosGruposLiquidacion
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' On a new entry, discard the typed text. On an edit, reload the stored values so unsaved
         ' changes are dropped.
+        If descripcion = "" AndAlso Not IsNothing(dg.CurrentRow) Then
+            descripcion = dg.CurrentRow.Cells("dgcDescripcion").Value.ToString
+        End If
         If descripcion = "" Then
             Limpiar()
         Else
@@ -91,8 +95,11 @@ Public Class frmArchivosGruposLiquidacion
                 cmd.Parameters.AddWithValue("@DESCRIPCION", descripcion)
                 Dim dr As SqlDataReader
                 dr = cmd.ExecuteReader
-                dr.Read()
-                txtDescripcion.Text = dr("descripcion").ToString
+                If dr.Read() Then
+                    txtDescripcion.Text = dr("descripcion").ToString
+                Else
+                    Limpiar()
+                End If
             End Using
         End Using
     End Sub

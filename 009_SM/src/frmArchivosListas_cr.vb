@@ -85,6 +85,7 @@ Public Class frmArchivosListas_cr
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' With nothing selected there is no stored record to restore; otherwise the edits are
         ' discarded by rereading the row.
+        If codigo = 0 AndAlso Not IsNothing(dg.CurrentRow) Then codigo = dg.CurrentRow.Cells("dgcCodigo").Value
         If codigo = 0 Then
             Limpiar()
         Else
@@ -104,7 +105,10 @@ Public Class frmArchivosListas_cr
             Dim cmd As String = "SELECT * FROM LISTAS_CR WHERE CODIGO = " & codigo
             Using co As New SqlCommand(cmd, cnApp)
                 Dim dr As SqlDataReader = co.ExecuteReader
-                dr.Read()
+                If Not dr.Read() Then
+                    Limpiar()
+                    Exit Sub
+                End If
 
                 txtCodigo.Text = dr("codigo").ToString
                 txtDescripcion.Text = dr("descripcion").ToString

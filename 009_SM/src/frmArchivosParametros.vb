@@ -269,7 +269,7 @@ Public Class frmArchivosParametros
             ' no maximum, as the label on the General tab says.
             Dim max_neto As Decimal
             If Not Decimal.TryParse(txtMax_neto.Text, max_neto) Then
-                TabControl1.TabIndex = 1
+                TabControl1.SelectedIndex = 0
                 MessageBox.Show("Dato máximo Neto inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtMax_neto.Focus()
                 Exit Sub

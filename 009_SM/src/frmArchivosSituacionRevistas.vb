@@ -89,6 +89,7 @@ Public Class frmArchivosSituacionRevistas
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' When a row was being edited, reloading it from the database discards the unsaved
         ' changes.
+        If codigo = 0 AndAlso Not IsNothing(dg.CurrentRow) Then codigo = CByte(dg.CurrentRow.Cells("dgcCodigo").Value)
         If codigo = 0 Then
             Limpiar()
         Else
@@ -181,7 +182,8 @@ Public Class frmArchivosSituacionRevistas
     End Sub
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
-        If IsNumeric(txtCodigo.Text) = False Then
+        Dim codigoIngresado As Short
+        If Short.TryParse(txtCodigo.Text, codigoIngresado) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub

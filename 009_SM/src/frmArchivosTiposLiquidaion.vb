@@ -26,6 +26,7 @@ Public Class frmArchivosTiposLiquidaion
         chkGenerar_F1357.Enabled = habilitar
         Panel1.Visible = Not habilitar
         Panel2.Visible = habilitar
+        dg.Enabled = Not habilitar
     End Sub
 
     Private Sub Limpiar()

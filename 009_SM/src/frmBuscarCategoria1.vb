@@ -38,9 +38,14 @@ Public Class frmBuscarCategoria1
         cmd.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
         cmd.SelectCommand.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
         Dim dt As New DataTable
-        C.Open()
-        cmd.Fill(dt)
-        C.Close()
+        Try
+            C.Open()
+            cmd.Fill(dt)
+        Finally
+            C.Close()
+            C.Dispose()
+            cmd.Dispose()
+        End Try
         With frmBuscarCategoria2
             .dg.DataSource = dt
             .ShowDialog()

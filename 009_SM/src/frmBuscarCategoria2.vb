@@ -25,4 +25,8 @@ Public Class frmBuscarCategoria2
         ' blank row is counted.
         RegistrosToolStripStatusLabel.Text = "Registros: " & dg.Rows.Count.ToString
     End Sub
+    Private Sub frmBuscarCategoria2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing from the window box counts as cancelling; the buttons only hide the form.
+        If e.CloseReason = CloseReason.UserClosing AndAlso Me.Visible Then Cancelado = True
+    End Sub
 End Class

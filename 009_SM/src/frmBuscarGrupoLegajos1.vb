@@ -22,14 +22,16 @@ Public Class frmBuscarGrupoLegajos1
         ' Clearing first means an empty or non-numeric code leaves the description blank instead
         ' of showing the previous one.
         txtDescripcion_categoria_desde.Text = ""
-        If IsNumeric(txtCodigo_categoria_desde.Text) Then
-            txtDescripcion_categoria_desde.Text = oCATEGORIAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_categoria_desde.Text))
+        Dim codigo As Integer
+        If Integer.TryParse(txtCodigo_categoria_desde.Text, codigo) Then
+            txtDescripcion_categoria_desde.Text = oCATEGORIAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_categoria_hasta_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo_categoria_hasta.LostFocus
         txtDescripcion_categoria_hasta.Text = ""
-        If IsNumeric(txtCodigo_categoria_hasta.Text) Then
-            txtDescripcion_categoria_hasta.Text = oCATEGORIAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_categoria_hasta.Text))
+        Dim codigo As Integer
+        If Integer.TryParse(txtCodigo_categoria_hasta.Text, codigo) Then
+            txtDescripcion_categoria_hasta.Text = oCATEGORIAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_categoria_desde_GotFocus(sender As Object, e As EventArgs) Handles txtCodigo_categoria_desde.GotFocus
@@ -85,14 +87,16 @@ Public Class frmBuscarGrupoLegajos1
     End Sub
     Private Sub txtCodigo_situacion_desde_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo_situacion_desde.LostFocus
         txtDescripcion_situacion_desde.Text = ""
-        If IsNumeric(txtCodigo_situacion_desde.Text) Then
-            txtDescripcion_situacion_desde.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(Short.Parse(txtCodigo_situacion_desde.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_situacion_desde.Text, codigo) Then
+            txtDescripcion_situacion_desde.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_situacion_hasta_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo_situacion_hasta.LostFocus
         txtDescripcion_situacion_hasta.Text = ""
-        If IsNumeric(txtCodigo_situacion_hasta.Text) Then
-            txtDescripcion_situacion_hasta.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(Short.Parse(txtCodigo_situacion_hasta.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_situacion_hasta.Text, codigo) Then
+            txtDescripcion_situacion_hasta.Text = oSITUACIONES_REVISTA.SELECT_SITUACIONES_REVISTA_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_situacion_desde_GotFocus(sender As Object, e As EventArgs) Handles txtCodigo_situacion_desde.GotFocus
@@ -149,8 +153,9 @@ Public Class frmBuscarGrupoLegajos1
     End Sub
     Private Sub txtCodigo_area_desde_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo_area_desde.LostFocus
         txtDescripcion_area_desde.Text = ""
-        If IsNumeric(txtCodigo_area_desde.Text) Then
-            txtDescripcion_area_desde.Text = oAREAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_area_desde.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_area_desde.Text, codigo) Then
+            txtDescripcion_area_desde.Text = oAREAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_area_hasta_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigo_area_hasta.KeyDown
@@ -161,8 +166,9 @@ Public Class frmBuscarGrupoLegajos1
     End Sub
     Private Sub txtCodigo_area_hasta_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo_area_hasta.LostFocus
         txtDescripcion_area_hasta.Text = ""
-        If IsNumeric(txtCodigo_area_hasta.Text) Then
-            txtDescripcion_area_hasta.Text = oAREAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_area_hasta.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_area_hasta.Text, codigo) Then
+            txtDescripcion_area_hasta.Text = oAREAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_area_desde_GotFocus(sender As Object, e As EventArgs) Handles txtCodigo_area_desde.GotFocus

@@ -1,6 +1,6 @@
 Public Class frmBuscarLibretaMails
 
-    Public Cancelado As Boolean = False
+    Public Cancelado As Boolean = True
 
     Public mail As String
 
@@ -11,6 +11,13 @@ Public Class frmBuscarLibretaMails
             Me.mail = Me.dg.CurrentRow.Cells(0).Value.ToString
             ' Hide keeps the form alive so the caller can read mail and Cancelado afterwards.
             Me.Hide()
+        End If
+    End Sub
+
+    Private Sub frmBuscarLibretaMails_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        ' Each showing starts as cancelled until a row is accepted.
+        If Me.Visible Then
+            Cancelado = True
         End If
     End Sub
 

@@ -25,6 +25,7 @@ Public Class frmBuscarLiquidacion
     End Sub
 
     Private Sub frmBuscarPeriodo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
         ' A change here fires CheckedChanged, which reloads the tree before the reload below.
         chkAbierto.Checked = periodo_abierto
         chkCerrado.Checked = periodo_cerrado

@@ -26,8 +26,9 @@ Public Class frmBuscarRangosArea
         ' rejects as a missing code.
         txtDescripcion_desde.Text = ""
 
-        If IsNumeric(txtCodigo_desde.Text) Then
-            txtDescripcion_desde.Text = oAREAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_desde.Text))
+        Dim codigo As Short
+        If IsNumeric(txtCodigo_desde.Text) AndAlso Short.TryParse(txtCodigo_desde.Text, codigo) Then
+            txtDescripcion_desde.Text = oAREAS.SELECT_DESCRIPCION(codigo)
         End If
 
     End Sub
@@ -44,8 +45,9 @@ Public Class frmBuscarRangosArea
 
         txtDescripcion_hasta.Text = ""
 
-        If IsNumeric(txtCodigo_hasta.Text) Then
-            txtDescripcion_hasta.Text = oAREAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_hasta.Text))
+        Dim codigo As Short
+        If IsNumeric(txtCodigo_hasta.Text) AndAlso Short.TryParse(txtCodigo_hasta.Text, codigo) Then
+            txtDescripcion_hasta.Text = oAREAS.SELECT_DESCRIPCION(codigo)
         End If
 
     End Sub

@@ -5,6 +5,7 @@ Public Class frmBuscarSituacion2
 
     Private Sub cmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptar.Click
 
+        If dg.CurrentRow Is Nothing Then Exit Sub
         Cancelado = False
         ' Takes the code from the first grid column of the highlighted row.
         Codigo = Short.Parse(dg.CurrentRow.Cells(0).Value.ToString())
@@ -15,6 +16,14 @@ Public Class frmBuscarSituacion2
 
         Cancelado = True
         Me.Hide()
+
+    End Sub
+
+    Private Sub frmBuscarSituacion2_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+        If e.CloseReason = CloseReason.UserClosing AndAlso Me.Visible Then
+            Cancelado = True
+        End If
 
     End Sub
 

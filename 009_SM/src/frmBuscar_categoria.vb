@@ -71,8 +71,8 @@ Public Class frmBuscar_categoria
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         If dg.CurrentRow Is Nothing Then Exit Sub
         CANCELADO = False
-        ' Cells(0) is the CODIGO column. A value outside the Short range throws here.
-        CODIGO = Short.Parse(dg.CurrentRow.Cells(0).Value.ToString())
+        ' Cells(0) is the CODIGO column. A value outside the Integer range throws here.
+        CODIGO = Integer.Parse(dg.CurrentRow.Cells(0).Value.ToString())
         ' Hide ends ShowDialog while the form stays readable for the caller.
         Me.Hide()
     End Sub

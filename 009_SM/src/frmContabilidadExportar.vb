@@ -594,7 +594,8 @@ Public Class frmContabilidadExportar
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Me.Cursor = Cursors.Default
-        ProgresoToolStripProgressBar.ToolTipText = ""
+        ProgresoToolStripProgressBar.Visible = False
+        ProcesoToolStripStatusLabel2.Text = ""
 
 
         If pudo_generar Then
@@ -649,7 +650,7 @@ Public Class frmContabilidadExportar
     Private Sub ExportarExcelToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportarExcelToolStripButton.Click
         Dim archivo As String = ""
         archivo = "IMPUTACIONES CONTABLES - PERIODO " & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00")
-        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         Me.SaveDlg.DefaultExt = "XLSX"
         Me.SaveDlg.FileName = archivo
         Me.SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -672,7 +673,9 @@ Public Class frmContabilidadExportar
         ' Start Excel and get Application object.
         Me.Cursor = Cursors.WaitCursor
         Dim app As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application
-        Dim workbook As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add
+        Dim workbook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Try
+        workbook = app.Workbooks.Add
         ' With alerts off, the SaveAs below replaces an existing file without asking.
         app.DisplayAlerts = False
 
@@ -713,7 +716,7 @@ Public Class frmContabilidadExportar
             worksheet.Cells(fila, 7) = "CTA.CTE"
 
             Dim xlRangoTitulos As Excel.Range = worksheet.Range(worksheet.Cells(fila, 1), worksheet.Cells(fila, 8))
-            xlRangoTitulos.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            xlRangoTitulos.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             Dim xlBorder As Excel.Border = xlRangoTitulos.Borders(Excel.XlBordersIndex.xlEdgeTop)
             xlBorder.LineStyle = Excel.XlLineStyle.xlContinuous
             xlBorder.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -763,6 +766,15 @@ Public Class frmContabilidadExportar
         Me.Cursor = Cursors.Default
 
         workbook.SaveAs(archivo)
+        Catch
+            Me.Cursor = Cursors.Default
+            If workbook IsNot Nothing Then
+                workbook.Close(False)
+            End If
+            app.Quit()
+            app = Nothing
+            Throw
+        End Try
 
         Dim abrir_archivo As Integer = 1
         MessageBox.Show("El archivo ha sido generado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -851,6 +863,9 @@ Public Class frmContabilidadExportar
 
         If RutaArchivos.Count = 0 Then
             MessageBox.Show("No hay archivos.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ProgresoToolStripProgressBar.Visible = False
+            ProcesoToolStripStatusLabel2.Text = ""
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 

@@ -38,7 +38,7 @@ Public Class frmContabilidadMovimientosPlanillas
                         cmd.Parameters.AddWithValue("@NUMERO", .txtNumero.Text)
                         If CLng(cmd.ExecuteScalar) > 0 Then
                             If MessageBox.Show("El número de planilla ingresado ya está asignado." & vbCrLf & vbCrLf & "Ingorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
-                                Exit Sub
+                                GoTo salir
                             End If
                         End If
                     End Using
@@ -89,6 +89,7 @@ salir:
         End If
 
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         lv.Items.Clear()
 
@@ -140,6 +141,9 @@ salir:
             End Using
         End Using
 
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
 

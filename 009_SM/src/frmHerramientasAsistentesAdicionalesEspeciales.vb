@@ -294,6 +294,7 @@ Public Class frmHerramientasAsistentesAdicionalesEspeciales
             .ShowDialog()
             If Not .cancelado Then
                 Dim concepto As Integer = .codigo
+                txtCodigo.Text = concepto.ToString
                 txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(.codigo)
                 txtCodigo.Focus()
                 SendKeys.Send("{TAB}")

@@ -259,6 +259,8 @@ Public Class frmHerramientasAsistentesConceptosNoRemunerativos
 
             Dim i_codigo As Integer = frm.codigo
 
+            txtCodigo.Text = i_codigo.ToString
+
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(frm.codigo)
 
             txtCodigo.Focus()

@@ -411,6 +411,8 @@ Public Class frmHerramientasAsistentesRetencionAlimentos
 
                 Dim nCodigo As Integer = .codigo
 
+                txtCodigo.Text = nCodigo.ToString
+
                 txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(.codigo)
 
                 txtCodigo.Focus()

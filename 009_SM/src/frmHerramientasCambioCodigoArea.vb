@@ -53,6 +53,8 @@ Public Class frmHerramientasCambioCodigoArea
 
         Cursor = Cursors.WaitCursor
 
+        Try
+
         Using oConn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConn.Open()
             ' Every update runs in this one transaction, so nothing is committed until Commit
@@ -94,6 +96,11 @@ Public Class frmHerramientasCambioCodigoArea
             ' transaction is rolled back when the connection is disposed.
             oTransa.Commit()
         End Using
+        Catch ex As Exception
+            Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         Cursor = Cursors.Default
         MessageBox.Show("El proceso ha concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -64,7 +64,13 @@ Public Class frmHerramientasMoverLiqudiacion
         ' ends. The wait cursor shows that the form is busy.
         Me.Cursor = Cursors.WaitCursor
         Using cn = New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cn.Open()
+            Try
+                cn.Open()
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                Exit Sub
+            End Try
             ' All updates below share this transaction. Each SqlCommand must be given oTrans,
             ' because SqlClient refuses to run a command without it while the connection has a
             ' pending local transaction. Committing only at the end means either every table moves
@@ -301,6 +307,9 @@ Public Class frmHerramientasMoverLiqudiacion
                 ' Undoes every UPDATE already run in this transaction, so the origin run stays as
                 ' it was before the attempt.
                 oTrans.Rollback()
+                Me.Cursor = Cursors.Default
+                MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                Exit Sub
             End Try
         End Using
         Me.Cursor = Cursors.Default

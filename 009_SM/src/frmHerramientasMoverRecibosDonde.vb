@@ -39,7 +39,7 @@ Public Class frmHerramientasMoverRecibosDonde
     Private Sub txtPeriodo_LostFocus(sender As Object, e As System.EventArgs) Handles txtPeriodo.LostFocus
 
         If PeriodoOk(Me.txtPeriodo.Text) = False Then
-            Me.txtDescripcion.Text = "    /  -"
+            Me.txtDescripcion.Text = ""
         Else
 
             Me.txtDescripcion.Text = oLIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), GetLiquidacionPeriodo(Me.txtPeriodo.Text))
@@ -78,6 +78,13 @@ Public Class frmHerramientasMoverRecibosDonde
     Private Sub cmdCancelar_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancelar.Click
         Me.CANCELADO = True
         Call Me.Hide()
+    End Sub
+
+    Private Sub frmHerramientasMoverRecibosDonde_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing the visible dialog with the close box counts as cancelling.
+        If Me.Visible Then
+            Me.CANCELADO = True
+        End If
     End Sub
 
 End Class

@@ -28,16 +28,18 @@ Public Class frmHerramientasSincronizarCrossChex
     Me.Cursor = Cursors.WaitCursor
     Me.TareaToolStripStatusLabel1.Text = "Sincronizando..."
     Me.StatusStrip1.Refresh()
+    Dim oConexionSM As SqlClient.SqlConnection = Nothing
+    Dim oConexionCROSSCHEX As System.Data.OleDb.OleDbConnection = Nothing
     Try
 
       'CARGAMOS LOS LEGAJOS ACTIVOS DE SM
-      Dim oConexionSM As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+      oConexionSM = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
       oConexionSM.Open()
       Dim oComandoSM As New SqlClient.SqlCommand("SELECT * FROM LEGAJOS WHERE ACTIVO = 1 ORDER BY LEGAJO", oConexionSM)
       Dim dtrSM As SqlClient.SqlDataReader = oComandoSM.ExecuteReader
 
       'CARGAMOS LOS DATOS DE CROSSCHEX
-      Dim oConexionCROSSCHEX As New System.Data.OleDb.OleDbConnection(CADENA_CONEXION_OLEDB)
+      oConexionCROSSCHEX = New System.Data.OleDb.OleDbConnection(CADENA_CONEXION_OLEDB)
       oConexionCROSSCHEX.Open()
       Dim oComandoCROSSCHEX As New System.Data.OleDb.OleDbCommand("SELECT * FROM USERINFO ORDER BY USERID", oConexionCROSSCHEX)
       Dim dtrCROSSCHEX As System.Data.OleDb.OleDbDataReader = oComandoCROSSCHEX.ExecuteReader()
@@ -45,20 +47,28 @@ Public Class frmHerramientasSincronizarCrossChex
       'HACEMOS LOS CRUCES
       Dim finSM As Boolean = False
       Dim finCROSSCHEX As Boolean = False
+      Dim avanzarSM As Boolean = True
+      Dim avanzarCROSSCHEX As Boolean = True
 
-      ' Each pass reads one row from each reader and files the pair under Altas, Modificaciones or
-      ' Bajas by comparing LEGAJO and USERID as text.
+      ' Each pass advances only the reader(s) whose row was filed last time, and files the smaller
+      ' row under Altas, Modificaciones or Bajas by comparing LEGAJO and USERID as numbers.
       Do
-        finSM = Not dtrSM.Read
-        finCROSSCHEX = Not dtrCROSSCHEX.Read
+        If avanzarSM Then finSM = Not dtrSM.Read
+        If avanzarCROSSCHEX Then finCROSSCHEX = Not dtrCROSSCHEX.Read
 
         If Not (finSM Or finCROSSCHEX) Then
-          If dtrSM.Item("LEGAJO").ToString < dtrCROSSCHEX.Item("USERID").ToString Then
+          If CLng(dtrSM.Item("LEGAJO")) < CLng(dtrCROSSCHEX.Item("USERID")) Then
             Altas.Add(dtrSM.Item("LEGAJO"))
-          ElseIf dtrSM.Item("LEGAJO").ToString = dtrCROSSCHEX.Item("USERID").ToString Then
+            avanzarSM = True
+            avanzarCROSSCHEX = False
+          ElseIf CLng(dtrSM.Item("LEGAJO")) = CLng(dtrCROSSCHEX.Item("USERID")) Then
             Modificaciones.Add(dtrSM.Item("LEGAJO"))
+            avanzarSM = True
+            avanzarCROSSCHEX = True
           Else
             Bajas.Add(dtrCROSSCHEX.Item("USERID"))
+            avanzarSM = False
+            avanzarCROSSCHEX = True
           End If
         ElseIf finSM OrElse finCROSSCHEX Then
           ' The reader that did not run out still holds a row that has been read but not yet
@@ -115,6 +125,9 @@ Public Class frmHerramientasSincronizarCrossChex
 
     Catch ex As Exception
       MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      If oConexionCROSSCHEX IsNot Nothing Then oConexionCROSSCHEX.Close()
+      If oConexionSM IsNot Nothing Then oConexionSM.Close()
     End Try
     ' The status label and cursor are reset even after a caught error, and the reminder below
     ' still appears.

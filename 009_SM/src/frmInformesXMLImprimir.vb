@@ -87,6 +87,8 @@ Public Class frmInformesXMLImprimir
                     Catch ex As Exception
                         'Genero error el parametro no es al tipo de datos solicitado
                         MessageBox.Show("Parámetros incorrectos" + vbCrLf + vbCrLf + "Error devuelto por el sistema: " + vbCrLf + ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                        lv.Enabled = True
+                        Exit Sub
                     End Try
                     '----------controlo si no hay registros---
                     If oPlantilla.dtRecibos.Rows.Count = 0 Then

@@ -193,7 +193,8 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         txtDescripcion.Text = ""
         ' Nothing is queried unless the code is numeric and the concept exists. The description
         ' and all eight grids are loaded only as a group.
-        If IsNumeric(txtCodigo.Text) Then
+        Dim nCodigo As Integer
+        If IsNumeric(txtCodigo.Text) AndAlso Integer.TryParse(txtCodigo.Text, nCodigo) Then
             If oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
                 txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
                 FillGridVigencia()

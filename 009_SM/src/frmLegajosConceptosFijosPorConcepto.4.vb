@@ -326,6 +326,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     ''' </summary>
     Private Sub cmdModificarVigencia_Click(sender As Object, e As EventArgs) Handles cmdModificarVigencia.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") AndAlso ValidaDatos() Then
+            If dgVigencia.CurrentRow Is Nothing Then Exit Sub
             With frmLegajosConceptosFijosPorConceptoVigencia
                 .codigo = Integer.Parse(txtCodigo.Text)
 
@@ -334,6 +335,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
                 .txtDesde.Text = dgVigencia.CurrentRow.Cells("dgcVigenciaDesde").Value.ToString
                 .txtHasta.Text = dgVigencia.CurrentRow.Cells("dgcVigenciaHasta").Value.ToString
                 .txtComentarios.Text = dgVigencia.CurrentRow.Cells("dgcVigenciaComentarios").Value.ToString
+                .txtMensaje.Text = dtVigencia.Rows.Find(dgVigencia.CurrentRow.Cells("dgcVigenciaLegajo").Value).Item("mensaje").ToString
 
                 ' The legajo is the key for both the UPDATE and the dtVigencia lookup, so it is
                 ' locked in the dialog to keep both pointing at the row being edited.

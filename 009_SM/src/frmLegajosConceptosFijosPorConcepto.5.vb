@@ -14,6 +14,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         ' here, nothing is shown or saved.
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgImporte.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoImporte
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -73,6 +74,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     Private Sub cmdModificarPrecio_Click(sender As Object, e As EventArgs) Handles cmdModificarPrecio.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgPrecio.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoPrecio
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -120,6 +122,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     Private Sub cmdModificarPorcentaje_Click(sender As Object, e As EventArgs) Handles cmdModificarPorcentaje.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgPorcentaje.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoPorcentaje
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -167,6 +170,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     Private Sub cmdModificarCantidad_Click(sender As Object, e As EventArgs) Handles cmdModificarCantidad.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgCantidad.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoCantidad
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -214,6 +218,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     Private Sub cmdModificarMonto_Click(sender As Object, e As EventArgs) Handles cmdModificarMonto.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgMonto.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoMonto
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -355,6 +360,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     Private Sub cmdModificarIncluir_Click(sender As Object, e As EventArgs) Handles cmdModificarIncluir.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgIncluir.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoIncluir
             .codigo = Integer.Parse(txtCodigo.Text)
@@ -468,6 +474,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     Private Sub cmdModificarValido_Click(sender As Object, e As EventArgs) Handles cmdModificarValido.Click
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If ValidaDatos() = False Then Exit Sub
+        If dgValido.CurrentRow Is Nothing Then Exit Sub
 
         With frmLegajosConceptosFijosPorConceptoValido
             .codigo = Integer.Parse(txtCodigo.Text)

@@ -75,6 +75,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
             ' The viewer is a single shared default instance. Printing another tab replaces the
             ' report it shows.
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Vigencia"
@@ -92,6 +93,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Importe"
@@ -108,6 +110,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Porcentaje"
@@ -124,6 +127,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Precio"
@@ -140,6 +144,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Cantidad"
@@ -156,6 +161,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Monto"
@@ -172,6 +178,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Incluir"
@@ -188,6 +195,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             cr.VerifyDatabase()
             cr.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE())
             cr.SetParameterValue("CODIGO", txtCodigo.Text)
+            LiberaReporteAnterior()
             frmReportesViewer.crv.ReportSource = cr
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = Me.Text & " - Válido"
@@ -333,16 +341,22 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         txtValido_cantidad.Text = dtValido.Rows.Count.ToString
     End Sub
 
+    Private Sub LiberaReporteAnterior()
+        Dim anterior As IDisposable = TryCast(frmReportesViewer.crv.ReportSource, IDisposable)
+        If anterior IsNot Nothing Then anterior.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Returns False and puts focus back on the code field when the text is not numeric or the
-    ''' concept does not exist. The existence lookup only runs once IsNumeric has passed.
+    ''' concept does not exist. The existence lookup only runs once the code has parsed.
     ''' </summary>
     Private Function ValidaDatos() As Boolean
-        If Not IsNumeric(txtCodigo.Text) Then
+        Dim codigo As Integer
+        If Not Integer.TryParse(txtCodigo.Text, codigo) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             ValidaDatos = False
-        ElseIf Not oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
+        ElseIf Not oCONCEPTOS.EXISTE(codigo) Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             ValidaDatos = False

@@ -169,8 +169,9 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
 
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
-            ' The DELETE and the INSERT run as separate commands on one connection.
-            Using cm As New SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE CODIGO = @CODIGO", cn)
+            Using tr As SqlTransaction = cn.BeginTransaction()
+            ' The DELETE and the INSERT run as separate commands on one connection, in one transaction.
+            Using cm As New SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE CODIGO = @CODIGO", cn, tr)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.ExecuteNonQuery()
             End Using
@@ -179,11 +180,13 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
             Using cm As New SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_FIJOS_INCLUIR (LEGAJO, CODIGO, INCLUIR, COMENTARIOS, F_ALTA, F_MODI, USUARIO) " &
                                            "SELECT LEGAJO, @CODIGO, INCLUIR, COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', NULL, @USUARIO " &
                                            "FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR LCFV " &
-                                           "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn)
+                                           "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn, tr)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.Parameters.AddWithValue("@CODIGO_DESDE", Integer.Parse(f.txtCodigo.Text))
                 cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                 cm.ExecuteNonQuery()
+            End Using
+            tr.Commit()
             End Using
             Call FillGridIncluir()
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -230,18 +233,21 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
 
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
-            Using cm As New SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE CODIGO = @CODIGO", cn)
+            Using tr As SqlTransaction = cn.BeginTransaction()
+            Using cm As New SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE CODIGO = @CODIGO", cn, tr)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.ExecuteNonQuery()
             End Using
             Using cm As New SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_FIJOS_VALIDO (LEGAJO, CODIGO, VALIDO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) " &
                                            "SELECT LEGAJO, @CODIGO, VALIDO, COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', NULL, @USUARIO " &
                                            "FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO LCFV " &
-                                           "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn)
+                                           "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn, tr)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.Parameters.AddWithValue("@CODIGO_DESDE", Integer.Parse(f.txtCodigo.Text))
                 cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                 cm.ExecuteNonQuery()
+            End Using
+            tr.Commit()
             End Using
             Call FillGridValido()
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -49,6 +49,9 @@ Public Class frmLegajosConceptosFijosPorConceptoCantidad
         Handles cmdGrabar.Click
         ' An empty name stands for an employee number that was not found. Only the number box
         ' losing focus or the search fills it, and saving relies on it.
+        If txtLegajo.Focused Then
+            txtLegajo_LostFocus(sender, e)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtLegajo.Focus()

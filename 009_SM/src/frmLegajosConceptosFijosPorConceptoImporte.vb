@@ -41,6 +41,7 @@ Public Class frmLegajosConceptosFijosPorConceptoImporte
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' An empty name means the legajo was not found, since the name is cleared before every
         ' lookup.
+        txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

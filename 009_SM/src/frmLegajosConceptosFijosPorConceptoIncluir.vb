@@ -39,6 +39,7 @@ Public Class frmLegajosConceptosFijosPorConceptoIncluir
 
         ' An empty name means the last lookup found no employee, because txtNombre is only filled
         ' by the LostFocus lookup or the search button.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

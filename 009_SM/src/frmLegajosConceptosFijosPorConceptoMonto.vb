@@ -46,6 +46,8 @@ Public Class frmLegajosConceptosFijosPorConceptoMonto
     End Sub
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
+        ' Refresh the name from the current number in case the field still has focus.
+        txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
         ' An empty name is the only test that the employee exists.
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

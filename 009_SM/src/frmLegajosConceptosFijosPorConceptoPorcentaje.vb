@@ -32,6 +32,7 @@ Public Class frmLegajosConceptosFijosPorConceptoPorcentaje
         KeyPressed(e, KeyPressedEnum.Dec)
     End Sub
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
+        If txtLegajo.Enabled Then txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -44,6 +44,9 @@ Public Class frmLegajosConceptosFijosPorConceptoPrecio
     ''' or the search button.
     ''' </summary>
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        If txtLegajo.Focused Then
+            txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

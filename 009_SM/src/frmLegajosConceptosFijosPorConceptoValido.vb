@@ -37,6 +37,9 @@ Public Class frmLegajosConceptosFijosPorConceptoValido
     ''' </summary>
     Private Sub cmdGrabar_Click(sender As System.Object, e As System.EventArgs) Handles cmdGrabar.Click
         'Validaciones
+        If txtLegajo.Enabled Then
+            txtLegajo_LostFocus(sender, e)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -38,7 +38,8 @@ Public Class frmLegajosConceptosFijosPorConceptoVigencia
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' The name label is cleared on leaving the number field and refilled only for an existing
         ' employee, so an empty name means no valid employee. The Long.Parse calls below rely on
-        ' this check running first.
+        ' this check running first. F12 can save before that field loses focus, so refresh it here.
+        txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtLegajo.Focus() : Exit Sub

@@ -160,7 +160,7 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
-            .Close()
+            .Close() : .Dispose()
         End With
     End Sub
 

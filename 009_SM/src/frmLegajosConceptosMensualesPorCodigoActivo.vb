@@ -32,6 +32,7 @@ Public Class frmLegajosConceptosMensualesPorCodigoActivo
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' An empty name means the number was not found on LostFocus or by search. This check must
         ' stay first because the Long.Parse calls below depend on it.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtLegajo.Focus()

@@ -38,6 +38,7 @@ Public Class frmLegajosConceptosMensualesPorCodigoCantidad
 
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        txtLegajo_LostFocus(sender, e)
         ' An empty name means no lookup filled it, so this stands for an unknown legajo.
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

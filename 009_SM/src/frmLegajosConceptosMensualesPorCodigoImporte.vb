@@ -33,8 +33,9 @@ Public Class frmLegajosConceptosMensualesPorCodigoImporte
     End Sub
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
-        ' The name is filled only when the legajo exists, either on leaving txtLegajo or from the
-        ' search, so an empty name means an unknown legajo.
+        ' The name is filled only when the legajo exists, either on leaving txtLegajo, here while
+        ' txtLegajo still has the focus, or from the search, so an empty name means an unknown legajo.
+        If (txtLegajo.Focused) Then txtLegajo_LostFocus(sender, e)
         If (txtNombre.Text = "") Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -42,6 +42,7 @@ Public Class frmLegajosConceptosMensualesPorCodigoIncluir
         '-------------------------------------
         '   CONTROLES OBLIGATORIOS
         '-------------------------------------
+        txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

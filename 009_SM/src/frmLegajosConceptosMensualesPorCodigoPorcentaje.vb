@@ -34,6 +34,8 @@ Public Class frmLegajosConceptosMensualesPorCodigoPorcentaje
         End If
     End Sub
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        ' F12 can save while txtLegajo still has focus, so refresh the name from the current legajo.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
 
         ' An empty name means no employee was found. The name is filled by txtLegajo_LostFocus or
         ' by the search.

@@ -71,6 +71,9 @@ Public Class frmLegajosConceptosMensualesPorCodigoValido
     Private Sub frmMovimientosConceptosVariablesValido_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets F12 save from any control.
         If e.KeyCode = Keys.F12 Then
+            If txtLegajo.Focused Then
+                txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
+            End If
             cmdGrabar_Click(sender, e)
         End If
     End Sub

@@ -12,7 +12,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         ' Nothing is opened or parsed for a user without modify rights.
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") = False Then Return
         If ValidaDatos() = False Then Return
-        If IsNothing(dgPrecio.CurrentRow) = True Then
+        If IsNothing(dgPrecio.CurrentRow) = True OrElse dgPrecio.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
@@ -20,12 +20,10 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         With frmLegajosConceptosMensualesPorLegajoPrecio
             .legajo = Long.Parse(txtLegajo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
-            ' The range comes from the two ends of SelectedRows. The last entry fills Desde and
-            ' the first fills Hasta, and every month between them is then written, including
-            ' months the user did not select. If the last entry holds the later period, Desde
-            ' falls after Hasta and no month is written.
-            .txtDesde.Text = dgPrecio.SelectedRows(dgPrecio.SelectedRows.Count - 1).Cells("dgcPrecioPeriodo").Value.ToString
-            .txtHasta.Text = dgPrecio.SelectedRows(0).Cells("dgcPrecioPeriodo").Value.ToString
+            ' The range goes from the earliest to the latest selected period, whatever the
+            ' selection order. Only the selected months inside it are written.
+            .txtDesde.Text = PeriodoExtremo(dgPrecio, "dgcPrecioPeriodo", False)
+            .txtHasta.Text = PeriodoExtremo(dgPrecio, "dgcPrecioPeriodo", True)
             ' The price starts at zero rather than at the selected row's value.
             .txtPrecio.Text = Format(0, "#,##0.00")
             .txtComentarios.Text = ""
@@ -63,6 +61,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                     ' becomes January of the next.
                     Dim anio As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Year
                     Dim mes As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Month
+                    If Not PeriodoSeleccionado(dgPrecio, "dgcPrecioPeriodo", anio, mes) Then Continue For
                     ' Each month is saved before its grid row is touched. An exception stops the
                     ' loop with earlier months already saved and shown, and later months left as
                     ' they were.
@@ -100,7 +99,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") = False Then Return
         If ValidaDatos() = False Then Return
-        If IsNothing(dgMonto.CurrentRow) = True Then
+        If IsNothing(dgMonto.CurrentRow) = True OrElse dgMonto.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
@@ -108,8 +107,8 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         With frmLegajosConceptosMensualesPorLegajoMonto
             .legajo = Long.Parse(txtLegajo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
-            .txtDesde.Text = dgMonto.SelectedRows(dgMonto.SelectedRows.Count - 1).Cells("dgcMontoPeriodo").Value.ToString
-            .txtHasta.Text = dgMonto.SelectedRows(0).Cells("dgcMontoPeriodo").Value.ToString
+            .txtDesde.Text = PeriodoExtremo(dgMonto, "dgcMontoPeriodo", False)
+            .txtHasta.Text = PeriodoExtremo(dgMonto, "dgcMontoPeriodo", True)
             ' The amount starts from the current row's value, formatted with group separators.
             ' Decimal.Parse accepts these under the same culture, so the text converts back to the
             ' same number.
@@ -138,6 +137,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 For x As Integer = 1 To masMeses
                     Dim anio As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Year
                     Dim mes As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Month
+                    If Not PeriodoSeleccionado(dgMonto, "dgcMontoPeriodo", anio, mes) Then Continue For
                     oLEGAJOS_CONCEPTOS_MENSUALES_MONTO.UPDATE_LEGAJOS_CONCEPTOS_MENSUALES_MONTO(Long.Parse(txtLegajo.Text), anio, mes, Integer.Parse(txtCodigo.Text), Decimal.Parse(.txtMonto.Text), .txtComentarios.Text, fecha)
 
                     Dim row As DataRow = dtMonto.Rows.Find(Format(DateSerial(anio, mes, 1), "yyyy/MM"))
@@ -169,7 +169,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") = False Then Return
         If ValidaDatos() = False Then Return
-        If IsNothing(dgPorcentaje.CurrentRow) = True Then
+        If IsNothing(dgPorcentaje.CurrentRow) = True OrElse dgPorcentaje.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
@@ -177,8 +177,8 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         With frmLegajosConceptosMensualesPorLegajoPorcentaje
             .legajo = Long.Parse(txtLegajo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
-            .txtDesde.Text = dgPorcentaje.SelectedRows(dgPorcentaje.SelectedRows.Count - 1).Cells("dgcPorcentajePeriodo").Value.ToString
-            .txtHasta.Text = dgPorcentaje.SelectedRows(0).Cells("dgcPorcentajePeriodo").Value.ToString
+            .txtDesde.Text = PeriodoExtremo(dgPorcentaje, "dgcPorcentajePeriodo", False)
+            .txtHasta.Text = PeriodoExtremo(dgPorcentaje, "dgcPorcentajePeriodo", True)
             .txtPorcentaje.Text = Format(0, "#,##0.00")
             .txtComentarios.Text = ""
             .txtDesde.Enabled = False
@@ -204,6 +204,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 For x As Integer = 1 To masMeses
                     Dim anio As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Year
                     Dim mes As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Month
+                    If Not PeriodoSeleccionado(dgPorcentaje, "dgcPorcentajePeriodo", anio, mes) Then Continue For
                     oLEGAJOS_CONCEPTOS_MENSUALES_PORCENTAJE.UPDATE_LEGAJOS_CONCEPTOS_MENSUALES_PORCENTAJE(Long.Parse(txtLegajo.Text), anio, mes, Integer.Parse(txtCodigo.Text), Decimal.Parse(.txtPorcentaje.Text), .txtComentarios.Text, fecha)
 
                     Dim row As DataRow = dtPorcentaje.Rows.Find(Format(DateSerial(anio, mes, 1), "yyyy/MM"))
@@ -235,7 +236,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") = False Then Return
         If ValidaDatos() = False Then Return
-        If IsNothing(dgIncluir.CurrentRow) = True Then
+        If IsNothing(dgIncluir.CurrentRow) = True OrElse dgIncluir.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
@@ -243,8 +244,8 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         With frmLegajosConceptosMensualesPorLegajoIncluir
             .legajo = Long.Parse(txtLegajo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
-            .txtDesde.Text = dgIncluir.SelectedRows(dgIncluir.SelectedRows.Count - 1).Cells("dgcIncluirPeriodo").Value.ToString
-            .txtHasta.Text = dgIncluir.SelectedRows(0).Cells("dgcIncluirPeriodo").Value.ToString
+            .txtDesde.Text = PeriodoExtremo(dgIncluir, "dgcIncluirPeriodo", False)
+            .txtHasta.Text = PeriodoExtremo(dgIncluir, "dgcIncluirPeriodo", True)
             ' No option is preselected.
             .txtIncluir.SelectedIndex = -1
             .txtComentarios.Text = ""
@@ -271,6 +272,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 For x As Integer = 1 To masMeses
                     Dim anio As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Year
                     Dim mes As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Month
+                    If Not PeriodoSeleccionado(dgIncluir, "dgcIncluirPeriodo", anio, mes) Then Continue For
                     ' Only index 1 stores True. Index 0 and an unchosen -1 both store False.
                     oLEGAJOS_CONCEPTOS_MENSUALES_INCLUIR.UPDATE_LEGAJOS_CONCEPTOS_MENSUALES_INCLUIR(Long.Parse(txtLegajo.Text), anio, mes, Integer.Parse(txtCodigo.Text), CBool(IIf(.txtIncluir.SelectedIndex = 1, True, False)), .txtComentarios.Text, fecha)
 
@@ -304,7 +306,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
 
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS MENSUALES") = False Then Return
         If ValidaDatos() = False Then Return
-        If IsNothing(dgValido.CurrentRow) = True Then
+        If IsNothing(dgValido.CurrentRow) = True OrElse dgValido.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
@@ -312,8 +314,8 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         With frmLegajosConceptosMensualesPorLegajoValido
             .legajo = Long.Parse(txtLegajo.Text)
             .codigo = Integer.Parse(txtCodigo.Text)
-            .txtDesde.Text = dgValido.SelectedRows(dgValido.SelectedRows.Count - 1).Cells("dgcValidoPeriodo").Value.ToString
-            .txtHasta.Text = dgValido.SelectedRows(0).Cells("dgcValidoPeriodo").Value.ToString
+            .txtDesde.Text = PeriodoExtremo(dgValido, "dgcValidoPeriodo", False)
+            .txtHasta.Text = PeriodoExtremo(dgValido, "dgcValidoPeriodo", True)
             .txtValido.SelectedIndex = -1
             .txtComentarios.Text = ""
             .txtDesde.Enabled = False
@@ -339,6 +341,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 For x As Integer = 1 To masMeses
                     Dim anio As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Year
                     Dim mes As Int16 = DateSerial(desdeAnio, desdeMes + x - 1, 1).Month
+                    If Not PeriodoSeleccionado(dgValido, "dgcValidoPeriodo", anio, mes) Then Continue For
                     oLEGAJOS_CONCEPTOS_MENSUALES_VALIDO.UPDATE_LEGAJOS_CONCEPTOS_MENSUALES_VALIDO(Long.Parse(txtLegajo.Text), anio, mes, Integer.Parse(txtCodigo.Text), CBool(IIf(.txtValido.SelectedIndex = 1, True, False)), .txtComentarios.Text, fecha)
 
                     Dim row As DataRow = dtValido.Rows.Find(Format(DateSerial(anio, mes, 1), "yyyy/MM"))
@@ -362,6 +365,26 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         End With
 
     End Sub
+
+    Private Function ValorPeriodo(periodo As String) As Integer
+        Return CInt(GetAnioPeriodo(periodo)) * 100 + CInt(GetMesPeriodo(periodo))
+    End Function
+
+    Private Function PeriodoExtremo(dg As DataGridView, columna As String, mayor As Boolean) As String
+        Dim res As String = Nothing
+        For Each r As DataGridViewRow In dg.SelectedRows
+            Dim p As String = r.Cells(columna).Value.ToString
+            If res Is Nothing OrElse (ValorPeriodo(p) > ValorPeriodo(res)) = mayor Then res = p
+        Next
+        Return res
+    End Function
+
+    Private Function PeriodoSeleccionado(dg As DataGridView, columna As String, anio As Integer, mes As Integer) As Boolean
+        For Each r As DataGridViewRow In dg.SelectedRows
+            If ValorPeriodo(r.Cells(columna).Value.ToString) = anio * 100 + mes Then Return True
+        Next
+        Return False
+    End Function
 
 #Region "TOTALES"
     ''' <summary>

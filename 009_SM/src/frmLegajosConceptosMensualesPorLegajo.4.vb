@@ -29,6 +29,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 oReport.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
                 oReport.SetParameterValue("LEGAJO", Me.txtLegajo.Text)
                 oReport.SetParameterValue("CODIGO", Me.txtCodigo.Text)
+                LiberaReporteAnterior()
                 frmReportesViewer.crv.ReportSource = oReport
                 frmReportesViewer.WindowState = FormWindowState.Maximized
                 frmReportesViewer.Text = Me.Text & " - Porcentaje"
@@ -48,6 +49,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 oReport.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
                 oReport.SetParameterValue("LEGAJO", Me.txtLegajo.Text)
                 oReport.SetParameterValue("CODIGO", Me.txtCodigo.Text)
+                LiberaReporteAnterior()
                 frmReportesViewer.crv.ReportSource = oReport
                 frmReportesViewer.WindowState = FormWindowState.Maximized
                 frmReportesViewer.Text = Me.Text & " - Cantidad"
@@ -67,6 +69,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 oReport.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
                 oReport.SetParameterValue("LEGAJO", Me.txtLegajo.Text)
                 oReport.SetParameterValue("CODIGO", Me.txtCodigo.Text)
+                LiberaReporteAnterior()
                 frmReportesViewer.crv.ReportSource = oReport
                 frmReportesViewer.WindowState = FormWindowState.Maximized
                 frmReportesViewer.Text = Me.Text & " - Incluir"
@@ -86,6 +89,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 oReport.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
                 oReport.SetParameterValue("LEGAJO", Me.txtLegajo.Text)
                 oReport.SetParameterValue("CODIGO", Me.txtCodigo.Text)
+                LiberaReporteAnterior()
                 frmReportesViewer.crv.ReportSource = oReport
                 frmReportesViewer.WindowState = FormWindowState.Maximized
                 frmReportesViewer.Text = Me.Text & " - Monto"
@@ -105,6 +109,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 oReport.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
                 oReport.SetParameterValue("LEGAJO", Me.txtLegajo.Text)
                 oReport.SetParameterValue("CODIGO", Me.txtCodigo.Text)
+                LiberaReporteAnterior()
                 frmReportesViewer.crv.ReportSource = oReport
                 frmReportesViewer.WindowState = FormWindowState.Maximized
                 frmReportesViewer.Text = Me.Text & " - Precio"
@@ -124,11 +129,21 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                 oReport.SetParameterValue("NOMBRE_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
                 oReport.SetParameterValue("LEGAJO", Me.txtLegajo.Text)
                 oReport.SetParameterValue("CODIGO", Me.txtCodigo.Text)
+                LiberaReporteAnterior()
                 frmReportesViewer.crv.ReportSource = oReport
                 frmReportesViewer.WindowState = FormWindowState.Maximized
                 frmReportesViewer.Text = Me.Text & " - Valido"
                 frmReportesViewer.Show()
             End If
+        End If
+    End Sub
+
+    Private Sub LiberaReporteAnterior()
+        Dim anterior As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmReportesViewer.crv.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If anterior IsNot Nothing Then
+            frmReportesViewer.crv.ReportSource = Nothing
+            anterior.Close()
+            anterior.Dispose()
         End If
     End Sub
 
@@ -142,7 +157,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
     ''' must not be in the histórico.
     ''' </summary>
     Private Function ValidaDatos() As Boolean
-        If Not IsNumeric(Me.txtLegajo.Text) Then
+        If Not Long.TryParse(Me.txtLegajo.Text, Nothing) Then
             MessageBox.Show("Legajo incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtLegajo.Focus()
             Return False
@@ -154,7 +169,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
             MessageBox.Show("El legajo está en el histórico.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtLegajo.Focus()
             Return False
-        ElseIf Not IsNumeric(Me.txtCodigo.Text) Then
+        ElseIf Not Integer.TryParse(Me.txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo.Focus()
             Return False

@@ -28,7 +28,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
             Exit Sub
         End If
 
-        If IsNothing(dgActivo.CurrentRow) Then
+        If IsNothing(dgActivo.CurrentRow) OrElse dgActivo.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -38,10 +38,10 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         frm = frmLegajosConceptosMensualesPorLegajoActivo
         frm.legajo = Long.Parse(txtLegajo.Text)
         frm.codigo = Integer.Parse(txtCodigo.Text)
-        ' Desde comes from the last entry of SelectedRows and Hasta from the first, so the range
-        ' is right only when that collection lists the later period first.
-        frm.txtDesde.Text = dgActivo.SelectedRows.Item(dgActivo.SelectedRows.Count - 1).Cells("dgcPeriodoActivo").Value.ToString
-        frm.txtHasta.Text = dgActivo.SelectedRows.Item(0).Cells("dgcPeriodoActivo").Value.ToString
+        ' Desde and Hasta are the earliest and latest periods among the selected rows, whatever
+        ' order the SelectedRows collection lists them in. Only the selected months are written.
+        frm.txtDesde.Text = PeriodoExtremo(dgActivo, "dgcPeriodoActivo", False)
+        frm.txtHasta.Text = PeriodoExtremo(dgActivo, "dgcPeriodoActivo", True)
         frm.txtActivo.SelectedIndex = -1
         frm.txtComentarios.Text = ""
         ' The range is fixed by the grid selection and cannot be edited in the dialog.
@@ -65,6 +65,7 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
                     ' year change.
                     anio = Year(DateSerial(desdeAnio, desdeMes + i - 1, 1))
                     mes = Month(DateSerial(desdeAnio, desdeMes + i - 1, 1))
+                    If Not PeriodoSeleccionado(dgActivo, "dgcPeriodoActivo", anio, mes) Then Continue For
                     oLEGAJOS_CONCEPTOS_MENSUALES_ACTIVO.UPDATE_LEGAJOS_CONCEPTOS_MENSUALES_ACTIVO(Long.Parse(txtLegajo.Text),
                                                                                     anio,
                                                                                     mes,

@@ -160,6 +160,8 @@ Partial Public Class frmLegajosConceptosMensualesPorLegajo
         Me.txtDescripcion.Text = ""
         Limpiar()
 
+        Me.txtNombre.Text = ""
+
         ' The name is looked up only when the text is numeric.
         If Long.TryParse(txtLegajo.Text, Nothing) Then
             Me.txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(Long.Parse(Me.txtLegajo.Text))

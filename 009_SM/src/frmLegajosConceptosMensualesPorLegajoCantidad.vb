@@ -54,9 +54,14 @@ Public Class frmLegajosConceptosMensualesPorLegajoCantidad
         mes_hasta = CShort(Val(Mid(txtHasta.Text, 6, 2)))
         ' The duplicate check runs only while txtDesde is enabled.
         If txtDesde.Enabled Then
+            If DateSerial(anio_hasta, mes_hasta, 1) < DateSerial(anio, mes, 1) Then
+                MessageBox.Show("El período hasta no puede ser anterior al período desde.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtHasta.Focus()
+                Exit Sub
+            End If
             ' Runs once per month in the range, both ends included: month 11 through month 2 of
-            ' the next year gives 3 + 1 = 4 passes. If Hasta precedes Desde the count is zero or
-            ' less and no month is checked.
+            ' the next year gives 3 + 1 = 4 passes. A Hasta earlier than Desde is rejected above,
+            ' so at least one month is checked.
             For x As Short = 1 To DateDiff(DateInterval.Month, DateSerial(anio, mes, 1), DateSerial(anio_hasta, mes_hasta, 1)) + 1
                 ' DateSerial rolls months past 12 into the next year, so month 13 becomes month 1.
                 Dim cAnio As Short = Year(DateSerial(anio, mes + x - 1, 1))

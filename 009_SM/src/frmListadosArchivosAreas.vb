@@ -60,10 +60,11 @@ Public Class frmListadosArchivosAreas
                 'GENERACION DEL ARCHIVO
                 '---------------------------------------
                 Dim oExcel As New Microsoft.Office.Interop.Excel.Application
-                Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks
-                Dim oBook As Microsoft.Office.Interop.Excel.Workbook
-                Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+                Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks = Nothing
+                Dim oBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+                Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
 
+                Try
                 ' Crear una Instancia de Excel y obtener la Aplicación.
                 oBooks = oExcel.Workbooks
                 oBook = oBooks.Add
@@ -136,12 +137,20 @@ Public Class frmListadosArchivosAreas
                     bExportOK = False
                     MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
-                ' The workbook is closed and Excel quits whether or not SaveAs succeeded.
-                oBook.Close()
-                ' Salir de esta instancia de Excel
-                oExcel.Quit()
-                ' Liberar la referencia a la instancia de Excel
-                oExcel = Nothing
+                Finally
+                    Cursor = Cursors.Default
+                    ' The workbook is closed and Excel quits whether or not SaveAs succeeded.
+                    If oBook IsNot Nothing Then oBook.Close(False)
+                    ' Salir de esta instancia de Excel
+                    oExcel.Quit()
+                    ' Liberar la referencia a la instancia de Excel
+                    oSheet = Nothing
+                    oBook = Nothing
+                    oBooks = Nothing
+                    oExcel = Nothing
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
+                End Try
                 ' This message appears even after a failed save. Only bExportOK decides whether
                 ' the file is opened.
                 MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -120,7 +120,7 @@ Public Class frmListadosArchivosConceptos
         Dim strArchivo As String = ""
 
         strArchivo = "CONCEPTOS"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -153,7 +153,7 @@ Public Class frmListadosArchivosConceptos
             Next
 
             With hoja.Range(hoja.Cells(fila_inicio, 1), hoja.Cells(fila_inicio, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -207,7 +207,7 @@ Public Class frmListadosArchivosConceptos
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            libro.Close()
+            libro.Close(False)
             app.Quit()
             app = Nothing
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -224,7 +224,7 @@ Public Class frmListadosArchivosConceptos
         Dim strArchivo As String = ""
 
         strArchivo = "CONCEPTOS AGRUPADO POR TIPO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -273,7 +273,7 @@ Public Class frmListadosArchivosConceptos
                 Next
 
                 With hoja.Range(hoja.Cells(fila_inicio, 1), hoja.Cells(fila_inicio, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -319,7 +319,7 @@ Public Class frmListadosArchivosConceptos
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            libro.Close()
+            libro.Close(False)
             app.Quit()
             app = Nothing
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -335,7 +335,7 @@ Public Class frmListadosArchivosConceptos
         Dim strArchivo As String = ""
 
         strArchivo = "CONCEPTOS AGRUPADO POR CUENTA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -379,7 +379,7 @@ Public Class frmListadosArchivosConceptos
                 Next
 
                 With hoja.Range(hoja.Cells(fila_inicio, 1), hoja.Cells(fila_inicio, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -425,7 +425,7 @@ Public Class frmListadosArchivosConceptos
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            libro.Close()
+            libro.Close(False)
             app.Quit()
             app = Nothing
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -98,7 +98,7 @@ Public Class frmListadosArchivosConvenios
                     Next
 
                     Dim Region As Excel.Range = CType(.Range(.Cells(pIndex0, 1), .Cells(pIndex0, dg.Columns.Count)), Excel.Range)
-                    Region.VerticalAlignment = XlTopBottom.xlTop10Top
+                    Region.VerticalAlignment = XlVAlign.xlVAlignTop
                     With CType(Region.Borders(XlBordersIndex.xlEdgeTop), Excel.Border)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic
@@ -144,7 +144,7 @@ Public Class frmListadosArchivosConvenios
                 End Try
 
                 ' The workbook is closed and Excel quits whether the save worked or not.
-                xLibro.ActiveWorkbook.Close()
+                xLibro.ActiveWorkbook.Close(False)
                 xLibro.Quit()
                 xLibro = Nothing
 

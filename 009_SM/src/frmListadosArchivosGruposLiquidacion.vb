@@ -76,7 +76,7 @@ Public Class frmListadosArchivosGruposLiquidacion
             '//Despues del FOR
             Dim vRangoExcel As Microsoft.Office.Interop.Excel.Range
             vRangoExcel = oHoja.Range(oHoja.Cells(i, 1), oHoja.Cells(i, dg.Columns.Count))
-            vRangoExcel.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            vRangoExcel.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With vRangoExcel.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -114,7 +114,7 @@ Public Class frmListadosArchivosGruposLiquidacion
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             ' The workbook is closed and Excel quit whether or not the save failed.
-            oLibro.Close(objError, objError, objError)
+            oLibro.Close(False, objError, objError)
             oApp.Quit()
             oApp = Nothing
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

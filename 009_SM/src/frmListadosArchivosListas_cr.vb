@@ -73,7 +73,7 @@ Public Class frmListadosArchivosListas_cr
 
 
                 With .Range(.Cells(Fila, 1), .Cells(Fila, dg.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = 1
                         ' LineStyle 1 is a continuous line and -4105 is Excel's automatic color
@@ -115,7 +115,7 @@ Public Class frmListadosArchivosListas_cr
             End Try
             ' This runs whether or not SaveAs failed, because the catch absorbs the error, so
             ' Excel is closed in both cases.
-            LibroExcel.Close()
+            LibroExcel.Close(False)
             ProgramaExcel.Quit()
             ProgramaExcel = Nothing
 
@@ -149,7 +149,9 @@ Public Class frmListadosArchivosListas_cr
 
         ' The viewer is the shared default instance, so each print reuses the same window.
         My.Forms.frmReportesViewer.WindowState = FormWindowState.Maximized
+        Dim oREPORTE_ANTERIOR As IDisposable = TryCast(My.Forms.frmReportesViewer.crv.ReportSource, IDisposable)
         My.Forms.frmReportesViewer.crv.ReportSource = oREPORTE
+        If oREPORTE_ANTERIOR IsNot Nothing AndAlso oREPORTE_ANTERIOR IsNot oREPORTE Then oREPORTE_ANTERIOR.Dispose()
         My.Forms.frmReportesViewer.Text = Me.Text
         My.Forms.frmReportesViewer.Show()
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class frmListadosDeclaracionesJuradas931v42
     Private Sub GRABAR_TXT()
         ' Encoding.ASCII writes any non-ASCII character, such as an accented letter in a name, as
         ' "?", but each character still fills exactly one byte, so column positions hold.
-        Dim sw = New StreamWriter(SaveFileDlg.FileName, False, Encoding.ASCII)
+        Using sw = New StreamWriter(SaveFileDlg.FileName, False, Encoding.ASCII)
         For Each row As REGISTROS931Row In dtExportado.Rows
             sw.Write(row.CUIL)
             ' Pads with spaces and then cuts at 30, so short names are filled out and long names
@@ -119,6 +119,7 @@ Partial Public Class frmListadosDeclaracionesJuradas931v42
         GRABAR_TXT_PRESTADORES(sw)
 
         sw.Close()
+        End Using
     End Sub
 
     Public Sub GRABAR_TXT_PRESTADORES(ByVal sw As StreamWriter)

@@ -55,7 +55,7 @@ Public Class ClassExportarExcel
             hoja.Cells(filaTitulos, c + 1) = dtCampos.Rows(c)("LEYENDA").ToString
         Next
         With hoja.Range(hoja.Cells(filaTitulos, 1), hoja.Cells(filaTitulos, columnas))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -94,7 +94,7 @@ Public Class frmListadosArchivosAreas
                 'RANGO CON EL TAMAÑO DE LAS COLUMNAS
                 With oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7, dg.Columns.Count))
                     'ALINEACION VERTICAL DE LAS CABECERAS DE COLUMNAS
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                     'BORDE ARRIBA
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)

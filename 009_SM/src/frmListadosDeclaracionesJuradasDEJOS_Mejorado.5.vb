@@ -69,7 +69,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
             Dim xlRANGO As Excel.Range
 
             xlRANGO = xlHoja.Range(xlHoja.Cells(X, 1), xlHoja.Cells(X, dtTrab.Columns.Count))
-            xlRANGO.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            xlRANGO.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             With xlRANGO.Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous

@@ -277,7 +277,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             Dim xlRANGO As Excel.Range
 
             xlRANGO = xlHoja.Range(xlHoja.Cells(X, 1), xlHoja.Cells(X, dtTrab.Columns.Count))
-            xlRANGO.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            xlRANGO.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             With xlRANGO.Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous

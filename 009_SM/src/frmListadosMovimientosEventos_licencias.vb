@@ -623,7 +623,7 @@ Public Class frmListadosMovimientosEventos_licencias
             Next
 
             With oSheet.Range(oSheet.Cells(FilaInicial, 1), oSheet.Cells(FilaInicial, dtCampos.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -785,7 +785,7 @@ Public Class frmListadosMovimientosEventos_licencias
         Next
 
         With oSheet.Range(oSheet.Cells(FilaInicial, 1), oSheet.Cells(FilaInicial, dtCampos.Rows.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

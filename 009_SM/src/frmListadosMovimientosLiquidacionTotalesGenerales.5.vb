@@ -86,7 +86,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                         oSheet.Cells(fila_leyenda, contador + 1) = dtColumnasXLSX.Rows(contador).Item("leyenda")
                     Next
                     With oSheet.Range(oSheet.Cells(fila_leyenda, 1), oSheet.Cells(fila_leyenda, dtColumnasXLSX.Rows.Count))
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -223,7 +223,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 oSheet.Cells(fila_leyenda1, contador + 1) = dtColumnasXLSX.Rows(contador).Item("leyenda")
             Next
             With oSheet.Range(oSheet.Cells(fila_leyenda1, 1), oSheet.Cells(fila_leyenda1, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

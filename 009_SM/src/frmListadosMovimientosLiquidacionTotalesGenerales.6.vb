@@ -148,7 +148,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
 
                 With hoja.Range(hoja.Cells(IndiceFila, 1), hoja.Cells(IndiceFila, dtColumnasXLSX.Rows.Count))
 
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
 
@@ -362,7 +362,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
 
             With hoja.Range(hoja.Cells(IndiceFila, 1), hoja.Cells(IndiceFila, dtColumnasXLSX.Rows.Count))
 
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
 

@@ -99,7 +99,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                     Next
 
                     rango = xlWorksheet.Range(xlWorksheet.Cells(nX, 1), xlWorksheet.Cells(nX, dtColumnasXLSX.Rows.Count))
-                    rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                     borde = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     borde.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -236,7 +236,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             Next
 
             rango = xlWorksheet.Range(xlWorksheet.Cells(nX, 1), xlWorksheet.Cells(nX, dtColumnasXLSX.Rows.Count))
-            rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             borde = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             borde.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -84,7 +84,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                     ws.Cells(iRow, i + 1) = dtColumnasXLSX.Rows(i)("leyenda")
                 Next
                 With ws.Range(ws.Cells(iRow, 1), ws.Cells(iRow, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -200,7 +200,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 ws.Cells(iRow, i + 1) = dtColumnasXLSX.Rows(i)("leyenda")
             Next
             With ws.Range(ws.Cells(iRow, 1), ws.Cells(iRow, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

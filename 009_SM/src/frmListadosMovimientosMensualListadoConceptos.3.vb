@@ -305,7 +305,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         ' This needs at least one row in dtEncabezadoXLSX, because column 0 is not a valid cell
         ' index.
         With oSheet.Range(oSheet.Cells(fila, 1), oSheet.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

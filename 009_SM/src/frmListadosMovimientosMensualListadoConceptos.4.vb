@@ -58,7 +58,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
             ' The layout must have at least one row. With none, the right corner would be column
             ' 0.
             With Hoja.Range(Hoja.Cells(FilaActual, 1), Hoja.Cells(FilaActual, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -166,7 +166,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                 Hoja.Cells(FilaActual, i + 1) = dtEncabezadoXLSX.Rows(i)("leyenda")
             Next
             With Hoja.Range(Hoja.Cells(FilaActual, 1), Hoja.Cells(FilaActual, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -52,7 +52,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                 oSheet.Cells(iFila, iColumna + 1) = dtEncabezadoXLSX.Rows(iColumna).Item("leyenda")
             Next
             With oSheet.Range(oSheet.Cells(iFila, 1), oSheet.Cells(iFila, Me.dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -163,7 +163,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                 oSheet.Cells(iFila, iColumna + 1) = dtEncabezadoXLSX.Rows(iColumna).Item("leyenda")
             Next
             With oSheet.Range(oSheet.Cells(iFila, 1), oSheet.Cells(iFila, Me.dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -42,7 +42,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                 Hoja.Cells(FilaActual, i + 1) = dtEncabezadoXLSX.Rows(i)("leyenda")
             Next
             With Hoja.Range(Hoja.Cells(FilaActual, 1), Hoja.Cells(FilaActual, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -112,7 +112,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                 ' The header block spans exactly as many columns as there are configured rows in
                 ' dtColumnasXLSX.
                 With .Range(.Cells(id, 1), .Cells(id, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -285,7 +285,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             Next
 
             With .Range(.Cells(id, 1), .Cells(id, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -110,7 +110,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                         sheet.Cells(nFila, x + 1) = dtColumnasXLSX.Rows(x).Item("leyenda")
                     Next
                     With sheet.Range(sheet.Cells(nFila, 1), sheet.Cells(nFila, dtColumnasXLSX.Rows.Count))
-                        .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                         With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -247,7 +247,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                 sheet.Cells(nFila, x + 1) = dtColumnasXLSX.Rows(x).Item("leyenda")
             Next
             With sheet.Range(sheet.Cells(nFila, 1), sheet.Cells(nFila, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -122,7 +122,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
             'CABECERA DE LA PLANILLA - SE SELECCIONA EL RANGO DE CELDAS
             With oSheet.Range(oSheet.Cells(intCantidadColumnas, 1), oSheet.Cells(intCantidadColumnas, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 'TIPO LINEA SUPERIOR
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -289,7 +289,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
         'CABECERA DE LA PLANILLA - SE SELECCIONA EL RANGO DE CELDAS
         With oSheet.Range(oSheet.Cells(intCantidadColumnas, 1), oSheet.Cells(intCantidadColumnas, dtColumnasXLSX.Rows.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             'TIPO LINEA SUPERIOR
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

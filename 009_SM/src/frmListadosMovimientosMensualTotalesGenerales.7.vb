@@ -107,7 +107,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                oSheet.Cells(ln, i + 1) = dtColumnasXLSX.Rows(i).Item("leyenda")
             Next
             With oSheet.Range(oSheet.Cells(ln, 1), oSheet.Cells(ln, dtColumnasXLSX.Rows.Count))
-               .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+               .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                   .LineStyle = Excel.XlLineStyle.xlContinuous
                   .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -248,7 +248,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             oSheet.Cells(ln, i + 1) = dtColumnasXLSX.Rows(i).Item("leyenda")
          Next
          With oSheet.Range(oSheet.Cells(ln, 1), oSheet.Cells(ln, dtColumnasXLSX.Rows.Count))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                .LineStyle = Excel.XlLineStyle.xlContinuous
                .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -128,7 +128,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                     cellrange = .Range(.Cells(celda, 1), .Cells(celda, dtColumnasXLSX.Rows.Count))
                 End With
 
-                cellrange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                cellrange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With cellrange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -310,7 +310,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 cellrange = .Range(.Cells(celda, 1), .Cells(celda, dtColumnasXLSX.Rows.Count))
             End With
 
-            cellrange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            cellrange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             With cellrange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

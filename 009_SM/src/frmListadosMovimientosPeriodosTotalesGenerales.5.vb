@@ -87,7 +87,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 				ws.Cells(iFila, iColumna + 1) = dtColumnasXLSX.Rows(iColumna)("leyenda")
 			Next
 			With ws.Range(ws.Cells(iFila, 1), ws.Cells(iFila, dtColumnasXLSX.Rows.Count))
-				.VerticalAlignment = Global.Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+				.VerticalAlignment = Global.Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 				With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
 					.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
 					.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -221,7 +221,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 		Next
 
 		With ws.Range(ws.Cells(iFila, 1), ws.Cells(iFila, dtColumnasXLSX.Rows.Count))
-			.VerticalAlignment = Global.Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+			.VerticalAlignment = Global.Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 			With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
 				.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
 				.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -111,7 +111,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                 'Aplico la alineación vertical del texto de los títulos de la hoja
                 oRango = oSheet.Range(oSheet.Cells(RegistrosAsignados, 1), oSheet.Cells(RegistrosAsignados, dtColumnasXLSX.Rows.Count))
-                oRango.VerticalAlignment = XlTopBottom.xlTop10Top
+                oRango.VerticalAlignment = XlVAlign.xlVAlignTop
 
                 With oRango.Borders(XlBordersIndex.xlEdgeTop)
                     .LineStyle = XlLineStyle.xlContinuous
@@ -274,7 +274,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
             'Aplico la alineación vertical del texto de los títulos de la hoja
             oRango = oSheet.Range(oSheet.Cells(RegistrosAsignados, 1), oSheet.Cells(RegistrosAsignados, dtColumnasXLSX.Rows.Count))
-            oRango.VerticalAlignment = XlTopBottom.xlTop10Top
+            oRango.VerticalAlignment = XlVAlign.xlVAlignTop
 
             With oRango.Borders(XlBordersIndex.xlEdgeTop)
                 .LineStyle = XlLineStyle.xlContinuous

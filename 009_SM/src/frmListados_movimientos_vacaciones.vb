@@ -244,7 +244,7 @@ Public Class frmListados_movimientos_vacaciones
 
                     ' The header band spans one cell per defined column, from column A onward.
                     Rango = _WorkSheet.Range(_WorkSheet.Cells(inicio, 1), _WorkSheet.Cells(inicio, COLUMNAS.Rows.Count))
-                    Rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    Rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     Border = Rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     Border.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     Border.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -234,7 +234,7 @@ Public Class frmMovimientosDescuentos
     Next
 
     With objWorkSheet.Range(objWorkSheet.Cells(iExcelRow, 1), objWorkSheet.Cells(iExcelRow, dg.Columns.Count))
-      .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+      .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
       With .Borders(Excel.XlBordersIndex.xlEdgeTop)
         .LineStyle = Excel.XlLineStyle.xlContinuous
         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -282,7 +282,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
 
         Dim r1 As Excel.Range = DirectCast(Hoja.Range(Hoja.Cells(c, 1), Hoja.Cells(c, dg.Columns.Count)), Excel.Range)
 
-        r1.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+        r1.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
         Dim Bt As Excel.Border = r1.Borders(Excel.XlBordersIndex.xlEdgeTop)
         Bt.LineStyle = Excel.XlLineStyle.xlContinuous

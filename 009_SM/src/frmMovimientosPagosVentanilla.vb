@@ -764,7 +764,7 @@ Public Class frmMovimientosPagosVentanilla
                             xlS.Cells(REN, NCOL + 1) = dg.Columns(NCOL).HeaderText
                         Next
                         With xlS.Range(xlS.Cells(REN, 1), xlS.Cells(REN, dg.Columns.Count))
-                            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                                 .LineStyle = Excel.XlLineStyle.xlContinuous
                                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

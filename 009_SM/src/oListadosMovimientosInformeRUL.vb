@@ -274,7 +274,7 @@ Public Class oListadosMovimientosInformeRUL
 
         'ENCABEZADOS CON BORDES Y RELLENO
         With hoja_trabajo.Range(hoja_trabajo.Cells(fila_titulos, 1), hoja_trabajo.Cells(fila_titulos, dg.Columns.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -36,10 +36,6 @@ Namespace Microsoft.Office.Interop.Excel
         xlVAlignTop = -4160
     End Enum
 
-    Public Enum XlTopBottom
-        xlTop10Top = 1
-    End Enum
-
     Public Enum XlThemeColor
         xlThemeColorDark1 = 1
     End Enum

@@ -157,8 +157,8 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        ''' <summary>Excel's vertical alignment numbers; 1 and xlVAlignTop (-4160) put the text at
-        ''' the top of the cell.</summary>
+        ''' <summary>Excel's vertical alignment numbers (XlVAlign); any other number is refused, as
+        ''' Excel does.</summary>
         Public Property VerticalAlignment As Object
             Get
                 Select Case Hoja.Cell(Fila1, Col1).Style.Alignment.Vertical
@@ -169,7 +169,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
             Set(value As Object)
                 Select Case CInt(value)
-                    Case -4160, 1 : XL.Style.Alignment.Vertical = XLAlignmentVerticalValues.Top
+                    Case -4160 : XL.Style.Alignment.Vertical = XLAlignmentVerticalValues.Top
                     Case -4108 : XL.Style.Alignment.Vertical = XLAlignmentVerticalValues.Center
                     Case -4107 : XL.Style.Alignment.Vertical = XLAlignmentVerticalValues.Bottom
                     Case Else : Throw New ArgumentException("Alineación vertical no válida: " & CStr(value))

@@ -179,19 +179,22 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
 
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
-            Using cm As New SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE CODIGO = @CODIGO", cn)
+            Using tr As SqlTransaction = cn.BeginTransaction()
+            Using cm As New SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE CODIGO = @CODIGO", cn, tr)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.ExecuteNonQuery()
             End Using
             Using cm As New SqlCommand("INSERT INTO LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (LEGAJO, CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) " &
                                            "SELECT LEGAJO, @CODIGO, DESDE, HASTA, MENSAJE, COMENTARIOS, @F_ALTA, NULL, @USUARIO " &
                                            "FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA LCFV " &
-                                           "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn)
+                                           "WHERE CODIGO = @CODIGO_DESDE AND NOT EXISTS (SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE CODIGO = @CODIGO AND LEGAJO = LCFV.LEGAJO)", cn, tr)
                 cm.Parameters.AddWithValue("@CODIGO", Integer.Parse(txtCodigo.Text))
                 cm.Parameters.AddWithValue("@CODIGO_DESDE", Integer.Parse(f.txtCodigo.Text))
                 cm.Parameters.AddWithValue("@F_ALTA", Date.Now)
                 cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                 cm.ExecuteNonQuery()
+            End Using
+            tr.Commit()
             End Using
             Call FillGridVigencia()
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

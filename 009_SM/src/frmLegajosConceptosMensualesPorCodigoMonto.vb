@@ -37,7 +37,9 @@ Public Class frmLegajosConceptosMensualesPorCodigoMonto
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' txtNombre is the existence check: it is filled only by the LostFocus lookup or by the
-        ' search button, so an empty name means the legajo was not found.
+        ' search button, so an empty name means the legajo was not found. F12 can save while
+        ' txtLegajo still has the focus, so the lookup is run here then.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -34,7 +34,9 @@ Public Class frmLegajosConceptosMensualesPorCodigoPrecio
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' The name is filled only when the legajo exists, either on leaving txtLegajo or from the
-        ' search, so an empty name means an unknown legajo.
+        ' search, so an empty name means an unknown legajo. F12 can save while txtLegajo still
+        ' has the focus, so the lookup is run here then.
+        If (txtLegajo.Focused) Then txtLegajo_LostFocus(sender, e)
         If (txtNombre.Text = "") Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -49,6 +49,11 @@ Public Class frmLegajosConceptosMensualesPorLegajoValido
         ' A new range (txtDesde enabled) must not repeat a month already loaded for the concept;
         ' when modifying, the caller fixes the range to existing months and disables it.
         If txtDesde.Enabled Then
+            If DateSerial(anio_hasta, mes_hasta, 1) < DateSerial(anio, mes, 1) Then
+                MessageBox.Show("El período hasta no puede ser anterior al período desde.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtHasta.Focus()
+                Exit Sub
+            End If
             For x As Integer = 1 To DateDiff(DateInterval.Month, DateSerial(anio, mes, 1), DateSerial(anio_hasta, mes_hasta, 1)) + 1
                 Dim cAnio As Short = Year(DateSerial(anio, mes + x - 1, 1))
                 Dim cMes As Short = Month(DateSerial(anio, mes + x - 1, 1))

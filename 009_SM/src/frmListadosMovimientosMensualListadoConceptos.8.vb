@@ -232,7 +232,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         ' becomes "AGRUPADO POR SITUACIÓN DE REVISTA".
         mPathName = "LISTADO POR CONCEPTO " & txtCodigo.Text & " " & UCase(tc.TabPages(tc.SelectedIndex).Text) & " PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "")
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
 
         SaveDlg.FileName = mPathName

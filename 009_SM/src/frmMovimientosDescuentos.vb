@@ -195,7 +195,7 @@ Public Class frmMovimientosDescuentos
     ' name.
     filename = "DIAS DE DESCUENTO PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & ".XLSX"
 
-    SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+    SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
     SaveDlg.DefaultExt = "XLSX"
     SaveDlg.FileName = filename
     SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

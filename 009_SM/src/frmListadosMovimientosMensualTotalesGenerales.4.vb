@@ -51,7 +51,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         ARCHIVO = "TOTALES GENERALES AGRUPADO POR PLANILLA " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
 
         'CARGO EL DIALOGO DE GUARDADO DEL ARCHIVO
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = ARCHIVO
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -734,7 +734,7 @@ Public Class frmMovimientosPagosVentanilla
                 ' liquidación 1, list 2 gives "...-03-01-2".
                 NOMBRE_POR_DEFECTO = "LISTA PAGOS POR VENTANILLA PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00") & "-" & lv.SelectedItems(0).SubItems(1).Text
                 With SaveDlg
-                    .Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+                    .Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
                     .DefaultExt = "XLSX"
                     .FileName = NOMBRE_POR_DEFECTO
                     .InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -53,7 +53,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
         ' not padded. Month 3, liquidation 1 ends the name in "-03-1".
         nomArhExp = "TOTALES GENERALES AGRUPADO POR AREA " + Format(GetAnioPeriodo(txtPeriodo.Text), "0000") + "-" + Format(GetMesPeriodo(txtPeriodo.Text), "00") + "-" + CStr(GetLiquidacionPeriodo(txtPeriodo.Text))
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nomArhExp
 

@@ -41,7 +41,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                                                         Format(GetMesPeriodo(txtPeriodo.Text), "00") &
                                                         "-" &
                                                         CStr(GetLiquidacionPeriodo(txtPeriodo.Text))
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

@@ -46,7 +46,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         ' liquidation number is appended as is.
         strNombreArchivoExcel = "TOTALES GENERALES AGRUPADO POR CATEGORIA " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & CStr(GetLiquidacionPeriodo(txtPeriodo.Text))
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strNombreArchivoExcel
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

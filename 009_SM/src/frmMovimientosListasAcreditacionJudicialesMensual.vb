@@ -245,7 +245,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
         Dim NombreArchivo As String = "LISTA DE ACREDITACION JUDICIALES POR " & Por & " " & Lista
 
         Dim r As New SaveFileDialog
-        r.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        r.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         r.DefaultExt = "XLSX"
         r.FileName = NombreArchivo
         r.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -40,7 +40,7 @@ Public Class oMovimientosPrestadores
         Dim Abrir As Boolean
 
         ArchivoDialogo = "NOMINA PRESTADORES " & ANIO_ACTIVADO.ToString & "-" & Format(MES_ACTIVADO, "00") & ".XLSX"
-        sfd.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        sfd.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         sfd.DefaultExt = "XLSX"
         sfd.FileName = ArchivoDialogo
         sfd.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)

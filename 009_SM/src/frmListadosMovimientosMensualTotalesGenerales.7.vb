@@ -46,7 +46,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
       ' The year is padded to 4 digits and the month to 2, so month 3 becomes "03". The
       ' liquidation number is appended as is.
       sArchivo = "TOTALES GENERALES AGRUPADO POR SITUACION DE REVISTA " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & GetLiquidacionPeriodo(txtPeriodo.Text)
-      SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+      SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
       SaveDlg.DefaultExt = "XLSX"
       SaveDlg.FileName = sArchivo
       SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

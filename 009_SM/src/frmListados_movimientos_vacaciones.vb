@@ -198,7 +198,7 @@ Public Class frmListados_movimientos_vacaciones
 
                 Dim NombreArchivo As String = ""
                 NombreArchivo = "VACACIONES"
-                SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+                SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
                 SaveDlg.DefaultExt = "XLSX"
                 SaveDlg.FileName = NombreArchivo
                 SaveDlg.InitialDirectory = (Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments))

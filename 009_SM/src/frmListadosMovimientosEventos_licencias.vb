@@ -560,7 +560,7 @@ Public Class frmListadosMovimientosEventos_licencias
         Dim SaveFileName As String = ""
 
         SaveFileName = "EVENTOS"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = SaveFileName
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -752,7 +752,7 @@ Public Class frmListadosMovimientosEventos_licencias
         Dim SaveFileName As String = ""
 
         SaveFileName = "EVENTOS"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = SaveFileName
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -41,7 +41,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         ' The default name uses the zero-padded year and month of both ends of the range.
         sNameFileDefault = "TOTALES GENERALES AGRUPADO POR AREA DESDE " + Format(GetAnioPeriodo(txtDesde.Text), "0000") + "-" + Format(GetMesPeriodo(txtDesde.Text), "00") + " - HASTA " + Format(GetAnioPeriodo(txtHasta.Text), "0000") + "-" + Format(GetMesPeriodo(txtHasta.Text), "00")
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sNameFileDefault
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

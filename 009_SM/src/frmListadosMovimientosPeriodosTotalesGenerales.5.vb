@@ -32,7 +32,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 		' 2023-01 - HASTA 2023-06".
 		sNombreArchivo = "TOTALES GENERALES AGRUPADO POR CATEGORIA DESDE " & Format(BrimeLin.GetAnioPeriodo(txtDesde.Text), "0000") & "-" & Format(BrimeLin.GetMesPeriodo(txtDesde.Text), "00") & " - HASTA " & Format(BrimeLin.GetAnioPeriodo(txtHasta.Text), "0000") & "-" & Format(BrimeLin.GetMesPeriodo(txtHasta.Text), "00")
 
-		SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+		SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
 		SaveDlg.DefaultExt = "XLSX"
 		SaveDlg.FileName = sNombreArchivo
 		SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)

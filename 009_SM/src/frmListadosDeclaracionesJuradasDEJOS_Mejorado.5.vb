@@ -126,7 +126,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
             End Try
 
             ' This runs after both a successful and a failed save, so Excel is always quit here.
-            xlLibro.Close()
+            xlLibro.Close(False)
             xlApp.Quit()
             xlApp = Nothing
 

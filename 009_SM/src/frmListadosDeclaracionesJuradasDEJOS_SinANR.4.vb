@@ -325,7 +325,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
             End Try
 
-            xlLibro.Close()
+            xlLibro.Close(False)
             xlApp.Quit()
             xlApp = Nothing
 

@@ -694,7 +694,7 @@ Public Class frmListadosMovimientosEventos_licencias
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         ' Close and Quit run whether or not the save succeeded.
-        oBook.Close()
+        oBook.Close(False)
         oApp.Quit()
         oApp = Nothing
 
@@ -845,7 +845,7 @@ Public Class frmListadosMovimientosEventos_licencias
             Archivo_Creado = False
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        oBook.Close()
+        oBook.Close(False)
         oApp.Quit()
         oApp = Nothing
 

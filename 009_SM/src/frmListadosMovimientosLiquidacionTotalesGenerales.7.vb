@@ -373,7 +373,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             End Try
             ' The workbook is closed and Excel quit whatever the save result. The completion
             ' message below appears in both cases.
-            xlWorkbook.Close()
+            xlWorkbook.Close(False)
             xlApp.Quit()
             xlApp = Nothing
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -311,7 +311,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 bAbrirArchivo = False
             End Try
-            wb.Close()
+            wb.Close(False)
             ' Ends the Excel instance started for this export. Without this call the instance
             ' keeps running after the export finishes.
             appXls.Quit()

@@ -488,7 +488,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 hayError = True
             End Try
 
-            oXLBook.Close()
+            oXLBook.Close(False)
 
             oXLApp.Quit()
             oXLApp = Nothing

@@ -350,7 +350,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 			MessageBox.Show(ex.Message, "ATENCION", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
 			bApertura = False
 		End Try
-		wb.Close()
+		wb.Close(False)
 
 		app.Quit()
 

@@ -425,7 +425,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 MessageBox.Show(Excep.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
 
-            oBook.Close()
+            oBook.Close(False)
             oExcel.Quit()
             oExcel = Nothing
 

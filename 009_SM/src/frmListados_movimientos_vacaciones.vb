@@ -318,7 +318,7 @@ Public Class frmListados_movimientos_vacaciones
                     End Try
                     ' The workbook is closed and Excel quits whether or not the save worked. The
                     ' file is opened with its associated program only after a successful save.
-                    _Libro.Close()
+                    _Libro.Close(False)
                     _Excel.Quit()
                     _Excel = Nothing
                     If pudo_grabar = True Then

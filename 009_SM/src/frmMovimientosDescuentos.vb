@@ -282,7 +282,7 @@ Public Class frmMovimientosDescuentos
     End Try
 
     ' Closing the workbook before Quit ends the Excel instance started here without a save prompt.
-    objWorkBook.Close()
+    objWorkBook.Close(False)
     objExcel.Quit()
     objExcel = Nothing
 

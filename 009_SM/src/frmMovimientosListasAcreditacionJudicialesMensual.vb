@@ -337,7 +337,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        Libro.Close()
+        Libro.Close(False)
         Aplicacion.Quit()
         Aplicacion = Nothing
 

@@ -102,7 +102,7 @@ Friend Module mListadosExcel
             bExportOK = False
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        oBook.Close()
+        oBook.Close(False)
         oExcel.Quit()
 
         If bExportOK Then

@@ -179,7 +179,7 @@ Public Class oContabilidadTrimestre
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        WorkBook.Close()
+        WorkBook.Close(False)
 
         oAppExcel.Quit()
         oAppExcel = Nothing
@@ -319,7 +319,7 @@ Public Class oContabilidadTrimestre
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        WorkBook.Close()
+        WorkBook.Close(False)
 
         oAppExcel.Quit()
         oAppExcel = Nothing

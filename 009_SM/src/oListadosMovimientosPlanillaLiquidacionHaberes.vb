@@ -192,7 +192,7 @@ Public Class oListadosMovimientosPlanillaLiquidacionHaberes
         End Try
         ' Closing the workbook and quitting the application ends the Excel instance started above,
         ' whether the save succeeded or not.
-        xlWorkBook.Close()
+        xlWorkBook.Close(False)
         xlApp.Quit()
         xlApp = Nothing
 

@@ -129,7 +129,7 @@ Public Class oMovimientosPrestadores
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            wb.Close()
+            wb.Close(False)
             app.Quit()
             app = Nothing
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

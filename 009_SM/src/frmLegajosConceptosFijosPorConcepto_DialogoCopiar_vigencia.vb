@@ -24,7 +24,7 @@ Public Class frmLegajosConceptosFijosPorConcepto_DialogoCopiar_vigencia
 
     Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         txtDescripcion.Text = ""
-        If IsNumeric(txtCodigo.Text) AndAlso oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) AndAlso oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
         End If
     End Sub
@@ -43,7 +43,7 @@ Public Class frmLegajosConceptosFijosPorConcepto_DialogoCopiar_vigencia
     End Sub
 
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
-        If Not IsNumeric(txtCodigo.Text) OrElse Not oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) OrElse Not oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub

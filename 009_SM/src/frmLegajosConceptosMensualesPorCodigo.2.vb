@@ -172,7 +172,7 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
 
         txtDescripcion.Text = ""
 
-        If IsNumeric(txtCodigo.Text) Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) Then
 
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
 

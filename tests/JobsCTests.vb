@@ -597,6 +597,30 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C20b_ConceptosFijosPorConcepto_ModificarVigenciaConservaElMensaje()
+        AltaLegajo(5036, "VIGENCIA, IVO", 30111256)
+        Programa.Item(Menu(), "ConceptosFijosPorConceptoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosFijosPorConcepto")
+        Escribir(f, "txtCodigo", "5000")
+        Ejecutar(Sub() Clic(f, "cmdNuevoVigencia"),
+                 Sub(d)
+                     Escribir(d, "txtLegajo", "5036")
+                     Programa.Control(d, "txtDesde").Text = "2032/01"
+                     Programa.Control(d, "txtHasta").Text = "2032/12"
+                     Programa.Control(d, "txtMensaje").Text = "AVISO VIGENCIA"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Dim dg = CType(Programa.Control(f, "dgVigencia"), DataGridView)
+        dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcVigenciaLegajo").Value) = 5036).Cells("dgcVigenciaLegajo")
+        Ejecutar(Sub() Clic(f, "cmdModificarVigencia"),
+                 Sub(d)
+                     Programa.Control(d, "txtHasta").Text = "2032/06"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual("2032/06|AVISO VIGENCIA", String.Join("|", Programa.Consultar("SELECT HASTA, MENSAJE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 5036 AND CODIGO = 5000").Rows(0).ItemArray))
+    End Sub
+
+    <Test>
     Public Sub C22_ConceptosMensualesPorLegajo_ImportePorRangoDeMeses()
         AltaLegajo(5024, "MENSUALES, EMA", 30111244)
         Programa.Item(Menu(), "PersonalConceptosMensualesCodigoToolStripMenuItem").PerformClick()
@@ -612,6 +636,34 @@ Public Class JobsCTests
                  End Sub)
         Assert.AreEqual("Importe (3)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
         Assert.AreEqual("1 150,5|2 150,5|3 150,5", String.Join("|", Programa.Consultar("SELECT MES, IMPORTE FROM LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE WHERE LEGAJO = 5024 AND CODIGO = 5000 AND ANIO = 2032 ORDER BY MES").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0.0#"))))
+    End Sub
+
+    <Test>
+    Public Sub C22b_ConceptosMensualesPorLegajo_ModificarPrecioSoloDeLosMesesElegidos()
+        AltaLegajo(5037, "MENSUALES, RUT", 30111257)
+        Programa.Item(Menu(), "PersonalConceptosMensualesCodigoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosMensualesPorLegajo")
+        Escribir(f, "txtLegajo", "5037")
+        Escribir(f, "txtCodigo", "5000")
+        Ejecutar(Sub() Clic(f, "cmdNuevoPrecio"),
+                 Sub(d)
+                     Programa.Control(d, "txtDesde").Text = "2032/01"
+                     Programa.Control(d, "txtHasta").Text = "2032/03"
+                     Programa.Control(d, "txtPrecio").Text = "10"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        ' January and March are picked (Ctrl+click), February is left out.
+        Dim dg = CType(Programa.Control(f, "dgPrecio"), DataGridView)
+        Dim filas = dg.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("dgcPrecioPeriodo").Value.ToString <> "2032/02").ToList()
+        dg.CurrentCell = filas(0).Cells("dgcPrecioPeriodo")
+        dg.ClearSelection()
+        filas.ForEach(Sub(r) r.Selected = True)
+        Ejecutar(Sub() Clic(f, "cmdModificarPrecio"),
+                 Sub(d)
+                     Programa.Control(d, "txtPrecio").Text = "7"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Assert.AreEqual("1 7|2 10|3 7", String.Join("|", Programa.Consultar("SELECT MES, PRECIO FROM LEGAJOS_CONCEPTOS_MENSUALES_PRECIO WHERE LEGAJO = 5037 AND CODIGO = 5000 AND ANIO = 2032 ORDER BY MES").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0.##"))))
     End Sub
 
     <Test>

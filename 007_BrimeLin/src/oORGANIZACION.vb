@@ -152,7 +152,7 @@ Public Class oORGANIZACION
     End Function
 
     Public Shared Function SELECT_PARAMETROS_CUIT() As String
-        Dim adaptador As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using adaptador As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         Dim datos As SqlDataReader
         Dim comando As New SqlCommand("SELECT CUIT FROM ORGANIZACION", adaptador)
         adaptador.Open()
@@ -163,6 +163,7 @@ Public Class oORGANIZACION
         datos.Close()
         adaptador.Close()
         Return cuit
+        End Using
     End Function
 
     ''' <summary>

@@ -158,17 +158,19 @@ Public Class oLISTA_PAGO_PRESTADORES1
 #Region "DELETE"
 
    ''' <summary>
-   ''' Removes the header first, then its LISTA_PAGO_PRESTADORES2 rows with the same key. Each
-   ''' statement completes on its own, so if the second one fails the header is already gone.
+   ''' Removes the header first, then its LISTA_PAGO_PRESTADORES2 rows with the same key. With trs
+   ''' both run inside that transaction; with Nothing each statement completes on its own, so if the
+   ''' second one fails the header is already gone.
    ''' </summary>
    Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction, ByVal anio As Int16, ByVal mes As Int16, ByVal numero As Int16)
 
-      Using cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+      Using cnnPropia As SqlClient.SqlConnection = If(trs Is Nothing, New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue)), Nothing)
 
-         cnn.Open()
+         If trs Is Nothing Then cnnPropia.Open()
+         Dim cnn As SqlClient.SqlConnection = If(trs Is Nothing, cnnPropia, trs.Connection)
          Dim sSQL As String = "DELETE LISTA_PAGO_PRESTADORES1 WHERE ANIO = @ANIO AND MES = @MES AND NUMERO = @NUMERO"
 
-         Using cmd As New SqlClient.SqlCommand(sSQL, cnn)
+         Using cmd As New SqlClient.SqlCommand(sSQL, cnn, trs)
 
             cmd.Parameters.AddWithValue("@ANIO", anio)
             cmd.Parameters.AddWithValue("@MES", mes)
@@ -179,7 +181,7 @@ Public Class oLISTA_PAGO_PRESTADORES1
 
          sSQL = "DELETE LISTA_PAGO_PRESTADORES2 WHERE ANIO = @ANIO AND MES = @MES AND NUMERO = @NUMERO"
 
-         Using cmd As New SqlClient.SqlCommand(sSQL, cnn)
+         Using cmd As New SqlClient.SqlCommand(sSQL, cnn, trs)
 
             cmd.Parameters.AddWithValue("@ANIO", anio)
             cmd.Parameters.AddWithValue("@MES", mes)

@@ -630,6 +630,23 @@ Public Class JobsDTests
         Assert.AreEqual(20000D, CDec(pago.Rows(0)(0)))
     End Sub
 
+    <Test>
+    Public Sub D26b_PagosPorVentanilla_BorrarLista()
+        Activar(10)
+        Dim f = Abrir("MomvimientosPagosPorVentanillaToolStripMenuItem", "frmMovimientosPagosVentanilla")
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtDetalle").Text = "ANTICIPOS OCTUBRE"
+                              Programa.Control(d, "txtFecha_pago").Text = "15/10/2033"
+                              CType(Programa.Control(d, "txtForma_pago"), ComboBox).SelectedIndex = 1
+                              CType(Programa.Control(d, "txtTipo_pago"), ComboBox).SelectedValue = CByte(Melrilia_Tipos_SM.mTipos.TiposPagoSueldoENUM.ANTICIPO)
+                              CType(Programa.Control(d, "cmdAcetar"), Button).PerformClick()
+                          End Sub)
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LIQUIDACIONES_PAGOS1 WHERE ANIO = 2033 AND MES = 10").Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick(), Nothing, {DialogResult.Yes, DialogResult.OK})
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LIQUIDACIONES_PAGOS1 WHERE ANIO = 2033 AND MES = 10").Rows.Count, String.Join(" | ", Programa.Mensajes))
+    End Sub
+
     ''' <summary>Answers the program's employee search (BuscarLegajo) with a legajo; False for other dialogs.</summary>
     Private Shared Function BuscarLegajo(d As Form, Optional legajo As Long = 8001) As Boolean
         Select Case d.GetType().Name

@@ -259,7 +259,7 @@ Public Class cPlantillaLiquidacionXLSX
                         ' totals row, and the row total on that line adds the column totals
                         ' across.
                         If Me.totales_fila Then GrabarXLSX_CalcularTotalesFila(xlSheet, dtDatosColumna, numColumn, numFilaFila, totaliza_filas)
-                        Me.GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, numColumn, numFilaFila, totaliza_columnas, Me.totales_fila)
+                        Me.GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, numColumn, numFilaFila, totaliza_columnas, totaliza_filas)
                         numWorkSheet = numWorkSheet + 1
                         ' Sheets created by Workbooks.Add are reused first; a new sheet is
                         ' added only after the last existing one. Default sheets left unused

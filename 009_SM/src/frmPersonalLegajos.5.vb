@@ -82,13 +82,13 @@ Partial Public Class frmPersonalLegajos
         If OpenDlg.ShowDialog() <> DialogResult.Cancel AndAlso OpenDlg.FileName <> "" Then
             picFoto.Load(OpenDlg.FileName)
             ' abre el archivo que se va a insertar
-            Dim stream As New System.IO.FileStream(OpenDlg.FileName, System.IO.FileMode.Open)
+            Dim stream As New System.IO.FileStream(OpenDlg.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
             'considera la extension y tamanio del archivo seleccionado
             Dim FileInf As New System.IO.FileInfo(OpenDlg.FileName)
 
             'la instruccion Reader lee el archivo en el objeto Stream
-            Dim DatosBinarios(CInt(FileInf.Length)) As Byte
+            Dim DatosBinarios(CInt(FileInf.Length) - 1) As Byte
             stream.Read(DatosBinarios, 0, CInt(FileInf.Length))
             stream.Close()
 

@@ -44,7 +44,7 @@ Public Class frmArchivosAreas
     End Sub
 
     Private Sub frmArchivosAreas_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso Panel2.Visible Then
             ' KeyPreview is set on the form, so F12 reaches here before the focused control
             ' handles it.
             cmdGrabar_Click(sender, e)

@@ -43,7 +43,7 @@ Public Class frmArchivosConvenios
 
     Private Sub frmArchivosConvenios_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
-            Case Keys.F12 : cmdGrabar_Click(sender, e)
+            Case Keys.F12 : If Panel2.Visible Then cmdGrabar_Click(sender, e)
         End Select
     End Sub
 

@@ -60,7 +60,7 @@ Public Class frmArchivosCuentas
 
     Private Sub frmArchivosCuentas_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is set on the form, so F12 reaches this handler whichever control has focus.
-        If e.KeyCode = Keys.F12 Then cmdGrabar_Click(sender, e)
+        If e.KeyCode = Keys.F12 AndAlso Panel2.Visible Then cmdGrabar_Click(sender, e)
     End Sub
 
     Private Sub frmArchivosCuentas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -39,7 +39,7 @@ Public Class frmArchivosListas_cr
 
     Private Sub frmArchivosListas_cr_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets F12 reach the form whichever control has focus.
-        If e.KeyCode = Keys.F12 Then cmdGrabar_Click(sender, e)
+        If e.KeyCode = Keys.F12 AndAlso Panel2.Visible Then cmdGrabar_Click(sender, e)
     End Sub
 
     Private Sub frmArchivosAreas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -13,7 +13,7 @@ Public Class frmArchivosSituacionRevistas
             Case Keys.F12
                 ' KeyPreview is set in the designer, so F12 reaches this handler whichever control
                 ' has focus.
-                cmdGrabar_Click(sender, e)
+                If Panel2.Visible Then cmdGrabar_Click(sender, e)
         End Select
     End Sub
 

@@ -92,6 +92,7 @@ Public Class frmArchivosAreas
     ''' the unsaved edits.
     ''' </summary>
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        If codigo = 0 AndAlso Not IsNothing(dg.CurrentRow) Then codigo = dg.CurrentRow.Cells("dgcCodigo").Value
         If codigo = 0 Then
             Limpiar()
         Else

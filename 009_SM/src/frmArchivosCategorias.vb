@@ -101,6 +101,7 @@ Public Class frmArchivosCategorias
         Habilita(False)
         ' Cancelling an edit reloads the stored record and discards changes. Cancelling a new
         ' record clears the fields.
+        If codigo = 0 AndAlso Not IsNothing(dg.CurrentRow) Then codigo = CInt(dg.CurrentRow.Cells("dgcCodigo").Value)
         If codigo = 0 Then
             Limpiar()
         Else

@@ -85,6 +85,7 @@ Public Class frmArchivosConvenios
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' When codigo is 0 a new entry is abandoned and the fields are cleared. Otherwise the
         ' stored record is shown again.
+        If codigo = 0 AndAlso Not IsNothing(dg.CurrentRow) Then codigo = CInt(dg.CurrentRow.Cells("dgcCodigo").Value)
         If codigo = 0 Then Limpiar() Else Mostrar()
         Habilita(False)
     End Sub

@@ -106,6 +106,7 @@ Public Class frmArchivosCuentas
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' With codigo 0 there is no stored record to reload, so cancelling only clears the fields.
+        If codigo = 0 AndAlso Not IsNothing(dg.CurrentRow) Then codigo = dg.CurrentRow.Cells("dgcCodigo").Value
         If codigo = 0 Then
             Limpiar()
         Else

@@ -193,6 +193,7 @@ Public Class frmArchivosTiposLiquidaion
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         Habilita(False)
+        If descripcion = "" AndAlso Not IsNothing(dg.CurrentRow) Then descripcion = dg.CurrentRow.Cells("dgcDescripcion").Value.ToString
         If descripcion = "" Then
             Limpiar()
         Else

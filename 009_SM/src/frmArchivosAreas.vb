@@ -121,7 +121,10 @@ Public Class frmArchivosAreas
             MyCn.Open()
             Using MyCm As SqlCommand = New SqlCommand("SELECT * FROM AREAS WHERE CODIGO = " & CType(codigo, String), MyCn)
                 Dim MyDr As SqlDataReader = MyCm.ExecuteReader
-                MyDr.Read()
+                If Not MyDr.Read() Then
+                    Limpiar()
+                    Exit Sub
+                End If
                 txtCodigo.Text = MyDr!codigo.ToString
                 txtDescripcion.Text = MyDr!descripcion.ToString
 

@@ -126,7 +126,10 @@ Public Class frmArchivosCategorias
                 CMD.Parameters.AddWithValue("@codigo", codigo)
                 Dim dr As SqlClient.SqlDataReader
                 dr = CMD.ExecuteReader
-                dr.Read()
+                If Not dr.Read() Then
+                    Limpiar()
+                    Exit Sub
+                End If
                 txtCodigo.Text = dr.Item("codigo").ToString()
                 txtDescripcion.Text = dr.Item("descripcion").ToString()
                 ' Basico shows 2 to 5 decimals, e.g. 1234.5 as "1234.50" and 1234.56789 as

@@ -102,7 +102,10 @@ Public Class frmArchivosConvenios
             Using cm As New SqlCommand("SELECT * FROM CONVENIOS WHERE CODIGO = @codigo", cn)
                 cm.Parameters.AddWithValue("@codigo", codigo)
                 Dim dr As SqlDataReader = cm.ExecuteReader
-                dr.Read()
+                If Not dr.Read() Then
+                    Limpiar()
+                    Exit Sub
+                End If
                 txtCodigo.Text = dr("codigo").ToString
                 txtDescripcion.Text = dr("descripcion").ToString
                 ' The combo index is the stored value, where 1 is days and 2 is hours. Index 0 is

@@ -128,7 +128,10 @@ Public Class frmArchivosCuentas
             Dim cm As New SqlCommand("SELECT * FROM CUENTAS WHERE CODIGO = @codigo", cn)
             cm.Parameters.AddWithValue("@codigo", CStr(codigo))
             Dim dr As SqlDataReader = cm.ExecuteReader()
-            dr.Read()
+            If Not dr.Read() Then
+                Limpiar()
+                Exit Sub
+            End If
             txtCodigo.Text = dr("codigo").ToString()
             txtDescripcion.Text = dr("descripcion").ToString()
             If dr("TIPO_IMPUTACION") Is DBNull.Value Then

@@ -108,7 +108,10 @@ Public Class frmArchivosSituacionRevistas
             cnn.Open()
             Using cmd As New SqlClient.SqlCommand("SELECT * FROM SITUACIONES_REVISTA WHERE CODIGO = " & codigo, cnn)
                 Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
-                dr.Read()
+                If Not dr.Read() Then
+                    Limpiar()
+                    Exit Sub
+                End If
                 txtCodigo.Text = dr.Item("codigo").ToString
                 txtDescripcion.Text = dr.Item("descripcion").ToString
             End Using

@@ -42,7 +42,10 @@ Public Class frmArchivosTiposLiquidaion
             Using cm As New SqlClient.SqlCommand("SELECT * FROM TIPOS_LIQUIDACION WHERE DESCRIPCION = @DESCRIPCION", cn)
                 cm.Parameters.AddWithValue("@DESCRIPCION", descripcion)
                 Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader
-                dr.Read()
+                If Not dr.Read() Then
+                    Limpiar()
+                    Exit Sub
+                End If
                 txtDescripcion.Text = dr("DESCRIPCION").ToString
                 ' The combo items are in class-code order, so the stored CLASE value is used
                 ' directly as the list index (0 Mensual, 1 Quincena 1, 2 Quincena 2), and Grabar

@@ -12,14 +12,16 @@ Public Class frmBuscarRangosCategoria
         ' Cleared first so that a non-numeric code leaves no stale description to get past
         ' Aceptar.
         txtDescripcion_desde.Text = ""
-        If IsNumeric(txtCodigo_desde.Text) Then
-            txtDescripcion_desde.Text = oCATEGORIAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_desde.Text))
+        Dim codigo As Integer
+        If Integer.TryParse(txtCodigo_desde.Text, codigo) Then
+            txtDescripcion_desde.Text = oCATEGORIAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
     Private Sub txtCodigo_hasta_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigo_hasta.LostFocus
         txtDescripcion_hasta.Text = ""
-        If IsNumeric(txtCodigo_hasta.Text) Then
-            txtDescripcion_hasta.Text = oCATEGORIAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_hasta.Text))
+        Dim codigo As Integer
+        If Integer.TryParse(txtCodigo_hasta.Text, codigo) Then
+            txtDescripcion_hasta.Text = oCATEGORIAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 

@@ -347,8 +347,9 @@ Public Class frmMovimientosCrMacro_agregar_grupo1
         ' The description is cleared first, so empty or non-numeric text leaves no stale
         ' description beside the code.
         txtLista_cr2.Text = ""
-        If IsNumeric(txtLista_cr1.Text) = True Then
-            txtLista_cr2.Text = oLISTAS_CR.SELECT_DESCRIPCION(Short.Parse(txtLista_cr1.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtLista_cr1.Text, codigo) Then
+            txtLista_cr2.Text = oLISTAS_CR.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
@@ -368,15 +369,17 @@ Public Class frmMovimientosCrMacro_agregar_grupo1
 
     Private Sub txtAreaDesde1_LostFocus(sender As Object, e As EventArgs) Handles txtAreaDesde1.LostFocus
         txtAreaDesde2.Text = ""
-        If IsNumeric(txtAreaDesde1.Text) = True Then
-            txtAreaDesde2.Text = oAREAS.SELECT_DESCRIPCION(Short.Parse(txtAreaDesde1.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtAreaDesde1.Text, codigo) Then
+            txtAreaDesde2.Text = oAREAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
     Private Sub txtAreaHasta1_LostFocus(sender As Object, e As EventArgs) Handles txtAreaHasta1.LostFocus
         txtAreaHasta2.Text = ""
-        If IsNumeric(txtAreaHasta1.Text) = True Then
-            txtAreaHasta2.Text = oAREAS.SELECT_DESCRIPCION(Short.Parse(txtAreaHasta1.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtAreaHasta1.Text, codigo) Then
+            txtAreaHasta2.Text = oAREAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 

@@ -379,8 +379,9 @@ Partial Public Class frmPersonalLegajos
 
     Private Sub txtCodigo_lista_cr1_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtCodigo_lista_cr.LostFocus
         txtDescripcion_lista_cr.Text = ""
-        If IsNumeric(txtCodigo_lista_cr.Text) Then
-            txtDescripcion_lista_cr.Text = oLISTAS_CR.SELECT_DESCRIPCION(Short.Parse(txtCodigo_lista_cr.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_lista_cr.Text, codigo) Then
+            txtDescripcion_lista_cr.Text = oLISTAS_CR.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 

@@ -98,9 +98,10 @@ Partial Public Class frmPersonalLegajosHistorico
     Private Sub txtCodigo_lista_cr1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigo_lista_cr.LostFocus
         txtDescripcion_lista_cr.Text = ""
 
-        If IsNumeric(txtCodigo_lista_cr.Text) Then
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_lista_cr.Text, codigo) Then
             ' List codes are read as Short, so they must be between -32768 and 32767.
-            txtDescripcion_lista_cr.Text = oLISTAS_CR.SELECT_DESCRIPCION(Short.Parse(txtCodigo_lista_cr.Text))
+            txtDescripcion_lista_cr.Text = oLISTAS_CR.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 

@@ -29,4 +29,8 @@ Public Class frmBuscarArea2
     Private Sub frmBuscarArea2_Load(sender As Object, e As EventArgs) Handles Me.Load
         RegistrosToolStripStatusLabel.Text = "Registros: " & dg.Rows.Count.ToString
     End Sub
+    Private Sub frmBuscarArea2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing from the window box counts as cancelling; the buttons only hide the form.
+        If e.CloseReason = CloseReason.UserClosing AndAlso Me.Visible Then Cancelado = True
+    End Sub
 End Class

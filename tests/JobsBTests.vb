@@ -301,6 +301,18 @@ Public Class JobsBTests
     End Sub
 
     <Test>
+    Public Sub B15_Parametros_MaximoNetoInvalidoMuestraSuSolapa()
+        Dim f = Abrir("ArchivosParametrosToolStripMenuItem", "frmArchivosParametros")
+        Dim tc = CType(Programa.Control(f, "TabControl1"), TabControl)
+        tc.SelectedIndex = 2
+        Programa.Control(f, "txtNumero_municipio").Text = "20"
+        Programa.Control(f, "txtMax_neto").Text = "X"
+        Clic(f, "cmdAplicar")
+        Assert.AreEqual({"Dato máximo Neto inválido."}, Programa.Mensajes.ToArray())
+        Assert.AreEqual("TabPageGeneral", tc.SelectedTab.Name)
+    End Sub
+
+    <Test>
     Public Sub B16_TopesF931_Grabar()
         Programa.IniciarSesion()
         Dim anterior As String = Nothing

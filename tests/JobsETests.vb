@@ -636,6 +636,36 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E32_ExportarSumarizadoXLSX_AntiguedadConLaAcumulada()
+        Activar(3, liqMarzo)
+        Dim acumulada = Sub(anios As Integer)
+                            Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
+                                cn.Open()
+                                Using cm As New SqlClient.SqlCommand("UPDATE LEGAJOS SET ANTIGUEDAD_ACUMULADA = " & anios & " WHERE LEGAJO = 11002", cn)
+                                    cm.ExecuteNonQuery()
+                                End Using
+                            End Using
+                        End Sub
+        acumulada(3)
+        Try
+            Dim f = Abrir("ExportarExcelSumarizadoToolStripMenuItem", "frmListadosMovimientosExportarSumarizadoXLSX")
+            Clic(f, "cmdAgregarCampos", Sub(d)
+                                            Programa.Item(d, "DatosLegajosToolStripButton").PerformClick()
+                                            For Each it As ListViewItem In CType(Programa.Control(d, "lv"), ListView).Items
+                                                it.Checked = it.Name = "LEGAJO" OrElse it.Name = "ANTIGUEDAD"
+                                            Next
+                                            CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                        End Sub)
+            Clic(f, "GenerarToolStripButton", Archivo("sumarizado_antiguedad.xlsx"))
+            f.Close()
+            ' Ingreso 01/01/2030, March 2034: 4 years of service plus the 3 accumulated.
+            StringAssert.Contains("11002|7", Celdas("sumarizado_antiguedad.xlsx"))
+        Finally
+            acumulada(0)
+        End Try
+    End Sub
+
+    <Test>
     Public Sub E33_LiquidacionesPorLegajo_EnPantalla()
         Activar(3, liqMarzo)
         Dim f = Abrir("ListadosMovimientosLiquidacionesLegajoToolStripMenuItem", "frmListadosMovimientosLegajosLiquidacionesLegajo")

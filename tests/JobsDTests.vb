@@ -213,6 +213,40 @@ Public Class JobsDTests
         Assert.AreEqual("1", Programa.Control(f, "txtPendientes").Text)
     End Sub
 
+    <Test>
+    Public Sub D06_LiquidacionGlobal_F1357_LaDeduccionGeneralRestaDeLoImponible()
+        ' the run computes the income tax (F.1357) of November, and concept 8007 the tax IMGA
+        ' determines; the F.572 declares 50000 of work clothes and no pay of the legajo is taxable
+        ' here (his concepts are of other income-tax kinds), so nothing is subject to tax
+        Activar(11)
+        Ganancias2033()
+        If Programa.Consultar("SELECT * FROM CONCEPTOS WHERE CODIGO = 8007").Rows.Count = 0 Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                Concepto(t, 8007, "GANANCIAS DETERMINADO", 2, "IMGA(2033, 11)", "0.00", "M_PERIODO.MES = 11")
+                t.Commit()
+            End Using
+        End If
+        Dim calcular = oPARAMETROS.SELECT_GANANCIAS_CALCULAR()
+        oPARAMETROS.UPDATE_GANANCIAS_CALCULAR(True)
+        oTIPOS_LIQUIDACION.UPDATE(TIPO, 0, False, True)
+        oLEGAJOS_F572_DEDUCCIONES_GENERALES.INSERT_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/11", 8001, New Date(2033, 11, 1), "TIENDA", "20111111112", "", 50000D, "INDUMENTARIA TRABAJO", "")
+        Try
+            Dim f = Liquidar()
+            Dim r = Programa.Consultar("SELECT DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO, IMPUESTO_REMUNERACION_NETA, IMPUESTO_DETERMINADO FROM LIQUIDACIONES_RECIBOS_GANANCIAS WHERE ANIO = 2033 AND MES = 11 AND LEGAJO = 8001")
+            Assert.AreEqual(1, r.Rows.Count, Errores(f))
+            Assert.AreEqual(50000D, CDec(r.Rows(0)(0)))
+            Assert.AreEqual(0D, CDec(r.Rows(0)(1)))
+            Assert.AreEqual(0D, CDec(r.Rows(0)(2)))
+            Assert.AreEqual(0D, CDec(Programa.Consultar("SELECT MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = 2033 AND MES = 11 AND LEGAJO = 8001 AND CODIGO = 8007").Rows(0)(0)))
+        Finally
+            oLEGAJOS_F572_DEDUCCIONES_GENERALES.DELETE_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/11", 8001, "20111111112", "INDUMENTARIA TRABAJO")
+            oTIPOS_LIQUIDACION.UPDATE(TIPO, 0, False, False)
+            oPARAMETROS.UPDATE_GANANCIAS_CALCULAR(calcular)
+        End Try
+    End Sub
+
     ''' <summary>The June liquidation, run once: SAC and the rounded amount come in.</summary>
     Private Shared Function Junio() As DataTable
         Maestros()

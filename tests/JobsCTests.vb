@@ -185,6 +185,15 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C02_Legajos_AlHistoricoSinEgresoGrabado()
+        Dim f = AltaLegajo(5042, "SOSA, IVAN", 30111263)
+        Programa.Control(f, "txtEgreso").Text = "30/06/2032"
+        AlHistorico(f)
+        StringAssert.Contains("enviado al Hist", Programa.Mensajes.Last())
+        Assert.AreEqual(False, Programa.Consultar("SELECT ACTIVO FROM LEGAJOS WHERE LEGAJO = 5042").Rows(0)(0))
+    End Sub
+
+    <Test>
     Public Sub C03_Legajos_PromocionYRectificacionDeCategoria()
         Dim f = AltaLegajo(5003, "DIAZ, EVA", 30111224)
         Dim promocion = Sub(d As Form)

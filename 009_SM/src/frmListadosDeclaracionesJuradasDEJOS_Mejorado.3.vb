@@ -383,7 +383,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
     ''' </summary>
     Public Function FormatoSinSeparadorDecimal(ByVal x As Decimal, ByVal l As Integer) As String
         Dim Separador As String
-        Separador = Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+        Separador = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
 
         FormatoSinSeparadorDecimal = Format(x, "0.00")
         FormatoSinSeparadorDecimal = Strings.Left(FormatoSinSeparadorDecimal, InStr(FormatoSinSeparadorDecimal, Separador) - 1) & Mid(FormatoSinSeparadorDecimal, InStr(FormatoSinSeparadorDecimal, Separador) + 1)

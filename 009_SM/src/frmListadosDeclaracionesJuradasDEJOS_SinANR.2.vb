@@ -454,7 +454,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
     ''' "-1230". A result longer than l keeps only its rightmost l characters.
     ''' </summary>
     Public Function FormatoSinSeparadorDecimal(ByVal x As Decimal, ByVal l As Integer) As String
-        Dim DecimalSeparator As String = CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+        Dim DecimalSeparator As String = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
 
         FormatoSinSeparadorDecimal = Format(x, "0.00")
         FormatoSinSeparadorDecimal = Strings.Left(FormatoSinSeparadorDecimal, _

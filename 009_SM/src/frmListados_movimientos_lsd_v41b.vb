@@ -1248,9 +1248,9 @@ Public Class frmListados_movimientos_lsd_v41b
             ' pads with zeros on the left and keeps the rightmost len characters. For example,
             ' 1234.5 with len 15 gives "000000000123450". A value with more digits than len keeps
             ' only its low digits, so 1234.5 with len 5 gives "23450".
-            FormateaNumerico = Microsoft.VisualBasic.Right("000000000000000" & Replace(Format(CDec(importe), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator, ""), len)
+            FormateaNumerico = Microsoft.VisualBasic.Right("000000000000000" & Replace(Format(CDec(importe), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len)
         Else
-            FormateaNumerico = Microsoft.VisualBasic.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator, ""), len)
+            FormateaNumerico = Microsoft.VisualBasic.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len)
         End If
     End Function
 

@@ -120,6 +120,10 @@ Public Class frmHerramientasCambioLegajo
                 oTransa.Commit()
             End Using
         Catch ex As Exception
+            ' The transaction was rolled back, so no item stays ticked.
+            For Each oItem As ListViewItem In lv.Items
+                oItem.Checked = False
+            Next
             Cursor = Cursors.Default
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

@@ -676,6 +676,27 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C22c_ConceptosMensualesPorLegajo_MontoSobreUnMesYaCargado_SeRechaza()
+        AltaLegajo(5026, "MENSUALES, MIA", 30111246)
+        Programa.Item(Menu(), "PersonalConceptosMensualesCodigoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosMensualesPorLegajo")
+        Escribir(f, "txtLegajo", "5026")
+        Escribir(f, "txtCodigo", "5000")
+        For Each rango In {({"2032/02", "2032/02"}), ({"2032/01", "2032/03"})}
+            Ejecutar(Sub() Clic(f, "cmdNuevoMonto"),
+                     Sub(d)
+                         Programa.Control(d, "txtDesde").Text = rango(0)
+                         Programa.Control(d, "txtHasta").Text = rango(1)
+                         Programa.Control(d, "txtMonto").Text = "10"
+                         CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                         If d.Visible Then CType(Programa.Control(d, "cmdCancelar"), Button).PerformClick()
+                     End Sub)
+        Next
+        Assert.Contains("Registro 2032/02 duplicado.", Programa.Mensajes)
+        Assert.AreEqual(1, Programa.Consultar("SELECT COUNT(*) FROM LEGAJOS_CONCEPTOS_MENSUALES_MONTO WHERE LEGAJO = 5026").Rows(0)(0))
+    End Sub
+
+    <Test>
     Public Sub C23_ConceptosMensualesPorConcepto_ImporteDeUnPeriodo()
         AltaLegajo(5025, "MENSUALES, LEO", 30111245)
         Programa.Item(Menu(), "PersonalConceptosMensualesLegajoToolStripMenuItem").PerformClick()

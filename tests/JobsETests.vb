@@ -838,6 +838,20 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E10b_ArchivosDeLiquidacion_PeriodoSinLiquidacion_NoVaciaLaCarpeta()
+        Activar(3, liqMarzo)
+        Dim guardado = Path.Combine(carpeta, "otros", "guardado.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(guardado))
+        File.WriteAllText(guardado, "")
+        Dim f = Abrir("EnviarArchivosLiquidacionesToolStripMenuItem11", "frmListadosMovimientosArchivosLiquidacion")
+        Escribir(f, "txtPeriodo", "2034/03-99")
+        Clic(f, "ExportarToolStripButton", CarpetaElegida("otros"))
+        f.Close()
+        Assert.AreEqual("No se encontraron movimientos.", Programa.Mensajes.First())
+        Assert.IsTrue(File.Exists(guardado))
+    End Sub
+
+    <Test>
     Public Sub Comparacion_ContraLaMismaLiquidacionActiva_SeRechaza()
         Activar(4, liqAbril)
         Dim f = Abrir("ComparaciónDePeríodosToolStripMenuItem", "frmListadosMovimientosComparacionLiquidacion")

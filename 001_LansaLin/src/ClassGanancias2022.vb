@@ -790,6 +790,7 @@ Public Class ClassGanancias2022
                         mi_monto_hijo_anterior = 0
 
                         mi_mes_desde = Month(CDate(miread.Item("fecha_alta")))
+                        If Year(CDate(miread.Item("fecha_alta"))) < anio Then mi_mes_desde = 1
                         ' The amount added is the table value at the last month minus the value at
                         ' the month before the start. With 10000 in the table for February and
                         ' 40000 for May, a child from March counted at mes 5 adds 30000. A start
@@ -846,6 +847,7 @@ Public Class ClassGanancias2022
                   Case "CONYUGE"
                      Dim mi_deduccion_conyuge_anterior As Decimal = 0
                      Dim mi_mes_desde As Integer = Month(CDate(miread.Item("fecha_alta")))
+                     If Year(CDate(miread.Item("fecha_alta"))) < anio Then mi_mes_desde = 1
                      If mi_mes_desde > 1 Then                                                      'EL MONTO DE DEDUCCIÓN POR CONYUGE DEL MES INMEDIATO ANTERIOR A LA FECHA DE ALTA
                         Using micom2 = New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", micone)
                            micom2.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mi_mes_desde - 1, "00"))
@@ -901,6 +903,7 @@ Public Class ClassGanancias2022
                         Dim mi_mes_hasta As Integer                                                 'MES NUMÉRICO DE LA FECHA DE BAJA DEL FAMILIAR
                         Dim mi_monto_familiar_actual As Decimal = 0                                     'MONTO DE DEDUCCIÓN DEL FAMILIAR DEL MES DE LA FECHA DE BAJA
                         mi_mes_desde = Month(CDate(miread.Item("fecha_alta")))
+                        If Year(CDate(miread.Item("fecha_alta"))) < anio Then mi_mes_desde = 1
                         If mi_mes_desde > 1 Then
                            Using micom2 = New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", micone)
                               micom2.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mi_mes_desde - 1, "00"))

@@ -692,6 +692,7 @@ Public Class ClassGanancias2023
                      If BrareTor.Module2.Anios(DR3("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(DR3("incapacitado")) Then
                         Dim hijo_alta As Decimal = 0
                         Dim mes_alta As Integer = Month(DR3("fecha_alta"))
+                        If Year(DR3("fecha_alta")) < anio Then mes_alta = 1
                         ' The allowance for the months this person counts is the table value at
                         ' mes_baja minus the value at the month before mes_alta. A person counted
                         ' from January subtracts nothing. Example: if the hijo column holds 300 at
@@ -760,6 +761,7 @@ Public Class ClassGanancias2023
                   Case "CONYUGE"
                      Dim conyuge_alta As Decimal = 0
                      Dim mes_alta As Integer = Month(DR3("fecha_alta"))
+                     If Year(DR3("fecha_alta")) < anio Then mes_alta = 1
                      If mes_alta > 1 Then
                         Using cmd31b = New SqlClient.SqlCommand("SELECT * " _
                         & "FROM GANANCIAS_DEDUCCIONES WHERE " _
@@ -820,6 +822,7 @@ Public Class ClassGanancias2023
                      InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", DR3("PARENTESCO").ToString) <> 0 Then
                         Dim facu_alta As Decimal = 0
                         Dim mes_alta As Integer = Month(DR3("fecha_alta"))
+                        If Year(DR3("fecha_alta")) < anio Then mes_alta = 1
                         If mes_alta > 1 Then
                            Using cmd31b = New SqlClient.SqlCommand("SELECT * " _
                         & "FROM GANANCIAS_DEDUCCIONES WHERE " _

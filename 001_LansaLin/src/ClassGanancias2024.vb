@@ -780,8 +780,9 @@ Public Class ClassGanancias2024
                      If Anios(CType(Lector_sql("nacimiento"), Date), DateSerial(Me.anio, Me.mes + 1, 0)) <= 18 Or CType(Lector_sql("incapacitado"), Boolean) = True Then
 
                         Dim PA_beneficio_mes_anterior As Decimal = 0
-                        ' Only the month of fecha_alta is used. Its year plays no part.
+                        ' An alta in an earlier year counts from January; otherwise only its month is used.
                         Dim mes_alta As Integer = Month(CType(Lector_sql("fecha_alta"), Date))
+                        If Year(CType(Lector_sql("fecha_alta"), Date)) < Me.anio Then mes_alta = 1
                         If mes_alta > 1 Then
                            Using Cuenta_beneficio_mes_anterior As New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = '" & Me.anio.ToString & "/" & Format(mes_alta - 1, "00") & "' AND TABLA = 1", Cuenta_sql)
                               Dim Lector_beneficio_mes_anterior As SqlDataReader = Cuenta_beneficio_mes_anterior.ExecuteReader
@@ -830,6 +831,7 @@ Public Class ClassGanancias2024
                   Case "CONYUGE"
                      Dim PA_conyuge_mes_anterior As Decimal = 0
                      Dim mes_alta As Integer = Month(CType(Lector_sql("fecha_alta"), Date))
+                     If Year(CType(Lector_sql("fecha_alta"), Date)) < Me.anio Then mes_alta = 1
                      If mes_alta > 1 Then
                         Using Cuenta_conyuge_mes_anterior As New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = '" & Me.anio.ToString & "/" & Format(mes_alta - 1, "00") & "' AND TABLA = 1", Cuenta_sql)
                            Dim Lector_conyuge_mes_anterior As SqlDataReader = Cuenta_conyuge_mes_anterior.ExecuteReader
@@ -873,6 +875,7 @@ Public Class ClassGanancias2024
                      If InStr("NIETO BISNIETO HERMANO YERNO NUERA", Lector_sql("PARENTESCO").ToString) <> 0 And Anios(CType(Lector_sql("nacimiento"), Date), DateSerial(Me.anio, Me.mes + 1, 0)) <= 18 Or CType(Lector_sql("incapacitado"), Boolean) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", Lector_sql("PARENTESCO").ToString) <> 0 Then
                         Dim PA_familiar_mes_anterior As Decimal = 0
                         Dim mes_alta As Integer = Month(CType(Lector_sql("fecha_alta"), Date))
+                        If Year(CType(Lector_sql("fecha_alta"), Date)) < Me.anio Then mes_alta = 1
                         If mes_alta > 1 Then
                            Using Cuenta_familiar_mes_anterior As New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = '" & Me.anio.ToString & "/" & Format(mes_alta - 1, "00") & "' AND TABLA = 1", Cuenta_sql)
                               Dim Lector_familiar_mes_anterior As SqlDataReader = Cuenta_familiar_mes_anterior.ExecuteReader

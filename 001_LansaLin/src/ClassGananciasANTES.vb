@@ -775,6 +775,7 @@ Public Class ClassGananciasANTES
                                 deduccion_hijo_inicio = 0
                                 Dim mes_desde As Int32
                                 mes_desde = Month(rs_deducciones_familia.Item("fecha_alta"))
+                                If Year(rs_deducciones_familia.Item("fecha_alta")) < Me.anio Then mes_desde = 1
                                 If mes_desde > 1 Then
                                     ' The GANANCIAS_DEDUCCIONES values are used as year-to-date
                                     ' amounts. The deduction for a relative is the value at
@@ -838,6 +839,7 @@ Public Class ClassGananciasANTES
                             deduccion_conyuge_inicio = 0
                             Dim mes_desde As Int32
                             mes_desde = Month(rs_deducciones_familia.Item("fecha_alta"))
+                            If Year(rs_deducciones_familia.Item("fecha_alta")) < Me.anio Then mes_desde = 1
                             If mes_desde > 1 Then
                                 Using cmd1 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES " &
                                                              "WHERE PERIODO = '" & Me.anio.ToString & "/" & Format$(mes_desde - 1, "00") & "' AND " &
@@ -894,6 +896,7 @@ Public Class ClassGananciasANTES
                                 deduccion_familiar_inicio = 0
                                 Dim mes_desde As Int32
                                 mes_desde = Month(rs_deducciones_familia.Item("fecha_alta"))
+                                If Year(rs_deducciones_familia.Item("fecha_alta")) < Me.anio Then mes_desde = 1
                                 If mes_desde > 1 Then
                                     Using cmd1 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES " &
                                                                  "WHERE PERIODO = '" & Me.anio.ToString & "/" & Format$(mes_desde - 1, "00") & "' AND " &

@@ -494,8 +494,9 @@ Public Class ClassGananciasHastaJulio2023
                      If Anios(dr_deducciones_familia("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or dr_deducciones_familia("incapacitado") = True Then
                         Dim deduccion_hijos_hasta_alta As Decimal = 0
                         Dim mes_alta, mes_baja As Integer
-                        ' Only the month part of fecha_alta is used.
+                        ' Only the month part of fecha_alta is used; an earlier year counts from January.
                         mes_alta = Month(dr_deducciones_familia("fecha_alta"))
+                        If Year(dr_deducciones_familia("fecha_alta")) < anio Then mes_alta = 1
                         If mes_alta > 1 Then
                            ' The running total is subtracted only when the span starts after
                            ' January. When mes_alta is 1 there is no earlier period, and nothing
@@ -551,6 +552,7 @@ Public Class ClassGananciasHastaJulio2023
                      Dim mes_alta, mes_baja As Integer
                      Dim deduccion_conyuge_hasta_baja As Decimal
                      mes_alta = Month(dr_deducciones_familia("fecha_alta"))
+                     If Year(dr_deducciones_familia("fecha_alta")) < anio Then mes_alta = 1
 
 
                      If mes_alta > 1 Then
@@ -596,6 +598,7 @@ Public Class ClassGananciasHastaJulio2023
                         Dim deduccion_familiar_hasta_baja As Decimal
 
                         mes_alta = Month(dr_deducciones_familia("fecha_alta"))
+                        If Year(dr_deducciones_familia("fecha_alta")) < anio Then mes_alta = 1
 
 
                         If mes_alta > 1 Then

@@ -1195,9 +1195,11 @@ Public Class oGanancias2020
                             ' incapacitado set qualifies at any age.
                             If Anios(CDate(Rx("nacimiento")), DateSerial(anio, mes + 1, 0)) < 24 Or CBool(Rx("incapacitado")) Then
                                 Dim GANANCIA_FAMILIAR_ACUMULADO_INPO As Decimal = 0
-                                ' Only the month of fecha_alta and fecha_baja is used. Both
-                                ' columns must hold dates, because CDate on a null value throws.
+                                ' Only the month of fecha_alta and fecha_baja is used; an alta in an
+                                ' earlier year counts from January. Both columns must hold dates,
+                                ' because CDate on a null value throws.
                                 Dim mesIniNOHIJ As Integer = Month(CDate(Rx("fecha_alta")))
+                                If Year(CDate(Rx("fecha_alta"))) < anio Then mesIniNOHIJ = 1
                                 If mesIniNOHIJ > 1 Then
                                     ' Rx2 is opened while Rx is still reading on the same
                                     ' connection. SqlClient allows that only when the connection
@@ -1265,6 +1267,7 @@ Public Class oGanancias2020
                         Case "CONYUGE"
                             Dim GANANCIAS_CONYUGE_ACUMULADO_INPO As Decimal = 0
                             Dim mesIniCONY As Integer = Month(CDate(Rx("fecha_alta")))
+                            If Year(CDate(Rx("fecha_alta"))) < anio Then mesIniCONY = 1
                             If mesIniCONY > 1 Then
                                 Using comm2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @periodo AND TABLA = @tabla", conn)
                                     comm2.Parameters.AddWithValue("@periodo", anio.ToString & "/" & Format(mesIniCONY - 1, "00"))
@@ -1315,6 +1318,7 @@ Public Class oGanancias2020
                             If InStr("NIETO BISNIETO HERMANO YERNO NUERA", Rx("parentesco").ToString) <> 0 And Anios(CDate(Rx("nacimiento")), DateSerial(anio, mes + 1, 0)) < 24 Or CBool(Rx("incapacitado")) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", Rx("parentesco").ToString) <> 0 Then
                                 Dim GANANCIAS_FAMILIAR_ACUMULADO_INPO As Decimal = 0
                                 Dim mesIniNOHIJ As Integer = Month(CDate(Rx("fecha_alta")))
+                                If Year(CDate(Rx("fecha_alta"))) < anio Then mesIniNOHIJ = 1
                                 If mesIniNOHIJ > 1 Then
                                     Using comm2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @periodo AND TABLA = @tabla", conn)
                                         comm2.Parameters.AddWithValue("@periodo", anio.ToString & "/" & Format(mesIniNOHIJ - 1, "00"))

@@ -346,16 +346,16 @@ Public Class ClassGanancias2023
                      Case TiposConceptoGananciaENUM.remuneracion_gravada_material_didactico
                         Select Case CByte(dr1("TIPO"))
                            Case TiposConceptoENUM.codigo_haber
-                              remuneracion_material_didactico_empleadores(iMes) = remuneracion_material_didactico_empleadores(iMes) + CDec(dr1("MONTO"))
+                              remuneracion_material_didactico(iMes) = remuneracion_material_didactico(iMes) + CDec(dr1("MONTO"))
                            Case TiposConceptoENUM.codigo_descuento
-                              remuneracion_material_didactico_empleadores(iMes) = remuneracion_material_didactico_empleadores(iMes) - CDec(dr1("MONTO"))
+                              remuneracion_material_didactico(iMes) = remuneracion_material_didactico(iMes) - CDec(dr1("MONTO"))
                         End Select
                      Case TiposConceptoGananciaENUM.remuneracion_exenta_material_didactico
                         Select Case CByte(dr1("TIPO"))
                            Case TiposConceptoENUM.codigo_haber
-                              remuneracion_material_didactico_exento_empleadores(iMes) = remuneracion_material_didactico_exento_empleadores(iMes) + CDec(dr1("MONTO"))
+                              remuneracion_material_didactico_exento(iMes) = remuneracion_material_didactico_exento(iMes) + CDec(dr1("MONTO"))
                            Case TiposConceptoENUM.codigo_descuento
-                              remuneracion_material_didactico_exento_empleadores(iMes) = remuneracion_material_didactico_exento_empleadores(iMes) - CDec(dr1("MONTO"))
+                              remuneracion_material_didactico_exento(iMes) = remuneracion_material_didactico_exento(iMes) - CDec(dr1("MONTO"))
                         End Select
                      Case TiposConceptoGananciaENUM.horas_extras_dias_habiles
                         If CByte(dr1("TIPO")) <> TiposConceptoENUM.codigo_descuento Then
@@ -642,6 +642,9 @@ Public Class ClassGanancias2023
    ''' so this method must run once per instance.
    ''' </summary>
    Private Sub LeerDeduccionesPersonales()
+      deduccion_hijos = 0
+      deduccion_conyuge = 0
+      deduccion_familiar = 0
       ' A final run reads the December row of the deduction table whatever the run month.
       If tipo_liquidacion = TiposLiquidacionGananciasENUM.liquidacion_final Then
          mes_deducciones = 12
@@ -731,8 +734,8 @@ Public Class ClassGanancias2023
                            hijo_baja = CDec(DR3c("hijo"))
                            DR3c.Close()
                         End Using
-                        ' Adds onto deduccion_hijos, so several children sum. Calcular clears only
-                        ' the monthly arrays, so this field starts at zero only on a new instance.
+                        ' Adds onto deduccion_hijos, so several children sum. The field is cleared
+                        ' at the start of this method.
                         deduccion_hijos = deduccion_hijos + (hijo_baja - hijo_alta)
 
                         'hijo incremental
@@ -1031,7 +1034,7 @@ Public Class ClassGanancias2023
          porcentaje_escala90_con_horas_extras = 0
       End If
 
-      If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
+      If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas > 0 Then
          Using cn0 = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn0.Open()
             Dim s = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @REMUNERACION AND EXCEDENTE < @REMUNERACION"
@@ -1074,8 +1077,8 @@ Public Class ClassGanancias2023
 
       ' limpiamos todo
       For imes = 1 To 12
-         ' Only the monthly arrays are cleared. Scalar fields such as deduccion_hijos, the
-         ' deduction totals and the bracket figures keep what a previous run left.
+         ' Only the monthly arrays are cleared here. Scalar fields such as the deduction totals and
+         ' the bracket figures keep what a previous run left.
          remuneracion_con_descuento(imes) = 0
          remuneracion_sin_descuento_computable_sac_si(imes) = 0
          remuneracion_sin_descuento_computable_sac_no(imes) = 0
@@ -1348,7 +1351,7 @@ Public Class ClassGanancias2023
             ' Monthly SAC provision: one twelfth of the contributing pay, reduced by that ratio.
             ' Example with no other employer: 120,000 / 12 × (1 − 17 / 100) = 8,300. Months 6 and
             ' 12 are skipped and keep the 0 that Calcular set.
-            remuneracion_provision_sac_con_descuento(imes) = ((remuneracion_conceptos_no_habituales_con_descuento + remuneracion_con_descuento_empleadores(imes)) / 12) * (1 - (porcentaje_deduccion_sac / 100))
+            remuneracion_provision_sac_con_descuento(imes) = ((remuneracion_conceptos_no_habituales_con_descuento) / 12) * (1 - (porcentaje_deduccion_sac / 100))
             remuneracion_provision_sac_sin_descuento(imes) = (remuneracion_sin_descuento_computable_sac_si(imes) + remuneracion_sin_descuento_empleadores(imes)) / 12
          End If
 
@@ -1400,6 +1403,7 @@ Public Class ClassGanancias2023
       For imes = 1 To mes
          horas_extras_dias_habiles_acumulados = horas_extras_dias_habiles_acumulados + horas_extras_dias_habiles(imes) + horas_extras_dias_habiles_empleadores(imes)
       Next
+      horas_extras_dias_habiles_acumuladas = horas_extras_dias_habiles_acumulados
 
 
       '------------------------------------------
@@ -1430,6 +1434,7 @@ Public Class ClassGanancias2023
          ' Adds 40% of the caja previsión contributions on top of the full amount counted in
          ' caja_prevision_anual. Example: 10,000 declared deducts 10,000 + 4,000.
          aporte_jubilatorio_anual = aporte_jubilatorio_anual + aportescajaprevision(imes) * 0.4D
+         alquileres_anuales = alquileres_anuales + gastosalquilervivienda(imes)
          indumentaria_anual = indumentaria_anual + gastosindumentariatrabajo(imes)
          cuotas_medicas_anual = cuotas_medicas_anual + cuotasmedicoasistenciales(imes)
 
@@ -1830,7 +1835,7 @@ Public Class ClassGanancias2023
          RESULTADO_DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO = RESULTADO_DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO + gastosindumentariatrabajo(iMES)
 
 
-         RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES = cuotasmedicoasistenciales(iMES)
+         RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES = RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES + cuotasmedicoasistenciales(iMES)
 
       Next iMES
 
@@ -1866,25 +1871,25 @@ Public Class ClassGanancias2023
    Public Function Impuesto(ByVal legajo As Long, anio As Short, ByVal mes As Short, ByVal tipo_liquidacion As Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM, ByVal oCONCEPTOS As Microsoft.VisualBasic.Collection) As Decimal
       Dim G As New ClassGanancias
       Dim retencion_ganancias_del_mes = G.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.liquidacion_mensual, oCONCEPTOS, False)
+      Impuesto = G.RESULTADO_IMPUESTO_DETERMINADO
       G = Nothing
-      Impuesto = RESULTADO_IMPUESTO_DETERMINADO
       ' AGREGADO_EL 19 DE OCTUBRE DE 2022
    End Function
    ' *****************************************************************************************************************************
    Public Function IncrementoDeduccionEspecialUnoMensualLey20628(ByVal legajo As Long, anio As Short, ByVal mes As Short) As Decimal
-      ' Calls ClassGanancias.Calcular for a monthly liquidation with no concept collection and the
-      ' flag set to True.
-      Dim G As New ClassGanancias
+      ' Calls ClassGanancias2023.Calcular for a monthly liquidation with no concept collection and
+      ' the flag set to True.
+      Dim G As New ClassGanancias2023
       Dim retencion_ganancias_del_mes = G.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.liquidacion_mensual, Nothing, True)
-      IncrementoDeduccionEspecialUnoMensualLey20628 = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
+      IncrementoDeduccionEspecialUnoMensualLey20628 = G.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
       G = Nothing
       ' AGREGADO_EL 19 DE OCTUBRE DE 2022
    End Function
    ' *****************************************************************************************************************************
    Public Function IncrementoDeduccionEspecialDosMensualLey20628(ByVal legajo As Long, anio As Short, ByVal mes As Short) As Decimal
-      Dim G As New ClassGanancias
+      Dim G As New ClassGanancias2023
       Dim retencion_ganancias_del_mes = G.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.liquidacion_mensual, Nothing, True)
-      IncrementoDeduccionEspecialDosMensualLey20628 = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
+      IncrementoDeduccionEspecialDosMensualLey20628 = G.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
       G = Nothing
       ' AGREGADO_EL 19 DE OCTUBRE DE 2022
    End Function

@@ -462,6 +462,9 @@ Public Class ClassGananciasHastaJulio2023
    ''' declared up to mes.
    ''' </summary>
    Private Sub LeerDeduccionesPersonales()
+      deduccion_hijos = 0
+      deduccion_conyuge = 0
+      deduccion_familiar = 0
 
       ' Proyectada_Anual reads the month-12 row of the personal deduction table; other kinds read
       ' the row for mes.
@@ -825,8 +828,8 @@ Public Class ClassGananciasHastaJulio2023
 
       flag_optimizar_por_llamada_deduccion_incrementada = pflag_optimizar_por_llamada_deduccion_incrementada
 
-      ' Only the monthly arrays are reset. Scalars such as deduccion_hijos, deduccion_conyuge and
-      ' deduccion_familiar accumulate with +=, so each calculation needs a fresh instance.
+      ' Only the monthly arrays are reset here. deduccion_hijos, deduccion_conyuge and
+      ' deduccion_familiar are reset in LeerDeduccionesPersonales.
       For n As Integer = 1 To 12
          remuneracion_con_descuento(n) = 0
          remuneracion_sin_descuento_computable_sac_si(n) = 0
@@ -1009,7 +1012,7 @@ Public Class ClassGananciasHastaJulio2023
             End If
             ' For example, a base of 120000 with no other employers and 17 percent of deductions
             ' gives 120000 / 12 * 0.83 = 8300.
-            remuneracion_provision_sac_con_descuento(n) = ((base_con_descuento + remuneracion_con_descuento_empleadores(n)) / 12) * (1 - (porcentaje_descuentos / 100))
+            remuneracion_provision_sac_con_descuento(n) = ((base_con_descuento) / 12) * (1 - (porcentaje_descuentos / 100))
             remuneracion_provision_sac_sin_descuento(n) = (remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_empleadores(n)) / 12
          End If
          ' This picks the SAC component added to the projection. Outside Proyectada_Anual: when
@@ -1102,7 +1105,7 @@ Public Class ClassGananciasHastaJulio2023
          donacionesfisco_tope = suma_donaciones
       End If
 
-      deduccion_especfica_aprender = personal_domestico_tope - suma_gastos_sepelio_tope - gastos_seguro_vida - suma_intereses_hipotecarios_tope - suma_gastos_amortizacion_rodados - aportescapital - aportescajaprevisionacumula - Aportes_caja_Previsionpor40 - gastosviaticosacumual - gastos_indumentaria_acumula - gastos_medicos_anual - cuota_partes_fondos_inversion_anual - plan_retiro_privado_anual - deduccion_medica_tope - donacionesfisco_tope
+      deduccion_especfica_aprender = personal_domestico_tope + suma_gastos_sepelio_tope + gastos_seguro_vida + suma_intereses_hipotecarios_tope + suma_gastos_amortizacion_rodados + aportescapital + aportescajaprevisionacumula + Aportes_caja_Previsionpor40 + gastosviaticosacumual + gastos_indumentaria_acumula + gastos_medicos_anual + cuota_partes_fondos_inversion_anual + plan_retiro_privado_anual + deduccion_medica_tope + donacionesfisco_tope
 
       ' This must run before Sum_deduccion_especial_incrementada_ley20428 is built, which adds the
       ' increments from earlier months to this month's.
@@ -1444,19 +1447,20 @@ Public Class ClassGananciasHastaJulio2023
    Public Function Impuesto(legajo As Long, anio As Short, mes As Short, tipo_liquidacion As TiposLiquidacionGananciasENUM, oCONCEPTOS As Collection) As Decimal
       Dim oClassGanancias As New ClassGanancias
       Dim rc As Decimal = oClassGanancias.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.Mensual_Retencion, oCONCEPTOS, False)
+      Dim impuesto_determinado As Decimal = oClassGanancias.RESULTADO_IMPUESTO_DETERMINADO
       oClassGanancias = Nothing
-      Return RESULTADO_IMPUESTO_DETERMINADO
+      Return impuesto_determinado
    End Function
    Public Function IncrementoDeduccionEspecialUnoMensualLey20628(legajo As Long, anio As Short, mes As Short) As Decimal
-      Dim oClassGanancias As New ClassGanancias
+      Dim oClassGanancias As New ClassGananciasHastaJulio2023
       Dim rc As Decimal = oClassGanancias.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.Mensual_Retencion, Nothing, True)
-      IncrementoDeduccionEspecialUnoMensualLey20628 = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
+      IncrementoDeduccionEspecialUnoMensualLey20628 = oClassGanancias.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
       oClassGanancias = Nothing
    End Function
    Public Function IncrementoDeduccionEspecialDosMensualLey20628(legajo As Long, anio As Short, mes As Short) As Decimal
-      Dim oClassGanancias As New ClassGanancias
+      Dim oClassGanancias As New ClassGananciasHastaJulio2023
       Dim rc As Decimal = oClassGanancias.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.Mensual_Retencion, Nothing, True)
-      IncrementoDeduccionEspecialDosMensualLey20628 = RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
+      IncrementoDeduccionEspecialDosMensualLey20628 = oClassGanancias.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628
       oClassGanancias = Nothing
    End Function
    Public Shared Function SELECT_INGRESO(Legajo As Long) As Date

@@ -786,6 +786,32 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D20_F1357Anual_SumaLasCuotasMedicasDeTodoElAnio()
+        ' D20's settlement again, with medical insurance fees declared in the F572 for March (1500)
+        ' and April (2500): the form reports the year's 4000
+        Dim f1357 = Function() Programa.Consultar("SELECT DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES FROM F1357 WHERE ANIO = 2033 AND LEGAJO = 8001")
+        If f1357().Rows.Count = 0 Then D20_F1357Anual_LiquidaUnLegajo()
+        Dim f = Abrir("MovimientosF1357AToolStripMenuItem10", "frmMoimientosF1357A")
+        Programa.Control(f, "txtAnio").Focus()
+        Programa.Control(f, "txtAnio").Text = "2033"
+        Programa.Control(f, "lvGrabados").Focus()
+        For Each i As ListViewItem In CType(Programa.Control(f, "lvGrabados"), ListView).Items
+            i.Checked = i.SubItems(1).Text = "8001"
+        Next
+        Ejecutar(Sub() Programa.Item(f, "BorrarToolStripButton1").PerformClick())
+        Assert.AreEqual(0, f1357().Rows.Count, String.Join(" | ", Programa.Mensajes))
+        oLEGAJOS_F572_DEDUCCIONES_GENERALES.INSERT_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/03", 8001, New Date(2033, 3, 1), "PREPAGA", "30700000001", "", 1500D, "CUOTAS MEDICAS", "")
+        oLEGAJOS_F572_DEDUCCIONES_GENERALES.INSERT_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/04", 8001, New Date(2033, 4, 1), "PREPAGA", "30700000001", "", 2500D, "CUOTAS MEDICAS", "")
+        Try
+            D20_F1357Anual_LiquidaUnLegajo()
+            Assert.AreEqual(4000D, CDec(f1357().Rows(0)(0)))
+        Finally
+            oLEGAJOS_F572_DEDUCCIONES_GENERALES.DELETE_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/03", 8001, "30700000001", "CUOTAS MEDICAS")
+            oLEGAJOS_F572_DEDUCCIONES_GENERALES.DELETE_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/04", 8001, "30700000001", "CUOTAS MEDICAS")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub D21_F1357Final_DeQuienSeVaEnElMes()
         Maestros()
         Ganancias2033()

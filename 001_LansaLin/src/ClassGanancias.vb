@@ -665,6 +665,7 @@ Public Class ClassGanancias
               If Anios(DR("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(DR("incapacitado")) Then
                 Dim hijo_importe_deduccion_alta_anterior As Decimal = 0
                 Dim mes_alta As Integer = Month(DR("fecha_alta"))
+                If Year(DR("fecha_alta")) < anio Then mes_alta = 1
                 If mes_alta > 1 Then
                   Using cmdmes_alta As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cnALZ)
                     cmdmes_alta.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_alta - 1, "00"))
@@ -715,6 +716,7 @@ Public Class ClassGanancias
             Case "CONYUGE"
               Dim conyuge_importe_deduccion_alta_anterior As Decimal = 0
               Dim mes_alta As Integer = Month(DR("fecha_alta"))
+              If Year(DR("fecha_alta")) < anio Then mes_alta = 1
               If mes_alta > 1 Then
                 Using cmdmes_alta As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cnALZ)
                   cmdmes_alta.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_alta - 1, "00"))
@@ -759,6 +761,7 @@ Public Class ClassGanancias
               If InStr("NIETO BISNIETO HERMANO YERNO NUERA", DR("PARENTESCO").ToString()) <> 0 And Anios(DR("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(DR("incapacitado")) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", DR("PARENTESCO").ToString()) <> 0 Then
                 Dim familiar_importe_deduccion_alta_anterior As Decimal = 0
                 Dim mes_alta As Integer = Month(DR("fecha_alta"))
+                If Year(DR("fecha_alta")) < anio Then mes_alta = 1
                 If mes_alta > 1 Then
                   Using cmdmes_alta As SqlClient.SqlCommand = New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cnALZ)
                     cmdmes_alta.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_alta - 1, "00"))

@@ -651,10 +651,11 @@ Public Class ClassGanancias2021
                             If Anios(reader("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(reader("incapacitado")) Then
                                 Dim monto_deduccion_hijo_anterior As Decimal
                                 Dim mes_alta_hijo As Integer
-                                ' Only the month of fecha_alta and fecha_baja is used; their year
-                                ' is not compared with anio. A NULL date cannot be passed to Month
-                                ' and throws InvalidCastException.
+                                ' An alta in an earlier year counts from January; otherwise only the
+                                ' month of fecha_alta and fecha_baja is used. A NULL date cannot be passed
+                                ' to Month and throws InvalidCastException.
                                 mes_alta_hijo = Month(reader("fecha_alta"))
+                                If Year(reader("fecha_alta")) < anio Then mes_alta_hijo = 1
 
                                 If mes_alta_hijo > 1 Then
                                     ' This command runs on con while the reader of the family
@@ -723,6 +724,7 @@ Public Class ClassGanancias2021
                             ' Contar y sumar las deducciones personales
                             Dim monto_deduccion_conyuge_anterior As Decimal = 0
                             Dim mes_alta_conyuge As Integer = Month(reader("fecha_alta"))
+                            If Year(reader("fecha_alta")) < anio Then mes_alta_conyuge = 1
                             If mes_alta_conyuge > 1 Then
                                 Using cmd2 As New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", con)
                                     cmd2.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_alta_conyuge - 1, "00"))
@@ -762,6 +764,7 @@ Public Class ClassGanancias2021
                             If InStr("NIETO BISNIETO HERMANO YERNO NUERA", reader("PARENTESCO").ToString) <> 0 And Anios(reader("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(reader("incapacitado")) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", reader("PARENTESCO").ToString) <> 0 Then
                                 Dim monto_deduccion_familiar_anterior As Decimal = 0
                                 Dim mes_alta_familiar As Integer = Month(reader("fecha_alta"))
+                                If Year(reader("fecha_alta")) < anio Then mes_alta_familiar = 1
                                 If mes_alta_familiar > 1 Then
                                     Using cmd2 As New SqlClient.SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", con)
                                         cmd2.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_alta_familiar - 1, "00"))

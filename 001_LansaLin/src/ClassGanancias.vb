@@ -883,7 +883,7 @@ Public Class ClassGanancias
       porcentaje_escala90_con_horas_extras = 0
     End If
 
-    If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
+    If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas > 0 Then
       Dim consulta As String
       Using cn As SqlClient.SqlConnection = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         cn.Open()

@@ -86,7 +86,16 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
             Using cmd As New SqlCommand("SELECT * FROM DEJOS_TAB_PORC WHERE CODIGO = @CODIGO", conn)
                 cmd.Parameters.AddWithValue("@CODIGO", drow("dejos_regjub"))
                 Dim r As SqlDataReader = cmd.ExecuteReader
-                r.Read()
+                If Not r.Read() Then
+                    r.Close()
+                    cadena_error = "No se encontraron porcentajes para el régimen jubilatorio " & drow("dejos_regjub").ToString
+                    Dim drow_error As DataRow = dtErrores.NewRow
+                    drow_error("legajo") = drow("legajo")
+                    drow_error("nombre") = drow("nombre")
+                    drow_error("error") = cadena_error
+                    dtErrores.Rows.Add(drow_error)
+                    Return False
+                End If
                 PorcApJu = Convert.ToDecimal(r("ju_ap"))
                 PorcApOS = Convert.ToDecimal(r("os_ap"))
                 ContJuF = Convert.ToDecimal(r("ju_cont"))
@@ -216,31 +225,30 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
                             ' not.
                             TotalNoRemunerativo = TotalNoRemunerativo + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.AporteHospitalOS '4
-                            ' The column gets the amount of the last item of this type, while the
-                            ' local variable sums every item of the type. The control checks use
-                            ' the sums.
-                            drow("apadhos") = CDec(r_Conceptos.Item("monto"))
+                            ' The column and the local variable both sum every item of the type.
+                            ' The control checks use the sums.
+                            drow("apadhos") = CDec(drow("apadhos")) + CDec(r_Conceptos.Item("monto"))
                             ApadhOS = ApadhOS + Convert.ToDecimal(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.AporteHospitalSF '5
-                            drow("apadhsf") = CDec(r_Conceptos.Item("monto"))
+                            drow("apadhsf") = CDec(drow("apadhsf")) + CDec(r_Conceptos.Item("monto"))
                             ApadhSF = ApadhSF + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.AporteJubilacionDocente '6
-                            drow("apju") = CDec(r_Conceptos.Item("monto"))
+                            drow("apju") = CDec(drow("apju")) + CDec(r_Conceptos.Item("monto"))
                             Apju = Apju + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.AporteObraSocialDocente '7
-                            drow("apos") = CDec(r_Conceptos.Item("monto"))
+                            drow("apos") = CDec(drow("apos")) + CDec(r_Conceptos.Item("monto"))
                             Apos = Apos + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.AporteSacrificioFondoSolidaridad '8
-                            drow("apsf") = CDec(r_Conceptos.Item("monto"))
+                            drow("apsf") = CDec(drow("apsf")) + CDec(r_Conceptos.Item("monto"))
                             Apsf = Apsf + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.ContribucionDocente '10
-                            drow("contju") = CDec(r_Conceptos.Item("monto"))
+                            drow("contju") = CDec(drow("contju")) + CDec(r_Conceptos.Item("monto"))
                             ContJu = ContJu + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.ContribucionOSDocente '11
-                            drow("contos") = CDec(r_Conceptos.Item("monto"))
+                            drow("contos") = CDec(drow("contos")) + CDec(r_Conceptos.Item("monto"))
                             ContOS = ContOS + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.OtrosAportes '9
-                            drow("apot") = CDec(r_Conceptos.Item("monto"))
+                            drow("apot") = CDec(drow("apot")) + CDec(r_Conceptos.Item("monto"))
                             ApOT = ApOT + CDec(r_Conceptos.Item("monto"))
                         Case TiposDejosEnum.AporteSegGraSemAguinaldo '0
                             TotalNosConAportes = TotalNosConAportes + CDec(r_Conceptos.Item("monto"))

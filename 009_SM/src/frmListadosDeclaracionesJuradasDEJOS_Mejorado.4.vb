@@ -440,7 +440,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
             End If
         Loop
         Do While i < tCONCPA_SQL.Rows.Count
-            INSERT_CONCPA(tCONCPA_SQL.Rows(i).Item("codigo"), CInt(tCONCPA_SQL.Rows(i).Item("tipo_dejos")), tCONCPA_SQL.Rows(i).Item("descripcion").ToString)
+            INSERT_CONCPA(tCONCPA_SQL.Rows(i).Item("codigo"), CInt(tCONCPA_SQL.Rows(i).Item("tipo_dejos")), Strings.Left(tCONCPA_SQL.Rows(i).Item("descripcion").ToString, 30))
             i += 1
         Loop
 

@@ -109,7 +109,17 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             Using comsql = New SqlCommand("SELECT * FROM DEJOS_TAB_PORC WHERE CODIGO = @CODIGO", connSQLServer)
                 comsql.Parameters.AddWithValue("@CODIGO", FilaTXT("dejos_regjub"))
                 Dim dr2 = comsql.ExecuteReader
-                dr2.Read()
+                If Not dr2.Read() Then
+                    dr2.Close()
+                    mensajeError = "No existen porcentajes en DEJOS_TAB_PORC para el régimen jubilatorio " & FilaTXT("dejos_regjub").ToString()
+                    Dim nuevafilaerror As DataRow
+                    nuevafilaerror = dtErrores.NewRow()
+                    nuevafilaerror("legajo") = FilaTXT("legajo")
+                    nuevafilaerror("nombre") = FilaTXT("nombre")
+                    nuevafilaerror("error") = mensajeError
+                    dtErrores.Rows.Add(nuevafilaerror)
+                    Return False
+                End If
                 alicuotaapjub = Convert.ToDecimal(dr2("ju_ap"))
                 alicuotaapos = Convert.ToDecimal(dr2("os_ap"))
                 alicuotacontjub = Convert.ToDecimal(dr2("ju_cont"))

@@ -364,7 +364,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
             End If
         Loop
         Do While idconcdeclaraciones < dconcdeclaraciones.Rows.Count
-            INSERT_CONCPA(dconcdeclaraciones.Rows(idconcdeclaraciones).Item("codigo"), dconcdeclaraciones.Rows(idconcdeclaraciones).Item("tipo_dejos"), dconcdeclaraciones.Rows(idconcdeclaraciones).Item("descripcion").ToString)
+            INSERT_CONCPA(dconcdeclaraciones.Rows(idconcdeclaraciones).Item("codigo"), dconcdeclaraciones.Rows(idconcdeclaraciones).Item("tipo_dejos"), Strings.Left(dconcdeclaraciones.Rows(idconcdeclaraciones).Item("descripcion").ToString, 30))
             idconcdeclaraciones += 1
         Loop
         Do While idconcpa < dconcpa.Rows.Count

@@ -186,6 +186,7 @@ Public Class frmListadosDeclaracionesJuradasSICORE
                                 totalRetencionPeriodo += importeRetencion
                                 totalDevolucionPeriodo += baseCalculo
                             End If
+                            DR2.Close()
                         End Using
                     End If
                 End While

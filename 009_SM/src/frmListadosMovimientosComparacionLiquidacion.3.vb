@@ -257,7 +257,7 @@ Partial Public Class frmListadosMovimientosComparacionLiquidacion
         dgConceptos_modificaciones3.DataSource = Nothing
 
         If Not IsNothing(dgConceptos_modificaciones1.CurrentRow) Then
-            If Not IsNothing(dgConceptos_modificaciones2.CurrentRow) Then
+            If Not IsNothing(dgConceptos_modificaciones2.CurrentRow) AndAlso Not IsNothing(dgConceptos_modificaciones1.CurrentRow.Cells(0).Value) AndAlso Not IsNothing(dgConceptos_modificaciones2.CurrentRow.Cells(0).Value) Then
                 ' This narrows the field changes to the code selected in the first grid and the
                 ' employee in column 0 of the second grid. Both values are inserted without
                 ' quotes.

@@ -13,18 +13,24 @@ Public Class frmListadosMovimientosEmitirEnviarMesListadosPorConcepto
                 ' This is an exact string match, so "05" and "5", or a code with spaces, are not
                 ' treated as the same code.
                 For Each item As ListViewItem In Me.lv.Items
-                    If item.SubItems(1).Text = CODIGO Then
+                    If item.SubItems(0).Text = CODIGO Then
                         Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El código ya existe.", "LISTADOS > MOVIMIENTOS > EMITIR Y ENVIAR LISTADOS POR CONCEPTO", "", Nothing)
                         Salir = True
                         Exit For
                     End If
                 Next item
 
+                Dim CODIGO_NUMERO As Integer
+                If Not Salir AndAlso Not Integer.TryParse(CODIGO, CODIGO_NUMERO) Then
+                    Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("El código no es válido.", "LISTADOS > MOVIMIENTOS > EMITIR Y ENVIAR LISTADOS POR CONCEPTO", "", Nothing)
+                    Salir = True
+                End If
+
                 If Not Salir Then
                     Dim ITEM_ As ListViewItem
                     ITEM_ = Me.lv.Items.Add(CODIGO.ToString)
-                    ITEM_.SubItems(1).Text = CODIGO
-                    ITEM_.SubItems(2).Text = .txtDescripcion.Text
+                    ITEM_.SubItems.Add(CODIGO)
+                    ITEM_.SubItems.Add(.txtDescripcion.Text)
 
                 End If
 
@@ -52,7 +58,8 @@ Public Class frmListadosMovimientosEmitirEnviarMesListadosPorConcepto
             Dim ITEM_ As ListViewItem
             ITEM_ = Me.lv.Items.Add(ARRAY_CONCEPTOS.ToString)
             ITEM_.SubItems(0).Text = ARRAY_CONCEPTOS.Item(i).ToString
-            ITEM_.SubItems(1).Text = oCONCEPTOS.SELECT_DESCRIPCION(ARRAY_CONCEPTOS.Item(i))
+            ITEM_.SubItems.Add(ARRAY_CONCEPTOS.Item(i).ToString)
+            ITEM_.SubItems.Add(oCONCEPTOS.SELECT_DESCRIPCION(ARRAY_CONCEPTOS.Item(i)))
         Next
 
 

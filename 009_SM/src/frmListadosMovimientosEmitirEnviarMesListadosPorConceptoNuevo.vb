@@ -57,6 +57,14 @@ Public Class frmListadosMovimientosEmitirEnviarMesListadosPorConceptoNuevo
             ' The duplicate check against this legajo runs only while the code box is enabled.
             If Me.txtCodigo.Enabled Then
 
+                If Not IsNumeric(Me.txtCodigo.Text) Then
+
+                    MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Me.txtCodigo.Focus()
+                    Exit Sub
+
+                End If
+
                 If oLEGAJOS_CONCEPTOS_FIJOS.EXISTE_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD(Me.legajo, Integer.Parse(Me.txtCodigo.Text)) Then
 
                     MessageBox.Show("Registro duplicado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -1,5 +1,5 @@
 Public Class frmListadosMovimientosExportarSumarizadoXLSX_PersonalizarColumna
-    Public cancelado As Boolean = False
+    Public cancelado As Boolean = True
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         cancelado = False
         ' Hide ends the modal wait but keeps the form, so the caption stays readable.

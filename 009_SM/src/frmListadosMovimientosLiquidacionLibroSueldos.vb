@@ -708,6 +708,8 @@ Public Class frmListadosMovimientosLiquidacionLibroSueldos
     ''' </summary>
     Private Sub ExcelToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelToolStripButton1.Click
 
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "LISTADOS", "POR MES - LIBRO DE SUELDOS") = False Then Exit Sub
+
         Dim SaveDlg As New SaveFileDialog
         SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"

@@ -135,6 +135,10 @@ Public Class frmListadosMovimientosLiquidacionPlanillaImputacionContable
             txtPeriodo.Focus()
             Exit Sub
         End If
+        If txtPeriodo.Text <> periodo_mostrado Then
+            txtPeriodo_LostFocus(sender, e)
+            If txtPeriodo.Text <> periodo_mostrado Then Exit Sub
+        End If
         Imprimir()
     End Sub
 

@@ -209,9 +209,10 @@ Public Class frmListadosMovimientosLiquidacionRecibos
                         End If
                         oMail.Send(mail, "", "ADJUNTO RECIBO DE SUELDOS MES DE " & oLIQUIDACION.Item("DESCRIPCION").ToString, Body, New String() {sFileName})
                         System.IO.File.Delete(sFileName)
-                        Dim trx As SqlClient.SqlTransaction = cn.BeginTransaction
-                        oLIQUIDACIONES_RECIBOS.UPDATE_MAIL(trx, Anio, Mes, Liquidacion, Legajo, mail, Now)
-                        trx.Commit()
+                        Using trx As SqlClient.SqlTransaction = cn.BeginTransaction
+                            oLIQUIDACIONES_RECIBOS.UPDATE_MAIL(trx, Anio, Mes, Liquidacion, Legajo, mail, Now)
+                            trx.Commit()
+                        End Using
                     Catch ex As Exception
                         drCERRORES = dsERRORES.ERRORES.NewERRORESRow
                         drCERRORES.ANIO = Anio

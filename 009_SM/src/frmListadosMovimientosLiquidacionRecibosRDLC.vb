@@ -158,8 +158,8 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
       Dim EMAIL As String = oLEGAJOS.SELECT_EMAIL(LEGAJO)
 
       If EMAIL <> "" Then
+        Dim RUTA_ARCHIVO As String = New IO.DirectoryInfo(My.Computer.FileSystem.SpecialDirectories.Temp).FullName & "\" & Path.GetRandomFileName() & ".PDF"
         Try
-          Dim RUTA_ARCHIVO As String = New IO.DirectoryInfo(My.Computer.FileSystem.SpecialDirectories.Temp).FullName & "\" & Path.GetRandomFileName() & ".PDF"
 
           oListadosMovimientosRecibos.ReciboPDF(oListadosMovimientosRecibos.RecibosRPT(ANIO, MES, LIQUIDACION, LEGAJO, TiposFormatoRecibo.FORMULARIO_CONTINUO, False), RUTA_ARCHIVO)
           oMail.Send(EMAIL, "", "ADJUNTO RECIBO DE SUELDOS MES DE " & oLIQUIDACIONES.SELECT_DESCRIPCION(ANIO, MES, LIQUIDACION), "Se adjunto liquidación de sueldos conforme al asunto.", {RUTA_ARCHIVO})
@@ -175,6 +175,11 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
           rowERRORES.DESCRIPCION = ex.Message
 
           dsListadosMovimientosImprimirRecibos.ERRORES.AddERRORESRow(rowERRORES)
+        Finally
+          Try
+            File.Delete(RUTA_ARCHIVO)
+          Catch exDel As IOException
+          End Try
         End Try
       Else
 
@@ -244,7 +249,7 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
     For Each der As DataGridViewRow In dg.SelectedRows
       Dim LEGAJO As Long = der.Cells("dgcLegajo").Value
 
-      If oLIQUIDACIONES_RECIBOS_GANANCIAS.EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO, LEGAJO) Then
+      If oLIQUIDACIONES_RECIBOS_GANANCIAS.EXISTE(der.Cells("dgcAnio").Value, der.Cells("dgcMes").Value, der.Cells("dgcLiquidacion").Value, LEGAJO) Then
         Dim newRowParametroLegajos As DataSetReciboF1357.PARAMETRO_LEGAJOSRow = dtParametroLegajos.NewPARAMETRO_LEGAJOSRow
 
         newRowParametroLegajos.ANIO = der.Cells("dgcAnio").Value

@@ -148,6 +148,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             lvSituacion.Items.Clear()
 
             txtDescripcion.Text = ""
+            periodo_mostrado = ""
             If PeriodoOk(txtPeriodo.Text) = True Then
                 txtDescripcion.Text = SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) + " - " + SELECT_GRUPO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))
                 CargarLV()

@@ -38,6 +38,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
 
         Dim oReporte As ReportDocument
         oReporte = New crListadoMensualConceptos_situacion
+        Try
         ' Only connection 0 is redirected, so the report is expected to use a single data source
         ' connection. The server, database and logon must be set before Refresh and
         ' VerifyDatabase, which go to the database.
@@ -76,6 +77,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         End With
 
         oReporte.Export()
+        Finally
+            oReporte.Close()
+            oReporte.Dispose()
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
@@ -100,6 +105,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
 
         Dim oReporte As ReportDocument
         oReporte = New crListadoMensualConceptos_categoria
+        Try
         oReporte.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
         oReporte.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
         oReporte.Refresh()
@@ -127,6 +133,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         End With
 
         oReporte.Export()
+        Finally
+            oReporte.Close()
+            oReporte.Dispose()
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
@@ -151,6 +161,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
 
         Dim oReporte As ReportDocument
         oReporte = New crListadoMensualConceptos_liquidacion
+        Try
         oReporte.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
         oReporte.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
         oReporte.Refresh()
@@ -178,6 +189,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         End With
 
         oReporte.Export()
+        Finally
+            oReporte.Close()
+            oReporte.Dispose()
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -190,6 +205,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
 
         Dim oReporte As ReportDocument
         oReporte = New crListadoMensualConceptos_no_agrupado
+        Try
         oReporte.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
         oReporte.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
         oReporte.Refresh()
@@ -216,6 +232,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         End With
 
         oReporte.Export()
+        Finally
+            oReporte.Close()
+            oReporte.Dispose()
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>

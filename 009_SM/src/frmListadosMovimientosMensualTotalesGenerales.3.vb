@@ -57,6 +57,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             report1.RecordSelectionFormula = report1.RecordSelectionFormula & sel
             ' This uses the VB default instance of the viewer form. Printing again reuses the same
             ' window and replaces both report sources.
+            LiberarReporte(frmReportesViewerTotalesGenerales.crv1.ReportSource)
             frmReportesViewerTotalesGenerales.crv1.ReportSource = report1
 
             ' The overall report is the only one that gets RANGO, so the chosen items show on that
@@ -74,6 +75,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             report2.SetParameterValue("RANGO", rango)
             ' Both reports get the same sel, so their totals cover the same receipts.
             report2.RecordSelectionFormula = report2.RecordSelectionFormula & sel
+            LiberarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
             frmReportesViewerTotalesGenerales.crv2.ReportSource = report2
 
             frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized
@@ -118,6 +120,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             report1.SetParameterValue("ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
             report1.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
             report1.RecordSelectionFormula = report1.RecordSelectionFormula & sel
+            LiberarReporte(frmReportesViewerTotalesGenerales.crv1.ReportSource)
             frmReportesViewerTotalesGenerales.crv1.ReportSource = report1
 
             Dim report2 As New crTotalesGeneralesMensual
@@ -132,6 +135,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             report2.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
             report2.SetParameterValue("RANGO", rango)
             report2.RecordSelectionFormula = report2.RecordSelectionFormula & sel
+            LiberarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
             frmReportesViewerTotalesGenerales.crv2.ReportSource = report2
 
             frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized
@@ -176,6 +180,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             report1.SetParameterValue("ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
             report1.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
             report1.RecordSelectionFormula = report1.RecordSelectionFormula & sel
+            LiberarReporte(frmReportesViewerTotalesGenerales.crv1.ReportSource)
             frmReportesViewerTotalesGenerales.crv1.ReportSource = report1
 
             Dim report2 As New crTotalesGeneralesMensual
@@ -190,12 +195,21 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             report2.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
             report2.SetParameterValue("RANGO", rango)
             report2.RecordSelectionFormula = report2.RecordSelectionFormula & sel
+            LiberarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
             frmReportesViewerTotalesGenerales.crv2.ReportSource = report2
 
             frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized
             frmReportesViewerTotalesGenerales.Text = Me.Text & " - " & Me.tc.TabPages(Me.tc.SelectedIndex).Text
             frmReportesViewerTotalesGenerales.Show()
             Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    Private Sub LiberarReporte(ByVal fuente As Object)
+        Dim anterior As ReportDocument = TryCast(fuente, ReportDocument)
+        If anterior IsNot Nothing Then
+            anterior.Close()
+            anterior.Dispose()
         End If
     End Sub
 

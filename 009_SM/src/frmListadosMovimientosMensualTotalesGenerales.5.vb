@@ -43,6 +43,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         dtDetalle.Columns.Add("RETENCION", GetType(Decimal))
         dtDetalle.Columns.Add("CONTRIBUCION", GetType(Decimal))
         dtDetalle.Columns.Add("PROVISION_SAC", GetType(Decimal))
+        dtDetalle.DefaultView.Sort = "ORDEN"
 
         Dim ok As Boolean = True
 
@@ -65,9 +66,10 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             Me.Cursor = Cursors.WaitCursor
 
             Dim app As New Excel.Application
-            Dim book As Excel.Workbook
+            Dim book As Excel.Workbook = Nothing
             Dim sheet As Excel.Worksheet
 
+            Try
             book = app.Workbooks.Add
             Me.Cursor = Cursors.WaitCursor
 
@@ -200,7 +202,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                             ' Each "campo" in dtColumnasXLSX must name a dtDetalle column, or Item
                             ' throws. The "leyenda", "formato" and "alineado" values from the same
                             ' row drive that column's header, number format and alignment.
-                            sheet.Cells(nFila + x + 1, y + 1) = dtDetalle.Rows(x).Item(dtColumnasXLSX.Rows(y).Item("campo").ToString)
+                            sheet.Cells(nFila + x + 1, y + 1) = dtDetalle.DefaultView(x).Item(dtColumnasXLSX.Rows(y).Item("campo").ToString)
                         Next
                     Next
                     For y As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -350,7 +352,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             Next
             For x = 0 To dtDetalle.Rows.Count - 1
                 For y As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                    sheet.Cells(nFila + x + 1, y + 1) = dtDetalle.Rows(x).Item(dtColumnasXLSX.Rows(y).Item("campo").ToString)
+                    sheet.Cells(nFila + x + 1, y + 1) = dtDetalle.DefaultView(x).Item(dtColumnasXLSX.Rows(y).Item("campo").ToString)
                 Next
             Next
             For y As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -371,6 +373,13 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
             sheet.Range(sheet.Cells(nFila, 1), sheet.Cells(nFila + dtDetalle.Rows.Count, sheet.Columns.Count)).Columns.AutoFit()
 
+            Catch
+                Me.Cursor = Cursors.Default
+                If book IsNot Nothing Then book.Close(False)
+                app.Quit()
+                Throw
+            End Try
+
             Me.Cursor = Cursors.Default
             Try
                 book.SaveAs(sNombreArchivo)
@@ -385,10 +394,9 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             app.Quit()
             app = Nothing
 
-            ' This message shows even after a failed save. Only opening the file depends on ok.
-            MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-
+            ' Both the message and opening the file depend on ok.
             If ok Then
+                MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Opens the saved file with whatever application is associated with .XLSX.
                 AbrirArchivo(sNombreArchivo)
             End If

@@ -259,6 +259,7 @@ Public Class frmListadosMovimientosMensualesLibroSueldos
             ' validation.
             lvSituacion.Items.Clear()
             lvLiquidacion.Items.Clear()
+            periodo_mostrado = txtPeriodo.Text
             If PeriodoOk(txtPeriodo.Text) = True Then CargarLV()
         End If
     End Sub

@@ -46,6 +46,8 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
                 ' Updated only after a valid load, so an invalid entry is checked again on the
                 ' next focus loss.
                 periodo_desde_mostrado = txtDesde.Text
+            Else
+                periodo_desde_mostrado = ""
             End If
         End If
     End Sub
@@ -68,6 +70,8 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
             If PeriodoOk(txtHasta.Text) Then
                 CargarLV()
                 periodo_hasta_mostrado = txtHasta.Text
+            Else
+                periodo_hasta_mostrado = ""
             End If
         End If
     End Sub
@@ -313,7 +317,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
         cr.SetParameterValue("CUIT_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_CUIT)
         cr.SetParameterValue("PERIODO1", txtDesde.Text)
         cr.SetParameterValue("PERIODO2", txtHasta.Text)
-        frmReportesViewer.crv.ReportSource = cr
+        AsignarReporte(cr)
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = Me.Text + " - " + tc.TabPages(tc.SelectedIndex).Text
         ' The viewer opens modeless, so this form stays usable while the report is shown.
@@ -360,7 +364,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
         ' The fragment starts with " AND", so it is appended to the report's existing selection
         ' formula rather than replacing it.
         cr.RecordSelectionFormula += filtro
-        frmReportesViewer.crv.ReportSource = cr
+        AsignarReporte(cr)
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = Me.Text + " - " + tc.TabPages(tc.SelectedIndex).Text
         frmReportesViewer.Show()
@@ -397,7 +401,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
         cr.SetParameterValue("PERIODO1", txtDesde.Text)
         cr.SetParameterValue("PERIODO2", txtHasta.Text)
         cr.RecordSelectionFormula += filtro
-        frmReportesViewer.crv.ReportSource = cr
+        AsignarReporte(cr)
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = Me.Text + " - " + tc.TabPages(tc.SelectedIndex).Text
         frmReportesViewer.Show()
@@ -434,11 +438,17 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
         cr.SetParameterValue("PERIODO1", txtDesde.Text)
         cr.SetParameterValue("PERIODO2", txtHasta.Text)
         cr.RecordSelectionFormula += filtro
-        frmReportesViewer.crv.ReportSource = cr
+        AsignarReporte(cr)
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = Me.Text + " - " + tc.TabPages(tc.SelectedIndex).Text
         frmReportesViewer.Show()
         Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub AsignarReporte(ByVal cr As Object)
+        Dim anterior As IDisposable = TryCast(frmReportesViewer.crv.ReportSource, IDisposable)
+        frmReportesViewer.crv.ReportSource = cr
+        If anterior IsNot Nothing AndAlso anterior IsNot cr Then anterior.Dispose()
     End Sub
 
     Private Sub DeseleccionarTodoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeseleccionarTodoToolStripButton.Click

@@ -62,10 +62,10 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                 ' CargarLV also reads txtHasta; if Desde sorts after Hasta, no receipt matches and
                 ' the lists stay empty.
-                Call .CargarLV()
-                ' Set even when CargarLV hit a query error, because that error is handled inside
-                ' it; leaving the box again with the same text will not retry the load.
+                ' Set before loading; on a query error CargarLV clears both shown periods, so
+                ' leaving the box again with the same text retries the load.
                 .periodo_desde_mostrado = .txtDesde.Text
+                Call .CargarLV()
 
             End If
 
@@ -94,9 +94,9 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                     Exit Sub
                 End If
 
-                Call .CargarLV()
-                ' As with Desde, this is set even after a handled load error.
+                ' As with Desde, this is set before loading and cleared on a load error.
                 .periodo_hasta_mostrado = .txtHasta.Text
+                Call .CargarLV()
 
             End If
 
@@ -247,8 +247,12 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
         Catch ex As Exception
             ' A failure in any query leaves all three lists empty, since they were cleared above,
-            ' and nothing is shown to the user.
+            ' and the error is shown to the user. The shown periods are cleared so the next
+            ' LostFocus loads again.
             ErrorAlCargar = True
+            periodo_desde_mostrado = String.Empty
+            periodo_hasta_mostrado = String.Empty
+            MessageBox.Show("Error al cargar los listados: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ' Runs after the Try, so the cursor and progress bar are restored whether or not loading

@@ -191,6 +191,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         ' The filter is appended after the report's existing formula with " AND", so the report
         ' must already carry a selection formula for the result to parse.
         rep1.RecordSelectionFormula = rep1.RecordSelectionFormula & rs
+        CerrarReporte(frmReportesViewerTotalesGenerales.crv1.ReportSource)
         frmReportesViewerTotalesGenerales.crv1.ReportSource = rep1
 
         Dim rep2 As New crTotalesGeneralesPeriodos
@@ -204,6 +205,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         rep2.SetParameterValue("PERIODO1", txtDesde.Text)
         rep2.SetParameterValue("PERIODO2", txtHasta.Text)
         rep2.RecordSelectionFormula = rep2.RecordSelectionFormula & rs
+        CerrarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
         frmReportesViewerTotalesGenerales.crv2.ReportSource = rep2
 
         frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized
@@ -214,6 +216,14 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
         Cursor = Cursors.Default
 
+    End Sub
+
+    Private Sub CerrarReporte(ByVal fuente As Object)
+        Dim doc As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(fuente, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If doc IsNot Nothing Then
+            doc.Close()
+            doc.Dispose()
+        End If
     End Sub
 
     Private Sub ImprimirAgrupadoArea()
@@ -256,6 +266,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         rep1.SetParameterValue("PERIODO1", txtDesde.Text)
         rep1.SetParameterValue("PERIODO2", txtHasta.Text)
         rep1.RecordSelectionFormula = rep1.RecordSelectionFormula & rs
+        CerrarReporte(frmReportesViewerTotalesGenerales.crv1.ReportSource)
         frmReportesViewerTotalesGenerales.crv1.ReportSource = rep1
 
         Dim rep2 As New crTotalesGeneralesPeriodos
@@ -269,6 +280,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         rep2.SetParameterValue("PERIODO1", txtDesde.Text)
         rep2.SetParameterValue("PERIODO2", txtHasta.Text)
         rep2.RecordSelectionFormula = rep2.RecordSelectionFormula & rs
+        CerrarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
         frmReportesViewerTotalesGenerales.crv2.ReportSource = rep2
 
         frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized
@@ -319,6 +331,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         rep1.SetParameterValue("PERIODO1", txtDesde.Text)
         rep1.SetParameterValue("PERIODO2", txtHasta.Text)
         rep1.RecordSelectionFormula = rep1.RecordSelectionFormula & rs
+        CerrarReporte(frmReportesViewerTotalesGenerales.crv1.ReportSource)
         frmReportesViewerTotalesGenerales.crv1.ReportSource = rep1
 
         Dim rep2 As New crTotalesGeneralesPeriodos
@@ -332,6 +345,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
         rep2.SetParameterValue("PERIODO1", txtDesde.Text)
         rep2.SetParameterValue("PERIODO2", txtHasta.Text)
         rep2.RecordSelectionFormula = rep2.RecordSelectionFormula & rs
+        CerrarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
         frmReportesViewerTotalesGenerales.crv2.ReportSource = rep2
 
         frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized

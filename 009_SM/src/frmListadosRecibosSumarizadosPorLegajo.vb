@@ -113,6 +113,7 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
 
         ' An empty name means the legajo was not found or was not numeric. It is filled only in
         ' LostFocus.
+        txtLegajo1_LostFocus(txtLegajo, EventArgs.Empty)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()
@@ -251,6 +252,7 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
             Exit Sub
         End If
 
+        txtLegajo1_LostFocus(txtLegajo, EventArgs.Empty)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -141,6 +141,7 @@ Partial Public Class frmMenu
             If InputBox("Introduci la clave...") <> "<CLAVE_HERRAMIENTAS>" Then
                 MostrarError("Error en la clave.", "HERRAMIENTAS > ESTABLECER REMUNERACION 9 EN CONCEPTO SNO REMUNERATIVOS", "", Nothing) : Exit Sub
             End If
+            Try
             Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 oConnection.Open()
                 Using oCommand As New SqlCommand("UPDATE CONCEPTOS SET SICOSS_TIPOREM9 = 1 " &
@@ -148,6 +149,9 @@ Partial Public Class frmMenu
                     oCommand.ExecuteNonQuery()
                 End Using
             End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+            End Try
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
@@ -158,6 +162,7 @@ Partial Public Class frmMenu
             If InputBox("Introduci la clave...") <> "<CLAVE_HERRAMIENTAS>" Then
                 MostrarError("Error en la clave.", "HERRAMIENTAS > REVERTIR ESTABLECER REMUNERACION 9 EN CONCEPTO SNO REMUNERATIVOS", "", Nothing) : Exit Sub
             End If
+            Try
             Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 oConnection.Open()
                 ' This uses the same filter as the set operation above. It sets 0 without regard
@@ -167,6 +172,9 @@ Partial Public Class frmMenu
                     oCommand.ExecuteNonQuery()
                 End Using
             End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
+            End Try
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
@@ -294,6 +302,7 @@ Partial Public Class frmMenu
         If InputBox("Introduci la clave...") <> "<CLAVE_HERRAMIENTAS>" Then
             MostrarError("Error en la clave.", "HERRAMIENTAS > ESTABLECER REMUNERACION 9 EN CONCEPTO SNO REMUNERATIVOS", "", Nothing) : Exit Sub
         End If
+        Try
         Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConnection.Open()
             ' Clears remuneration types 2 through 8 inclusive, which is seven columns, on every
@@ -305,6 +314,9 @@ Partial Public Class frmMenu
                 End Using
             Next
         End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Private Sub ListadosRegimenInformacion27260ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ListadosRegimenInformacion27260ToolStripMenuItem10.Click
@@ -377,6 +389,7 @@ Partial Public Class frmMenu
             Dim fb As New FolderBrowserDialog : Dim ruta As String : Dim total As Integer
             If fb.ShowDialog <> DialogResult.Cancel Then
                 ruta = fb.SelectedPath
+                Try
                 Using oConnection As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     oConnection.Open()
                     ' Only the folder is chosen by the user. The file name RESOL33.MDB is fixed,
@@ -416,7 +429,7 @@ Partial Public Class frmMenu
                     Next
 
                     ' Nothing is committed until every row is inserted. If a row fails, the
-                    ' exception leaves the handler and the connection closes without a commit, so
+                    ' exception leaves the Using block and the connection closes without a commit, so
                     ' SQL Server undoes the delete along with the partial inserts.
                     oTransacction.Commit()
 
@@ -425,6 +438,9 @@ Partial Public Class frmMenu
                 ' total is the number of source rows read, shown only after the commit has
                 ' succeeded.
                 MostrarInformacion(total.ToString & " registros han sido importados.")
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
             End If
         End If
     End Sub

@@ -154,9 +154,9 @@ Public Class frmMoimientosF1357A
                             Exit Sub
                         Else
 
-                            ' When EXISTE_MENSUAL reports true for month 12 of this year, the
+                            ' When EXISTE_ANUAL reports true for this year, the
                             ' employee is refused.
-                            If oF1357.EXISTE_MENSUAL(Int16.Parse(Me.txtAnio.Text), 12, DRLEGAJO("legajo")) = True Then
+                            If oF1357.EXISTE_ANUAL(oAnio, oLegajo) = True Then
                                 MessageBox.Show("Liquidación anual existente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Me.Cursor = Cursors.Default
                                 Exit Sub
@@ -480,6 +480,11 @@ Public Class frmMoimientosF1357A
 
     Private Sub GenerarDDJJSIRADIGToolStripButton1_Click(sender As Object, e As EventArgs) Handles GenerarDDJJSIRADIGToolStripButton1.Click
         Dim ANUAL As Short
+        If Short.TryParse(Me.txtAnio.Text, Nothing) = False Then
+            MessageBox.Show("Ejercicio incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.txtAnio.Focus()
+            Exit Sub
+        End If
         Dim DDIALOGO As frmMovimientosF1357_Secuencia
         DDIALOGO = My.Forms.frmMovimientosF1357_Secuencia
         DDIALOGO.ShowDialog()

@@ -84,6 +84,7 @@ Public Class frmMoimientosF649Anual
 
             Case 2
                 lvPendientes.Items.Clear()
+                lvFinales.Items.Clear()
 
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
@@ -147,6 +148,7 @@ Public Class frmMoimientosF649Anual
                 End If
             Case 3
                 lvPendientes.Items.Clear()
+                lvFinales.Items.Clear()
 
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     cn.Open()
@@ -430,7 +432,7 @@ Public Class frmMoimientosF649Anual
                 ' On an exception the run stops at that legajo. Rows already processed keep the
                 ' result text written for them.
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-                Exit Sub
+                Exit For
             End Try
 
             ' An empty LOG_OBSERVACION counts as success and writes "SI" into the RESULTADO column

@@ -70,7 +70,9 @@ Public Class frmMovimientosCrMacroNuevaLista
 
         ' The repeated-number check is skipped while txtNumero is disabled.
         If txtNumero.Enabled Then
-            If oLIQUIDACIONES_CR_MACRO1.EXISTE(anio, mes, liquidacion, numero) Then
+            Dim numeroIngresado As Int16 = numero
+            Int16.TryParse(txtNumero.Text, numeroIngresado)
+            If oLIQUIDACIONES_CR_MACRO1.EXISTE(anio, mes, liquidacion, numeroIngresado) Then
                 MessageBox.Show("Numero de lista repetido en el período.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtNumero.Focus()
                 Exit Sub

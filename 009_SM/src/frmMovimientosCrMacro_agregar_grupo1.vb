@@ -294,7 +294,7 @@ Public Class frmMovimientosCrMacro_agregar_grupo1
     End Sub
 
     Private Sub txtDescripcion_grupo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDescripcion_grupo.KeyPress
-        KeyPressed(e, KeyPressedEnum.Entero)
+        KeyPressed(e, KeyPressedEnum.Otros)
     End Sub
 
     Private Sub cmdBuscarAreaDesde_Click(sender As Object, e As EventArgs) Handles cmdBuscarAreaDesde.Click

@@ -17,6 +17,8 @@ Public Class frmMovimientosDescuentosNuevo
 
         ' KeyPreview is set, so F12 saves from any control through the same checks as the button.
         If e.KeyCode = Keys.F12 Then
+            ' txtLegajo has not lost focus yet, so reload the name from its current text first.
+            If txtLegajo.Focused Then txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
             cmdGrabar_Click(sender, e)
         End If
 

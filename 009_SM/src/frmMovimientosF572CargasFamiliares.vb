@@ -127,6 +127,7 @@ Public Class frmMovimientosF572CargasFamiliares
     End Sub
 
     Private Sub cmdCopiarEjercicioAnterior_Click(sender As Object, e As EventArgs) Handles cmdCopiarEjercicioAnterior.Click
+        If Not (oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "GANANCIAS - F.572 - CARGA DE FORMULARIOS") AndAlso oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_BORRAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "GANANCIAS - F.572 - CARGA DE FORMULARIOS")) Then Exit Sub
         With frmMovimientosF572CargasFamiliaresCopiarEjercicioAnterior
             .ShowDialog()
 
@@ -169,7 +170,7 @@ Public Class frmMovimientosF572CargasFamiliares
                         cm.Parameters.AddWithValue("@EJERCICIO_REFERENCIA", .txtEjercicio.Text)
 
                         Dim cant As Integer = cm.ExecuteNonQuery
-                        tran.Commit()
+                        If cant > 0 Then tran.Commit() Else tran.Rollback()
 
                         FillDataGrid()
 

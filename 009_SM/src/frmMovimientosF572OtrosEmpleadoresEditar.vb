@@ -82,7 +82,7 @@ Public Class frmMovimientosF572OtrosEmpleadoresEditar
         Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
     Private Sub txtDomicilio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDomicilio.KeyPress
-        Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
+        Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Otros)
     End Sub
     Private Sub txtFecha_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha.KeyPress
         Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)

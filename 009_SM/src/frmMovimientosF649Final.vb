@@ -306,7 +306,7 @@ Public Class frmMovimientosF649Final
                 ToolStripProgressBar1.Value = i + 1
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Exit Sub
+                Exit For
             End Try
 
             ' An empty Resultado marks the row as saved. Any other text goes to the result column
@@ -369,7 +369,7 @@ Public Class frmMovimientosF649Final
     End Sub
 
     Private Sub cmdGrabadosImprimirLegajo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImprimirLegajo.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "MOVIMIENTOS", "GANANCIAS - F.649 - LIQUIDACION ANUAL") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "MOVIMIENTOS", "GANANCIAS - F.649 - LIQUIDACION FINAL") = False Then Exit Sub
         Dim rdocAux As New LiquidacionEX649
         If lvGrabados.SelectedItems.Count = 0 Then
             MessageBox.Show("Seleccione un legajo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

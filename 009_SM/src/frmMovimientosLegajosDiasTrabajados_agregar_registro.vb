@@ -50,8 +50,9 @@ Partial Public Class frmMovimientosLegajosDiasTrabajados_agregar_registro
 
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
 
-        ' An empty name is the only existence test here. It depends on LostFocus or the search
-        ' having filled it.
+        ' An empty name is the only existence test here. The lookup is repeated first, since F12
+        ' can arrive before the legajo box loses focus.
+        If txtLegajo.Enabled Then txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

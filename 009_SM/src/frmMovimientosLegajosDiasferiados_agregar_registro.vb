@@ -41,7 +41,7 @@ Public Class frmMovimientosLegajosDiasferiados_agregar_registro
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' The name label is filled only for an existing legajo, so an empty name means the legajo
         ' was not found.
-        If txtNombre.Text = "" Then
+        If txtNombre.Text = "" OrElse Not IsNumeric(txtLegajo.Text) Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()
             Exit Sub

@@ -144,8 +144,8 @@ Public Class frmMovimientosLegajosHorasTrabajadas
                 If Not .cancelado Then
                     ' Removing the old row from the bound grid also removes it from dt. Only the
                     ' re-read row remains, so the legajo does not appear twice.
-                    dg.Rows.Remove(dg.CurrentRow)
                     oLEGAJOS.UPDATE_HORAS_TRABAJADAS(Long.Parse(.txtLegajo.Text), GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(.txtCantidad.Text), .txtComentarios.Text)
+                    dg.Rows.Remove(dg.CurrentRow)
 
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                         Using da As New SqlDataAdapter(Sql + " WHERE LEGAJOS_HORAS_TRABAJADAS.LEGAJO = @LEGAJO AND LEGAJOS_HORAS_TRABAJADAS.ANIO = @ANIO AND LEGAJOS_HORAS_TRABAJADAS.MES = @MES AND LEGAJOS_HORAS_TRABAJADAS.LIQUIDACION = @LIQUIDACION", cn)

@@ -40,6 +40,10 @@ Public Class frmMovimientosLegajosHorasTrabajados_agregar_registro
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' valido datos
+        If txtLegajo.Enabled Then
+            txtLegajo_LostFocus(sender, e)
+        End If
+
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtLegajo.Focus()

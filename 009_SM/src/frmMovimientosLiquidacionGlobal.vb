@@ -478,6 +478,8 @@ Public Class frmMovimientosLiquidacionGlobal
             resultado = False
 
         ' ******** CHEQUEA EL NETO CALCULADO
+        ' A zero net passes (the deductions may take the whole gross); only a negative net is
+        ' refused.
         ElseIf NETO() >= 0 Then
             ' The net must be strictly below the limit read at load; a net equal to max_neto is
             ' rejected.
@@ -502,7 +504,7 @@ Public Class frmMovimientosLiquidacionGlobal
             dr = Me.dtErrores.NewRow
             dr("legajo") = legajo
             dr("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo)
-            dr("comentarios") = "El Neto resultó cero"
+            dr("comentarios") = "El Neto resultó negativo"
             Me.dtErrores.Rows.Add(dr)
             resultado = False
         End If

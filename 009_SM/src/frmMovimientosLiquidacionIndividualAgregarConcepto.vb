@@ -56,13 +56,13 @@ Public Class frmMovimientosLiquidacionIndividualAgregarConcepto
 
     Private Sub txtCodigo_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         txtDescripcion.Text = ""
-        If IsNumeric(txtCodigo.Text) Then
+        If IsNumeric(txtCodigo.Text) AndAlso CDbl(txtCodigo.Text) >= Integer.MinValue AndAlso CDbl(txtCodigo.Text) <= Integer.MaxValue Then
             txtCodigo.Text = CInt(txtCodigo.Text).ToString
             If oCONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
                 txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
                 ' The collection is keyed by the code text, which the line above normalised
-                ' through CInt, so "007" is looked up as "7". CInt throws OverflowException for a
-                ' number outside Integer range.
+                ' through CInt, so "007" is looked up as "7". The range test above keeps CInt from
+                ' an OverflowException.
                 oConcepto = CType(LansaLin.M_CONCEPTOS.ColeccionConceptosLiquidacion(txtCodigo.Text), LansaLin.ClassConceptoLiquidacion).Clone
                 ' The copy is flagged as manually active and included before the first Recalculo,
                 ' so the computed values reflect those flags.
@@ -125,7 +125,7 @@ Public Class frmMovimientosLiquidacionIndividualAgregarConcepto
 
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
         ' The checks run in field order, and focus lands on the first field that fails.
-        If Not IsNumeric(txtCodigo.Text) Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             txtCodigo.Focus()
             Exit Sub

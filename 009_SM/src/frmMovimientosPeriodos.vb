@@ -577,7 +577,7 @@ Public Class frmMovimientosPeriodos
 
                         ' The key is taken from txtPeriodo by position: Left 4 is the year and
                         ' Right 2 the month.
-                        oLIQUIDACIONES.UPDATE(Short.Parse(Strings.Left(frm.txtPeriodo.Text, 4)), Short.Parse(Strings.Right(frm.txtPeriodo.Text, 2)), Short.Parse(frm.txtLiquidacion.Text), frm.txtDescripcion.Text, fecha_liquidacion, frm.txtTipo.Text, frm.txtGrupo.Text, Date.Parse(frm.txtFecha_retencion.Text), frm.txtLugar_retencion.Text, frm.txtObservaciones.Text, False, Tipo_Semi, inicio, fin, OBJETO_FECHA_PAGO)
+                        oLIQUIDACIONES.UPDATE(Short.Parse(Strings.Left(frm.txtPeriodo.Text, 4)), Short.Parse(Strings.Right(frm.txtPeriodo.Text, 2)), Short.Parse(frm.txtLiquidacion.Text), frm.txtDescripcion.Text, fecha_liquidacion, frm.txtTipo.Text, frm.txtGrupo.Text, Date.Parse(frm.txtFecha_retencion.Text), frm.txtLugar_retencion.Text, frm.txtObservaciones.Text, lv.SelectedItems(0).SubItems(1).Text = "X", Tipo_Semi, inicio, fin, OBJETO_FECHA_PAGO)
                         LoadTV()
                         ' The month node is found with key "yyyy/MM", which is the full txtPeriodo
                         ' text. This matches the keys built in LoadTV.

@@ -41,9 +41,8 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                         drNew("descripcion") = .txtDescripcion.Text
                         drNew("valido") = CBool(IIf(.txtValido.SelectedIndex = 1, True, False))
                         drNew("comentarios") = .txtComentarios.Text
-                        ' f_alta takes its own Date.Now, not actualizacion, so it can differ
-                        ' slightly from the value passed to the insert.
-                        drNew("f_alta") = Date.Now
+                        ' f_alta takes actualizacion, the same value passed to the insert.
+                        drNew("f_alta") = actualizacion
                         ' A new row has never been modified, so f_modi starts empty.
                         drNew("f_modi") = DBNull.Value
 
@@ -510,8 +509,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
 
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
 
-        ' periodo_mostrado is set only after a successful load. Leaving the box with the same
-        ' valid text does not reload it, but an invalid entry is checked again on every exit.
+        ' periodo_mostrado is set after a successful load and cleared when the tabs are emptied.
+        ' Leaving the box with the same valid text does not reload it, but an invalid entry is
+        ' checked again on every exit.
         If txtPeriodo.Text <> periodo_mostrado Then
 
             txtDescripcion_periodo.Text = ""
@@ -519,6 +519,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
             ' Clearing happens before validation, so an invalid period leaves every tab empty
             ' instead of showing the previous run's data.
             Limpiar()
+            periodo_mostrado = ""
 
             If PeriodoOk(txtPeriodo.Text) Then
 

@@ -30,7 +30,9 @@ Public Class frmMovimientosPeriodosLiquidacionConceptosActivo
 
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
-        ' Relies on LostFocus or the search having filled the description for the current code.
+        ' Refreshes the description for a code typed here, since F12 may arrive without a
+        ' LostFocus.
+        If txtCodigo.Enabled Then txtCodigo_LostFocus(sender, e)
         If txtDescripcion.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()

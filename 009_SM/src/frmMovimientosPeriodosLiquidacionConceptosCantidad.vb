@@ -42,13 +42,15 @@ Public Class frmMovimientosPeriodosLiquidacionConceptosCantidad
     Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
+        Else
+            txtDescripcion.Text = ""
         End If
     End Sub
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' An empty description means the code lookup on LostFocus or the search found nothing, or
         ' never ran.
-        If txtDescripcion.Text = "" Then
+        If txtDescripcion.Text = "" OrElse Not IsNumeric(txtCodigo.Text) Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtCodigo.Focus()
             Exit Sub

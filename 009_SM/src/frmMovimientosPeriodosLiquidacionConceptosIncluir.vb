@@ -19,11 +19,14 @@ Public Class frmMovimientosPeriodosLiquidacionConceptosIncluir
     Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
+        Else
+            txtDescripcion.Text = ""
         End If
     End Sub
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' An empty description is taken to mean the code was never found.
+        If txtCodigo.Enabled Then txtCodigo_LostFocus(txtCodigo, EventArgs.Empty)
         If txtDescripcion.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()

@@ -30,12 +30,18 @@ Public Class frmMovimientosPeriodosLiquidacionConceptosPorcentaje
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(txtCodigo.Text)
+        Else
+            txtDescripcion.Text = ""
         End If
     End Sub
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' An empty description means the code was never looked up or found, whether by leaving the
         ' code box or by the search.
+        If txtCodigo.Enabled = True Then
+            txtCodigo_LostFocus(sender, e)
+        End If
+
         If txtDescripcion.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()

@@ -26,10 +26,13 @@ Public Class frmMovimientosPeriodosLiquidacionConceptosPrecio
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
+        Else
+            txtDescripcion.Text = ""
         End If
     End Sub
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
+        If txtCodigo.Enabled Then txtCodigo_LostFocus(sender, e)
         ' The description is only filled by the code lookup or the search, so empty means no
         ' concept was found.
         If txtDescripcion.Text = "" Then

@@ -55,6 +55,11 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         ' The key on LEGAJO is what lets Rows.Find detect an employee already read from an earlier
         ' row of the sheet.
         dtImportado.PrimaryKey = {dtImportado.Columns("LEGAJO")}
+        ' The table sits in a DataSet with constraints off so repeated rows can be listed for
+        ' review.
+        Dim dsImportado As DataSet = New DataSet
+        dsImportado.Tables.Add(dtImportado)
+        dsImportado.EnforceConstraints = False
 
         Dim ArchivoParaImportar As String = ""
 
@@ -265,6 +270,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         dtImportado.Columns.Add("ERROR", GetType(String))
 
         dtImportado.PrimaryKey = {dtImportado.Columns("LEGAJO")}
+        Dim dsImportado As DataSet = New DataSet
+        dsImportado.Tables.Add(dtImportado)
+        dsImportado.EnforceConstraints = False
 
         Dim ArchivoParaImportar As String = ""
 

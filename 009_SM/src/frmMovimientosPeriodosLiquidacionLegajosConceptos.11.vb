@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.IO
+Imports System.Linq
 Imports BrimeLin
 Imports BrimeLin.Module1
 Imports QuaneVan
@@ -39,9 +40,8 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         dtValido.Columns.Add("OK", GetType(Boolean))
         dtValido.Columns.Add("ERROR", GetType(String))
 
-        ' The key on LEGAJO lets Rows.Find below look up legajos already taken from earlier sheet
-        ' rows.
-        dtValido.PrimaryKey = {dtValido.Columns("LEGAJO")}
+        ' LEGAJO is not a unique key, so a repeated legajo can be kept and shown in the preview.
+        ' The Select below looks up legajos already taken from earlier sheet rows.
         Dim LIBRO As String = ""
 
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
@@ -138,7 +138,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                     ' This lookup runs before the current row is added, so it sees only earlier
                     ' rows of the sheet.
-                    Dim drValido As DataRow = dtValido.Rows.Find(legajo_excel)
+                    Dim drValido As DataRow = dtValido.Select("LEGAJO = " & legajo_excel).FirstOrDefault()
 
                     ' Only the first failing check is recorded, in this order. For example, a
                     ' legajo that does not exist reports "Legajo inexistente." even when the
@@ -406,8 +406,6 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         dtActivo.Columns.Add("OK", GetType(Boolean))
         dtActivo.Columns.Add("ERROR", GetType(String))
 
-        dtActivo.PrimaryKey = {dtActivo.Columns("LEGAJO")}
-
         Dim LIBRO As String = ""
 
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
@@ -487,7 +485,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                     ' Only earlier sheet rows are in the table at this point, because the current
                     ' row is added after the checks.
-                    Dim drActivo As DataRow = dtActivo.Rows.Find(legajo_excel)
+                    Dim drActivo As DataRow = dtActivo.Select("LEGAJO = " & legajo_excel).FirstOrDefault()
 
                     ' The first failing check sets the error. Existence comes first, then active
                     ' status, then repetition in the sheet, then an existing record for this

@@ -288,6 +288,19 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
             Exit Sub
         End If
 
+        'VERIFICA PERIODO CORRECTO
+        If PeriodoOk(txtPeriodo.Text) = False Then
+            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            txtPeriodo.Focus()
+            Exit Sub
+        End If
+
+        If IsNumeric(txtCodigo.Text) = False Then
+            MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtCodigo.Focus()
+            Exit Sub
+        End If
+
         'ABRE EL DIALOGO DE GRUPOS
         With frmBuscarGrupoLegajos1
             .ShowDialog()
@@ -434,7 +447,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     Private Sub cmdImportarActivoRecibo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportarRecibosActivo.Click
 
         'VALIDA SEGURIDAD
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
         'VALIDA PERIODO CERRADO
         If oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then

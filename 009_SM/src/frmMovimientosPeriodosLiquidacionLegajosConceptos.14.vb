@@ -331,11 +331,18 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' </summary>
     Private Sub cmdImportar_desde_tp_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportar_desde_tp.Click
 
-        If (oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))) = True Then
+        If (oLIQUIDACIONES.SELECT_CERRADO(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)) = True Then
 
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
 
+        End If
+
+        ' The three readers save to txtCodigo, so it is checked once before any file is read.
+        If Not IsNumeric(txtCodigo.Text) Then
+            MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtCodigo.Focus()
+            Exit Sub
         End If
 
         With frmMovimientosPeriodosLiquidacionLegajosImportarTP
@@ -448,9 +455,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                 error_valor = ex.Message
             End Try
 
-            ' This check runs even after an earlier error. When parsing was skipped, horas is
-            ' still 0, so such rows report zero hours instead of their first error.
-            If horas = 0 Then
+            ' This check runs only when no earlier error was found, so such rows keep their
+            ' first error.
+            If error_valor = "" And horas = 0 Then
                 error_valor = "La cantidad de horas resultó cero."
             End If
 

@@ -47,6 +47,8 @@ Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                                 ' Commit and none of the deletes are kept on the server.
                                 Dim MyTransaction As SqlClient.SqlTransaction = oConexion.BeginTransaction
 
+                                Dim LegajosBorrados As New System.Collections.Generic.List(Of Long)
+
                                 'grabo en la base de datos
                                 For Each dgRow As DataGridViewRow In dgPrecio.SelectedRows
                                     ' Each delete gets the transaction so it runs on the
@@ -59,12 +61,16 @@ Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                                                                                                                    dgRow.Cells("dgcPrecioLegajo").Value,
                                                                                                                    Integer.Parse(txtCodigo.Text))
 
-                                    'borro del datatable
-                                    dtPrecio.Rows.Remove(dtPrecio.Rows.Find(CLng(dgRow.Cells("dgcPrecioLegajo").Value)))
+                                    LegajosBorrados.Add(CLng(dgRow.Cells("dgcPrecioLegajo").Value))
                                 Next
 
                                 'commiteo la transacción
                                 MyTransaction.Commit()
+
+                                'borro del datatable
+                                For Each Legajo As Long In LegajosBorrados
+                                    dtPrecio.Rows.Remove(dtPrecio.Rows.Find(Legajo))
+                                Next
                             End Using
 
                             'me posiciono en la linea siguente donde estaba luego de eliminar

@@ -244,11 +244,12 @@ salir:
     End Sub
 
     ''' <summary>
-    ''' Returns False after showing a message and focusing the code box. The numeric check comes
-    ''' first so that Integer.Parse is only reached for numeric text.
+    ''' Returns False after showing a message and focusing the code box. The integer check comes
+    ''' first so that Integer.Parse is only reached for text that parses as an integer.
     ''' </summary>
     Private Function ValidaDatos() As Boolean
-        If Not IsNumeric(txtCodigo.Text) Then
+        Dim codigoValido As Integer
+        If Not Integer.TryParse(txtCodigo.Text, codigoValido) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Return False

@@ -30,8 +30,6 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         dt.Columns.Add("OK", GetType(Boolean))
         dt.Columns.Add("ERROR", GetType(String))
 
-        dt.PrimaryKey = {dt.Columns("LEGAJO")}
-
         Dim archivoEXCEL As String = ""
 
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
@@ -123,9 +121,10 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     dr.Item("ERROR") = ""
 
                     ' The lookup runs before this row is added, so it finds only an earlier sheet
-                    ' row with the same legajo. The primary key set on LEGAJO is what lets Find
-                    ' work.
-                    Dim dr1 As DataRow = dt.Rows.Find(dato_legajo)
+                    ' row with the same legajo. Repeated legajos stay in dt so the preview can
+                    ' show them as rejected.
+                    Dim duplicados As DataRow() = dt.Select("LEGAJO = " & dato_legajo.ToString)
+                    Dim dr1 As DataRow = If(duplicados.Length > 0, duplicados(0), Nothing)
 
                     ' The checks run in this order and only the first failing one is recorded, so
                     ' a row shows a single error. For example, an archived legajo that is also
@@ -231,8 +230,6 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         dt.Columns.Add("OK", GetType(Boolean))
         dt.Columns.Add("ERROR", GetType(String))
 
-        dt.PrimaryKey = {dt.Columns("LEGAJO")}
-
         Dim archivoEXCEL As String = ""
 
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
@@ -312,7 +309,8 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     dr.Item("ERROR") = ""
 
                     ' Only earlier sheet rows are found here, because this row is not yet in dt.
-                    Dim dr1 As DataRow = dt.Rows.Find(dato_legajo)
+                    Dim duplicados As DataRow() = dt.Select("LEGAJO = " & dato_legajo.ToString)
+                    Dim dr1 As DataRow = If(duplicados.Length > 0, duplicados(0), Nothing)
 
                     ' First failing check wins, so a row carries one error even when several
                     ' apply.

@@ -30,9 +30,10 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosActivo
         ' Cleared first so a name left from an earlier number never survives an invalid or unknown
         ' one.
         txtNombre.Text = ""
-        If IsNumeric(txtLegajo.Text) Then
-            If oLEGAJOS.EXISTE(Long.Parse(txtLegajo.Text)) Then
-                txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(Long.Parse(txtLegajo.Text))
+        Dim legajo As Long
+        If Long.TryParse(txtLegajo.Text, legajo) Then
+            If oLEGAJOS.EXISTE(legajo) Then
+                txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(legajo)
             End If
         End If
 
@@ -42,6 +43,9 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosActivo
 
         ' An empty name marks a number that was not found on leaving the field or through the
         ' search.
+        If txtLegajo.Enabled Then
+            txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

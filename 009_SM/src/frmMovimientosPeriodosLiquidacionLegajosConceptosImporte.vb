@@ -26,6 +26,10 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosImporte
     End Sub
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' Existence is judged by txtNombre, which only the legajo LostFocus and the search fill.
+        ' When saving with F12 from the legajo box its LostFocus has not run yet, so run it here.
+        If txtLegajo.Focused Then
+            txtLegajo_LostFocus(sender, e)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -37,6 +37,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosIncluir
 
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdGrabar.Click
 
+        ' F12 can arrive before txtLegajo loses focus, so the name is refreshed here first.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
+
         ' Only LostFocus and the search fill the name, so an empty name means the legajo was not
         ' found.
         If txtNombre.Text = "" Then

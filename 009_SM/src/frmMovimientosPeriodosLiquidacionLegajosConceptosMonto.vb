@@ -35,6 +35,9 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosMonto
     End Sub
 
     Private Sub cmdGrabar_Click(sender As System.Object, e As System.EventArgs) Handles cmdGrabar.Click
+        If txtLegajo.Focused Then
+            txtLegajo_LostFocus(sender, e)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -37,7 +37,10 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosPorcentaje
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' txtNombre is filled only when the employee number exists, so an empty name is treated as
-        ' an unknown employee.
+        ' an unknown employee. It is refreshed here because F12 can save before txtLegajo loses focus.
+        If txtLegajo.Enabled Then
+            txtLegajo_LostFocus(sender, e)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

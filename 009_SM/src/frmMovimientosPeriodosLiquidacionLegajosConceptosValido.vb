@@ -27,6 +27,10 @@ Public Class frmMovimientosPeriodosLiquidacionLegajosConceptosValido
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' An empty name means the last lookup found no employee, since leaving txtLegajo clears
         ' the name and refills it only when the number exists.
+        If txtLegajo.Focused Then
+            txtLegajo_LostFocus(txtLegajo, EventArgs.Empty)
+        End If
+
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -99,6 +99,7 @@ Public Class frmMovimientosPrestamosMacro
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    oExcel.Quit()
                     Exit Sub
                 End Try
 
@@ -130,6 +131,8 @@ Public Class frmMovimientosPrestamosMacro
                         cn.Open()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Cursor = Cursors.Default
+                        Me.ProgressBarToolStripProgressBar1.Visible = False
                         Exit Sub
                     End Try
 
@@ -146,6 +149,8 @@ Public Class frmMovimientosPrestamosMacro
                         End Using
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Cursor = Cursors.Default
+                        Me.ProgressBarToolStripProgressBar1.Visible = False
                         Exit Sub
                     End Try
 
@@ -159,6 +164,8 @@ Public Class frmMovimientosPrestamosMacro
                             oDr = cmd.ExecuteReader
                         Catch ex As Exception
                             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Cursor = Cursors.Default
+                            Me.ProgressBarToolStripProgressBar1.Visible = False
                             Exit Sub
                         End Try
 
@@ -203,16 +210,19 @@ Public Class frmMovimientosPrestamosMacro
 
 
                                         ' Expects "mes" as MM/yyyy. The right four characters are
-                                        ' the year and the left two are the month. CShort throws
-                                        ' on any other shape.
-                                        Periodo_Archivo = CShort(Strings.Right(oDr("mes").ToString, 4))
-                                        Periodo_Pampero = CShort(Strings.Left(oDr("mes").ToString, 2))
+                                        ' the year and the left two are the month. Any other shape
+                                        ' leaves them at 0; nothing below reads them.
+                                        Short.TryParse(Strings.Right(oDr("mes").ToString, 4), Periodo_Archivo)
+                                        Short.TryParse(Strings.Left(oDr("mes").ToString, 2), Periodo_Pampero)
 
                                         Using cmdSql1 As New SqlClient.SqlCommand(
                                                 "SELECT * FROM LEGAJOS WHERE LEGAJO = " & LEGAJO_deudor, cnSql)
                                             Dim drSql1 As SqlClient.SqlDataReader = cmdSql1.ExecuteReader
-                                            drSql1.Read()
-                                            Legajo_Prestamo_Activo = drSql1("ACTIVO")
+                                            If drSql1.Read() Then
+                                                Legajo_Prestamo_Activo = drSql1("ACTIVO")
+                                            Else
+                                                Legajo_Prestamo_Activo = False
+                                            End If
                                             drSql1.Close()
                                         End Using
 
@@ -535,7 +545,7 @@ Public Class frmMovimientosPrestamosMacro
                     dr("nombre") = .txtLegajo_deudor2.Text
                     dr("importe") = CDec(.txtImporte.Text)
 
-                    dr("legajo_pagador") = Long.Parse(.txtLegajo_pagador1.Text)
+                    If legajo_pagador <> Long.MinValue Then dr("legajo_pagador") = legajo_pagador
                     dr("nombre_pagador") = .txtLegajo_pagador2.Text
 
                     If .txtDescontar.SelectedIndex = 1 Then

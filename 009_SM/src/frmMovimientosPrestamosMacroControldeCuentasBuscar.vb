@@ -46,7 +46,7 @@ Public Class frmMovimientosPrestamosMacroControldeCuentasBuscar
         Me.txtLegajo_deudor2.Text = ""
         If IsNumeric(Me.txtLegajo_deudor1.Text) Then
             ' Unlike the payer box, this fetches the name without an EXISTE check.
-            Me.txtLegajo_deudor2.Text = BrimeLin.oLEGAJOS.SELECT_NOMBRE(Integer.Parse(Me.txtLegajo_deudor1.Text))
+            Me.txtLegajo_deudor2.Text = BrimeLin.oLEGAJOS.SELECT_NOMBRE(Long.Parse(Me.txtLegajo_deudor1.Text))
         End If
     End Sub
 
@@ -95,7 +95,7 @@ Public Class frmMovimientosPrestamosMacroControldeCuentasBuscar
     End Sub
 
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
-        If Me.txtPeriodo1.Text <> "  /  /" Then
+        If Me.txtPeriodo1.Text.Replace("/", "").Trim() <> "" Then
             ' A start period that IsDate rejects keeps the dialog open, with focus on the field
             ' and cancelado unchanged.
             If Not IsDate(Me.txtPeriodo1.Text) Then

@@ -60,9 +60,11 @@ Public Class frmMovimientos_pagos_ventanilla_grabar
     Private Sub cmdAcetar_Click(sender As Object, e As EventArgs) Handles cmdAcetar.Click
 
         If Me.txtNumero.Enabled Then
-            ' Checks PARAMETRO_NUMERO, which the caller sets, against the active year, month and
+            ' Checks the number typed in txtNumero against the active year, month and
             ' payroll. The check only runs while txtNumero is enabled.
-            If oLIQUIDACIONES_PAGOS1.EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO, PARAMETRO_NUMERO) Then
+            Dim numeroIngresado As Short
+            Short.TryParse(Me.txtNumero.Text, numeroIngresado)
+            If oLIQUIDACIONES_PAGOS1.EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO, numeroIngresado) Then
                 MessageBox.Show("Numero de lista repetido en el período.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.txtNumero.Focus()
                 Exit Sub

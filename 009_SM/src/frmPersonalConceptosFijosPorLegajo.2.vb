@@ -37,7 +37,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                             vRow.Item("descripcion") = .txtDescripcion.Text
                             vRow.Item("incluir") = CBool(IIf(.txtIncluir.SelectedIndex = 1, True, False))
                             vRow.Item("comentarios") = .txtComentarios.Text
-                            vRow.Item("f_alta") = Date.Now
+                            vRow.Item("f_alta") = vAlta
                             ' A new entry has never been modified, so f_modi starts as null.
                             vRow.Item("f_modi") = System.DBNull.Value
                             dtIncluir.Rows.Add(vRow)

@@ -18,72 +18,76 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
         If MessageBox.Show("Este proceso copia los valores de un Legajo en otro eliminado antes los que tenía configurado." + vbNewLine + vbNewLine + "El período de vigencia de cada concepto copiado inicia en el período activo (" + PERIODO_ACTIVO() + ")" + vbNewLine + vbNewLine + "Continúa?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
 
         Dim Ret As Long = mBusarLegajo.BuscarLegajo(True, False)
-        If Ret Then
+        If Ret AndAlso Ret <> Long.Parse(txtLegajo.Text) Then
             Using SQLConnection1 As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 SQLConnection1.Open()
+                Using Tran As SqlClient.SqlTransaction = SQLConnection1.BeginTransaction()
 
-                Using SQLCommand1 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand1 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand1.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand2 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand2 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand2.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand3 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand3 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand3.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand4 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand4 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand4.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand5 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand5 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand5.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand6 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand6 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand6.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand7 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand7 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand7.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand8 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1)
+                Using SQLCommand8 As New SqlClient.SqlCommand("DELETE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = " + txtLegajo.Text, SQLConnection1, Tran)
                     SQLCommand8.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand9 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD (LEGAJO, CODIGO, CANTIDAD, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, CANTIDAD, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand9 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD (LEGAJO, CODIGO, CANTIDAD, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, CANTIDAD, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand9.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand10 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_IMPORTE (LEGAJO, CODIGO, IMPORTE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, IMPORTE, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand10 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_IMPORTE (LEGAJO, CODIGO, IMPORTE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, IMPORTE, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand10.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand11 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_INCLUIR (LEGAJO, CODIGO, INCLUIR, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, INCLUIR, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand11 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_INCLUIR (LEGAJO, CODIGO, INCLUIR, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, INCLUIR, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand11.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand12 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_MONTO (LEGAJO, CODIGO, MONTO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, MONTO, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand12 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_MONTO (LEGAJO, CODIGO, MONTO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, MONTO, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand12.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand13 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE (LEGAJO, CODIGO, PORCENTAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, PORCENTAJE, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand13 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE (LEGAJO, CODIGO, PORCENTAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, PORCENTAJE, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand13.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand14 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_PRECIO (LEGAJO, CODIGO, PRECIO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, PRECIO, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand14 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_PRECIO (LEGAJO, CODIGO, PRECIO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, PRECIO, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand14.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand15 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_VALIDO (LEGAJO, CODIGO, VALIDO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, VALIDO, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand15 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_VALIDO (LEGAJO, CODIGO, VALIDO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, VALIDO, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand15.ExecuteNonQuery()
                 End Using
 
-                Using SQLCommand9 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (LEGAJO, CODIGO, DESDE, HASTA, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, '" + PERIODO_ACTIVO() + "', HASTA, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = " + Ret.ToString, SQLConnection1)
+                Using SQLCommand9 As New SqlClient.SqlCommand("INSERT LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (LEGAJO, CODIGO, DESDE, HASTA, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT " + txtLegajo.Text + ", CODIGO, '" + PERIODO_ACTIVO() + "', HASTA, COMENTARIOS, '" + Format(Date.Now, "yyyyMMdd") + "', NULL, '" + Replace(USUARIO, "'", "''") + "' FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = " + Ret.ToString, SQLConnection1, Tran)
                     SQLCommand9.ExecuteNonQuery()
+                End Using
+
+                Tran.Commit()
                 End Using
             End Using
 

@@ -26,6 +26,8 @@ Public Class frmPersonalConceptosFijosPorLegajoIncluir
 
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = BrimeLin.oCONCEPTOS.SELECT_DESCRIPCION(Int32.Parse(txtCodigo.Text))
+        Else
+            txtDescripcion.Text = ""
         End If
 
     End Sub
@@ -33,7 +35,7 @@ Public Class frmPersonalConceptosFijosPorLegajoIncluir
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
 
         ' An empty description means the code lookup found no item.
-        If txtDescripcion.Text = "" Then
+        If txtDescripcion.Text = "" OrElse (txtCodigo.Enabled AndAlso Not IsNumeric(txtCodigo.Text)) Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub

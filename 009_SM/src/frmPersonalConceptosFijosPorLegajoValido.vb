@@ -20,6 +20,8 @@ Public Class frmPersonalConceptosFijosPorLegajoValido
     Private Sub txtCodigo_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = BrimeLin.oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
+        Else
+            txtDescripcion.Text = ""
         End If
     End Sub
 #End Region
@@ -30,7 +32,7 @@ Public Class frmPersonalConceptosFijosPorLegajoValido
 
         ' An empty description is the only sign that the code was not found, because it is filled
         ' only by a lookup on leaving the code box or by the search dialog.
-        If txtDescripcion.Text = "" Then
+        If txtDescripcion.Text = "" OrElse Not IsNumeric(txtCodigo.Text) Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo.Focus()
             Exit Sub

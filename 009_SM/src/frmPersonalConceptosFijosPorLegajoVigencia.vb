@@ -47,22 +47,23 @@ Public Class frmPersonalConceptosFijosPorLegajoVigencia
 
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
 
+        txtCodigo_LostFocus(txtCodigo, EventArgs.Empty)
         If txtDescripcion.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
         End If
 
-        ' "    /" is what an empty 0000/00 mask returns. A partly typed period does not match it,
-        ' so it passes this check.
-        If txtDesde.Text = "    /" Then
+        ' The mask is complete only when all six digits of 0000/00 are typed, so an empty or
+        ' partly typed period (such as "2032/") is refused.
+        If Not txtDesde.MaskCompleted Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtDesde.Focus()
             Exit Sub
         End If
 
 
-        If txtHasta.Text = "    /" Then
+        If Not txtHasta.MaskCompleted Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtHasta.Focus()
             Exit Sub

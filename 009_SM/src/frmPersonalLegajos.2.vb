@@ -47,7 +47,7 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        If IsNumeric(txtNumero_documento.Text) = 0 Then
+        If Not Integer.TryParse(txtNumero_documento.Text, Nothing) Then
             tbControl.SelectedIndex = 0
             MessageBox.Show("Número de documento incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtNumero_documento.Focus()
@@ -436,7 +436,7 @@ Partial Public Class frmPersonalLegajos
 
         ' The connection and transaction are opened only after every check has passed. All writes
         ' below share this transaction, so they are committed or rolled back together.
-        Dim conector As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+        Using conector As New SqlConnection(CADENA_CONEXION_SQLSERVER())
         conector.Open()
         Dim transaction As SqlTransaction = conector.BeginTransaction()
 
@@ -682,6 +682,7 @@ Partial Public Class frmPersonalLegajos
         ' error paths exit earlier and leave the form editable.
         Habilitado(False)
         tbControl.SelectedIndex = 0
+        End Using
 
     End Sub
 End Class

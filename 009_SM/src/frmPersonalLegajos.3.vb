@@ -131,10 +131,13 @@ Partial Public Class frmPersonalLegajos
                             Else
                                 Me.txtTipo_cuil.SelectedIndex = 0
                             End If
-                            ' Unlike the other dates, ingreso is converted without an IsDate
-                            ' check. A null or non-date value throws here, and the fields from
-                            ' this point on are not loaded.
-                            Me.txtIngreso.Text = Format(CDate(.Item("ingreso").ToString), "dd/MM/yyyy")
+                            ' Like the other dates, a null or non-date ingreso shows the empty
+                            ' mask.
+                            If IsDate(.Item("ingreso").ToString) Then
+                                Me.txtIngreso.Text = Format(CDate(.Item("ingreso").ToString), "dd/MM/yyyy")
+                            Else
+                                Me.txtIngreso.Text = "__/__/____"
+                            End If
                             If IsDate(.Item("egreso").ToString) Then
                                 Me.txtEgreso.Text = Format(CDate(.Item("egreso")), "dd/MM/yyyy")
                             Else
@@ -236,7 +239,7 @@ Partial Public Class frmPersonalLegajos
                             If .Item("vigencia").ToString <> "" Then
                                 Me.txtVigencia.Text = .Item("vigencia").ToString
                             Else
-                                Me.txtVigencia.Text = "___/__"
+                                Me.txtVigencia.Text = "____/__"
                             End If
 
                             Me.txtComentarios_vigencia.Text = .Item("comentarios_vigencia").ToString
@@ -335,6 +338,7 @@ Partial Public Class frmPersonalLegajos
         Me.txtComentarios_vigencia.Text = ""
         Me.txtLeyenda_recibos.Text = ""
         Me.txtEmail.Text = ""
+        Me.picFoto.Image = Nothing
     End Sub
     ''' <summary>
     ''' Deletion runs in this order: permission check, a selected record, no payslips, then

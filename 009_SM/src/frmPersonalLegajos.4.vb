@@ -522,6 +522,8 @@ Partial Public Class frmPersonalLegajos
 
                         End Try
                         MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        .Dispose()
+                        Exit Sub
                     End Try
                 End Using
 

@@ -232,7 +232,7 @@ Public Class frmPersonalLegajosFamiliares1
 
                     dt.Rows.Remove(dt.Rows.Find(dg.CurrentRow.Cells("dgcNumero_documento").Value))
 
-                    MessageBox.Show("El registro ha sido eliminado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("El registro ha sido eliminado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

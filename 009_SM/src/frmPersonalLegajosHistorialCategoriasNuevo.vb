@@ -101,7 +101,7 @@ Public Class frmPersonalLegajosHistorialCategoriasNuevo
 
     Private Sub txtCategoria1_LostFocus(sender As Object, e As EventArgs) Handles txtCategoria1.LostFocus
         ' The IsNumeric check keeps Integer.Parse from failing on an empty box.
-        If IsNumeric(txtCategoria1.Text) Then txtCategoria2.Text = BrimeLin.oCATEGORIAS.SELECT_DESCRIPCION(Integer.Parse(txtCategoria1.Text))
+        If IsNumeric(txtCategoria1.Text) Then txtCategoria2.Text = BrimeLin.oCATEGORIAS.SELECT_DESCRIPCION(Integer.Parse(txtCategoria1.Text)) Else txtCategoria2.Text = ""
     End Sub
 
     Private Sub txtResolucion_categoria_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtResolucion_categoria.KeyPress

@@ -33,6 +33,12 @@ Public Class frmPersonalLegajosHistorialEgresos2
             Exit Sub
         End If
 
+        If Date.Parse(txtEgreso.Text) < Date.Parse(txtIngreso.Text) Then
+            MessageBox.Show("La fecha hasta no puede ser anterior a la fecha desde.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtEgreso.Focus()
+            Exit Sub
+        End If
+
         If registro_historial = 0 Then
             Dim hay_conflictos As Boolean
             Using sql_conn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))

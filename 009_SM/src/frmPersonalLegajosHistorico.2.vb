@@ -47,6 +47,7 @@ Partial Public Class frmPersonalLegajosHistorico
                     If Me.txtSICOSS_Omitir_931_observaciones.Text = "" Then
                         MessageBox.Show("No ha observado el motivo por el cual se omite el 931.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Me.txtSICOSS_Omitir_931_observaciones.Focus()
+                        Exit Sub
                     End If
                 End If
 

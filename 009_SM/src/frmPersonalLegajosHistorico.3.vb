@@ -19,6 +19,7 @@ Partial Public Class frmPersonalLegajosHistorico
         cn.Open()
 
         Dim dr As SqlClient.SqlDataReader = cms.ExecuteReader()
+        Try
         dr.Read()
 
 
@@ -184,7 +185,7 @@ Partial Public Class frmPersonalLegajosHistorico
         If dr.Item("vigencia").ToString <> "" Then
             txtVigencia.Text = dr.Item("vigencia").ToString
         Else
-            txtVigencia.Text = "___/__"
+            txtVigencia.Text = "____/__"
         End If
 
         txtComentarios_vigencia.Text = dr.Item("comentarios_vigencia").ToString
@@ -193,9 +194,11 @@ Partial Public Class frmPersonalLegajosHistorico
 
         txtMotivo_baja.Text = dr.Item("comentarios_baja").ToString
 
-        ' The reader is closed before its connection, and only after every column has been read.
-        dr.Close()
-        cn.Close()
+        Finally
+            ' The reader is closed before its connection, also when a column read fails.
+            dr.Close()
+            cn.Close()
+        End Try
 
 
 
@@ -264,7 +267,7 @@ Partial Public Class frmPersonalLegajosHistorico
         chkSICOSS_scvo.Checked = False
         txtSICOSS_porc_td.Text = ""
         txtSICOSS_porc_aporte_adicional_ss.Text = ""
-        chkSICOSS_scvo.Checked = False
+        chkSICOSS_Omitir_931.Checked = False
         txtSICOSS_Omitir_931_observaciones.Text = ""
 
         txtVigencia.Text = "____/__"
@@ -324,10 +327,9 @@ Partial Public Class frmPersonalLegajosHistorico
             Try
 
 
-                ' This deletes the record held in legajo, while the checks above used the number
-                ' in txtLegajo, so both must refer to the same employee when the button is
-                ' pressed.
-                oLEGAJOS.DELETE(cmt, legajo)
+                ' This deletes the record whose number is in txtLegajo, the same number the checks
+                ' above used.
+                oLEGAJOS.DELETE(cmt, Long.Parse(txtLegajo.Text))
 
 
                 cmt.Commit()

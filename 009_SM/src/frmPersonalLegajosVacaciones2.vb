@@ -130,8 +130,8 @@ Public Class frmPersonalLegajosVacaciones2
                                                      "WHERE LEGAJO = @legajo " & _
                                                      "AND DESDE <= @hasta_nueva " & _
                                                      "AND HASTA >= @desde_nueva " & _
-                                                     "AND DESDE <> @desde_original " & _
-                                                     "AND HASTA <> @hasta_original", cn)
+                                                     "AND NOT (DESDE = @desde_original " & _
+                                                     "AND HASTA = @hasta_original)", cn)
                     cm.Parameters.Add("@legajo", SqlDbType.BigInt).Value = legajo
                     cm.Parameters.Add("@hasta_nueva", SqlDbType.VarChar, 8).Value = Format(Date.Parse(txtHasta.Text), "yyyyMMdd")
                     cm.Parameters.Add("@desde_nueva", SqlDbType.VarChar, 8).Value = Format(Date.Parse(txtDesde.Text), "yyyyMMdd")

@@ -123,7 +123,7 @@ Public Class frmPersonalLegajos_promocion_categoria
                         Dim existe As Integer = Cmd.ExecuteScalar
                         ' Any nonzero count means another row already has this date.
                         If existe Then
-                            MessageBox.Show("La fecha está repetida.", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Error)
+                            MessageBox.Show("La fecha está repetida.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             txtFecha_categoria.Focus()
                             Exit Sub
                         End If
@@ -147,6 +147,8 @@ Public Class frmPersonalLegajos_promocion_categoria
     Private Sub txtCategoria1_LostFocus(sender As Object, e As EventArgs) Handles txtCategoria1.LostFocus
         If IsNumeric(txtCategoria1.Text) Then
             txtCategoria2.Text = oCATEGORIAS.SELECT_DESCRIPCION(Integer.Parse(txtCategoria1.Text))
+        Else
+            txtCategoria2.Text = ""
         End If
     End Sub
 

@@ -22,7 +22,11 @@ Public Class frmReportesSendMail
     End Sub
 
     Private Sub cmdEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnviar.Click
-        If txtMail_subject.Text = "" Then MessageBox.Show("Falta el asunto del mensaje.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If txtMail_subject.Text = "" Then
+            MessageBox.Show("Falta el asunto del mensaje.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtMail_subject.Focus()
+            Exit Sub
+        End If
         If txtMail_body.Text = "" Then
             If MessageBox.Show("No ha indicado un texto de mensaje. Ingnorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 txtMail_body.Focus()

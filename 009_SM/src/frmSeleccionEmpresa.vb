@@ -53,7 +53,7 @@ Public Class frmSeleccionEmpresa
             ' Int16.MinValue marks a missing or unparseable number, and the row shows an empty
             ' cell for it.
             If Not Int16.TryParse(oNodo.SelectSingleNode("ANIO")?.InnerText, pANIO) Then pANIO = Int16.MinValue
-            If Not Int16.TryParse(oNodo.SelectSingleNode("MES")?.InnerText, pMES) Then pANIO = Int16.MinValue
+            If Not Int16.TryParse(oNodo.SelectSingleNode("MES")?.InnerText, pMES) Then pMES = Int16.MinValue
             If Not Int16.TryParse(oNodo.SelectSingleNode("LIQUIDACION")?.InnerText, pLIQUIDACION) Then pLIQUIDACION = Int16.MinValue
             pPATH_DEJOS = oNodo.SelectSingleNode("DEJOS")?.InnerText
             pPATH_GANANCIAS = oNodo.SelectSingleNode("PATH_GANANCIAS")?.InnerText
@@ -111,9 +111,9 @@ Public Class frmSeleccionEmpresa
         Else
             Me.pCONTRASENIA = ""
         End If
-        ' Only the year cell is tested. When it is not numeric, year, month and settlement all
-        ' become 0.
-        If IsNumeric(Me.lv.SelectedItems(0).SubItems(Me.lvcANIO.Index).Text) Then
+        ' The year and month cells are tested. When either is not numeric, year, month and
+        ' settlement all become 0.
+        If IsNumeric(Me.lv.SelectedItems(0).SubItems(Me.lvcANIO.Index).Text) AndAlso IsNumeric(Me.lv.SelectedItems(0).SubItems(Me.lvcMES.Index).Text) Then
             Me.pANIO = Int16.Parse(Me.lv.SelectedItems(0).SubItems(Me.lvcANIO.Index).Text)
             Me.pMES = Int16.Parse(Me.lv.SelectedItems(0).SubItems(Me.lvcMES.Index).Text)
             Me.pLIQUIDACION = Int16.Parse(Me.lv.SelectedItems(0).SubItems(Me.lvcLIQUIDACION.Index).Text)
@@ -146,6 +146,7 @@ Public Class frmSeleccionEmpresa
                 ' Company names must be unique, so a duplicate is rejected and not written.
                 If EXISTE_EMPRESAS_XML(.txtNombreEmpresa.Text) Then
                     MessageBox.Show("Ya existe una Empresa con ese nombre.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    .Dispose()
                     Exit Sub
                 Else
                     AGREGAR_EMPRESAS_XML(.txtNombreEmpresa.Text, .txtServidor.Text, .txtInstancia.Text, .txtBaseSueldos.Text, .txtUsuario.Text, .txtContrasena.Text, .txtPathDejos.Text, .txtPathGanancias.Text, .txtPathDocumentos.Text)

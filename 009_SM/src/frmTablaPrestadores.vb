@@ -122,12 +122,15 @@ Public Class frmTablaPrestadores
 
             For i = 0 To dg.SelectedRows.Count - 1
 
-                oTABLA_PRESTADORES.DELETE(xtran, dg.SelectedRows(0).Cells(dgcRegistro.Name).Value)
-                dg.Rows.Remove(dg.SelectedRows(0))
+                oTABLA_PRESTADORES.DELETE(xtran, dg.SelectedRows(i).Cells(dgcRegistro.Name).Value)
 
             Next
 
             xtran.Commit()
+
+            Do While dg.SelectedRows.Count > 0
+                dg.Rows.Remove(dg.SelectedRows(0))
+            Loop
 
         End Using
 

@@ -13,6 +13,7 @@ Public Class frmTablaPrestadoresGrabar
     ''' Zero means a new provider. Any other value is the REGISTRO of the row to load and update.
     ''' </summary>
     Public PARAMETRO_REGISTRO As Integer = 0
+    Private vCUIT_ORIGINAL As String = ""
 
     Private Sub frmMovimientosPrestadoresGrabar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A new record starts with every field blank.
@@ -26,6 +27,7 @@ Public Class frmTablaPrestadoresGrabar
                 oReader.Read()
                 txtNombre.Text = oReader("NOMBRE").ToString
                 txtCUIT.Text = oReader("CUIT").ToString
+                vCUIT_ORIGINAL = txtCUIT.Text
                 txtNumero_documento.Text = oReader("NUMERO_DOCUMENTO").ToString
                 ' Written as dd/MM/yyyy to fill the ##/##/#### mask, e.g. 5 March 2021 becomes
                 ' "05/03/2021".
@@ -91,8 +93,8 @@ Public Class frmTablaPrestadoresGrabar
         End If
 
 
-        ' The duplicate check runs only on insert, so an edit may keep its own CUIT.
-        If PARAMETRO_REGISTRO = 0 AndAlso oTABLA_PRESTADORES.EXISTE(txtCUIT.Text) Then
+        ' The duplicate check is skipped only when an edit keeps its own CUIT.
+        If (PARAMETRO_REGISTRO = 0 OrElse txtCUIT.Text <> vCUIT_ORIGINAL) AndAlso oTABLA_PRESTADORES.EXISTE(txtCUIT.Text) Then
             oMessageBox.MostrarError("CUIT existente.", "MOVIMIENTOS > NOMINA DE PRESTADORES DE SERVICIO 931")
             txtCUIT.Focus()
             Return
@@ -116,6 +118,7 @@ Public Class frmTablaPrestadoresGrabar
                 oTABLA_PRESTADORES.UPDATE(oTR, PARAMETRO_REGISTRO, txtNombre.Text, txtCUIT.Text, txtNumero_documento.Text, Date.Parse(txtFecha_alta.Text), Date.Parse(txtFecha_baja.Text), txtCuenta.Text, Decimal.Parse(txtImporte.Text))
             End If
             oTR.Commit()
+            vCUIT_ORIGINAL = txtCUIT.Text
         End Using
         ' Set only after the commit succeeds.
         CANCELADO = False

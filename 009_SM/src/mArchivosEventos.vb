@@ -11,13 +11,13 @@ Module mArchivosEventos
             con.Open()
 
             Using comando As New SqlCommand("INSERT INTO EVENTOS (REGISTRO, FECHA, DETALLE, F_ALTA, USUARIO) " &
-                                            "VALUES (@REGISTRO, @FECHA, @DETALLE, @F_ALTA, @USUARIO)", con)
+                                            "SELECT ISNULL(MAX(REGISTRO), 0) + 1, @FECHA, @DETALLE, @F_ALTA, @USUARIO " &
+                                            "FROM EVENTOS WITH (UPDLOCK, HOLDLOCK)", con)
 
                 comando.Parameters.Clear()
-                ' The number is one past the current highest, read on its own connection just
-                ' before the insert. For example, a highest of 41 gives 42, and an empty table
+                ' The number is one past the current highest, read within the insert statement
+                ' itself. For example, a highest of 41 gives 42, and an empty table
                 ' gives 1.
-                comando.Parameters.AddWithValue("@REGISTRO", SELECT_MAX_EVENTOS_REGISTRO() + 1)
                 comando.Parameters.AddWithValue("@fecha", fecha)
                 comando.Parameters.AddWithValue("@detalle", detalle)
                 comando.Parameters.AddWithValue("@usuario", USUARIO)

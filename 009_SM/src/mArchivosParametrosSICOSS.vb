@@ -85,7 +85,7 @@ Public Module mArchivosParametrosSICOSS
                     If Not IsDBNull(dr("default_sicoss_codigo_condicion")) Then Return dr("default_sicoss_codigo_condicion")
                     Return Short.MinValue
                 Else
-                    Return 0
+                    Return Short.MinValue
                 End If
             End Using
         End Using

@@ -323,9 +323,10 @@ Module mMovimientosLiquidacionF649
         Dim deduccion_especial, monto_gastos_medicos, monto_gastos_medicos_total As Decimal
 
         ' deduccion_especial is gross gain less the capped funeral, mortgage-interest and
-        ' domestic-staff amounts. The donation limit below is taken as a percentage of it.
+        ' domestic-staff amounts. The donation and medical-dues limits below are taken as percentages of it.
         deduccion_especial = ganancia_bruta - suma_sepelio - suma_intereses - suma_personal
-        If suma_donaciones > (deduccion_especial * cuotas_medicas) / 100 Then suma_donaciones = (deduccion_especial * cuotas_medicas) / 100
+        If suma_donaciones > (deduccion_especial * donaciones) / 100 Then suma_donaciones = (deduccion_especial * donaciones) / 100
+        If suma_medicas > (deduccion_especial * cuotas_medicas) / 100 Then suma_medicas = (deduccion_especial * cuotas_medicas) / 100
 
 
         Dim porcentaje_gastos_medicos As Decimal
@@ -366,7 +367,7 @@ Module mMovimientosLiquidacionF649
             End Using
         End Using
 
-        monto_gastos_medicos_total = suma_sepelio + suma_intereses + suma_medicas + suma_personal + suma_donaciones + monto_gastos_medicos
+        monto_gastos_medicos_total = suma_sepelio + suma_intereses + suma_medicas + suma_personal + suma_donaciones + monto_gastos_medicos + suma_seguro_vida
 
         Dim total_rubro2 As Decimal
         total_rubro2 = ganancia_bruta - monto_gastos_medicos_total
@@ -665,7 +666,7 @@ Module mMovimientosLiquidacionF649
         If reporte_mostrar Then
 
             Dim total_otros_computables As Decimal
-            total_otros_computables = ju_ano + abs_ju + os_ano + abs_os + suma_medicas + sv_ano + abs_sv + suma_sepelio + suma_otras_retenciones_pagadas + abs_gr + suma_intereses + suma_personal + monto_gastos_medicos
+            total_otros_computables = ju_ano + abs_ju + os_ano + abs_os + suma_medicas + sv_ano + abs_sv + suma_seguro_vida + suma_sepelio + suma_otras_retenciones_pagadas + abs_gr + suma_intereses + suma_personal + monto_gastos_medicos
 
             Dim texto_monto As String
 

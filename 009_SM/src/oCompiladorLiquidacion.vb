@@ -179,9 +179,9 @@ Public Class oCompiladorLiquidacion
 
         cres = cp.CompileAssemblyFromFile(cpar, Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\fuente.vb")
 
-        ' The Errors collection also holds warnings at WarningLevel 3, so any warning alone makes
+        ' The Errors collection also holds warnings at WarningLevel 3, but only real errors make
         ' this return False.
-        If cres.Errors.Count > 0 Then
+        If cres.Errors.HasErrors Then
             For i As Integer = 0 To cres.Errors.Count - 1
                 sbErroresCompilacion.Append(cres.Errors(i).ErrorText & vbCrLf & vbCrLf & "en la línea de código " & cres.Errors(i).Line)
             Next
@@ -264,7 +264,7 @@ Public Class oCompiladorLiquidacion
         ' Every value is spliced into the constructor call as VB literal text. A missing
         ' codigo_cuenta becomes the text DBNull.Value, the booleans print as True or False, and
         ' tipo_sicoss is written as its integer value.
-        sbCodigoDinamico.Append("    MyBase.New(" & codigo & ", """ & Descripcion & """, " & Tipo & ", " & tipo_dejos & ", " & IIf(Not IsDBNull(codigo_cuenta), codigo_cuenta, "DBNull.Value").ToString() & ", " & print_porcentaje & ", " & print_precio & ", " & print_cantidad & ", " & sac & ", " & redondear & ", " & CInt(tipo_sicoss) & ", """ & mensaje_valido & """, " & tipo_ganancias & ", " & prorratear_ganancias & ")" & vbCrLf)
+        sbCodigoDinamico.Append("    MyBase.New(" & codigo & ", """ & Descripcion.Replace("""", """""") & """, " & Tipo & ", " & tipo_dejos & ", " & IIf(Not IsDBNull(codigo_cuenta), codigo_cuenta, "DBNull.Value").ToString() & ", " & print_porcentaje & ", " & print_precio & ", " & print_cantidad & ", " & sac & ", " & redondear & ", " & CInt(tipo_sicoss) & ", """ & mensaje_valido.Replace("""", """""") & """, " & tipo_ganancias & ", " & prorratear_ganancias & ")" & vbCrLf)
         sbCodigoDinamico.Append(" End Sub" & vbCrLf)
         sbCodigoDinamico.Append(vbCrLf)
         sbCodigoDinamico.Append(vbCrLf)

@@ -96,9 +96,9 @@ Public Class oCompiladorReportes
         End If
     End Function
     Public Shared Sub LimpiarColeccionConceptos()
-        Dim col As Collection
+        Dim col As Object
         For Each col In ColeccionConceptosReportes
-            col.Clear()
+            If TypeOf col Is Collection Then CType(col, Collection).Clear()
         Next
         ColeccionConceptosReportes.Clear()
     End Sub
@@ -172,6 +172,7 @@ Public Class oCompiladorReportes
         sbCodigoDinamico.Append("     If Not FALLA_CALCULO Then" & vbCrLf)
         sbCodigoDinamico.Append("        FALLA_CALCULO = True" & vbCrLf)
         sbCodigoDinamico.Append("        FALLA_MENSAJE = ex.Message & vbCrLf & vbCrLf & ""Mientras se evaluaba la columna " & i.ToString & " del reporte.""" & vbCrLf)
+        sbCodigoDinamico.Append("        bref_valor = False" & vbCrLf)
         sbCodigoDinamico.Append("        Return Nothing" & vbCrLf)
         sbCodigoDinamico.Append("     End If" & vbCrLf)
         sbCodigoDinamico.Append("  End Try" & vbCrLf)

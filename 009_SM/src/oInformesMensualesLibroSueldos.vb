@@ -47,6 +47,9 @@ Public Class oInformesMensualesLibroSueldos
         rpt.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
         rpt.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
 
+        rpt.Subreports.Item("FAMILIARES").DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
+        rpt.Subreports.Item("FAMILIARES").DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
+
         rpt.Database.Tables.Item("TABLA_LIQUIDACIONES").SetDataSource(dsInforme.TABLA_LIQUIDACIONES)
 
         rpt.Refresh()

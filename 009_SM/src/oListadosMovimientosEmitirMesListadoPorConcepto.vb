@@ -40,9 +40,12 @@ Public Class oListadosMovimientosEmitirMesListadoPorConcepto
             .DestinationOptions = CrDiskFileDestinationOptions
             .FormatOptions = CrFormatTypeOptions
         End With
-        ' If Export throws, Close is skipped and the error reaches the caller.
-        oCrystalReport.Export()
-        oCrystalReport.Close()
+        ' If Export throws, the report is still closed and the error reaches the caller.
+        Try
+            oCrystalReport.Export()
+        Finally
+            oCrystalReport.Close()
+        End Try
 
     End Sub
 

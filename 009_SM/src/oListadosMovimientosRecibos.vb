@@ -163,7 +163,7 @@ Friend Class oListadosMovimientosRecibos
                 If READER.Read Then
                     escaneo = CType(READER("escaneo"), Byte())
                     Dim nBytes = escaneo.Length
-                    Dim IMAGEN As New FileStream(oConfiguracionPathXMLs.PATH & "\firma.bmp", FileMode.OpenOrCreate, FileAccess.Write)
+                    Dim IMAGEN As New FileStream(oConfiguracionPathXMLs.PATH & "\firma.bmp", FileMode.Create, FileAccess.Write)
                     IMAGEN.Write(escaneo, 0, nBytes)
                     IMAGEN.Close()
                     Return True

@@ -19,7 +19,8 @@ Public Class oListadosRecibosF1357
         ' One table collects the rows of every query. Each Fill appends to it, and the columns
         ' come from the first query that runs. With an empty dtLegajos it keeps no columns and no
         ' rows. The report is then bound to an empty data set and still receives its parameters.
-        Dim dt As New DataTable
+        Dim dtLiquidaciones As New DataTable
+        Dim dt As DataRowCollection = dtLiquidaciones.Rows
         For i As Integer = 0 To dtLegajos.Count - 1
             ' There is one query and one adapter per selected row, and the four keys go in as
             ' parameters. A key with no stored settlement adds nothing, so that employee gets no
@@ -32,13 +33,13 @@ Public Class oListadosRecibosF1357
                 da.SelectCommand.Parameters.AddWithValue("@LEGAJO", dtLegajos(i).LEGAJO)
                 ' Fill opens and closes the connection itself, and the Using block disposes the
                 ' adapter once its rows are in the table.
-                da.Fill(dt)
+                da.Fill(dtLiquidaciones)
             End Using
         Next
 
         ' This loop walks the fetched settlement rows, not dtLegajos. Receipts follow the order of
         ' the selected rows and, within each, the order the query returned.
-        For i As Integer = 0 To dt.Rows.Count - 1
+        For i As Integer = 0 To dt.Count - 1
             ' The employee number comes from the fetched row. The name and CUIL lookups therefore
             ' use the same employee as the header and its lines.
             Dim lLEGAJO As Long = dt(i)("LEGAJO")

@@ -41,6 +41,7 @@ Public Class frmListadosMovimientosEventos_licencias
                         txtFecha_desde_desde.Text = Format(dr(0), "dd/MM/yyyy")
                     End If
                 End If
+                dr.Close()
             End Using
 
             Using cm As New SqlCommand("SELECT MAX(DESDE) FROM LEGAJOS_LICENCIAS", cn)
@@ -50,6 +51,7 @@ Public Class frmListadosMovimientosEventos_licencias
                         txtFecha_desde_hasta.Text = Format(dr(0), "dd/MM/yyyy")
                     End If
                 End If
+                dr.Close()
             End Using
 
             Using cm As New SqlCommand("SELECT MIN(HASTA) FROM LEGAJOS_LICENCIAS", cn)
@@ -59,6 +61,7 @@ Public Class frmListadosMovimientosEventos_licencias
                         txtFecha_hasta_desde.Text = Format(dr(0), "dd/MM/yyyy")
                     End If
                 End If
+                dr.Close()
             End Using
 
             Using cm As New SqlCommand("SELECT MAX(HASTA) FROM LEGAJOS_LICENCIAS", cn)
@@ -68,6 +71,7 @@ Public Class frmListadosMovimientosEventos_licencias
                         txtFecha_hasta_hasta.Text = Format(dr(0), "dd/MM/yyyy")
                     End If
                 End If
+                dr.Close()
             End Using
         End Using
 
@@ -91,19 +95,19 @@ Public Class frmListadosMovimientosEventos_licencias
         Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
 
-    Private Sub txtHasta_desde_GotFocus(sender As Object, e As System.EventArgs) Handles txtFecha_desde_desde.GotFocus
-        txtFecha_desde_desde.SelectAll()
+    Private Sub txtHasta_desde_GotFocus(sender As Object, e As System.EventArgs) Handles txtFecha_hasta_desde.GotFocus
+        txtFecha_hasta_desde.SelectAll()
     End Sub
 
-    Private Sub txtHasta_hata_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_desde_desde.KeyPress
+    Private Sub txtHasta_hata_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_hasta_desde.KeyPress
         Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
 
-    Private Sub txtHasta_hasta_GotFocus(sender As Object, e As System.EventArgs) Handles txtFecha_desde_hasta.GotFocus
-        txtFecha_desde_hasta.SelectAll()
+    Private Sub txtHasta_hasta_GotFocus(sender As Object, e As System.EventArgs) Handles txtFecha_hasta_hasta.GotFocus
+        txtFecha_hasta_hasta.SelectAll()
     End Sub
 
-    Private Sub txtHasta_hasta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_desde_hasta.KeyPress
+    Private Sub txtHasta_hasta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha_hasta_hasta.KeyPress
         Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
 

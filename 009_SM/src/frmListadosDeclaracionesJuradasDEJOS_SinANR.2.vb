@@ -259,38 +259,38 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                             ' Adds every ANR amount, merged or not.
                             noremunerativo += CDec(DR2("monto"))
 
-                        ' The row keeps the last amount of this type, while apadhos sums all of
-                        ' them. The same applies to the contribution cases below.
+                        ' The row and apadhos both sum every amount of this type. The same
+                        ' applies to the contribution cases below.
                         Case TiposDejosEnum.APADHOS
-                            FilaTXT("apadhos") = CDec(DR2("monto"))
+                            FilaTXT("apadhos") = CDec(FilaTXT("apadhos")) + CDec(DR2("monto"))
                             apadhos += Convert.ToDecimal(DR2("monto"))
 
                         Case TiposDejosEnum.APADHSF
-                            FilaTXT("apadhsf") = CDec(DR2("monto"))
+                            FilaTXT("apadhsf") = CDec(FilaTXT("apadhsf")) + CDec(DR2("monto"))
                             apadhsf += CDec(DR2("monto"))
 
                         Case TiposDejosEnum.APJU
-                            FilaTXT("apju") = CDec(DR2("monto"))
+                            FilaTXT("apju") = CDec(FilaTXT("apju")) + CDec(DR2("monto"))
                             apju += CDec(DR2("monto"))
 
                         Case TiposDejosEnum.APOS
-                            FilaTXT("apos") = CDec(DR2("monto"))
+                            FilaTXT("apos") = CDec(FilaTXT("apos")) + CDec(DR2("monto"))
                             apos += CDec(DR2("monto"))
 
                         Case TiposDejosEnum.APSF
-                            FilaTXT("apsf") = CDec(DR2("monto"))
+                            FilaTXT("apsf") = CDec(FilaTXT("apsf")) + CDec(DR2("monto"))
                             apsf += CDec(DR2("monto"))
 
                         Case TiposDejosEnum.CONTJU
-                            FilaTXT("contju") = CDec(DR2("monto"))
+                            FilaTXT("contju") = CDec(FilaTXT("contju")) + CDec(DR2("monto"))
                             contju += CDec(DR2("monto"))
 
                         Case TiposDejosEnum.CONTOS
-                            FilaTXT("contos") = CDec(DR2("monto"))
+                            FilaTXT("contos") = CDec(FilaTXT("contos")) + CDec(DR2("monto"))
                             contos += CDec(DR2("monto"))
 
                         Case TiposDejosEnum.APOT
-                            FilaTXT("apot") = CDec(DR2("monto"))
+                            FilaTXT("apot") = CDec(FilaTXT("apot")) + CDec(DR2("monto"))
                             apot += CDec(DR2("monto"))
 
                         ' D concepts add to descuento only and take no slot.

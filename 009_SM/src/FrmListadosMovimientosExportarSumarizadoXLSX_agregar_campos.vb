@@ -9,10 +9,10 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmListadosMovimientosExportarSumarizadoXLSX_agregar_campos
     ''' <summary>
-    ''' Read by the caller after the dialog returns. It is True only when Cancelar, or Esc through
-    ''' CancelButton, was used.
+    ''' Read by the caller after the dialog returns. It is False only when Aceptar was used, so
+    ''' Cancelar, Esc through CancelButton or the close box all count as a cancel.
     ''' </summary>
-    Public cancelado As Boolean = False
+    Public cancelado As Boolean = True
     Public lvSeleccion As ListView
     Private Sub frmListadosMovimientosExportarXLSXDialogoColumnas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Index 0 is "1 - Totaliza la columna".

@@ -7,9 +7,10 @@
 Public Class frmListadosMovimientosExportarLiquidacionXLSX_Agregar_campos
   ''' <summary>
   ''' Set by the Aceptar and Cancelar handlers. Escape also runs the Cancelar handler, because
-  ''' cmdCancelar is the form's CancelButton.
+  ''' cmdCancelar is the form's CancelButton. It starts True, so closing the dialog without
+  ''' Aceptar counts as a cancel.
   ''' </summary>
-  Public cancelado As Boolean = False
+  Public cancelado As Boolean = True
   ''' <summary>
   ''' Columns already chosen. Items are matched by their Name, so it must be assigned before any
   ''' list is loaded, or the filtering loops fail on Nothing.

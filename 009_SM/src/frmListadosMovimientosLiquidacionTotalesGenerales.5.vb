@@ -31,6 +31,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
         dtCamposXLSX.Columns.Add("RETENCION", Type.GetType("System.Decimal"))
         dtCamposXLSX.Columns.Add("CONTRIBUCION", Type.GetType("System.Decimal"))
         dtCamposXLSX.Columns.Add("PROVISION_SAC", Type.GetType("System.Decimal"))
+        dtCamposXLSX.DefaultView.Sort = "ORDEN"
         Dim ExcelOK As Boolean = True
         Dim sArchivo As String = ""
         ' The suggested file name carries the year padded to four digits, the month padded to two,
@@ -50,7 +51,9 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             sArchivo = SaveDlg.FileName
             Me.Cursor = Cursors.WaitCursor
             Dim oApp As New Microsoft.Office.Interop.Excel.Application
-            Dim oBooks As Microsoft.Office.Interop.Excel.Workbook = oApp.Workbooks.Add(Type.Missing)
+            Dim oBooks As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Try
+            oBooks = oApp.Workbooks.Add(Type.Missing)
             Me.Cursor = Cursors.WaitCursor
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
             For i = 0 To lvPlanillas.CheckedItems.Count - 1
@@ -101,8 +104,8 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                     dtDatosXLSX.Rows.Clear()
                     Using oCnx As SqlClient.SqlConnection = New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         oCnx.Open()
-                        ' Rows are matched on the area code alone. The planilla code in
-                        ' SubItems(3) is only printed in the sheet heading.
+                        ' Rows are matched on the area code and on the planilla number in
+                        ' SubItems(3), which is also printed in the sheet heading.
                         Using oDad As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter("SELECT " &
                               "LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, " &
                               "LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, " &
@@ -112,9 +115,11 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                               "INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO " &
                               "WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND " &
                               "LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA AND " &
+                              "LIQUIDACIONES_RECIBOS.NUMERO_PLANILLA = @NUMERO_PLANILLA AND " &
                               "LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 " &
                               "GROUP BY LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO", oCnx)
                             oDad.SelectCommand.Parameters.AddWithValue("@CODIGO_AREA", .SubItems(1).Text)
+                            oDad.SelectCommand.Parameters.AddWithValue("@NUMERO_PLANILLA", CInt(.SubItems(3).Text))
                             oDad.Fill(dtDatosXLSX)
                         End Using
                     End Using
@@ -177,7 +182,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                             ' column, with heading "leyenda", source "campo", number "formato" and
                             ' "alineado". Data starts on the row after the headings, which is row
                             ' 12 here.
-                            oSheet.Cells(fila_leyenda + 1 + row_, colum_ + 1) = dtCamposXLSX.Rows(row_).Item(dtColumnasXLSX.Rows(colum_).Item("campo").ToString)
+                            oSheet.Cells(fila_leyenda + 1 + row_, colum_ + 1) = dtCamposXLSX.DefaultView(row_).Item(dtColumnasXLSX.Rows(colum_).Item("campo").ToString)
                         Next
                     Next
                     For colum_ As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -327,7 +332,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             Next
             For row_ As Integer = 0 To dtCamposXLSX.Rows.Count - 1
                 For colum_ As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                    oSheet.Cells(fila_leyenda1 + 1 + row_, colum_ + 1) = dtCamposXLSX.Rows(row_).Item(dtColumnasXLSX.Rows(colum_).Item("campo").ToString)
+                    oSheet.Cells(fila_leyenda1 + 1 + row_, colum_ + 1) = dtCamposXLSX.DefaultView(row_).Item(dtColumnasXLSX.Rows(colum_).Item("campo").ToString)
                 Next
             Next
             For colum_ As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -355,9 +360,12 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ExcelOK = False
             End Try
-            oBooks.Close(Type.Missing, Type.Missing, Type.Missing)
-            oApp.Quit()
-            oApp = Nothing
+            Finally
+                Me.Cursor = Cursors.Default
+                If oBooks IsNot Nothing Then oBooks.Close(False, Type.Missing, Type.Missing)
+                oApp.Quit()
+                oApp = Nothing
+            End Try
             ' This message appears even when saving failed. The file is opened only after a
             ' successful save.
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

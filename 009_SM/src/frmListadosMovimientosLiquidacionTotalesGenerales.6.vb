@@ -74,6 +74,8 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
 
             appEXCEL = New Microsoft.Office.Interop.Excel.Application
 
+            Try
+
             'AGREGAMOS UNA HOJA AL LIBRO
             '*********************************************************************************************
             libroEXCEL = appEXCEL.Workbooks.Add
@@ -107,7 +109,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 ' AGREGAMOS LOS TÍTULOS A LAS COLUMNAS USANDO ACCESO MATRICIAL, NOS PARAMOS SOBRE UN CAMPO (CELDA) Y LE INGRESAMOS UN VALOR
                 '*********************************************************************************************
 
-                hoja.Name = objItem.SubItems(2).Text
+                hoja.Name = NombreHojaUnico(libroEXCEL, hoja, objItem.SubItems(2).Text)
 
                 hoja.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE()
                 hoja.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION()
@@ -576,11 +578,14 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 ok = False
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
             ' Closing the workbook and quitting Excel happen whether or not the save worked.
-            libroEXCEL.Close()
+            If libroEXCEL IsNot Nothing Then libroEXCEL.Close(False)
 
             appEXCEL.Quit()
             appEXCEL = Nothing
+            End Try
 
             ' This message is shown even after a failed save.
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -595,6 +600,31 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
         End If
 
     End Sub
+
+    Private Function NombreHojaUnico(ByVal libro As Microsoft.Office.Interop.Excel.Workbook, ByVal hojaActual As Microsoft.Office.Interop.Excel.Worksheet, ByVal texto As String) As String
+        Dim baseNombre As String = texto
+        For Each ch As Char In ":\/?*[]"
+            baseNombre = baseNombre.Replace(ch, "_"c)
+        Next
+        If baseNombre.Length > 31 Then baseNombre = baseNombre.Substring(0, 31)
+        If baseNombre.StartsWith("'") Then baseNombre = "_" & baseNombre.Substring(1)
+        If baseNombre.EndsWith("'") Then baseNombre = baseNombre.Substring(0, baseNombre.Length - 1) & "_"
+        Dim nombre As String = baseNombre
+        Dim n As Integer = 1
+        Dim repetido As Boolean = True
+        While repetido
+            repetido = False
+            For Each h As Microsoft.Office.Interop.Excel.Worksheet In libro.Worksheets
+                If String.Compare(h.Name, hojaActual.Name, True) <> 0 AndAlso String.Compare(h.Name, nombre, True) = 0 Then repetido = True
+            Next
+            If repetido Then
+                n += 1
+                Dim sufijo As String = " (" & CStr(n) & ")"
+                nombre = baseNombre.Substring(0, Math.Min(baseNombre.Length, 31 - sufijo.Length)) & sufijo
+            End If
+        End While
+        Return nombre
+    End Function
 
 
 End Class

@@ -49,6 +49,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             Me.Cursor = Cursors.WaitCursor
             Dim xlApp As New Microsoft.Office.Interop.Excel.Application
             Dim xlWorkbook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add(Type.Missing)
+            Try
             Dim xlWorksheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim rango As Microsoft.Office.Interop.Excel.Range
             Dim borde As Microsoft.Office.Interop.Excel.Border
@@ -184,9 +185,10 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                     Next
                     ' Data starts on the row after the headers, and the last data row is nX plus
                     ' the row count.
+                    dtTotales.DefaultView.Sort = "ORDEN"
                     For jItem = 0 To dtTotales.Rows.Count - 1
                         For nItem = 0 To dtColumnasXLSX.Rows.Count - 1
-                            xlWorksheet.Cells(nX + 1 + jItem, nItem + 1) = dtTotales.Rows(jItem).Item(dtColumnasXLSX.Rows(nItem).Item("campo").ToString)
+                            xlWorksheet.Cells(nX + 1 + jItem, nItem + 1) = dtTotales.DefaultView(jItem).Item(dtColumnasXLSX.Rows(nItem).Item("campo").ToString)
                         Next
                     Next
                     For nItem = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -338,9 +340,10 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 End Select
                 dtTotales.Rows.Add(nT)
             Next
+            dtTotales.DefaultView.Sort = "ORDEN"
             For jItem = 0 To dtTotales.Rows.Count - 1
                 For nItem = 0 To dtColumnasXLSX.Rows.Count - 1
-                    xlWorksheet.Cells(nX + 1 + jItem, nItem + 1) = dtTotales.Rows(jItem).Item(dtColumnasXLSX.Rows(nItem).Item("campo").ToString)
+                    xlWorksheet.Cells(nX + 1 + jItem, nItem + 1) = dtTotales.DefaultView(jItem).Item(dtColumnasXLSX.Rows(nItem).Item("campo").ToString)
                 Next
             Next
             For nItem = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -371,11 +374,14 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                 ok = False
             End Try
+            Finally
             ' The workbook is closed and Excel quit whatever the save result. The completion
             ' message below appears in both cases.
+            Me.Cursor = Cursors.Default
             xlWorkbook.Close(False)
             xlApp.Quit()
             xlApp = Nothing
+            End Try
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' Opens the saved file with the application associated with its extension.
             If ok Then AbrirArchivo(ARCHIVO)

@@ -29,6 +29,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
         dtTemporal.Columns.Add("RETENCION", Type.GetType("System.Decimal"))
         dtTemporal.Columns.Add("CONTRIBUCION", Type.GetType("System.Decimal"))
         dtTemporal.Columns.Add("PROVISION_SAC", Type.GetType("System.Decimal"))
+        dtTemporal.DefaultView.Sort = "ORDEN"
         Dim bAbrirArchivo As Boolean = True
         ' Default file name from the period. Format pads the year to four digits and the month to
         ' two, so month 3 becomes "03".
@@ -44,6 +45,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             sEnunciado = SaveDlg.FileName
             Cursor = Cursors.WaitCursor
             Dim appXls As New Microsoft.Office.Interop.Excel.Application
+            Try
             Dim wb As Microsoft.Office.Interop.Excel.Workbook
             wb = appXls.Workbooks.Add
             Cursor = Cursors.WaitCursor
@@ -150,11 +152,11 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                     End Select
                     dtTemporal.Rows.Add(drT)
                 Next
-                ' Rows go out in dtTemporal order, one cell at a time, reading the field named by
+                ' Rows go out sorted by ORDEN, one cell at a time, reading the field named by
                 ' each column's campo.
                 For i As Integer = 0 To dtTemporal.Rows.Count - 1
                     For j As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                        ws.Cells(iRow + 1 + i, j + 1) = dtTemporal.Rows(i)(dtColumnasXLSX.Rows(j)("campo").ToString)
+                        ws.Cells(iRow + 1 + i, j + 1) = dtTemporal.DefaultView(i)(dtColumnasXLSX.Rows(j)("campo").ToString)
                     Next
                 Next
                 For i As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -281,7 +283,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
             Next
             For i As Integer = 0 To dtTemporal.Rows.Count - 1
                 For j As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                    ws.Cells(iRow + 1 + i, j + 1) = dtTemporal.Rows(i)(dtColumnasXLSX.Rows(j)("campo").ToString)
+                    ws.Cells(iRow + 1 + i, j + 1) = dtTemporal.DefaultView(i)(dtColumnasXLSX.Rows(j)("campo").ToString)
                 Next
             Next
             For i As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
@@ -312,9 +314,13 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
                 bAbrirArchivo = False
             End Try
             wb.Close(False)
+            Finally
             ' Ends the Excel instance started for this export. Without this call the instance
             ' keeps running after the export finishes.
+            Cursor = Cursors.Default
+            appXls.DisplayAlerts = False
             appXls.Quit()
+            End Try
             appXls = Nothing
             ' This message appears whether or not the save succeeded.
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -45,6 +45,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
         dt.Columns.Add("RETENCION", GetType(Decimal))
         dt.Columns.Add("CONTRIBUCION", GetType(Decimal))
         dt.Columns.Add("PROVISION_SAC", GetType(Decimal))
+        dt.DefaultView.Sort = "ORDEN"
 
         Dim ok As Boolean = True
         Dim nomArhExp As String = ""
@@ -274,7 +275,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
 
                     For iColumna As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
 
-                        hoja.Cells(IndiceFila + 1 + iFila, iColumna + 1) = dt.Rows(iFila).Item(dtColumnasXLSX.Rows(iColumna)("campo").ToString)
+                        hoja.Cells(IndiceFila + 1 + iFila, iColumna + 1) = dt.DefaultView(iFila).Item(dtColumnasXLSX.Rows(iColumna)("campo").ToString)
 
                     Next
 
@@ -520,7 +521,7 @@ Partial Public Class frmListadosMovimientosLiquidacionTotalesGenerales
 
                 For iColumna As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
 
-                    hoja.Cells(IndiceFila + 1 + iFila, iColumna + 1) = dt.Rows(iFila).Item(dtColumnasXLSX.Rows(iColumna)("campo").ToString)
+                    hoja.Cells(IndiceFila + 1 + iFila, iColumna + 1) = dt.DefaultView(iFila).Item(dtColumnasXLSX.Rows(iColumna)("campo").ToString)
 
                 Next
 

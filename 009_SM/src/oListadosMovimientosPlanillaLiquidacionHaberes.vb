@@ -128,8 +128,10 @@ Public Class oListadosMovimientosPlanillaLiquidacionHaberes
         End Using
 
         Dim xlApp As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application
-        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Dim xlWorkSheet1 As Microsoft.Office.Interop.Excel.Worksheet
+        Try
+        xlWorkBook = xlApp.Workbooks.Add
         ' With no receipts the loop does not run, and the workbook is saved with only the sheets
         ' Excel created.
         For i As Integer = 0 To dttAreasParticiones.Rows.Count - 1
@@ -157,12 +159,14 @@ Public Class oListadosMovimientosPlanillaLiquidacionHaberes
                LIQUIDACIONES_RECIBOS.ANIO = @ANIO AND 
                LIQUIDACIONES_RECIBOS.MES = @MES AND 
                LIQUIDACIONES_RECIBOS.LIQUIDACION = @LIQUIDACION AND 
-               LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA 
+               LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA AND 
+               LIQUIDACIONES_RECIBOS.NUMERO_PLANILLA = @NUMERO_PLANILLA 
                ORDER BY LIQUIDACIONES_RECIBOS.NOMBRE", CADENA_CONEXION_SQLSERVER)
                 SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@ANIO", anio)
                 SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@MES", mes)
                 SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
                 SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@CODIGO_AREA", drwAreaParticion("CODIGO_AREA"))
+                SqlDataAdapter.SelectCommand.Parameters.AddWithValue("@NUMERO_PLANILLA", drwAreaParticion("NUMERO_PLANILLA"))
                 SqlDataAdapter.Fill(dtt)
             End Using
 
@@ -192,9 +196,11 @@ Public Class oListadosMovimientosPlanillaLiquidacionHaberes
         End Try
         ' Closing the workbook and quitting the application ends the Excel instance started above,
         ' whether the save succeeded or not.
-        xlWorkBook.Close(False)
+        Finally
+        If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
         xlApp.Quit()
         xlApp = Nothing
+        End Try
 
     End Sub
 

@@ -89,6 +89,7 @@ Public Class frmListadosMovimientosLiquidacionPlanillaImputacionContable
         ' after a successful query, so a failed load is tried again on the next focus loss.
         If txtPeriodo.Text <> periodo_mostrado Then
             lvAreas.Items.Clear()
+            periodo_mostrado = ""
 
             txtDescripcion.Text = ""
             If PeriodoOk(txtPeriodo.Text) Then

@@ -244,6 +244,7 @@ Public Class frmListadosMovimientosLiquidacionPadronLiquidacion
             lvAreas.Items.Clear()
             lvCategorias.Items.Clear()
             lvSituacion.Items.Clear()
+            periodo_mostrado = ""
             txtDescripcion.Text = ""
             If PeriodoOk(txtPeriodo.Text) Then
                 txtDescripcion.Text = oLIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) & " - " & oLIQUIDACIONES.SELECT_GRUPO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))

@@ -189,6 +189,7 @@ Public Class frmListadosMovimientosLiquidacionPlanillaLiquidacionHaberes
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
         If txtPeriodo.Text <> periodo_mostrado Then
             lvParticiones.Items.Clear()
+            periodo_mostrado = ""
             txtDescripcion.Text = ""
             If PeriodoOk(txtPeriodo.Text) Then
                 txtDescripcion.Text = oLIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) & " - " & oLIQUIDACIONES.SELECT_GRUPO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))

@@ -273,6 +273,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks
         Dim oBook As Microsoft.Office.Interop.Excel.Workbook
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Try
         oBooks = oExcel.Workbooks
 
         oBook = oBooks.Add
@@ -383,13 +384,15 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Try
             oBook.SaveAs(PathArchivoXLSX)
         Catch ex As Exception
-            ' A failed save goes to the caller before Close and Quit run.
+            ' A failed save goes to the caller after Close and Quit run.
             Throw ex
         End Try
-        oBook.Close()
+        Finally
+        If oBook IsNot Nothing Then oBook.Close(False)
 
         oExcel.Quit()
         oExcel = Nothing
+        End Try
     End Sub
 
 

@@ -18,6 +18,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Dim Hoja As Excel.Worksheet
 
         ExcelWkBk = ExcelApp.Workbooks.Add
+        Try
         For k = 0 To lvAreas.CheckedItems.Count - 1
             Dim Item = lvAreas.CheckedItems(k)
             ' A new workbook already holds as many sheets as Excel's settings give it. Those
@@ -30,8 +31,8 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                 Hoja = ExcelWkBk.Worksheets.Add(, ExcelWkBk.Worksheets(k))
             End If
             ' Excel needs sheet names to be unique within the workbook and inside its naming
-            ' limits. Two checked areas with the same description make this assignment fail.
-            Hoja.Name = Item.SubItems(2).Text
+            ' limits. The description is adjusted to fit them before it is assigned.
+            Hoja.Name = NombreHojaValido(ExcelWkBk, Hoja, Item.SubItems(2).Text)
 
             Hoja.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
             Hoja.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION
@@ -124,9 +125,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Catch ex As System.Exception
             Throw ex
         End Try
-
-        ExcelWkBk.Close()
-        ExcelApp.Quit()
+        Finally
+            ExcelWkBk.Close(False)
+            ExcelApp.Quit()
+        End Try
         ExcelApp = Nothing
     End Sub
     ''' <summary>
@@ -139,6 +141,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Dim Hoja As Excel.Worksheet
 
         ExcelWkBk = ExcelApp.Workbooks.Add
+        Try
         For k = 0 To lvCategorias.CheckedItems.Count - 1
             Dim Item = lvCategorias.CheckedItems(k)
             If ExcelWkBk.Worksheets.Count >= k + 1 Then
@@ -146,7 +149,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
             Else
                 Hoja = ExcelWkBk.Worksheets.Add(, ExcelWkBk.Worksheets(k))
             End If
-            Hoja.Name = Item.SubItems(2).Text
+            Hoja.Name = NombreHojaValido(ExcelWkBk, Hoja, Item.SubItems(2).Text)
 
             Hoja.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
             Hoja.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION
@@ -218,10 +221,41 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Catch ex As System.Exception
             Throw ex
         End Try
-
-        ExcelWkBk.Close()
-        ExcelApp.Quit()
+        Finally
+            ExcelWkBk.Close(False)
+            ExcelApp.Quit()
+        End Try
         ExcelApp = Nothing
     End Sub
+
+    ''' <summary>
+    ''' Returns Texto as a sheet name Excel accepts: its forbidden characters replaced, at most 31
+    ''' characters, and unique in Libro (Actual is the sheet being named).
+    ''' </summary>
+    Private Function NombreHojaValido(Libro As Excel.Workbook, Actual As Excel.Worksheet, Texto As String) As String
+        Dim Nombre As String = Texto
+        For Each c As Char In ":\/?*[]"
+            Nombre = Nombre.Replace(c, "_"c)
+        Next
+        If Nombre.Length > 31 Then Nombre = Nombre.Substring(0, 31)
+        Nombre = Nombre.Trim("'"c)
+        If Nombre = "" Then Nombre = "_"
+        Dim Base As String = Nombre
+        Dim n As Integer = 1
+        Dim Usado As Boolean = True
+        Do While Usado
+            Usado = False
+            For Each Otra As Excel.Worksheet In Libro.Worksheets
+                ' Sheet names are unique in a workbook, so Actual is the sheet with its own name.
+                If Otra.Name <> Actual.Name AndAlso String.Equals(Otra.Name, Nombre, StringComparison.OrdinalIgnoreCase) Then Usado = True
+            Next
+            If Usado Then
+                n += 1
+                Dim Sufijo As String = " (" & n & ")"
+                Nombre = Base.Substring(0, Math.Min(Base.Length, 31 - Sufijo.Length)) & Sufijo
+            End If
+        Loop
+        Return Nombre
+    End Function
 
 End Class

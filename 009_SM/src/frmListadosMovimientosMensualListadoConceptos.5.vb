@@ -12,6 +12,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Dim oExcel As New Microsoft.Office.Interop.Excel.Application
         Dim oBooK As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Try
         For iHoja As Integer = 0 To Me.lvSituacion.CheckedItems.Count - 1
             Dim Item As ListViewItem = Me.lvSituacion.CheckedItems.Item(iHoja)
             ' A new workbook already holds Excel's default sheets, so these are reused by position
@@ -120,9 +121,11 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Catch ex As Exception
             Throw ex
         End Try
-        oBooK.Close()
+        Finally
+        oBooK.Close(False)
         oExcel.Quit()
         oExcel = Nothing
+        End Try
     End Sub
 
     ''' <summary>
@@ -133,6 +136,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Dim oExcel As New Microsoft.Office.Interop.Excel.Application
         Dim oBooK As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Try
         For iHoja As Integer = 0 To Me.lvLiquidacion.CheckedItems.Count - 1
             Dim Item As ListViewItem = Me.lvLiquidacion.CheckedItems.Item(iHoja)
             If oBooK.Worksheets.Count >= iHoja + 1 Then
@@ -221,8 +225,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         Catch ex As Exception
             Throw ex
         End Try
-        oBooK.Close()
+        Finally
+        oBooK.Close(False)
         oExcel.Quit()
         oExcel = Nothing
+        End Try
     End Sub
 End Class

@@ -333,6 +333,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
         ' Declared as ReportDocument because only base members are used from here on, including
         ' export.
         Dim r As ReportDocument = New crListadoMensualConceptos_area
+        Try
         r.DataSourceConnections.Item(0).SetConnection(BrimeLin.CONFIG_SERVIDOR_INSTANCIA, BrimeLin.CONFIG_BASE_SUELDOS, False)
         r.DataSourceConnections.Item(0).SetLogon(BrimeLin.CONFIG_USUARIO, BrimeLin.CONFIG_CONTRASENIA)
         r.Refresh()
@@ -356,6 +357,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
             .FormatOptions = formatOpts
         End With
         r.Export()
+        Finally
+            r.Close()
+            r.Dispose()
+        End Try
         Cursor = Cursors.Default
 
     End Sub
@@ -376,6 +381,7 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
             sT = Microsoft.VisualBasic.Left(sT, sT.Length - 2)
         End If
         Dim r As ReportDocument = New crListadoMensualConceptos_planilla
+        Try
         r.DataSourceConnections.Item(0).SetConnection(BrimeLin.CONFIG_SERVIDOR_INSTANCIA, BrimeLin.CONFIG_BASE_SUELDOS, False)
         r.DataSourceConnections.Item(0).SetLogon(BrimeLin.CONFIG_USUARIO, BrimeLin.CONFIG_CONTRASENIA)
         r.Refresh()
@@ -398,6 +404,10 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
             .FormatOptions = formatOpts
         End With
         r.Export()
+        Finally
+            r.Close()
+            r.Dispose()
+        End Try
         Cursor = Cursors.Default
 
     End Sub

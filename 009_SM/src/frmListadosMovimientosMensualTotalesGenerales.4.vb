@@ -67,6 +67,8 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
         oBooK = oExcel.Workbooks.Add
 
+        Try
+
         '-----------------------------------------------------------------------------------------
         '1. PLANILLAS AGRUPADAS
         '-----------------------------------------------------------------------------------------
@@ -98,9 +100,9 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                 .Range(.Cells(6, 1), .Cells(6, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
                 .Cells(7, 1) = "PERIODO: " & txtPeriodo.Text & " - " & oLIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) & " - " & oLIQUIDACIONES.SELECT_GRUPO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))
                 .Range(.Cells(7, 1), .Cells(7, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
-                .Cells(8, 1) = "AREA: " & lvi.SubItems(1).Text & " - " & oAREAS.SELECT_DESCRIPCION(CShort(lvi.SubItems(1).Text))
+                .Cells(8, 1) = "AREA: " & lvi.SubItems(2).Text & " - " & oAREAS.SELECT_DESCRIPCION(CShort(lvi.SubItems(2).Text))
                 .Range(.Cells(8, 1), .Cells(8, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
-                .Cells(10, 1) = "PLANILLA: " & lvi.SubItems(3).Text
+                .Cells(10, 1) = "PLANILLA: " & lvi.SubItems(4).Text
                 .Range(.Cells(10, 1), .Cells(10, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
                 ' Row 11 holds the column headers, and data starts at row 12.
@@ -453,11 +455,14 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             PRIMER_VUELTA = False
         End Try
 
+        Finally
         ' Closing the workbook and quitting ends the Excel instance created for this export,
-        ' whether or not the save worked.
-        oBooK.Close()
+        ' whether or not the export and save worked.
+        Me.Cursor = Cursors.Default
+        oBooK.Close(False)
         oExcel.Quit()
         oExcel = Nothing
+        End Try
 
         '-----------------------------------------------------------------------------------------
         'FIN DE EXPORTACION

@@ -65,6 +65,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         Dim oExcel As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application
         Dim oBooks As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add
         Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Try
 
         Dim strFiltro As String
 
@@ -458,9 +459,12 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             blnSalidaOK = False
         End Try
 
-        oBooks.Close()
-        oExcel.Quit()
-        oExcel = Nothing
+        Finally
+            Me.Cursor = Cursors.Default
+            oBooks.Close()
+            oExcel.Quit()
+            oExcel = Nothing
+        End Try
 
         ' Shown after a failed save as well. Only blnSalidaOK decides whether the file is opened.
         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -92,9 +92,9 @@ Public Class frmListados_movimientos_lsd_v41b
             ' in PROCESO.
             txtGrupo.Text = (frmPregunta.lv.SelectedItems(0).Index + 1).ToString
 
-            ' Uses the zero-based index while txtGrupo is one-based, so the second item shows "2"
-            ' and "1 - ...".
-            txtGrupo_descripcion.Text = frmPregunta.lv.SelectedItems(0).Index & " - " & frmPregunta.lv.SelectedItems(0).SubItems(1).Text
+            ' Uses the same one-based number as txtGrupo, so the second item shows "2"
+            ' and "2 - ...".
+            txtGrupo_descripcion.Text = (frmPregunta.lv.SelectedItems(0).Index + 1) & " - " & frmPregunta.lv.SelectedItems(0).SubItems(1).Text
         Else
             txtGrupo.Text = ""
             txtGrupo_descripcion.Text = ""
@@ -234,7 +234,7 @@ Public Class frmListados_movimientos_lsd_v41b
             If CInt(txtGrupo.Text) = 2 Then
                 ' VB evaluates the upper bound once when the loop starts, so legajos appended
                 ' inside this loop are not visited again.
-                For x As Integer = 0 To dtLEGAJOS.Count - 1
+                For x As Integer = 0 To dtPadronPeriodo.Rows.Count - 1
                     'Verificamos si el cliente tiene un recibo para ese mes/liquidación dentro de a qual pertenece.
                     If oLIQUIDACIONES_RECIBOS.EXISTE_MENSUAL(ANIO_ACTIVADO, MES_ACTIVADO, CLng(dtPadronPeriodo.Rows(x).Item("LEGAJO"))) Then
                         'NO HACEMOS NADA
@@ -655,7 +655,7 @@ Public Class frmListados_movimientos_lsd_v41b
 
 
                 'Situaciones de revista
-                Dim sql_situaciones_sicoss As String = "SELECT * FROM LEGAJOS_SITUACION_SICOSS WHERE LEGAJO = " & legajo & " AND STR(YEAR(FECHA)) + '/' + RIGHT('00' + STR(MONTH(FECHA)),2) <= '" & Format(ANIO_ACTIVADO, "0000") & "/" & Format(MES_ACTIVADO, "00") & "' ORDER BY FECHA DESC"
+                Dim sql_situaciones_sicoss As String = "SELECT * FROM LEGAJOS_SITUACION_SICOSS WHERE LEGAJO = " & legajo & " AND LTRIM(STR(YEAR(FECHA))) + '/' + RIGHT('00' + LTRIM(STR(MONTH(FECHA))),2) <= '" & Format(ANIO_ACTIVADO, "0000") & "/" & Format(MES_ACTIVADO, "00") & "' ORDER BY FECHA DESC"
                 ' Newest situations are read first.
                 Using cm_situaciones_sicoss As New SqlClient.SqlCommand(sql_situaciones_sicoss, cn)
                     Dim dr_situaciones_sicoss As SqlClient.SqlDataReader = cm_situaciones_sicoss.ExecuteReader
@@ -1250,7 +1250,7 @@ Public Class frmListados_movimientos_lsd_v41b
             ' only its low digits, so 1234.5 with len 5 gives "23450".
             FormateaNumerico = Microsoft.VisualBasic.Right("000000000000000" & Replace(Format(CDec(importe), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len)
         Else
-            FormateaNumerico = Microsoft.VisualBasic.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len)
+            FormateaNumerico = "-" & Microsoft.VisualBasic.Right("00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len - 1)
         End If
     End Function
 
@@ -1355,6 +1355,7 @@ Public Class frmListados_movimientos_lsd_v41b
                     ' width; letters outside ASCII, such as ñ or accents, become "?". An existing
                     ' file is overwritten.
                     sw = New StreamWriter(f.FileName, False, Encoding.ASCII)
+                    Try
                     ' Order is fixed: header, then 02 and 03 only for "SJ", then 04, which also
                     ' closes the writer.
                     GrabarArchivoTxtRegistros01()
@@ -1367,7 +1368,9 @@ Public Class frmListados_movimientos_lsd_v41b
                     End If
 
                     GrabarArchivoTxtRegistros04()
-                    sw.Close()
+                    Finally
+                        sw.Close()
+                    End Try
                     MessageBox.Show("El archivo ha sido grabado.", "ATENCION",
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If

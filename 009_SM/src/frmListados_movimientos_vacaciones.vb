@@ -23,6 +23,7 @@ Public Class frmListados_movimientos_vacaciones
                         txtFecha_desde.Text = Format(Reader(0), "dd/MM/yyyy")
                     End If
                 End If
+                Reader.Close()
             End Using
 
             Using Comm As New SqlCommand("SELECT MAX(DESDE) FROM LEGAJOS_VACACIONES", SQLConn)

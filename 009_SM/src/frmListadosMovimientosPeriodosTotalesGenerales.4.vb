@@ -52,9 +52,10 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
             nameFile = SaveDlg.FileName
             Me.Cursor = Cursors.WaitCursor
 
-            Dim oXLApp As Microsoft.Office.Interop.Excel.Application
-            Dim oXLBook As Microsoft.Office.Interop.Excel.Workbook
+            Dim oXLApp As Microsoft.Office.Interop.Excel.Application = Nothing
+            Dim oXLBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Dim oXLSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Try
             oXLApp = New Microsoft.Office.Interop.Excel.Application
             oXLBook = oXLApp.Workbooks.Add()
 
@@ -479,6 +480,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
             ' A failed save shows its message. The workbook is still closed and Excel still quits
             ' below.
+            oXLApp.DisplayAlerts = False
             Try
                 oXLBook.SaveAs(nameFile)
                 hayError = False
@@ -488,9 +490,11 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 hayError = True
             End Try
 
-            oXLBook.Close(False)
-
-            oXLApp.Quit()
+            Finally
+                Me.Cursor = Cursors.Default
+                If oXLBook IsNot Nothing Then oXLBook.Close(False)
+                If oXLApp IsNot Nothing Then oXLApp.Quit()
+            End Try
             oXLApp = Nothing
 
             ' This message appears whether or not the save worked. Only opening the file depends

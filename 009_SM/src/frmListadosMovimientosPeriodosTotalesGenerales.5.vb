@@ -43,8 +43,10 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 		Cursor = Cursors.WaitCursor
 
 		Dim app As New Microsoft.Office.Interop.Excel.Application
-		Dim wb As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add
+		Dim wb As Microsoft.Office.Interop.Excel.Workbook = Nothing
 		Dim ws As Microsoft.Office.Interop.Excel.Worksheet
+		Try
+		wb = app.Workbooks.Add
 
 		Cursor = Cursors.WaitCursor
 
@@ -338,6 +340,14 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 		End With
 		ws.Range(ws.Cells(iFila, 1), ws.Cells(iFila + dtOrdenado.Rows.Count, ws.Columns.Count)).Columns.AutoFit()
 
+
+		Catch
+			Cursor = Cursors.Default
+			If wb IsNot Nothing Then wb.Close(False)
+			app.Quit()
+			app = Nothing
+			Throw
+		End Try
 
 		Cursor = Cursors.Default
 

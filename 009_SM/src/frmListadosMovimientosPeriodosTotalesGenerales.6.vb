@@ -57,10 +57,11 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
             Cursor = Cursors.WaitCursor
 
             Dim oExcel As New Excel.Application
-            Dim oBook As Excel.Workbook
+            Dim oBook As Excel.Workbook = Nothing
             Dim oSheet As Excel.Worksheet
             Dim oRango As Excel.Range
 
+            Try
             oBook = oExcel.Workbooks.Add
 
             Cursor = Cursors.WaitCursor
@@ -425,9 +426,12 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 MessageBox.Show(Excep.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
 
-            oBook.Close(False)
-            oExcel.Quit()
-            oExcel = Nothing
+            Finally
+                Cursor = Cursors.Default
+                If oBook IsNot Nothing Then oBook.Close(False)
+                oExcel.Quit()
+                oExcel = Nothing
+            End Try
 
             ' This message appears whether or not the save succeeded. Only opening the file
             ' depends on blnExportado.

@@ -206,7 +206,9 @@ Public Class frmMovimientosDescuentos
 
     ' Creo los objetos de excel
     Dim objExcel As New Microsoft.Office.Interop.Excel.Application    'creo el libro
-    Dim objWorkBook As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Add
+    Dim objWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+    Try
+    objWorkBook = objExcel.Workbooks.Add
 
     ' With alerts off, SaveAs replaces an existing file of the same name without asking.
     objExcel.DisplayAlerts = False
@@ -281,10 +283,13 @@ Public Class frmMovimientosDescuentos
       MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
-    ' Closing the workbook before Quit ends the Excel instance started here without a save prompt.
-    objWorkBook.Close(False)
-    objExcel.Quit()
-    objExcel = Nothing
+    Finally
+      Me.Cursor = Cursors.Default
+      ' Closing the workbook before Quit ends the Excel instance started here without a save prompt.
+      If objWorkBook IsNot Nothing Then objWorkBook.Close(False)
+      objExcel.Quit()
+      objExcel = Nothing
+    End Try
 
     MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -84,7 +84,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     descripcion = ex.Message
                 End Try
 
-                If horas = 0 Then
+                If descripcion = "" And horas = 0 Then
                     descripcion = "La cantidad de horas resultó cero."
                 End If
 
@@ -280,7 +280,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     descripcion = ex.Message
                 End Try
 
-                If horas = 0 Then
+                If descripcion = "" And horas = 0 Then
                     descripcion = "La cantidad de horas resultó cero."
                 End If
 

@@ -242,6 +242,8 @@ Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                                 Dim MyTransaction As SqlClient.SqlTransaction = oConexion.BeginTransaction
 
+                                Dim LegajosBorrados As New System.Collections.Generic.List(Of Long)
+
                                 'grabo en la base de datos
                                 For Each dgRow As DataGridViewRow In dgMonto.SelectedRows
                                     oLIQUIDACIONES_LEGAJOS_CONCEPTOS.DELETE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO(MyTransaction,
@@ -251,12 +253,16 @@ Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                                                                            dgRow.Cells("dgcMontoLegajo").Value,
                                                                            Integer.Parse(txtCodigo.Text))
 
-                                    'borro del datatable
-                                    dtMonto.Rows.Remove(dtMonto.Rows.Find(CLng(dgRow.Cells("dgcMontoLegajo").Value)))
+                                    LegajosBorrados.Add(CLng(dgRow.Cells("dgcMontoLegajo").Value))
                                 Next
 
                                 'commiteo la transacción
                                 MyTransaction.Commit()
+
+                                'borro del datatable
+                                For Each Legajo As Long In LegajosBorrados
+                                    dtMonto.Rows.Remove(dtMonto.Rows.Find(Legajo))
+                                Next
                             End Using
 
                             'me posiciono en la linea siguente donde estaba luego de eliminar
@@ -333,6 +339,8 @@ Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                                 Dim MyTransaction As SqlClient.SqlTransaction = oConexion.BeginTransaction
 
+                                Dim LegajosBorrados As New System.Collections.Generic.List(Of Long)
+
                                 'grabo en la base de datos
                                 For Each dgRow As DataGridViewRow In dgValido.SelectedRows
                                     oLIQUIDACIONES_LEGAJOS_CONCEPTOS.DELETE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO(MyTransaction,
@@ -342,12 +350,16 @@ Partial Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                                                                             dgRow.Cells("dgcValidoLegajo").Value,
                                                                             Integer.Parse(txtCodigo.Text))
 
-                                    'borro del datatable
-                                    dtValido.Rows.Remove(dtValido.Rows.Find(CLng(dgRow.Cells("dgcValidoLegajo").Value)))
+                                    LegajosBorrados.Add(CLng(dgRow.Cells("dgcValidoLegajo").Value))
                                 Next
 
                                 'commiteo la transacción
                                 MyTransaction.Commit()
+
+                                'borro del datatable
+                                For Each Legajo As Long In LegajosBorrados
+                                    dtValido.Rows.Remove(dtValido.Rows.Find(Legajo))
+                                Next
                             End Using
 
                             'me posiciono en la linea siguente donde estaba luego de eliminar

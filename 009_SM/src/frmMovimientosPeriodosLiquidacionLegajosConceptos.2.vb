@@ -333,23 +333,23 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
         ' Each delete runs on this one transaction and nothing is committed until every selected
         ' row has been deleted. If a call throws, the Using block disposes the uncommitted
-        ' transaction, which rolls back all deletes. Table rows already removed by then stay
-        ' removed from the grid even though they remain in the database.
+        ' transaction, which rolls back all deletes, and the grid keeps every row.
         Using c As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             c.Open()
             t = c.BeginTransaction
 
-            ' SelectedRows is read once, when the loop starts, so removing table rows (and with
-            ' them grid rows) inside the loop does not change the set being walked.
+            Dim borrados As New List(Of Long)
             For Each dr As DataGridViewRow In Me.dgIncluir.SelectedRows
                 oLIQUIDACIONES_LEGAJOS_CONCEPTOS.DELETE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_INCLUIR(t, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), CLng(dr.Cells("dgcIncluirLegajo").Value), Integer.Parse(txtCodigo.Text))
-                ' The table row is removed only after its delete call has returned. Find works
-                ' because LEGAJO is the table's primary key, and the legajo is read from the cell
-                ' before the row disappears.
-                dtIncluir.Rows.Remove(dtIncluir.Rows.Find(CLng((dr.Cells("dgcIncluirLegajo").Value))))
+                borrados.Add(CLng(dr.Cells("dgcIncluirLegajo").Value))
             Next
 
             t.Commit()
+            ' The table rows are removed only after the Commit, so a failed delete leaves the
+            ' grid as the database is. Find works because LEGAJO is the table's primary key.
+            For Each legajo As Long In borrados
+                dtIncluir.Rows.Remove(dtIncluir.Rows.Find(legajo))
+            Next
         End Using
 
         ' The tab caption shows how many rows remain, and drops the count when none are left.
@@ -398,12 +398,16 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
             c.Open()
             t = c.BeginTransaction
 
+            Dim borrados As New List(Of Long)
             For Each dr As DataGridViewRow In Me.dgImporte.SelectedRows
                 oLIQUIDACIONES_LEGAJOS_CONCEPTOS.DELETE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE(t, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), CLng(dr.Cells("dgcImporteLegajo").Value), Integer.Parse(txtCodigo.Text))
-                dtImporte.Rows.Remove(dtImporte.Rows.Find(CLng(dr.Cells("dgcImporteLegajo").Value)))
+                borrados.Add(CLng(dr.Cells("dgcImporteLegajo").Value))
             Next
 
             t.Commit()
+            For Each legajo As Long In borrados
+                dtImporte.Rows.Remove(dtImporte.Rows.Find(legajo))
+            Next
         End Using
 
         MessageBox.Show("El registro ha sido eliminado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -460,12 +464,16 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                 c.Open()
                 t = c.BeginTransaction
 
+                Dim borrados As New List(Of Long)
                 For Each dr As DataGridViewRow In Me.dgPorcentaje.SelectedRows
                     oLIQUIDACIONES_LEGAJOS_CONCEPTOS.DELETE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE(t, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), CLng(dr.Cells("dgcPorcentajeLegajo").Value), Integer.Parse(txtCodigo.Text))
-                    dtPorcentaje.Rows.Remove(dtPorcentaje.Rows.Find(CLng(dr.Cells("dgcPorcentajeLegajo").Value)))
+                    borrados.Add(CLng(dr.Cells("dgcPorcentajeLegajo").Value))
                 Next
 
                 t.Commit()
+                For Each legajo As Long In borrados
+                    dtPorcentaje.Rows.Remove(dtPorcentaje.Rows.Find(legajo))
+                Next
             End Using
 
             If Me.dgPorcentaje.Rows.Count - 1 >= a Then

@@ -264,6 +264,10 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         dt.Columns.Add("ERROR", GetType(String))
 
         dt.PrimaryKey = {dt.Columns("LEGAJO")}
+        ' Constraints off, so a repeated legajo can be added and shown as "Legajo duplicado."
+        Dim ds As New DataSet
+        ds.Tables.Add(dt)
+        ds.EnforceConstraints = False
 
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
         OpenDlg.DefaultExt = "*.XLSX"

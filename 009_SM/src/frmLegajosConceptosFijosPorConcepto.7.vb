@@ -19,6 +19,8 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         ' The primary key on LEGAJO is what lets Rows.Find detect a legajo repeated within the
         ' sheet.
         dt.PrimaryKey = New DataColumn() {dt.Columns("LEGAJO")}
+        ' Constraints off, so a repeated legajo can be added and shown as "Legajo duplicado."
+        Dim ds As New DataSet : ds.Tables.Add(dt) : ds.EnforceConstraints = False
         Dim vlibro As String = ""
         Dim archivoXLS As String = ""
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
@@ -167,6 +169,8 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         dt.Columns.Add("OK", GetType(Boolean))
         dt.Columns.Add("ERROR")
         dt.PrimaryKey = New DataColumn() {dt.Columns("LEGAJO")}
+        ' Constraints off, so a repeated legajo can be added and shown as "Legajo duplicado."
+        Dim ds As New DataSet : ds.Tables.Add(dt) : ds.EnforceConstraints = False
         Dim vlibro As String = ""
         Dim archivoXLS As String = ""
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"

@@ -281,6 +281,8 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         dt.Columns.Add("OK", GetType(Boolean))
         dt.Columns.Add("ERROR")
         dt.PrimaryKey = New DataColumn() {dt.Columns("LEGAJO")}
+        ' Constraints off, so a repeated legajo can be added and shown as "Legajo duplicado."
+        Dim ds As New DataSet : ds.Tables.Add(dt) : ds.EnforceConstraints = False
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
         OpenDlg.DefaultExt = "*.XLSX"
         OpenDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

@@ -11,7 +11,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' </summary>
     Private Sub cmdImportarRecibosMonto_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosMonto.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
         If (oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))) = True Then
 
@@ -121,7 +121,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' </summary>
     Private Sub cmdImportarRecibosIncluir_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosIncluir.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
         If (oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))) = True Then
 
@@ -226,7 +226,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' </summary>
     Private Sub cmdImportarRecibosValido_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosValido.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
         If (oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))) = True Then
 

@@ -7,7 +7,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' the handler does nothing and shows no message.
     ''' </summary>
     Private Sub cmdImportarRecibosImporte_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosImporte.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = True Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = True Then
             ' A closed period stops the import before any other field is checked.
             If oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then
                 MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -139,7 +139,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' copying PORCENTAJE from the payslips.
     ''' </summary>
     Private Sub cmdImportarRecibosPorcentaje_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosPorcentaje.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = True Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = True Then
             If oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then
                 MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
@@ -246,7 +246,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' copying PRECIO from the payslips.
     ''' </summary>
     Private Sub cmdImportarRecibosPrecio_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosPrecio.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = True Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = True Then
             If oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then
                 MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
@@ -353,7 +353,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' copying CANTIDAD from the payslips.
     ''' </summary>
     Private Sub cmdImportarRecibosCantidad_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportarRecibosCantidad.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = True Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = True Then
             If oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) = True Then
                 MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return

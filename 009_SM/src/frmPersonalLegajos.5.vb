@@ -80,19 +80,19 @@ Partial Public Class frmPersonalLegajos
 
         ' Nothing is loaded or saved when the dialog is cancelled or no file is chosen.
         If OpenDlg.ShowDialog() <> DialogResult.Cancel AndAlso OpenDlg.FileName <> "" Then
-            picFoto.Load(OpenDlg.FileName)
-            ' abre el archivo que se va a insertar
-            Dim stream As New System.IO.FileStream(OpenDlg.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-
-            'considera la extension y tamanio del archivo seleccionado
-            Dim FileInf As New System.IO.FileInfo(OpenDlg.FileName)
-
-            'la instruccion Reader lee el archivo en el objeto Stream
-            Dim DatosBinarios(CInt(FileInf.Length) - 1) As Byte
-            stream.Read(DatosBinarios, 0, CInt(FileInf.Length))
-            stream.Close()
-
             Try
+                picFoto.Load(OpenDlg.FileName)
+                ' abre el archivo que se va a insertar
+                Dim stream As New System.IO.FileStream(OpenDlg.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+
+                'considera la extension y tamanio del archivo seleccionado
+                Dim FileInf As New System.IO.FileInfo(OpenDlg.FileName)
+
+                'la instruccion Reader lee el archivo en el objeto Stream
+                Dim DatosBinarios(CInt(FileInf.Length) - 1) As Byte
+                stream.Read(DatosBinarios, 0, CInt(FileInf.Length))
+                stream.Close()
+
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
                     cn.Open()
                     ' The image bytes and employee number go in as parameters rather than into the
@@ -116,10 +116,10 @@ Partial Public Class frmPersonalLegajos
             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 cn.Open()
                 Using cm As New SqlCommand("UPDATE LEGAJOS SET FOTO = NULL WHERE LEGAJO = @LEGAJO", cn)
-                    picFoto.Image = Nothing
-
                     cm.Parameters.AddWithValue("@LEGAJO", LEGAJO)
                     cm.ExecuteNonQuery()
+
+                    picFoto.Image = Nothing
                 End Using
             End Using
         Catch ex As Exception

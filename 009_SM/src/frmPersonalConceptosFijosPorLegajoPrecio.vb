@@ -19,6 +19,8 @@ Public Class frmPersonalConceptosFijosPorLegajoPrecio
     Private Sub txtCodigo_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         If IsNumeric(txtCodigo.Text) Then
             txtDescripcion.Text = BrimeLin.oCONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
+        Else
+            txtDescripcion.Text = ""
         End If
     End Sub
     Private Sub txtCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyDown
@@ -42,7 +44,7 @@ Public Class frmPersonalConceptosFijosPorLegajoPrecio
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' The description is filled only by the code lookup or the search, so empty means the
         ' code was not found.
-        If txtDescripcion.Text = "" Then
+        If txtDescripcion.Text = "" OrElse Not IsNumeric(txtCodigo.Text) Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo.Focus()
             Exit Sub

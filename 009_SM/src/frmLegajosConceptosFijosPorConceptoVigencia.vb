@@ -44,13 +44,13 @@ Public Class frmLegajosConceptosFijosPorConceptoVigencia
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtLegajo.Focus() : Exit Sub
         End If
-        ' This text is how an untouched "0000/00" mask reads here. It is still caught because F12
-        ' can save before the field's LostFocus default has run.
-        If txtDesde.Text = "    /" Then
+        ' An untouched or partly typed "0000/00" mask is not complete. It is still caught because
+        ' F12 can save before the field's LostFocus default has run.
+        If Not txtDesde.MaskCompleted Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtDesde.Focus() : Exit Sub
         End If
-        If txtHasta.Text = "    /" Then
+        If Not txtHasta.MaskCompleted Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtHasta.Focus() : Exit Sub
         End If

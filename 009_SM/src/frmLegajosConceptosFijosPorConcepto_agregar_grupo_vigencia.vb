@@ -42,12 +42,13 @@ Public Class frmLegajosConceptosFijosPorConcepto_agregar_grupo_vigencia
     End Sub
 
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
-        ' The untouched "0000/00" mask reads "    /"; F12 can save before LostFocus fills it.
-        If txtDesde.Text = "    /" Then
+        ' An untouched or partly typed "0000/00" mask is not complete; F12 can save before
+        ' LostFocus fills it.
+        If Not txtDesde.MaskCompleted Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtDesde.Focus() : Exit Sub
         End If
-        If txtHasta.Text = "    /" Then
+        If Not txtHasta.MaskCompleted Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtHasta.Focus() : Exit Sub
         End If

@@ -59,17 +59,17 @@ Partial Public Class frmArchivosConceptos
             End If
         End If
 
-        ' Only this exact blank mask text is rejected. Any other content in the date box passes on
-        ' to the save unchanged.
-        If txtDesde.Text = "    /" Then
+        ' A blank or partly typed period (the "0000/00" mask not complete) is rejected. A complete
+        ' period passes on to the save unchanged.
+        If Not txtDesde.MaskCompleted Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Vigencia incorrecta.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtDesde.Focus()
             Exit Sub
         End If
 
-        ' Same rule as the start date: only the fully blank text is refused.
-        If txtHasta.Text = "    /" Then
+        ' Same rule as the start date: a blank or partly typed period is refused.
+        If Not txtHasta.MaskCompleted Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Vigencia incorrecta.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtHasta.Focus()

@@ -130,7 +130,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     dr.Item("descripcion") = .txtDescripcion.Text
                     dr.Item("valido") = IIf(.txtValido.SelectedIndex = 1, True, False)
                     dr.Item("comentarios") = .txtComentarios.Text
-                    dr.Item("f_alta") = Date.Now
+                    dr.Item("f_alta") = F_MODI
                     dr.Item("f_modi") = DBNull.Value
                     dtValido.Rows.Add(dr)
 

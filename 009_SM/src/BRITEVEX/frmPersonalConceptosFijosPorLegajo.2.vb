@@ -50,7 +50,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     nRow("hasta") = .txtHasta.Text
                     nRow("mensaje") = .txtMensaje.Text
                     nRow("comentarios") = .txtComentarios.Text
-                    nRow("f_alta") = Date.Now
+                    nRow("f_alta") = FECHA_ALTA
                     ' A new entry has no modification date yet.
                     nRow("f_modi") = DBNull.Value
                     Me.dtVigencia.Rows.Add(nRow)
@@ -106,7 +106,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     ' stored value.
                     nRow("importe") = Decimal.Parse(.txtImporte.Text)
                     nRow("comentarios") = .txtComentarios.Text
-                    nRow("f_alta") = Date.Now
+                    nRow("f_alta") = FECHA_ALTA
                     nRow("f_modi") = DBNull.Value
                     Me.dtImporte.Rows.Add(nRow)
                     bsImporte.Position = bsImporte.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
@@ -150,7 +150,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     nRow("descripcion") = .txtDescripcion.Text
                     nRow("porcentaje") = Decimal.Parse(.txtPorcentaje.Text)
                     nRow("comentarios") = .txtComentarios.Text
-                    nRow("f_alta") = Date.Now
+                    nRow("f_alta") = FECHA_ALTA
                     nRow("f_modi") = DBNull.Value
                     Me.dtPorcentaje.Rows.Add(nRow)
                     bsPorcentaje.Position = bsPorcentaje.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
@@ -194,7 +194,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     nRow("descripcion") = .txtDescripcion.Text
                     nRow("precio") = Decimal.Parse(.txtPrecio.Text)
                     nRow("comentarios") = .txtComentarios.Text
-                    nRow("f_alta") = Date.Now
+                    nRow("f_alta") = FECHA_ALTA
                     nRow("f_modi") = DBNull.Value
                     Me.dtPrecio.Rows.Add(nRow)
                     bsPrecio.Position = bsPrecio.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
@@ -401,7 +401,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     nRow("descripcion") = .txtDescripcion.Text
                     nRow("cantidad") = Decimal.Parse(.txtCantidad.Text)
                     nRow("comentarios") = .txtComentarios.Text
-                    nRow("f_alta") = Date.Now
+                    nRow("f_alta") = FECHA_ALTA
                     nRow("f_modi") = DBNull.Value
                     Me.dtCantidad.Rows.Add(nRow)
                     bsCantidad.Position = bsCantidad.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
@@ -445,7 +445,7 @@ Partial Public Class frmPersonalConceptosFijosPorLegajo
                     nRow("descripcion") = .txtDescripcion.Text
                     nRow("monto") = Decimal.Parse(.txtMonto.Text)
                     nRow("comentarios") = .txtComentarios.Text
-                    nRow("f_alta") = Date.Now
+                    nRow("f_alta") = FECHA_ALTA
                     nRow("f_modi") = DBNull.Value
                     Me.dtMonto.Rows.Add(nRow)
                     bsMonto.Position = bsMonto.Find("CODIGO", Integer.Parse(.txtCodigo.Text))

@@ -209,13 +209,14 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
     End Sub
 
     ''' <summary>
-    ''' Reloads only when the text differs from the period already shown. periodo_mostrado only
-    ''' changes after a valid period is listed, so an invalid entry clears the list and the same
+    ''' Reloads only when the text differs from the period already shown. A change clears the list
+    ''' and periodo_mostrado, which is set again only after a valid period is listed, so the same
     ''' text is checked again on the next exit.
     ''' </summary>
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
         If txtPeriodo.Text <> periodo_mostrado Then
             lv.Items.Clear()
+            periodo_mostrado = ""
             txtLiquidacion.Text = ""
 
             If PeriodoOk(txtPeriodo.Text) Then

@@ -160,9 +160,10 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
 
     Private Sub txtPeriodo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPeriodo.LostFocus
         ' The list reloads only when the period text differs from the one last shown. An invalid
-        ' period leaves the list empty and periodo_mostrado unchanged.
+        ' period leaves the list and periodo_mostrado empty.
         If txtPeriodo.Text <> periodo_mostrado Then
             lv.Items.Clear()
+            periodo_mostrado = ""
             txtLiquidacion.Text = ""
             If PeriodoOk(txtPeriodo.Text) Then
                 Mostrar()

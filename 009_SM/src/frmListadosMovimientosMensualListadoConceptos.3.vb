@@ -171,14 +171,15 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
 
     Private Sub txtPeriodo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPeriodo.LostFocus
 
-        ' Nothing reloads when the period has not changed. periodo_mostrado changes only when a
-        ' valid period is loaded.
+        ' Nothing reloads when the period has not changed. A change clears periodo_mostrado, which is
+        ' set again only when a valid period is loaded.
         If txtPeriodo.Text = periodo_mostrado Then Exit Sub
         lvAreas.Items.Clear()
         lvPlanillas.Items.Clear()
         lvCategorias.Items.Clear()
         lvSituacion.Items.Clear()
         lvLiquidacion.Items.Clear()
+        periodo_mostrado = ""
 
         ' A new period clears the chosen item. Clearing codigo_mostrado makes the next code entry
         ' reload even when the same code is typed again.

@@ -415,8 +415,8 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
     Private Sub txtPeriodo_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPeriodo.LostFocus
 
-        ' Any change of period clears the code and the grid. periodo_mostrado is only updated when
-        ' the period is valid, so an invalid entry is checked again on every leave.
+        ' Any change of period clears the code, the grid and periodo_mostrado, which is set again only
+        ' when the period is valid, so an invalid entry is checked again on every leave.
         If txtPeriodo.Text <> periodo_mostrado Then
             txtCodigo.Text = ""
             txtDescripcion.Text = ""
@@ -424,6 +424,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
             codigo_mostrado = ""
             txtDescripcion_periodo.Text = ""
             Limpiar()
+            periodo_mostrado = ""
 
             If PeriodoOk(txtPeriodo.Text) Then
                 txtDescripcion_periodo.Text = oLIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) & " - " & oLIQUIDACIONES.SELECT_GRUPO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))

@@ -99,12 +99,12 @@ Public Class frmMovimientosLegajosDiasTrabajados
 
                 .ShowDialog()
                 If Not .cancelado Then
-                    ' Removes the old row from the bound table first, so the updated row imported
-                    ' below does not appear twice.
-                    dg.Rows.Remove(dg.CurrentRow)
-
                     oLEGAJOS_DIAS_TRABAJADOS.UPDATE(Long.Parse(.txtLegajo.Text), GetAnioPeriodo(txtPeriodo.Text),
                                                     GetMesPeriodo(txtPeriodo.Text), Short.Parse(.txtCantidad.Text), .txtComentarios.Text)
+
+                    ' Removes the old row from the bound table once the update has gone through, so
+                    ' the updated row imported below does not appear twice.
+                    dg.Rows.Remove(dg.CurrentRow)
 
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                         Using da As New SqlDataAdapter(SQL & " WHERE LEGAJOS_DIAS_TRABAJADOS.LEGAJO = @LEGAJO" & _

@@ -99,15 +99,14 @@ Public Class frmMovimientosLegajosDiasFeriados
             .ShowDialog()
 
             If Not .cancelado Then
-                ' The old row leaves the grid before the updated one is imported, so the legajo is
-                ' listed once for the period.
-                dg.Rows.Remove(dg.CurrentRow)
-
                 oLEGAJOS.UPDATE_DIAS_FERIADOS(Long.Parse(.txtLegajo.Text), _
                                             GetAnioPeriodo(txtPeriodo.Text), _
                                             GetMesPeriodo(txtPeriodo.Text), _
                                             Short.Parse(.txtCantidad.Text), _
                                             .txtComentarios.Text)
+                ' The old row leaves the grid after the update and before the updated one is
+                ' imported, so the legajo is listed once for the period.
+                dg.Rows.Remove(dg.CurrentRow)
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                     Using da As New SqlDataAdapter(Sql & _
                                                    " WHERE LEGAJOS_DIAS_FERIADOS.LEGAJO = @LEGAJO" & _

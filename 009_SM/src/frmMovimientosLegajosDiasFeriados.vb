@@ -131,6 +131,12 @@ Public Class frmMovimientosLegajosDiasFeriados
             Exit Sub
         End If
 
+        If oLIQUIDACIONES.SELECT_CERRADO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) Then
+            MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        If MessageBox.Show("Desea borrar el registro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+
         ' The row is deleted by legajo plus the period shown, not by grid position.
         oLEGAJOS.DELETE_DIAS_FERIADOS(Convert.ToInt64(dg.CurrentRow.Cells("dgcLegajo").Value), GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text))
         dg.Rows.Remove(dg.CurrentRow)

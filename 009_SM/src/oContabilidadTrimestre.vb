@@ -86,6 +86,7 @@ Public Class oContabilidadTrimestre
         Dim dtb2 As DataTable
         Dim WorkBook As Excel.Workbook = oAppExcel.Workbooks.Add
         Dim WorkSheet As Excel.Worksheet
+        Try
 
         For i As Integer = 0 To dtb.Rows.Count - 1
             Dim dr As DataRow = dtb(i)
@@ -179,10 +180,12 @@ Public Class oContabilidadTrimestre
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        Finally
         WorkBook.Close(False)
 
         oAppExcel.Quit()
         oAppExcel = Nothing
+        End Try
     End Sub
 
     ''' <summary>
@@ -230,6 +233,7 @@ Public Class oContabilidadTrimestre
         Dim oAppExcel As New Excel.Application
         Dim WorkBook As Excel.Workbook = oAppExcel.Workbooks.Add
         Dim WorkSheet As Excel.Worksheet
+        Try
 
         dtb = New DataTable
 
@@ -319,10 +323,12 @@ Public Class oContabilidadTrimestre
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        Finally
         WorkBook.Close(False)
 
         oAppExcel.Quit()
         oAppExcel = Nothing
+        End Try
     End Sub
 
     ''' <summary>

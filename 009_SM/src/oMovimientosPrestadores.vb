@@ -52,6 +52,7 @@ Public Class oMovimientosPrestadores
             Dim app As New Microsoft.Office.Interop.Excel.Application
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add
             Dim ws As Microsoft.Office.Interop.Excel.Worksheet = wb.Worksheets(1)
+            Try
 
 
             ws.Name = "Hoja1"
@@ -129,9 +130,11 @@ Public Class oMovimientosPrestadores
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            wb.Close(False)
-            app.Quit()
-            app = Nothing
+            Finally
+                wb.Close(False)
+                app.Quit()
+                app = Nothing
+            End Try
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Abrir Then
                 AbrirArchivo(ArchivoLibro)

@@ -346,12 +346,14 @@ Public Class frmMovimientosPrestadores931
             ' connection rolls the transaction back in the database.
             tr = cn.BeginTransaction
             For i As Integer = 0 To dg.SelectedRows.Count - 1
-                ' Index 0 is used on every pass because each removal shrinks SelectedRows. The
-                ' loop count is fixed from the selection size at the start.
-                oPRESTADORES_931.DELETE(tr, ANIO_ACTIVADO, MES_ACTIVADO, dg.SelectedRows(0).Cells(dgcCuit.Name).Value.ToString)
-                dg.Rows.Remove(dg.SelectedRows(0))
+                oPRESTADORES_931.DELETE(tr, ANIO_ACTIVADO, MES_ACTIVADO, dg.SelectedRows(i).Cells(dgcCuit.Name).Value.ToString)
             Next
             tr.Commit()
+            ' The rows leave the grid only once the deletes are committed. Each removal shrinks
+            ' SelectedRows, so index 0 is taken until none is left.
+            Do While dg.SelectedRows.Count > 0
+                dg.Rows.Remove(dg.SelectedRows(0))
+            Loop
         End Using
         For i As Integer = 0 To dg.Rows.Count - 1
             dg.Rows(i).Cells(dgcRenglon.Name).Value = i + 1

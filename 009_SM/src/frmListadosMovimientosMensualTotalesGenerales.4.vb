@@ -39,6 +39,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         dtMovimientosFINAL.Columns.Add("RETENCION", GetType(Decimal))
         dtMovimientosFINAL.Columns.Add("CONTRIBUCION", GetType(Decimal))
         dtMovimientosFINAL.Columns.Add("PROVISION_SAC", GetType(Decimal))
+        dtMovimientosFINAL.DefaultView.Sort = "ORDEN"
 
         ' After saving, this flag records whether the save succeeded. Only then is the file
         ' opened.
@@ -223,7 +224,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                 ' Row iuv goes one row below the header, so the first data row is id + 1.
                 For iuv As Integer = 0 To dtMovimientosFINAL.Rows.Count - 1
                     For ic As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                        .Cells(id + 1 + iuv, ic + 1) = dtMovimientosFINAL.Rows(iuv).Item(dtColumnasXLSX.Rows(ic).Item("campo").ToString)
+                        .Cells(id + 1 + iuv, ic + 1) = dtMovimientosFINAL.DefaultView(iuv).Item(dtColumnasXLSX.Rows(ic).Item("campo").ToString)
                     Next
                 Next
 
@@ -416,7 +417,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
             For iuv As Integer = 0 To dtMovimientosFINAL.Rows.Count - 1
                 For ic As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                    .Cells(id + 1 + iuv, ic + 1) = dtMovimientosFINAL.Rows(iuv).Item(dtColumnasXLSX.Rows(ic).Item("campo").ToString)
+                    .Cells(id + 1 + iuv, ic + 1) = dtMovimientosFINAL.DefaultView(iuv).Item(dtColumnasXLSX.Rows(ic).Item("campo").ToString)
                 Next
             Next
 

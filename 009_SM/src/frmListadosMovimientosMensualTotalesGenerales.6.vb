@@ -35,6 +35,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         dtResultado.Columns.Add("RETENCION", GetType(Decimal))
         dtResultado.Columns.Add("CONTRIBUCION", GetType(Decimal))
         dtResultado.Columns.Add("PROVISION_SAC", GetType(Decimal))
+        dtResultado.DefaultView.Sort = "ORDEN"
 
 
         ' Only a failed save sets this to False.
@@ -224,7 +225,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             'VOLCADO DE LOS DATOS
             For fila = 0 To dtResultado.Rows.Count - 1
                 For col = 0 To dtColumnasXLSX.Rows.Count - 1
-                    oSheet.Cells(intCantidadColumnas + 1 + fila, col + 1) = dtResultado.Rows(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
+                    oSheet.Cells(intCantidadColumnas + 1 + fila, col + 1) = dtResultado.DefaultView(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
                 Next
             Next
 
@@ -419,7 +420,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         'VOLCADO DE LOS DATOS
         For fila = 0 To dtResultado.Rows.Count - 1
             For col = 0 To dtColumnasXLSX.Rows.Count - 1
-                oSheet.Cells(intCantidadColumnas + 1 + fila, col + 1) = dtResultado.Rows(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
+                oSheet.Cells(intCantidadColumnas + 1 + fila, col + 1) = dtResultado.DefaultView(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
             Next
         Next
 

@@ -39,6 +39,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
       dtPivot.Columns.Add("RETENCION", GetType(System.Decimal))
       dtPivot.Columns.Add("CONTRIBUCION", GetType(System.Decimal))
       dtPivot.Columns.Add("PROVISION_SAC", GetType(System.Decimal))
+      dtPivot.DefaultView.Sort = "ORDEN"
 
       Dim bExito = True
       Dim sArchivo As String = ""
@@ -193,7 +194,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                For j As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
                   ' Each "campo" in dtColumnasXLSX must name a dtPivot column, matched without
                   ' regard to case; an unknown name throws here.
-                  oSheet.Cells(ln + 1 + i, j + 1) = dtPivot.Rows(i).Item(dtColumnasXLSX.Rows(j).Item("campo").ToString)
+                  oSheet.Cells(ln + 1 + i, j + 1) = dtPivot.DefaultView(i).Item(dtColumnasXLSX.Rows(j).Item("campo").ToString)
                Next
             Next
 
@@ -345,7 +346,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         ' Escribir lineas
         For i As Integer = 0 To dtPivot.Rows.Count - 1
             For j As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                oSheet.Cells(ln + 1 + i, j + 1) = dtPivot.Rows(i).Item(dtColumnasXLSX.Rows(j).Item("campo").ToString)
+                oSheet.Cells(ln + 1 + i, j + 1) = dtPivot.DefaultView(i).Item(dtColumnasXLSX.Rows(j).Item("campo").ToString)
             Next
         Next
 

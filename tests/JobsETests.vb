@@ -666,6 +666,36 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E32_ExportarSumarizadoXLSX_PersonalizarColumnaCerradaSinAceptar()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("ExportarExcelSumarizadoToolStripMenuItem", "frmListadosMovimientosExportarSumarizadoXLSX")
+        Clic(f, "cmdAgregarCampos", Sub(d)
+                                        Programa.Item(d, "DatosLegajosToolStripButton").PerformClick()
+                                        For Each it As ListViewItem In CType(Programa.Control(d, "lv"), ListView).Items
+                                            it.Checked = it.Name = "NOMBRE"
+                                        Next
+                                        CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                    End Sub)
+        Dim dg = CType(Programa.Control(f, "dgColumnas"), DataGridView)
+        Dim antes = Renglones(dg)
+        ' The user picks the column, edits its caption, then closes the dialog with its close box.
+        CType(dg.Parent.Parent, TabControl).SelectedTab = CType(dg.Parent, TabPage)
+        Application.DoEvents()
+        dg.CurrentCell = dg.Rows(0).Cells(1)
+        Dim abierto = False
+        Clic(f, "cmdPersonalizar", Sub(d)
+                                       abierto = True
+                                       Programa.Control(d, "txtLeyenda").Text = "OTRA LEYENDA"
+                                       d.Close()
+                                   End Sub)
+        Dim despues = Renglones(dg)
+        f.Close()
+        Assert.IsTrue(abierto)
+        Assert.AreEqual(1, antes.Count)
+        Assert.AreEqual(antes, despues)
+    End Sub
+
+    <Test>
     Public Sub E33_LiquidacionesPorLegajo_EnPantalla()
         Activar(3, liqMarzo)
         Dim f = Abrir("ListadosMovimientosLiquidacionesLegajoToolStripMenuItem", "frmListadosMovimientosLegajosLiquidacionesLegajo")

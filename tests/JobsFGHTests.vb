@@ -359,6 +359,23 @@ Public Class JobsFGHTests
     End Sub
 
     <Test>
+    Public Sub F08_PadronRUL_OtroPeriodoDespuesDeMostrar_NoExportaLoMostrado()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosExportarPadronRULToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmListadosMovimientosInformeRUL")
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MostrarToolStripButton"), ToolStripButton).PerformClick())
+        Assert.IsTrue(CType(Programa.Item(f, "ExcelToolStripButton1"), ToolStripButton).Enabled)
+        DatosFGH.Escribir(f, "txtPeriodo", "2035/04")
+        Dim excel = CType(Programa.Item(f, "ExcelToolStripButton1"), ToolStripButton).Enabled
+        Dim mail = CType(Programa.Item(f, "MailToolStripButton2"), ToolStripButton).Enabled
+        Dim filas = CType(Programa.Control(f, "dg"), DataGridView).Rows.Count
+        f.Close()
+        Assert.AreEqual({False, False}, {excel, mail})
+        Assert.AreEqual(0, filas)
+    End Sub
+
+    <Test>
     Public Sub F09_InformeABL_EmpleadosConElConceptoYExcel()
         DatosFGH.Preparar()
         Dim m = Programa.AbrirMenu()

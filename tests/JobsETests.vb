@@ -415,6 +415,35 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E17_PlanillaLiquidacionHaberes_ExcelDosPlanillasDeUnArea()
+        ' The area's two receipts of March go on planillas 1 and 2 (Contabilidad > Planillas):
+        ' each planilla's sheet lists only its own receipt.
+        Activar(3, liqMarzo)
+        Dim antes = Programa.Consultar("SELECT LEGAJO, NUMERO_PLANILLA FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & ANIO & " AND MES = 3 AND LIQUIDACION = " & liqMarzo)
+        Dim numerar = Sub(numeros As Dictionary(Of Long, Integer))
+                          Using cn As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
+                              cn.Open()
+                              Dim trs = cn.BeginTransaction()
+                              For Each n In numeros
+                                  BrimeLin.oLIQUIDACIONES_RECIBOS.UPDATE_LIQUIDACIONES_RECIBOS_NUMERO_PLANILLA(trs, ANIO, 3, liqMarzo, n.Key, n.Value)
+                              Next
+                              trs.Commit()
+                          End Using
+                      End Sub
+        numerar(New Dictionary(Of Long, Integer) From {{11001, 1}, {11002, 2}})
+        Try
+            Dim f = Abrir("LisadosLiquidacionPlanillaLiquidacionHaberesToolStripMenuItem", "frmListadosMovimientosLiquidacionPlanillaLiquidacionHaberes")
+            Clic(f, "ExcelToolStripButton", Archivo("haberes_planillas.xlsx"))
+            f.Close()
+            Dim hoja = Celdas("haberes_planillas.xlsx")
+            StringAssert.Contains("11001|PEREZ E, JUAN", hoja)
+            StringAssert.DoesNotContain("GOMEZ E, ANA", hoja)
+        Finally
+            numerar(antes.Rows.Cast(Of DataRow).ToDictionary(Function(r) CLng(r("LEGAJO")), Function(r) CInt(r("NUMERO_PLANILLA"))))
+        End Try
+    End Sub
+
+    <Test>
     Public Sub E18_PlanillaImputacionContable_Impresion()
         Activar(4, liqAbril)
         Dim f = Abrir("ListadosImputacionContableToolStripMenuItem11", "frmListadosMovimientosLiquidacionPlanillaImputacionContable")
@@ -443,6 +472,22 @@ Public Class JobsETests
         Assert.AreEqual("366.000,00", neto)
         Assert.AreEqual(3, filas.Count, String.Join(vbLf, filas))
         StringAssert.Contains("JUBILACION E", filas(1))
+    End Sub
+
+    <Test>
+    Public Sub E19_TotalesGeneralesLiquidacion_PeriodoVueltoAlMostrado()
+        ' A wrong period empties the lists; typing the shown period back lists its areas again.
+        Activar(3, liqMarzo)
+        Dim f = Abrir("LiquidacionesTotalesGeneralesToolStripMenuItem", "frmListadosMovimientosLiquidacionTotalesGenerales")
+        Dim periodo = Programa.Control(f, "txtPeriodo").Text
+        Dim areas = CType(Programa.Control(f, "lvAreas"), ListView)
+        Assert.AreEqual(1, areas.Items.Count)
+        Escribir(f, "txtPeriodo", "2034/13-01")
+        Assert.AreEqual(0, areas.Items.Count)
+        Escribir(f, "txtPeriodo", periodo)
+        Dim cantidad = areas.Items.Count
+        f.Close()
+        Assert.AreEqual(1, cantidad)
     End Sub
 
     <Test>

@@ -786,6 +786,19 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub LiquidacionSumarizadaPorLegajo_LegajoCambiadoSinSalirDelCuadro_SeRechaza()
+        Activar(3, liqMarzo)
+        Dim f = Abrir("RecibosSumarizadosPorLegajoToolStripMenuItem", "frmListadosRecibosSumarizadosPorLegajo")
+        Escribir(f, "txtLegajo", "11001")
+        Escribir(f, "txtHasta", "2034/04")
+        ' The user types another legajo over the loaded one and goes straight to the toolbar.
+        Programa.Control(f, "txtLegajo").Text = "6300"
+        Clic(f, "MostrarToolStripButton")
+        f.Close()
+        CollectionAssert.AreEqual({"Legajo incorrecto."}, Programa.Mensajes)
+    End Sub
+
+    <Test>
     Public Sub E36_Vacaciones_Excel()
         Dim f = Abrir("ToolStripMenuItem9", "frmListados_movimientos_vacaciones")
         Escribir(f, "txtFecha_desde", "01/03/2034")

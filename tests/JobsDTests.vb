@@ -499,6 +499,35 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D10b_ConceptosVariablesPorLegajo_HorasDelRelojTPIlegibles()
+        Activar(12)
+        ' the hours field holds no number: the error list keeps that error
+        Dim tp = IO.Path.Combine(Programa.Carpeta, "horas_ilegibles.txt")
+        IO.File.WriteAllText(tp, "8001".PadRight(12) & "PEREZ JUAN".PadRight(65) & "X".PadLeft(15) & vbCrLf)
+        Dim f = Abrir("ConceptosVariablesdeLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionLegajosConceptos")
+        Programa.Control(f, "txtCodigo").Focus()
+        Programa.Control(f, "txtCodigo").Text = "8006"
+        Pestania(f, "TabPageCantidad")
+        Dim errores As DataTable = Nothing
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdImportar_desde_tp"), Button).PerformClick(),
+                          Sub(d)
+                              Select Case d.GetType().Name
+                                  Case "frmMovimientosPeriodosLiquidacionLegajosImportarTP"
+                                      CType(Programa.Control(d, "optHorasSimples"), RadioButton).Checked = True
+                                      CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                                  Case "frmMovimientosPeriodosLiquidacionLegajosImportarTP_errores"
+                                      errores = CType(d.GetType().GetField("ds").GetValue(d), DataSet).Tables("ERRORES").Copy()
+                                      CType(Programa.Control(d, "cmdCerrar"), Button).PerformClick()
+                                  Case Else
+                                      ElegirArchivo(d, tp)
+                              End Select
+                          End Sub)
+        Assert.IsNotNull(errores, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual(1, errores.Rows.Count)
+        Assert.AreNotEqual("La cantidad de horas resultó cero.", errores.Rows(0)("DESCRIPCION").ToString)
+    End Sub
+
+    <Test>
     Public Sub D11_ConceptosVariablesPorLegajo_AgregaUnGrupo()
         Activar(12)
         Dim f = Abrir("ConceptosVariablesdeLiquidacionToolStripMenuItem", "frmMovimientosPeriodosLiquidacionLegajosConceptos")

@@ -493,6 +493,27 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C15b_HistorialDeBajas_EgresoAnteriorAlIngresoSeRechaza()
+        AltaLegajo(6702, "BAJAS, INVERTIDA", 30116702)
+        Dim f = Eventos(6702)
+        Programa.Mensajes.Clear()
+        Ejecutar(Sub() Clic(f, "cmdHistorialEgresos"),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosHistorialEgresos1" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  d.Close()
+                              Else
+                                  Programa.Control(d, "txtIngreso").Text = "01/02/2057"
+                                  Programa.Control(d, "txtEgreso").Text = "01/01/2057"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                                  If d.Visible Then CType(Programa.Control(d, "cmdCancelar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        CollectionAssert.Contains(Programa.Mensajes, "La fecha hasta no puede ser anterior a la fecha desde.")
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_EGRESOS WHERE LEGAJO = 6702").Rows.Count)
+    End Sub
+
+    <Test>
     Public Sub C16_HistorialDeIngresos_MuestraElAlta()
         AltaLegajo(5017, "INGRESOS, BRUNO", 30111237)
         Dim f = Eventos(5017)
@@ -579,6 +600,44 @@ Public Class JobsCTests
         Assert.AreEqual(1234.5D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 5021 AND CODIGO = 5000").Rows(0)(0))
         Assert.AreEqual("2032/12", Programa.Consultar("SELECT HASTA FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 5021 AND CODIGO = 5000").Rows(0)(0))
         Assert.AreEqual("Importe (1)", CType(Programa.Control(f, "TabControl1"), TabControl).TabPages("TabPageImporte").Text)
+    End Sub
+
+    <Test>
+    Public Sub C19b_ConceptosFijosPorLegajo_CopiaDesdeElMismoLegajoLosConserva()
+        AltaLegajo(6700, "FIJOS, MISMO", 30116700)
+        Programa.Item(Menu(), "PersonalConceptosFijosPorLegajoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmPersonalConceptosFijosPorLegajo")
+        Escribir(f, "txtLegajo", "6700")
+        Ejecutar(Sub() Clic(f, "cmdNuevoImporte"),
+                 Sub(d)
+                     Escribir(d, "txtCodigo", "5000")
+                     Programa.Control(d, "txtImporte").Text = "370"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        Ejecutar(Sub() Clic(f, "cmdCopiarDesde"), Sub(d) BuscarLegajo(d, 6700), {DialogResult.Yes})
+        Assert.AreEqual(370D, Programa.Consultar("SELECT IMPORTE FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 6700 AND CODIGO = 5000").Rows(0)(0))
+    End Sub
+
+    <Test>
+    Public Sub C19c_ConceptosFijosPorLegajo_VigenciaConPeriodoIncompletoSeRechaza()
+        AltaLegajo(6701, "FIJOS, PERIODO", 30116701)
+        Programa.Item(Menu(), "PersonalConceptosFijosPorLegajoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmPersonalConceptosFijosPorLegajo")
+        Escribir(f, "txtLegajo", "6701")
+        Programa.Mensajes.Clear()
+        Ejecutar(Sub() Clic(f, "cmdNuevoVigencia"),
+                 Sub(d)
+                     Escribir(d, "txtCodigo", "5000")
+                     Programa.Control(d, "txtDesde").Text = "2057"
+                     Programa.Control(d, "txtHasta").Text = "2057/12"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                     If d.Visible Then
+                         Escribir(d, "txtDesde", "2057/01")
+                         CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                     End If
+                 End Sub)
+        CollectionAssert.Contains(Programa.Mensajes, "Período incorrecto.")
+        Assert.AreEqual("2057/01", Programa.Consultar("SELECT DESDE FROM LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE LEGAJO = 6701 AND CODIGO = 5000").Rows(0)(0))
     End Sub
 
     <Test>

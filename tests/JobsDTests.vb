@@ -864,4 +864,56 @@ Public Class JobsDTests
         Assert.AreEqual("http://127.0.0.1/MovimientosRecibos/LiquidacionGlobal", Programa.Control(Programa.Hijo("frmLiquidacionWeb"), "Navegador").Text, String.Join(" | ", Programa.Mensajes))
         Programa.Hijo("frmLiquidacionWeb").Close()
     End Sub
+
+    ''' <summary>Liquidation 2055/mes (number 1; made through the data class when the month has none), locked.</summary>
+    Private Shared Sub Bloqueada(mes As Short)
+        Maestros()
+        If Programa.Consultar("SELECT * FROM LIQUIDACIONES WHERE ANIO = 2055 AND MES = " & mes).Rows.Count = 0 Then
+            Dim fin = DateSerial(2055, mes + 1, 0)
+            Dim liquidacion As Short
+            oLIQUIDACIONES.INSERT(2055, mes, liquidacion, "LIQUIDACION 2055/" & mes, fin, TIPO, GRUPO, fin, "CAPITAL", "", False, 0, New Date(2055, mes, 1), fin, fin)
+        End If
+        oLIQUIDACIONES.UPDATE_LIQUIDACIONES_BLOQUEAR(2055, mes, 1, True)
+    End Sub
+
+    <Test>
+    Public Sub D29_Liquidaciones_ModificarUnaBloqueadaLaDejaBloqueada()
+        Bloqueada(5)
+        Dim f = Abrir("MovimientosLiquidacionesToolStripMenuItem", "frmMovimientosPeriodos")
+        Dim tv = CType(Programa.Control(f, "tv"), TreeView)
+        Dim nodo = tv.Nodes(0).Nodes("2055").Nodes("2055/05")
+        tv.SelectedNode = nodo
+        f.GetType().GetMethod("tv_NodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 1, 0, 0)})
+        CType(Programa.Control(f, "lv"), ListView).Items("1").Selected = True
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdModificar"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtDescripcion").Text = "MAYO 2055 BIS"
+                              CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT DESCRIPCION, CERRADO FROM LIQUIDACIONES WHERE ANIO = 2055 AND MES = 5")
+        Assert.AreEqual("MAYO 2055 BIS", r.Rows(0)(0), String.Join(" | ", Programa.Mensajes))
+        Assert.IsTrue(CBool(r.Rows(0)(1)))
+    End Sub
+
+    <Test>
+    Public Sub D30_HorasTrabajadas_NoSeBorranEnUnaLiquidacionBloqueada()
+        Bloqueada(6)
+        ' in a group of its own, out of the runs of group 80
+        If Programa.Consultar("SELECT * FROM LEGAJOS WHERE LEGAJO = 6501").Rows.Count = 0 Then
+            oGRUPOS_LIQUIDACION.INSERT("GRUPO 350")
+            Legajo(6501, "LOPEZ 6501", New Date(2050, 1, 1), Nothing, 80, "GRUPO 350")
+        End If
+        If Programa.Consultar("SELECT * FROM LEGAJOS_HORAS_TRABAJADAS WHERE LEGAJO = 6501 AND ANIO = 2055 AND MES = 6").Rows.Count = 0 Then oLEGAJOS.INSERT_HORAS_TRABAJADAS(6501, 2055, 6, 1, 150, "")
+        Dim f = Abrir("MovimientosHorasTrabajadasToolStripMenuItem8", "frmMovimientosLegajosHorasTrabajadas")
+        Programa.Control(f, "txtPeriodo").Focus()
+        Programa.Control(f, "txtPeriodo").Text = "2055/06-01"
+        Dim dg = CType(Programa.Control(f, "dg"), DataGridView)
+        dg.Focus()
+        Application.DoEvents()
+        dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 6501).Cells("dgcLegajo")
+        Programa.Mensajes.Clear()
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdBorrar"), Button).PerformClick())
+        Assert.AreEqual(1, Programa.Consultar("SELECT * FROM LEGAJOS_HORAS_TRABAJADAS WHERE LEGAJO = 6501 AND ANIO = 2055 AND MES = 6").Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual({"El período está cerrado."}, Programa.Mensajes.ToArray())
+    End Sub
 End Class

@@ -444,6 +444,50 @@ Public Class JobsBTests
     End Sub
 
     <Test>
+    Public Sub B22_Prestadores_ModificarConElCuitDeOtro_NoSeGraba()
+        Programa.IniciarSesion()
+        Programa.Mensajes.Clear()
+        Dim altas As New Queue(Of String)({"20380000386", "20382000383"})
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "TablaDePerstadoresDeServiciosRULSIAPToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              Select Case d.Name
+                                  Case "frmTablaPrestadores"
+                                      Programa.Item(d, "NuevoToolStripButton1").PerformClick()
+                                      Programa.Item(d, "NuevoToolStripButton1").PerformClick()
+                                      Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                      dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("dgcCuit").Value) = "20382000383").Cells("dgcCuit")
+                                      Programa.Item(d, "ModificarToolStripButton2").PerformClick()
+                                      Programa.Item(d, "SalirToolStripButton4").PerformClick()
+                                  Case "frmTablaPrestadoresGrabar"
+                                      If Programa.Control(d, "txtCUIT").Text = "" Then
+                                          Dim cuit = altas.Dequeue()
+                                          Programa.Control(d, "txtNombre").Text = "PRESTADOR " & cuit
+                                          Programa.Control(d, "txtCUIT").Text = cuit
+                                          Programa.Control(d, "txtNumero_documento").Text = cuit.Substring(2, 8)
+                                          Programa.Control(d, "txtFecha_alta").Text = "01/01/2058"
+                                          Programa.Control(d, "txtFecha_baja").Text = "31/12/2058"
+                                          Programa.Control(d, "txtImporte").Text = "1000"
+                                          Pulsar(d, "cmdGrabar")
+                                      Else
+                                          ' The second provider takes the first one's CUIT.
+                                          Programa.Control(d, "txtCUIT").Text = "20380000386"
+                                          Pulsar(d, "cmdGrabar")
+                                          If d.Visible Then Pulsar(d, "cmdCancelar")
+                                      End If
+                              End Select
+                          End Sub)
+        Assert.Contains("CUIT existente.", Programa.Mensajes)
+        Assert.AreEqual(1, CInt(Valor("SELECT COUNT(*) FROM TABLA_PRESTADORES WHERE CUIT = '20380000386'")))
+        Assert.AreEqual(1, CInt(Valor("SELECT COUNT(*) FROM TABLA_PRESTADORES WHERE CUIT = '20382000383'")))
+    End Sub
+
+    <Test>
+    Public Sub B23_Conceptos_DescripcionConComillas_SeGrabaYCompila()
+        NuevoConcepto(380, "HORAS ""EXTRA"" JOBSB", "1500")
+        Assert.AreEqual("HORAS ""EXTRA"" JOBSB", Valor("SELECT DESCRIPCION FROM CONCEPTOS WHERE CODIGO = 380"))
+    End Sub
+
+    <Test>
     Public Sub Conceptos_FormulaQueNoCompila_NoSeGraba()
         Dim f = Abrir("ArchivosConceptosToolStripMenuItem", "frmArchivosConceptos")
         Clic(f, "cmdNuevo")

@@ -788,6 +788,35 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D23b_F649Final_CuotasMedicasHastaSuTope()
+        ' D23's final form of legajo 8002 made again, with medical dues declared above the cap:
+        ' 5% of the gain (Ganancias2033)
+        oLEGAJOS_F572_DEDUCCIONES_GENERALES.INSERT_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/05", 8002, New Date(2033, 5, 1), "PREPAGA", "30700000001", "", 20000D, "CUOTAS MEDICAS", "")
+        Try
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                For Each tabla In {"F649", "F649_01B", "F649_11", "F649_12", "F649_13", "F649_14", "F649_15"}
+                    Using cm As New SqlCommand("DELETE FROM " & tabla & " WHERE EJERCICIO = '2033' AND LEGAJO = 8002 AND TIPO = 2", cn)
+                        cm.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Dim f = Abrir("F649LiquidaciónFinalDeGananciasToolStripMenuItem", "frmMovimientosF649Final")
+            Programa.Control(f, "txtPeriodo").Focus()
+            Programa.Control(f, "txtPeriodo").Text = "2033/06"
+            Programa.Control(f, "lvPendientes").Focus()
+            Ejecutar(Sub() CType(Programa.Control(f, "txtNomina"), ComboBox).SelectedIndex = 3, Sub(d) BuscarLegajo(d, 8002))
+            Ejecutar(Sub() CType(Programa.Control(f, "cmdComenzar"), Button).PerformClick())
+            Dim r = Programa.Consultar("SELECT CUOTAS_MEDICAS FROM F649 WHERE EJERCICIO = '2033' AND PERIODO = '2033/06' AND LEGAJO = 8002 AND TIPO = 2")
+            Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+            Assert.Greater(CDec(r.Rows(0)(0)), 0D)
+            Assert.Less(CDec(r.Rows(0)(0)), 20000D)
+        Finally
+            oLEGAJOS_F572_DEDUCCIONES_GENERALES.DELETE_LEGAJOS_F572_DEDUCCIONES_GENERALES("2033", "2033/05", 8002, "30700000001", "CUOTAS MEDICAS")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub D20_F1357Anual_LiquidaUnLegajo()
         Junio()
         Ganancias2033()

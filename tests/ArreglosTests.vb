@@ -5,7 +5,7 @@ Imports BrimeLin
 Imports Melrilia_Tipos_SM.mTipos
 
 ''' <summary>
-''' Mends seen when the jobs were tried (issue 16), tried again from frmMenu as a user does. Keys:
+''' Faults seen when the jobs were tried, tried again from frmMenu as a user does. Keys:
 ''' codes 224-227, legajos and concepts 31000-31999, year 2046. Data made once through the program's
 ''' data classes: an area, a category, a group, an account, one employee with a basic salary, and
 ''' liquidation 2046/04 of type MENSUAL (the type the wizards' concepts are given), run through the

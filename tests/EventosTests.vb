@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports BrimeLin
 
 ''' <summary>
-''' Issue 7: menu items, toolbar buttons and form buttons that no code handled, clicked as the user
+''' Menu items, toolbar buttons and form buttons that no code handled, clicked as the user
 ''' does, with their effect. Keys: codes 170-199, legajos and concepts 17000-19999, year 2036. The
 ''' master data is made through the data classes of the Archivos and Personal screens.
 ''' </summary>

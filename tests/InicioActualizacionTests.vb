@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports BrimeLin
 
 ''' <summary>
-''' Start (issue 15): the main window's status bar, the database upgrade steps (VERSION*.vb) run at
+''' Start: the main window's status bar, the database upgrade steps (VERSION*.vb) run at
 ''' start on a database set back to an older version, and Herramientas > Actualización tablas
 ''' Ganancias 09/2024. The upgrades and the 2024 tables are tried on databases of the test's own, so
 ''' the suite's database keeps its tables.

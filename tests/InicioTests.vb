@@ -2,7 +2,7 @@ Imports System.Diagnostics
 Imports System.IO
 Imports System.Windows.Forms
 
-''' <summary>Start (issue 6): without a licence Main stops at the check; behind it the program opens its main window on the stand-in's database.</summary>
+''' <summary>Start: without a licence Main stops at the check; behind it the program opens its main window on the stand-in's database.</summary>
 Public Class InicioTests
     <Test>
     Public Sub Main_SinLicencia_TerminaEnElControlDeLicenciaSinAbrirElMenu()

@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports System.Xml
 
 ''' <summary>
-''' Jobs A (jobs.md §7 A): start, companies, login, users/groups/permissions, licence, system
+''' Jobs A: start, companies, login, users/groups/permissions, licence, system
 ''' information, events, version service, update download, SMTP settings. Each goes from frmMenu
 ''' (or the screen the program shows at start) as a user would and reads what was stored.
 ''' A01 (the start itself) is InicioTests.

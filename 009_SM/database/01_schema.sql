@@ -3,7 +3,7 @@
 --
 -- Sources: the program's own CREATE TABLE statements (007_BrimeLin/src/o*.vb, noted per table) and
 -- ALTER TABLE ... ADD in the upgrade steps (009_SM/src/VERSION*.vb); for the other tables the columns and
--- types the code reads and writes (shared/notes/sql-tables.md: typed DataSets and TableAdapters, parameter
+-- types the code reads and writes (typed DataSets and TableAdapters, parameter
 -- and reader types). Column order follows the program's DDL, the TableAdapters/DataSets, or its INSERT
 -- statements, with columns added by upgrade steps last.
 -- Keys: the CREATE TABLE keys, the DataSet keys, and elsewhere the column sets the code updates, deletes

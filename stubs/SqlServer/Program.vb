@@ -1,4 +1,4 @@
-' Stand-in for Microsoft SQL Server (see DESIGN.md, "The SQL Server stand-in"): a console program
+' Stand-in for Microsoft SQL Server: a console program
 ' that listens on 127.0.0.1, speaks TDS to System.Data.SqlClient and keeps every database in a
 ' SQLite file of the data folder.
 '

@@ -35,8 +35,8 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         Me._ultimo_precio = Decimal.MinValue
         Me._ultimo_cantidad = Decimal.MinValue
         Me._ultimo_monto = Decimal.MinValue
-        Me._ultimo_incluir = -32768
-        Me._ultimo_valido = -32768
+        Me._ultimo_incluir = Short.MinValue
+        Me._ultimo_valido = Short.MinValue
     End Sub
 
     Private Sub frmMovimientosPeriodosLiquidacionLegajosConceptos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

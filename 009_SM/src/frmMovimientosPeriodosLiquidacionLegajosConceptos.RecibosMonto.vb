@@ -369,10 +369,10 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
     ''' </summary>
     Private Sub LeerHorasSimplesTP()
 
-        Dim LIQUIDACION As String
+        Dim grupo As String
         ' Group of the active liquidation. Only employees belonging to it are loaded, and the rest
         ' are skipped without counting as errors.
-        LIQUIDACION = oLIQUIDACIONES.SELECT_GRUPO(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)
+        grupo = oLIQUIDACIONES.SELECT_GRUPO(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)
 
         Dim openFD As New OpenFileDialog
 
@@ -471,7 +471,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
             End If
 
             If error_valor = "" Then
-                If oLEGAJOS_GRUPOS.EXISTE_GRUPOS(legajo, LIQUIDACION) Then
+                If oLEGAJOS_GRUPOS.EXISTE_GRUPOS(legajo, grupo) Then
 
                     'inserta al dataset
 

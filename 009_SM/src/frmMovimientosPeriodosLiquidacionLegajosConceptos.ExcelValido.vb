@@ -31,14 +31,14 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         End If
 
         Dim dtExcel As New DataTable
-        Dim dtValido As New DataTable
+        Dim dtImportado As New DataTable
 
-        dtValido.Columns.Add("LEGAJO", GetType(Long))
-        dtValido.Columns.Add("NOMBRE", GetType(String))
-        dtValido.Columns.Add("VALIDO", GetType(Boolean))
-        dtValido.Columns.Add("COMENTARIOS", GetType(String))
-        dtValido.Columns.Add("OK", GetType(Boolean))
-        dtValido.Columns.Add("ERROR", GetType(String))
+        dtImportado.Columns.Add("LEGAJO", GetType(Long))
+        dtImportado.Columns.Add("NOMBRE", GetType(String))
+        dtImportado.Columns.Add("VALIDO", GetType(Boolean))
+        dtImportado.Columns.Add("COMENTARIOS", GetType(String))
+        dtImportado.Columns.Add("OK", GetType(Boolean))
+        dtImportado.Columns.Add("ERROR", GetType(String))
 
         ' LEGAJO is not a unique key, so a repeated legajo can be kept and shown in the preview.
         ' The Select below looks up legajos already taken from earlier sheet rows.
@@ -127,7 +127,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         Exit For
                     End Try
 
-                    Dim dtRowr As DataRow = dtValido.NewRow
+                    Dim dtRowr As DataRow = dtImportado.NewRow
 
                     dtRowr("legajo") = legajo_excel
                     dtRowr("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo_excel)
@@ -138,7 +138,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                     ' This lookup runs before the current row is added, so it sees only earlier
                     ' rows of the sheet.
-                    Dim drValido As DataRow = dtValido.Select("LEGAJO = " & legajo_excel).FirstOrDefault()
+                    Dim drValido As DataRow = dtImportado.Select("LEGAJO = " & legajo_excel).FirstOrDefault()
 
                     ' Only the first failing check is recorded, in this order. For example, a
                     ' legajo that does not exist reports "Legajo inexistente." even when the
@@ -160,7 +160,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         dtRowr("error") = "Valor nulo."
                     End If
 
-                    dtValido.Rows.Add(dtRowr)
+                    dtImportado.Rows.Add(dtRowr)
 
                     BarraToolStripProgressBar.Value = i + 1
                 Next
@@ -171,14 +171,14 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                 ' shown there but skipped when inserting.
                 If todobien Then
                     With frmLegajosConceptosFijosPorConcepto_importar_valido_xlsx
-                        .dt = dtValido
+                        .dt = dtImportado
                         .ShowDialog()
 
                         If Not .cancelado Then
                             Cursor = Cursors.WaitCursor
 
-                            For i As Integer = 0 To dtValido.Rows.Count - 1
-                                Dim drRow As DataRow = dtValido.Rows(i)
+                            For i As Integer = 0 To dtImportado.Rows.Count - 1
+                                Dim drRow As DataRow = dtImportado.Rows(i)
 
                                 If drRow("ok") Then
                                     Try
@@ -396,15 +396,14 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
         End If
 
         Dim dtExcel As New DataTable
-        ' This local table shadows the form's dtActivo field. Within this method, dtActivo always
-        ' means the import staging table, and the grid is refreshed by FillGridActivo at the end.
-        Dim dtActivo As New DataTable
+        ' The import's staging table. The grid's dtActivo is refreshed by FillGridActivo at the end.
+        Dim dtImportado As New DataTable
 
-        dtActivo.Columns.Add("LEGAJO", GetType(Long))
-        dtActivo.Columns.Add("NOMBRE", GetType(String))
-        dtActivo.Columns.Add("COMENTARIOS", GetType(String))
-        dtActivo.Columns.Add("OK", GetType(Boolean))
-        dtActivo.Columns.Add("ERROR", GetType(String))
+        dtImportado.Columns.Add("LEGAJO", GetType(Long))
+        dtImportado.Columns.Add("NOMBRE", GetType(String))
+        dtImportado.Columns.Add("COMENTARIOS", GetType(String))
+        dtImportado.Columns.Add("OK", GetType(Boolean))
+        dtImportado.Columns.Add("ERROR", GetType(String))
 
         Dim LIBRO As String = ""
 
@@ -475,7 +474,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         Exit For
                     End Try
 
-                    Dim dtRowa As DataRow = dtActivo.NewRow
+                    Dim dtRowa As DataRow = dtImportado.NewRow
 
                     dtRowa("legajo") = legajo_excel
                     dtRowa("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo_excel)
@@ -485,7 +484,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                     ' Only earlier sheet rows are in the table at this point, because the current
                     ' row is added after the checks.
-                    Dim drActivo As DataRow = dtActivo.Select("LEGAJO = " & legajo_excel).FirstOrDefault()
+                    Dim drActivo As DataRow = dtImportado.Select("LEGAJO = " & legajo_excel).FirstOrDefault()
 
                     ' The first failing check sets the error. Existence comes first, then active
                     ' status, then repetition in the sheet, then an existing record for this
@@ -504,7 +503,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         dtRowa("error") = "Registro existente."
                     End If
 
-                    dtActivo.Rows.Add(dtRowa)
+                    dtImportado.Rows.Add(dtRowa)
 
                     BarraToolStripProgressBar.Value = i + 1
                 Next
@@ -513,14 +512,14 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
 
                 If todobien Then
                     With frmMovimientosPeriodosLiquidacionLegajosImportar_activo_xlsx
-                        .dt = dtActivo
+                        .dt = dtImportado
                         .ShowDialog()
 
                         If Not .cancelado Then
                             Cursor = Cursors.WaitCursor
 
-                            For i As Integer = 0 To dtActivo.Rows.Count - 1
-                                Dim drRow As DataRow = dtActivo.Rows(i)
+                            For i As Integer = 0 To dtImportado.Rows.Count - 1
+                                Dim drRow As DataRow = dtImportado.Rows(i)
 
                                 If drRow("ok") Then
                                     Try

@@ -127,14 +127,14 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         Exit For
                     End Try
 
-                    Dim dtRowr As DataRow = dtImportado.NewRow
+                    Dim fila As DataRow = dtImportado.NewRow
 
-                    dtRowr("legajo") = legajo_excel
-                    dtRowr("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo_excel)
-                    dtRowr("valido") = valido_excel
-                    dtRowr("comentarios") = comentarios_excel
-                    dtRowr("OK") = True
-                    dtRowr("ERROR") = ""
+                    fila("legajo") = legajo_excel
+                    fila("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo_excel)
+                    fila("valido") = valido_excel
+                    fila("comentarios") = comentarios_excel
+                    fila("OK") = True
+                    fila("ERROR") = ""
 
                     ' This lookup runs before the current row is added, so it sees only earlier
                     ' rows of the sheet.
@@ -144,23 +144,23 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     ' legajo that does not exist reports "Legajo inexistente." even when the
                     ' VALIDO cell is also blank.
                     If Not oLEGAJOS.EXISTE(legajo_excel) Then
-                        dtRowr("ok") = False
-                        dtRowr("error") = "Legajo inexistente."
+                        fila("ok") = False
+                        fila("error") = "Legajo inexistente."
                     ElseIf Not oLEGAJOS.SELECT_ACTIVO(legajo_excel) Then
-                        dtRowr("ok") = False
-                        dtRowr("error") = "Está en el histórico."
+                        fila("ok") = False
+                        fila("error") = "Está en el histórico."
                     ElseIf Not IsNothing(drValido) Then
-                        dtRowr("ok") = False
-                        dtRowr("error") = "Legajo duplicado."
+                        fila("ok") = False
+                        fila("error") = "Legajo duplicado."
                     ElseIf oLIQUIDACIONES_LEGAJOS_CONCEPTOS.EXISTE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), legajo_excel, Integer.Parse(txtCodigo.Text)) Then
-                        dtRowr("ok") = False
-                        dtRowr("error") = "Registro existente."
+                        fila("ok") = False
+                        fila("error") = "Registro existente."
                     ElseIf dtExcel.Rows(i)("VALIDO") Is DBNull.Value Then
-                        dtRowr("ok") = False
-                        dtRowr("error") = "Valor nulo."
+                        fila("ok") = False
+                        fila("error") = "Valor nulo."
                     End If
 
-                    dtImportado.Rows.Add(dtRowr)
+                    dtImportado.Rows.Add(fila)
 
                     BarraToolStripProgressBar.Value = i + 1
                 Next
@@ -474,13 +474,13 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         Exit For
                     End Try
 
-                    Dim dtRowa As DataRow = dtImportado.NewRow
+                    Dim fila As DataRow = dtImportado.NewRow
 
-                    dtRowa("legajo") = legajo_excel
-                    dtRowa("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo_excel)
-                    dtRowa("comentarios") = comentarios_excel
-                    dtRowa("OK") = True
-                    dtRowa("ERROR") = ""
+                    fila("legajo") = legajo_excel
+                    fila("nombre") = oLEGAJOS.SELECT_NOMBRE(legajo_excel)
+                    fila("comentarios") = comentarios_excel
+                    fila("OK") = True
+                    fila("ERROR") = ""
 
                     ' Only earlier sheet rows are in the table at this point, because the current
                     ' row is added after the checks.
@@ -490,20 +490,20 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     ' status, then repetition in the sheet, then an existing record for this
                     ' period and code.
                     If Not oLEGAJOS.EXISTE(legajo_excel) Then
-                        dtRowa("ok") = False
-                        dtRowa("error") = "Legajo inexistente."
+                        fila("ok") = False
+                        fila("error") = "Legajo inexistente."
                     ElseIf Not oLEGAJOS.SELECT_ACTIVO(legajo_excel) Then
-                        dtRowa("ok") = False
-                        dtRowa("error") = "Está en el histórico."
+                        fila("ok") = False
+                        fila("error") = "Está en el histórico."
                     ElseIf Not IsNothing(drActivo) Then
-                        dtRowa("ok") = False
-                        dtRowa("error") = "Legajo duplicado."
+                        fila("ok") = False
+                        fila("error") = "Legajo duplicado."
                     ElseIf oLIQUIDACIONES_LEGAJOS_CONCEPTOS.EXISTE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), legajo_excel, Integer.Parse(txtCodigo.Text)) Then
-                        dtRowa("ok") = False
-                        dtRowa("error") = "Registro existente."
+                        fila("ok") = False
+                        fila("error") = "Registro existente."
                     End If
 
-                    dtImportado.Rows.Add(dtRowa)
+                    dtImportado.Rows.Add(fila)
 
                     BarraToolStripProgressBar.Value = i + 1
                 Next

@@ -217,7 +217,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
             Exit Sub
         End If
 
-        Dim dt As DateTime
+        Dim fecha As DateTime
 
         'MUESTRA DIALOGO
         With frmMovimientosPeriodosLiquidacionLegajosConceptosActivo
@@ -235,7 +235,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
             If .cancelado = False Then
 
                 'GRABA LOS CAMBIOS
-                dt = Date.Now()
+                fecha = Date.Now()
 
                 Try
                     Using cnn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER())
@@ -245,7 +245,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                         ' Commit, and the transaction is rolled back.
                         trn = cnn.BeginTransaction()
 
-                        oLIQUIDACIONES_LEGAJOS_CONCEPTOS.UPDATE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trn, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Long.Parse(.txtLegajo.Text), Integer.Parse(txtCodigo.Text), .txtComentarios.Text, dt)
+                        oLIQUIDACIONES_LEGAJOS_CONCEPTOS.UPDATE_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO(trn, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Long.Parse(.txtLegajo.Text), Integer.Parse(txtCodigo.Text), .txtComentarios.Text, fecha)
 
                         trn.Commit()
                     End Using
@@ -256,7 +256,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionLegajosConceptos
                     row = dtActivo.Rows.Find(dgActivo.CurrentRow.Cells("dgcActivoLegajo").Value)
                     row.Item("nombre") = .txtNombre.Text
                     row.Item("comentarios") = .txtComentarios.Text
-                    row.Item("f_modi") = dt
+                    row.Item("f_modi") = fecha
 
                     MuestraTotalesActivo()
 

@@ -136,11 +136,11 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                     ' string with @DESDE and @HASTA. The range only works if the text boxes hold
                     ' the same zero-padded form. The 4-digit year and padded month make string
                     ' order match period order.
-                    Using sdaEmpleadosBloqueados As New SqlClient.SqlDataAdapter("SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SUM(LIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDAD) AS SUMA_CANTIDAD, SUM(LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS SUMA_MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) >= @DESDE AND LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) <= @HASTA AND LIQUIDACIONES_RECIBOS.CODIGO_SITUACION = @SITUACION AND LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO", Connection)
-                        sdaEmpleadosBloqueados.SelectCommand.Parameters.AddWithValue("@DESDE", txtDesde.Text)
-                        sdaEmpleadosBloqueados.SelectCommand.Parameters.AddWithValue("@HASTA", txtHasta.Text)
-                        sdaEmpleadosBloqueados.SelectCommand.Parameters.AddWithValue("@SITUACION", oItem.SubItems(1).Text)
-                        sdaEmpleadosBloqueados.Fill(dt)
+                    Using sdaConceptos As New SqlClient.SqlDataAdapter("SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SUM(LIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDAD) AS SUMA_CANTIDAD, SUM(LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS SUMA_MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) >= @DESDE AND LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) <= @HASTA AND LIQUIDACIONES_RECIBOS.CODIGO_SITUACION = @SITUACION AND LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO", Connection)
+                        sdaConceptos.SelectCommand.Parameters.AddWithValue("@DESDE", txtDesde.Text)
+                        sdaConceptos.SelectCommand.Parameters.AddWithValue("@HASTA", txtHasta.Text)
+                        sdaConceptos.SelectCommand.Parameters.AddWithValue("@SITUACION", oItem.SubItems(1).Text)
+                        sdaConceptos.Fill(dt)
                     End Using
                 End Using
 
@@ -321,13 +321,13 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
             Using Connection As New SqlClient.SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER())
                 Connection.Open()
-                Using sdaEmpleadosBloqueados1 As New SqlClient.SqlDataAdapter(strSQL, Connection)
-                    sdaEmpleadosBloqueados1.SelectCommand.Parameters.AddWithValue("@DESDE", txtDesde.Text)
-                    sdaEmpleadosBloqueados1.SelectCommand.Parameters.AddWithValue("@HASTA", txtHasta.Text)
+                Using sdaConceptos1 As New SqlClient.SqlDataAdapter(strSQL, Connection)
+                    sdaConceptos1.SelectCommand.Parameters.AddWithValue("@DESDE", txtDesde.Text)
+                    sdaConceptos1.SelectCommand.Parameters.AddWithValue("@HASTA", txtHasta.Text)
                     For nSituacion As Integer = 0 To lstSituaciones.Count - 1
-                        sdaEmpleadosBloqueados1.SelectCommand.Parameters.AddWithValue("@SITUACION" & nSituacion, lstSituaciones(nSituacion))
+                        sdaConceptos1.SelectCommand.Parameters.AddWithValue("@SITUACION" & nSituacion, lstSituaciones(nSituacion))
                     Next
-                    sdaEmpleadosBloqueados1.Fill(dt)
+                    sdaConceptos1.Fill(dt)
                 End Using
             End Using
 

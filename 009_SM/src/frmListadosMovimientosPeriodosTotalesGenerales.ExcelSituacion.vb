@@ -15,7 +15,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
     ''' the user chooses and opened afterwards.
     ''' </summary>
     Private Sub ExportarExcelAgrupadoSituacion()
-        Dim RegistrosAsignados As Integer
+        Dim FilaTitulos As Integer
 
         ' At least one situation must be checked. The sheets and the totals filter are both built
         ' from the checked items.
@@ -102,16 +102,16 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 oSheet.Range(oSheet.Cells(8, 1), oSheet.Cells(8, 1)).Font.Underline = XlUnderlineStyle.xlUnderlineStyleSingle
 
                 'Títulos
-                RegistrosAsignados = 9
+                FilaTitulos = 9
                 ' dtColumnasXLSX defines the sheet layout. "leyenda" is the header text, "campo"
                 ' must name a dtContenido column, "formato" is an optional number format, and
                 ' "alineado" = "DERECHA" right-aligns the column.
                 For c As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                    oSheet.Cells(RegistrosAsignados, c + 1) = dtColumnasXLSX.Rows(c).Item("leyenda")
+                    oSheet.Cells(FilaTitulos, c + 1) = dtColumnasXLSX.Rows(c).Item("leyenda")
                 Next
 
                 'Aplico la alineación vertical del texto de los títulos de la hoja
-                oRango = oSheet.Range(oSheet.Cells(RegistrosAsignados, 1), oSheet.Cells(RegistrosAsignados, dtColumnasXLSX.Rows.Count))
+                oRango = oSheet.Range(oSheet.Cells(FilaTitulos, 1), oSheet.Cells(FilaTitulos, dtColumnasXLSX.Rows.Count))
                 oRango.VerticalAlignment = XlVAlign.xlVAlignTop
 
                 With oRango.Borders(XlBordersIndex.xlEdgeTop)
@@ -217,7 +217,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                 For r As Integer = 0 To dr.Count - 1
                     For c As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                        oSheet.Cells(RegistrosAsignados + 1 + r, c + 1) = dr(r).Item(dtColumnasXLSX.Rows(c).Item("campo").ToString)
+                        oSheet.Cells(FilaTitulos + 1 + r, c + 1) = dr(r).Item(dtColumnasXLSX.Rows(c).Item("campo").ToString)
                     Next
                 Next
 
@@ -226,26 +226,26 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                     If dtColumnasXLSX.Rows(x).Item("formato").ToString <> "" Then
                         ' The range runs from the first data row to the last. With no rows it
                         ' spans the header row and the row below it.
-                        oSheet.Range(oSheet.Cells(RegistrosAsignados + 1, x + 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, x + 1)).NumberFormat = dtColumnasXLSX.Rows(x).Item("formato").ToString
+                        oSheet.Range(oSheet.Cells(FilaTitulos + 1, x + 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, x + 1)).NumberFormat = dtColumnasXLSX.Rows(x).Item("formato").ToString
                     End If
                 Next
 
                 'Alineo a la derecha si corresponde
                 For x As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
                     If dtColumnasXLSX.Rows(x).Item("alineado").ToString = "DERECHA" Then
-                        oSheet.Range(oSheet.Cells(RegistrosAsignados, x + 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, x + 1)).HorizontalAlignment = XlHAlign.xlHAlignRight
+                        oSheet.Range(oSheet.Cells(FilaTitulos, x + 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, x + 1)).HorizontalAlignment = XlHAlign.xlHAlignRight
                     End If
                 Next
 
                 ' Draws the closing line under the last data row. With no rows it falls under the
                 ' header row.
-                With oSheet.Range(oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(XlBordersIndex.xlEdgeBottom)
+                With oSheet.Range(oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(XlBordersIndex.xlEdgeBottom)
                     .LineStyle = XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                 End With
 
                 'Ajustar las columnas al ancho de los datos.
-                oSheet.Range(oSheet.Cells(RegistrosAsignados, 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
+                oSheet.Range(oSheet.Cells(FilaTitulos, 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
             Next
 
             ' The totals sheet always goes right after the situation sheets, at position count +
@@ -268,13 +268,13 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
             oSheet.Cells(7, 1) = "PERIODO DESDE " & txtDesde.Text & " - HASTA: " & txtHasta.Text
 
             'Títulos
-            RegistrosAsignados = 8
+            FilaTitulos = 8
             For c As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                oSheet.Cells(RegistrosAsignados, c + 1) = dtColumnasXLSX.Rows(c).Item("leyenda")
+                oSheet.Cells(FilaTitulos, c + 1) = dtColumnasXLSX.Rows(c).Item("leyenda")
             Next
 
             'Aplico la alineación vertical del texto de los títulos de la hoja
-            oRango = oSheet.Range(oSheet.Cells(RegistrosAsignados, 1), oSheet.Cells(RegistrosAsignados, dtColumnasXLSX.Rows.Count))
+            oRango = oSheet.Range(oSheet.Cells(FilaTitulos, 1), oSheet.Cells(FilaTitulos, dtColumnasXLSX.Rows.Count))
             oRango.VerticalAlignment = XlVAlign.xlVAlignTop
 
             With oRango.Borders(XlBordersIndex.xlEdgeTop)
@@ -386,31 +386,31 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
             For r As Integer = 0 To dr1.Count - 1
                 For c As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
-                    oSheet.Cells(RegistrosAsignados + 1 + r, c + 1) = dr1(r).Item(dtColumnasXLSX.Rows(c).Item("campo").ToString)
+                    oSheet.Cells(FilaTitulos + 1 + r, c + 1) = dr1(r).Item(dtColumnasXLSX.Rows(c).Item("campo").ToString)
                 Next
             Next
 
             'Aplico el formato de los datos del recordset
             For x As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
                 If dtColumnasXLSX.Rows(x).Item("formato").ToString <> "" Then
-                    oSheet.Range(oSheet.Cells(RegistrosAsignados + 1, x + 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, x + 1)).NumberFormat = dtColumnasXLSX.Rows(x).Item("formato").ToString
+                    oSheet.Range(oSheet.Cells(FilaTitulos + 1, x + 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, x + 1)).NumberFormat = dtColumnasXLSX.Rows(x).Item("formato").ToString
                 End If
             Next
 
             'Alineo a la derecha si corresponde
             For x As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
                 If dtColumnasXLSX.Rows(x).Item("alineado").ToString = "DERECHA" Then
-                    oSheet.Range(oSheet.Cells(RegistrosAsignados, x + 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, x + 1)).HorizontalAlignment = XlHAlign.xlHAlignRight
+                    oSheet.Range(oSheet.Cells(FilaTitulos, x + 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, x + 1)).HorizontalAlignment = XlHAlign.xlHAlignRight
                 End If
             Next
 
-            With oSheet.Range(oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(XlBordersIndex.xlEdgeBottom)
+            With oSheet.Range(oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(XlBordersIndex.xlEdgeBottom)
                 .LineStyle = XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
             End With
 
             'Ajustar las columnas al ancho de los datos.
-            oSheet.Range(oSheet.Cells(RegistrosAsignados, 1), oSheet.Cells(RegistrosAsignados + dtContenido.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
+            oSheet.Range(oSheet.Cells(FilaTitulos, 1), oSheet.Cells(FilaTitulos + dtContenido.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
 
             ' The wait cursor is cleared before saving, so the error box, if shown, appears with a
             ' normal cursor.

@@ -146,7 +146,6 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                 ' dtContenido is reused across sheets and must be emptied for the same reason.
                 dtContenido.Rows.Clear()
-                Dim nOrden As Long
                 For Each oRowConcepto As DataRow In dt.Rows
                     Dim oRowContenido As DataRow = dtContenido.NewRow
                     ' Field names here are lower case while the columns are upper case. DataRow
@@ -168,8 +167,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                     ' gives 3 * 10000000 + 125 = 30000125. This order holds only while codes stay
                     ' below 10000000. TIPO <= 9 keeps the largest key below 100000000, which fits
                     ' the Integer ORDEN column.
-                    nOrden = CInt(oRowConcepto.Item("tipo")) * 10000000 + CLng(oRowConcepto.Item("codigo"))
-                    oRowContenido.Item("orden") = nOrden
+                    oRowContenido.Item("orden") = CInt(oRowConcepto.Item("tipo")) * 10000000 + CLng(oRowConcepto.Item("codigo"))
 
                     ' A type that matches no case keeps every amount column at zero, but its
                     ' quantity is still listed.
@@ -332,7 +330,6 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
             End Using
 
             dtContenido.Rows.Clear()
-            Dim nOrden1 As Long
             For Each oRowConcepto As DataRow In dt.Rows
                 Dim oRowContenido As DataRow = dtContenido.NewRow
                 oRowContenido.Item("codigo") = oRowConcepto.Item("codigo")
@@ -346,8 +343,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 oRowContenido.Item("contribucion") = 0
                 oRowContenido.Item("provision_sac") = 0
 
-                nOrden1 = CInt(oRowConcepto.Item("tipo")) * 10000000 + CLng(oRowConcepto.Item("codigo"))
-                oRowContenido.Item("orden") = nOrden1
+                oRowContenido.Item("orden") = CInt(oRowConcepto.Item("tipo")) * 10000000 + CLng(oRowConcepto.Item("codigo"))
 
                 Select Case CUShort(oRowConcepto.Item("tipo"))
                     Case Modulos.enumTipoConcepto.TOTAL_HABERES_REMUNERATIVOS

@@ -17,20 +17,20 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
         ' This table is shared by every per-area query and the total query. It is cleared before
         ' each Fill.
-        Dim dtLiquidacionesRecibosRemunerativos As New DataTable
+        Dim dtLiquidacionesRecibosConceptos As New DataTable
 
-        Dim dtAgrupadoXEmpleado As New DataTable
-        dtAgrupadoXEmpleado.Columns.Add("ORDEN", GetType(Integer))
-        dtAgrupadoXEmpleado.Columns.Add("CODIGO", GetType(Integer))
-        dtAgrupadoXEmpleado.Columns.Add("DESCRIPCION", GetType(String))
-        dtAgrupadoXEmpleado.Columns.Add("CANTIDAD", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("REMUNERATIVO", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("SAC", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("NO_REMUNERATIVO", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("ASIGNACION_FAMILIAR", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("RETENCION", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("CONTRIBUCION", GetType(Decimal))
-        dtAgrupadoXEmpleado.Columns.Add("PROVISION_SAC", GetType(Decimal))
+        Dim dtAgrupadoXConcepto As New DataTable
+        dtAgrupadoXConcepto.Columns.Add("ORDEN", GetType(Integer))
+        dtAgrupadoXConcepto.Columns.Add("CODIGO", GetType(Integer))
+        dtAgrupadoXConcepto.Columns.Add("DESCRIPCION", GetType(String))
+        dtAgrupadoXConcepto.Columns.Add("CANTIDAD", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("REMUNERATIVO", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("SAC", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("NO_REMUNERATIVO", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("ASIGNACION_FAMILIAR", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("RETENCION", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("CONTRIBUCION", GetType(Decimal))
+        dtAgrupadoXConcepto.Columns.Add("PROVISION_SAC", GetType(Decimal))
 
         Dim nameFile As String
         ' This stays True unless SaveAs succeeds.
@@ -143,7 +143,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                 ' Fill appends to the rows already there, so without this clear each area would
                 ' include the previous areas' rows.
-                dtLiquidacionesRecibosRemunerativos.Rows.Clear()
+                dtLiquidacionesRecibosConceptos.Rows.Clear()
 
                 Using cn As New Data.SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
 
@@ -160,17 +160,17 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                         ' comparison.
                         da.SelectCommand.Parameters.AddWithValue("@area", area.SubItems(1).Text)
 
-                        da.Fill(dtLiquidacionesRecibosRemunerativos)
+                        da.Fill(dtLiquidacionesRecibosConceptos)
 
                     End Using
 
                 End Using
 
-                dtAgrupadoXEmpleado.Rows.Clear()
+                dtAgrupadoXConcepto.Rows.Clear()
 
-                For Each dr As DataRow In dtLiquidacionesRecibosRemunerativos.Rows
+                For Each dr As DataRow In dtLiquidacionesRecibosConceptos.Rows
 
-                    Dim drInsert As DataRow = dtAgrupadoXEmpleado.NewRow()
+                    Dim drInsert As DataRow = dtAgrupadoXConcepto.NewRow()
 
                     drInsert("codigo") = dr("codigo")
                     drInsert("descripcion") = oCONCEPTOS.SELECT_DESCRIPCION(CInt(dr("codigo")))
@@ -215,19 +215,19 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                     End Select
 
 
-                    dtAgrupadoXEmpleado.Rows.Add(drInsert)
+                    dtAgrupadoXConcepto.Rows.Add(drInsert)
 
                 Next
 
 
                 ' An empty filter returns every row, sorted ascending by ORDEN.
-                Dim drsLiquidacion() As DataRow = dtAgrupadoXEmpleado.Select("", "ORDEN")
+                Dim drsLiquidacion() As DataRow = dtAgrupadoXConcepto.Select("", "ORDEN")
 
                 For A As Integer = 0 To drsLiquidacion.Count - 1
 
                     For B As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
 
-                        ' "campo" must name a column of dtAgrupadoXEmpleado, otherwise the lookup
+                        ' "campo" must name a column of dtAgrupadoXConcepto, otherwise the lookup
                         ' throws.
                         oXLSheet.Cells(celda + 1 + A, B + 1) = drsLiquidacion(A)(dtColumnasXLSX.Rows(B)("campo").ToString)
 
@@ -240,7 +240,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                     If dtColumnasXLSX.Rows(B)("formato").ToString <> "" Then
                         With oXLSheet
-                            .Range(.Cells(celda + 1, B + 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, B + 1)).NumberFormat = dtColumnasXLSX.Rows(B)("formato").ToString
+                            .Range(.Cells(celda + 1, B + 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, B + 1)).NumberFormat = dtColumnasXLSX.Rows(B)("formato").ToString
                         End With
                     End If
                 Next
@@ -253,7 +253,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                         With oXLSheet
                             ' The range starts at the header row, so the headers align with their
                             ' data.
-                            .Range(.Cells(celda, B + 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, B + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
+                            .Range(.Cells(celda, B + 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, B + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
                         End With
                     End If
                 Next
@@ -261,7 +261,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 With oXLSheet
 
                     ' The bottom border goes under the last data row.
-                    cellrange = .Range(.Cells(celda + dtAgrupadoXEmpleado.Rows.Count, 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, dtColumnasXLSX.Rows.Count))
+                    cellrange = .Range(.Cells(celda + dtAgrupadoXConcepto.Rows.Count, 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, dtColumnasXLSX.Rows.Count))
 
                 End With
 
@@ -273,7 +273,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 With oXLSheet
                     ' Autofit starts at the header row, so the long title lines in rows 1 to 8 do
                     ' not widen column A.
-                    .Range(.Cells(celda, 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, .Columns.Count)).Columns.AutoFit()
+                    .Range(.Cells(celda, 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, .Columns.Count)).Columns.AutoFit()
                 End With
 
             Next
@@ -359,7 +359,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 sqlTotal = "SELECT LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SUM(LIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDAD) AS SUMA_CANTIDAD, SUM(LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS SUMA_MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN LIQUIDACIONES_RECIBOS ON LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) >= @desde AND LTRIM(STR(LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(LIQUIDACIONES_RECIBOS.MES)), 2) <= @hasta AND LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO"
             End If
 
-            dtLiquidacionesRecibosRemunerativos.Rows.Clear()
+            dtLiquidacionesRecibosConceptos.Rows.Clear()
 
             Using cn As New Data.SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
 
@@ -376,17 +376,17 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                         Next
                     End If
 
-                    da.Fill(dtLiquidacionesRecibosRemunerativos)
+                    da.Fill(dtLiquidacionesRecibosConceptos)
 
                 End Using
 
             End Using
 
-            dtAgrupadoXEmpleado.Rows.Clear()
+            dtAgrupadoXConcepto.Rows.Clear()
 
-            For Each dr As DataRow In dtLiquidacionesRecibosRemunerativos.Rows
+            For Each dr As DataRow In dtLiquidacionesRecibosConceptos.Rows
 
-                Dim drInsert As DataRow = dtAgrupadoXEmpleado.NewRow()
+                Dim drInsert As DataRow = dtAgrupadoXConcepto.NewRow()
 
                 drInsert("codigo") = dr("codigo")
                 drInsert("descripcion") = oCONCEPTOS.SELECT_DESCRIPCION(CInt(dr("codigo")))
@@ -424,11 +424,11 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 End Select
 
 
-                dtAgrupadoXEmpleado.Rows.Add(drInsert)
+                dtAgrupadoXConcepto.Rows.Add(drInsert)
 
             Next
 
-            Dim drsTotales() As DataRow = dtAgrupadoXEmpleado.Select("", "ORDEN")
+            Dim drsTotales() As DataRow = dtAgrupadoXConcepto.Select("", "ORDEN")
 
             For A As Integer = 0 To drsTotales.Count - 1
 
@@ -445,7 +445,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
 
                 If dtColumnasXLSX.Rows(B)("formato").ToString <> "" Then
                     With oXLSheet
-                        .Range(.Cells(celda + 1, B + 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, B + 1)).NumberFormat = dtColumnasXLSX.Rows(B)("formato").ToString
+                        .Range(.Cells(celda + 1, B + 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, B + 1)).NumberFormat = dtColumnasXLSX.Rows(B)("formato").ToString
                     End With
                 End If
             Next
@@ -456,14 +456,14 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
                 If dtColumnasXLSX.Rows(B)("alineado").ToString = "DERECHA" Then
 
                     With oXLSheet
-                        .Range(.Cells(celda, B + 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, B + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
+                        .Range(.Cells(celda, B + 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, B + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
                     End With
                 End If
             Next
 
             With oXLSheet
 
-                cellrange = .Range(.Cells(celda + dtAgrupadoXEmpleado.Rows.Count, 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, dtColumnasXLSX.Rows.Count))
+                cellrange = .Range(.Cells(celda + dtAgrupadoXConcepto.Rows.Count, 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, dtColumnasXLSX.Rows.Count))
 
             End With
 
@@ -473,7 +473,7 @@ Partial Public Class frmListadosMovimientosPeriodosTotalesGenerales
             End With
 
             With oXLSheet
-                .Range(.Cells(celda, 1), .Cells(celda + dtAgrupadoXEmpleado.Rows.Count, .Columns.Count)).Columns.AutoFit()
+                .Range(.Cells(celda, 1), .Cells(celda + dtAgrupadoXConcepto.Rows.Count, .Columns.Count)).Columns.AutoFit()
             End With
 
             Me.Cursor = Cursors.Default

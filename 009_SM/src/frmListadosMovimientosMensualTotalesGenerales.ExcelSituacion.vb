@@ -66,16 +66,16 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
          Me.Cursor = Cursors.WaitCursor
 
          Dim oSheet As Excel.Worksheet
-         For nKeySita As Integer = 0 To lvSituacion.CheckedItems.Count - 1
-            Dim oRow As ListViewItem = lvSituacion.CheckedItems(nKeySita)
+         For nSituacion As Integer = 0 To lvSituacion.CheckedItems.Count - 1
+            Dim oRow As ListViewItem = lvSituacion.CheckedItems(nSituacion)
 
             ' A new workbook already holds a number of sheets set by Excel's options. Those are
             ' reused first, and only then is a sheet added after the previous one. Worksheets is
-            ' 1-based, so index nKeySita is the sheet before this one.
-            If oWb.Worksheets.Count >= (nKeySita + 1) Then
-                  oSheet = CType(oWb.Worksheets(nKeySita + 1), Excel.Worksheet)
+            ' 1-based, so index nSituacion is the sheet before this one.
+            If oWb.Worksheets.Count >= (nSituacion + 1) Then
+                  oSheet = CType(oWb.Worksheets(nSituacion + 1), Excel.Worksheet)
             Else
-                  oSheet = oWb.Worksheets.Add(System.Reflection.Missing.Value, oWb.Worksheets(nKeySita), System.Reflection.Missing.Value, System.Reflection.Missing.Value)
+                  oSheet = oWb.Worksheets.Add(System.Reflection.Missing.Value, oWb.Worksheets(nSituacion), System.Reflection.Missing.Value, System.Reflection.Missing.Value)
             End If
 
             ' Excel requires sheet names to be unique and at most 31 characters. A duplicate or

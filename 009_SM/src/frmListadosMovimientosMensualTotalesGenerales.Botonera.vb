@@ -341,22 +341,22 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
         ' The second report takes the same filter and is the only one that gets the RANGO header
         ' text. Each report goes to its own pane of the viewer (crv1, crv2).
-        Dim crSituacion As New crTotalesGeneralesMensual
-        crSituacion.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
-        crSituacion.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
-        crSituacion.Refresh()
-        crSituacion.VerifyDatabase()
-        crSituacion.SetParameterValue("NOMBRE_EMPRESA", BrimeLin.oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
-        crSituacion.SetParameterValue("DIRECCION_EMPRESA", BrimeLin.oORGANIZACION.SELECT_PARAMETROS_DIRECCION)
-        crSituacion.SetParameterValue("CUIT_EMPRESA", BrimeLin.oORGANIZACION.SELECT_PARAMETROS_CUIT)
-        crSituacion.SetParameterValue("ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
-        crSituacion.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
-        crSituacion.SetParameterValue("RANGO", selec_formula_cabecera)
+        Dim crGeneral As New crTotalesGeneralesMensual
+        crGeneral.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
+        crGeneral.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
+        crGeneral.Refresh()
+        crGeneral.VerifyDatabase()
+        crGeneral.SetParameterValue("NOMBRE_EMPRESA", BrimeLin.oORGANIZACION.SELECT_PARAMETROS_NOMBRE)
+        crGeneral.SetParameterValue("DIRECCION_EMPRESA", BrimeLin.oORGANIZACION.SELECT_PARAMETROS_DIRECCION)
+        crGeneral.SetParameterValue("CUIT_EMPRESA", BrimeLin.oORGANIZACION.SELECT_PARAMETROS_CUIT)
+        crGeneral.SetParameterValue("ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
+        crGeneral.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
+        crGeneral.SetParameterValue("RANGO", selec_formula_cabecera)
 
-        crSituacion.RecordSelectionFormula &= selec_formula
+        crGeneral.RecordSelectionFormula &= selec_formula
 
         LiberarReporte(frmReportesViewerTotalesGenerales.crv2.ReportSource)
-        frmReportesViewerTotalesGenerales.crv2.ReportSource = crSituacion
+        frmReportesViewerTotalesGenerales.crv2.ReportSource = crGeneral
         frmReportesViewerTotalesGenerales.WindowState = FormWindowState.Maximized
         frmReportesViewerTotalesGenerales.Text = Me.Text & " - " & Me.tc.TabPages.Item(Me.tc.SelectedIndex).Text
         ' Show is not modal, so the cursor is reset as soon as the viewer opens.

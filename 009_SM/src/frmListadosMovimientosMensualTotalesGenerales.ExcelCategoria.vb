@@ -21,7 +21,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             Exit Sub
         End If
 
-        Dim intCantidadColumnas As Integer
+        Dim intFilaCabecera As Integer
         Dim dtConceptos As New DataTable
         Dim dtResultado As New DataTable
         dtResultado.Columns.Add("ORDEN", GetType(Integer))
@@ -113,17 +113,17 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             oSheet.Cells(8, 1) = "CATEGORIA: " & CategoriasListViewItem.SubItems(1).Text & " - " & CategoriasListViewItem.SubItems(2).Text
             oSheet.Range(oSheet.Cells(8, 1), oSheet.Cells(8, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
             'CABECERA DE LA PLANILLA 
-            intCantidadColumnas = 9
+            intFilaCabecera = 9
 
             ' dtColumnasXLSX defines the columns in order: "leyenda" is the heading, "campo" the
             ' dtResultado column, "formato" the number format and "alineado" the alignment.
-            ' intCantidadColumnas holds the heading row here, 9, with data starting on row 10.
+            ' intFilaCabecera holds the heading row here, 9, with data starting on row 10.
             For col = 0 To dtColumnasXLSX.Rows.Count - 1
-                oSheet.Cells(intCantidadColumnas, col + 1) = dtColumnasXLSX.Rows(col).Item("leyenda")
+                oSheet.Cells(intFilaCabecera, col + 1) = dtColumnasXLSX.Rows(col).Item("leyenda")
             Next
 
             'CABECERA DE LA PLANILLA - SE SELECCIONA EL RANGO DE CELDAS
-            With oSheet.Range(oSheet.Cells(intCantidadColumnas, 1), oSheet.Cells(intCantidadColumnas, dtColumnasXLSX.Rows.Count))
+            With oSheet.Range(oSheet.Cells(intFilaCabecera, 1), oSheet.Cells(intFilaCabecera, dtColumnasXLSX.Rows.Count))
                 .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 'TIPO LINEA SUPERIOR
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
@@ -225,7 +225,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             'VOLCADO DE LOS DATOS
             For fila = 0 To dtResultado.Rows.Count - 1
                 For col = 0 To dtColumnasXLSX.Rows.Count - 1
-                    oSheet.Cells(intCantidadColumnas + 1 + fila, col + 1) = dtResultado.DefaultView(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
+                    oSheet.Cells(intFilaCabecera + 1 + fila, col + 1) = dtResultado.DefaultView(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
                 Next
             Next
 
@@ -235,7 +235,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                     ' An empty formato leaves the column in Excel's default format. With no data
                     ' rows the range runs from the heading down to the row below it, so the
                     ' heading cell gets the format too.
-                    oSheet.Range(oSheet.Cells(intCantidadColumnas + 1, col + 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, col + 1)).NumberFormat = dtColumnasXLSX.Rows(col).Item("formato").ToString
+                    oSheet.Range(oSheet.Cells(intFilaCabecera + 1, col + 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, col + 1)).NumberFormat = dtColumnasXLSX.Rows(col).Item("formato").ToString
                 End If
             Next
 
@@ -244,18 +244,18 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
                 If dtColumnasXLSX.Rows(col).Item("alineado").ToString = "DERECHA" Then
                     ' The range starts at the heading so it lines up with its numbers. Only the
                     ' exact text DERECHA right-aligns.
-                    oSheet.Range(oSheet.Cells(intCantidadColumnas, col + 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, col + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
+                    oSheet.Range(oSheet.Cells(intFilaCabecera, col + 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, col + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
                 End If
             Next
 
             'CERRADO DE LA PLANILLA - SE SELECCIONA EL RANGO DE CELDAS
-            With oSheet.Range(oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+            With oSheet.Range(oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
             End With
 
             ' REDWIDTH COLUMNAS
-            oSheet.Range(oSheet.Cells(intCantidadColumnas, 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
+            oSheet.Range(oSheet.Cells(intFilaCabecera, 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
 
         Next
 
@@ -282,15 +282,15 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         oSheet.Cells(7, 1) = "PERIODO: " & txtPeriodo.Text & " - " & oLIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) & " - " & oLIQUIDACIONES.SELECT_GRUPO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))
 
         'CABECERA DE LA PLANILLA 
-        intCantidadColumnas = 8
+        intFilaCabecera = 8
 
         ' This sheet has no category line, so its heading sits on row 8 instead of 9.
         For col = 0 To dtColumnasXLSX.Rows.Count - 1
-            oSheet.Cells(intCantidadColumnas, col + 1) = dtColumnasXLSX.Rows(col).Item("leyenda")
+            oSheet.Cells(intFilaCabecera, col + 1) = dtColumnasXLSX.Rows(col).Item("leyenda")
         Next
 
         'CABECERA DE LA PLANILLA - SE SELECCIONA EL RANGO DE CELDAS
-        With oSheet.Range(oSheet.Cells(intCantidadColumnas, 1), oSheet.Cells(intCantidadColumnas, dtColumnasXLSX.Rows.Count))
+        With oSheet.Range(oSheet.Cells(intFilaCabecera, 1), oSheet.Cells(intFilaCabecera, dtColumnasXLSX.Rows.Count))
             .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             'TIPO LINEA SUPERIOR
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
@@ -420,32 +420,32 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         'VOLCADO DE LOS DATOS
         For fila = 0 To dtResultado.Rows.Count - 1
             For col = 0 To dtColumnasXLSX.Rows.Count - 1
-                oSheet.Cells(intCantidadColumnas + 1 + fila, col + 1) = dtResultado.DefaultView(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
+                oSheet.Cells(intFilaCabecera + 1 + fila, col + 1) = dtResultado.DefaultView(fila).Item(dtColumnasXLSX.Rows(col).Item("campo").ToString)
             Next
         Next
 
         'FORMATO DE NUMEROS
         For col = 0 To dtColumnasXLSX.Rows.Count - 1
             If dtColumnasXLSX.Rows(col).Item("formato").ToString <> "" Then
-                oSheet.Range(oSheet.Cells(intCantidadColumnas + 1, col + 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, col + 1)).NumberFormat = dtColumnasXLSX.Rows(col).Item("formato").ToString
+                oSheet.Range(oSheet.Cells(intFilaCabecera + 1, col + 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, col + 1)).NumberFormat = dtColumnasXLSX.Rows(col).Item("formato").ToString
             End If
         Next
 
         'ALINEACION DE LOS DATOS 
         For col = 0 To dtColumnasXLSX.Rows.Count - 1
             If dtColumnasXLSX.Rows(col).Item("alineado").ToString = "DERECHA" Then
-                oSheet.Range(oSheet.Cells(intCantidadColumnas, col + 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, col + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
+                oSheet.Range(oSheet.Cells(intFilaCabecera, col + 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, col + 1)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignRight
             End If
         Next
 
         'CERRADO DE LA PLANILLA - SE SELECCIONA EL RANGO DE CELDAS
-        With oSheet.Range(oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+        With oSheet.Range(oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, dtColumnasXLSX.Rows.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
         End With
 
         ' REDWIDTH COLUMNAS
-        oSheet.Range(oSheet.Cells(intCantidadColumnas, 1), oSheet.Cells(intCantidadColumnas + dtResultado.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
+        oSheet.Range(oSheet.Cells(intFilaCabecera, 1), oSheet.Cells(intFilaCabecera + dtResultado.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
 
         Me.Cursor = Cursors.Default
 

@@ -43,7 +43,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
 
         ' After saving, this flag records whether the save succeeded. Only then is the file
         ' opened.
-        Dim PRIMER_VUELTA As Boolean = True
+        Dim ARCHIVO_GUARDADO As Boolean = True
         Dim ARCHIVO As String = ""
 
         '-----------------------------------------------------------------------------------------
@@ -450,10 +450,10 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
             ' A failed save shows the error and clears the flag. The completion message still
             ' appears, but the file is not opened.
             oBooK.SaveAs(ARCHIVO)
-            PRIMER_VUELTA = True
+            ARCHIVO_GUARDADO = True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            PRIMER_VUELTA = False
+            ARCHIVO_GUARDADO = False
         End Try
 
         Finally
@@ -471,7 +471,7 @@ Partial Public Class frmListadosMovimientosMensualTotalesGenerales
         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         '-----------------------------------------------------------------------------------------
 
-        If PRIMER_VUELTA Then AbrirArchivo(ARCHIVO)
+        If ARCHIVO_GUARDADO Then AbrirArchivo(ARCHIVO)
 
 
     End Sub

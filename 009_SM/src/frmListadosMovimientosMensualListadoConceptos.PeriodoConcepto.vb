@@ -60,9 +60,9 @@ Partial Public Class frmListadosMovimientosMensualListadoConceptos
                                             "WHERE ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & _
                                             " AND EXISTS (SELECT * FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = LIQUIDACIONES_RECIBOS.ANIO AND LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = LIQUIDACIONES_RECIBOS.MES AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = LIQUIDACIONES_RECIBOS.LIQUIDACION AND LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = LIQUIDACIONES_RECIBOS.LEGAJO AND LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO = @CODIGO)" & _
                                             " GROUP BY LIQUIDACION, LIQUIDACIONES_RECIBOS.CODIGO_AREA, AREAS.DESCRIPCION, LIQUIDACIONES_RECIBOS.CODIGO_PARTICION, AREAS_PARTICIONES.DESCRIPCION, NUMERO_PLANILLA ORDER BY LIQUIDACION, LIQUIDACIONES_RECIBOS.CODIGO_AREA, AREAS.DESCRIPCION, LIQUIDACIONES_RECIBOS.CODIGO_PARTICION, AREAS_PARTICIONES.DESCRIPCION, NUMERO_PLANILLA"
-                Using sqlcomAreas As New SqlDataAdapter(strSQLPer2, sqlconn)
-                    sqlcomAreas.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
-                    sqlcomAreas.Fill(dtPlanillas)
+                Using sqlcomPlanillas As New SqlDataAdapter(strSQLPer2, sqlconn)
+                    sqlcomPlanillas.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
+                    sqlcomPlanillas.Fill(dtPlanillas)
                 End Using
 
 

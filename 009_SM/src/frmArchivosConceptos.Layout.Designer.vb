@@ -1,6 +1,6 @@
 ' frmArchivosConceptos declares its controls in frmArchivosConceptos.designer.vb,
-' frmArchivosConceptos.2.designer.vb, frmArchivosConceptos.vb and frmArchivosConceptos.2.vb; this part
-' creates them and lays them out (InitializeComponent is called from Sub New in frmArchivosConceptos.2.vb).
+' frmArchivosConceptos.Controles.designer.vb, frmArchivosConceptos.vb and frmArchivosConceptos.Cargar.vb; this part
+' creates them and lays them out (InitializeComponent is called from Sub New in frmArchivosConceptos.Cargar.vb).
 ' The status label is named "proceso", the key the code looks it up by.
 Partial Class frmArchivosConceptos
     Inherits System.Windows.Forms.Form

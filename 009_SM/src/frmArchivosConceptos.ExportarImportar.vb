@@ -60,7 +60,7 @@ Partial Public Class frmArchivosConceptos
         Dim xml_texto As XmlText
 
         xml_concepto = xml_doc.CreateElement("CONCEPTO")
-        xml_concepto.SetAttribute("CODIGO", CType(txtCodigo.Text, String))
+        xml_concepto.SetAttribute("CODIGO", txtCodigo.Text)
 
         xml_campo = xml_doc.CreateElement("DESCRIPCION")
         xml_texto = xml_doc.CreateTextNode(txtDescripcion.Text)

@@ -47,7 +47,7 @@ Partial Public Class frmArchivosConceptos
             Exit Sub
         End If
 
-        If CShort(txtTipo.SelectedValue) <> 11 Then
+        If CShort(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_OTRO Then
             ' Only a DBNull selection triggers the prompt. Answering Yes saves the concept with no
             ' account. Type 11 skips this question entirely.
             If IsDBNull(txtCuenta.SelectedValue) Then
@@ -217,7 +217,7 @@ Partial Public Class frmArchivosConceptos
 
         ' SICOSS type 22 is a hard stop unless the concept type is 1, 2 or 4.
         If CShort(txtTipo_sicoss.SelectedValue) = 22 Then
-            If (CByte(txtTipo.SelectedValue) <> 1) And (CByte(txtTipo.SelectedValue) <> 2) And (CByte(txtTipo.SelectedValue) <> 4) Then
+            If (CByte(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_REMUNERATIVO) And (CByte(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_DESCUENTO) And (CByte(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_NO_REMUNERATIVO) Then
                 TabControl1.SelectedIndex = 4
                 MessageBox.Show("Tipo de remuneración SICOSS incompatible para este tipo de concepto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtTipo_sicoss.Focus()
@@ -228,7 +228,7 @@ Partial Public Class frmArchivosConceptos
         ' SICOSS type 0 with concept types 1 to 5 is only a warning. The user may override it; the
         ' default button is No.
         If CShort(txtTipo_sicoss.SelectedValue) = 0 Then
-            If (CByte(txtTipo.SelectedValue) = 1) Or (CByte(txtTipo.SelectedValue) = 2) Or (CByte(txtTipo.SelectedValue) = 3) Or (CByte(txtTipo.SelectedValue) = 4) Or (CByte(txtTipo.SelectedValue) = 5) Then
+            If (CByte(txtTipo.SelectedValue) = oCONCEPTOS.TIPO_REMUNERATIVO) Or (CByte(txtTipo.SelectedValue) = oCONCEPTOS.TIPO_DESCUENTO) Or (CByte(txtTipo.SelectedValue) = oCONCEPTOS.TIPO_SAC) Or (CByte(txtTipo.SelectedValue) = oCONCEPTOS.TIPO_NO_REMUNERATIVO) Or (CByte(txtTipo.SelectedValue) = oCONCEPTOS.TIPO_REDONDEO) Then
                 TabControl1.SelectedIndex = 4
                 If MessageBox.Show("Tipo de remuneración SICOSS incompatible para este tipo de concepto." & vbCrLf & vbCrLf & "Ignorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
                     txtTipo_sicoss.Focus()
@@ -252,7 +252,7 @@ Partial Public Class frmArchivosConceptos
         ' A judicial name or account is accepted only when the concept type is 7. Any other type
         ' is refused.
         If (txtNombre_judicial.Text <> "") Or (txtCuenta_judicial.Text <> "") Then
-            If (CByte(txtTipo.SelectedValue) <> 7) Then
+            If (CByte(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_RETENCION) Then
                 TabControl1.SelectedTab = TabPageDepositosJudiciales
                 Fenix_Mensajes_Pantalla.oMessageBox.MostrarError("Está indicando el número de cuenta y nombre de una retención judicial pero el concepto no es una retención.",
                                                                  "ARCHIVOS > CONCEPTOS > Grabar", "", Nothing)
@@ -323,7 +323,7 @@ Partial Public Class frmArchivosConceptos
         ' For every concept type except 8, 9 and 11, rounding is forced on and the user's checkbox
         ' is overridden. This must run before the insert or update, because both read
         ' chkRedondear_monto.Checked.
-        If (CShort(txtTipo.SelectedValue) <> 8) And (CShort(txtTipo.SelectedValue) <> 9) And (CShort(txtTipo.SelectedValue) <> 11) Then
+        If (CShort(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_CONTRIBUCION) And (CShort(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_PROVISION_SAC) And (CShort(txtTipo.SelectedValue) <> oCONCEPTOS.TIPO_OTRO) Then
             chkRedondear_monto.Checked = True
         End If
 

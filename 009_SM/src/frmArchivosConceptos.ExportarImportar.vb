@@ -279,9 +279,7 @@ Partial Public Class frmArchivosConceptos
         ' when the user types no extension.
         SaveFileDialog1.FileName = "CONCEPTO " & txtCodigo.Text & "_" & txtDescripcion.Text
         If SaveFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
-        Dim MiPath As String = SaveFileDialog1.FileName
-
-        Exporta(MiPath)
+        Exporta(SaveFileDialog1.FileName)
     End Sub
 
     ''' <summary>
@@ -424,9 +422,7 @@ Partial Public Class frmArchivosConceptos
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
-        Dim MiPath As String = OpenFileDialog1.FileName
-
-        Importa(MiPath)
+        Importa(OpenFileDialog1.FileName)
     End Sub
 
     ''' <summary>

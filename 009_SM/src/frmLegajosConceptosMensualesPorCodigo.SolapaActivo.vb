@@ -64,8 +64,7 @@ Partial Public Class frmLegajosConceptosMensualesPorCodigo
         End If
 
         ' The existence check below runs only after the code text parses as an Integer.
-        Dim codigoValido As Integer
-        If Not Integer.TryParse(Me.txtCodigo.Text, codigoValido) Then
+        If Not Integer.TryParse(Me.txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo.Focus()
             Return False

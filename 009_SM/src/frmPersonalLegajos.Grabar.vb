@@ -62,8 +62,8 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        ' Birth date is optional. An untouched mask skips the check, and 451 stores the default
-        ' Date value.
+        ' Birth date is optional. An untouched mask skips the check, and the save below stores the
+        ' default Date value.
         If txtNacimiento.Text <> "__/__/____" Then
             If Not IsDate(txtNacimiento.Text) Then
                 tbControl.SelectedIndex = 0
@@ -155,8 +155,8 @@ Partial Public Class frmPersonalLegajos
             End If
         End If
 
-        ' Hire date is required and has no empty-mask exception. It is converted with CDate at
-        ' 472.
+        ' Hire date is required and has no empty-mask exception. It is converted with CDate in
+        ' the save below.
         If Not IsDate(txtIngreso.Text) Then
             tbControl.SelectedIndex = 1
             MessageBox.Show("Fecha de ingreso inválida.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -164,7 +164,7 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        ' Exit date is optional. When no valid date is given, 474 stores the default Date value.
+        ' Exit date is optional. When no valid date is given, the save stores the default Date value.
         If txtEgreso.Text <> "  /  /" Then
             If Not IsDate(txtEgreso.Text) Then
                 tbControl.SelectedIndex = 0
@@ -181,7 +181,7 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        ' An empty accumulated seniority becomes "0", so Decimal.Parse at 481 does not fail. The
+        ' An empty accumulated seniority becomes "0", so Decimal.Parse in the save does not fail. The
         ' box also shows the value that was saved.
         If txtAntiguedad_acumulada.Text = "" Then
             txtAntiguedad_acumulada.Text = "0"
@@ -195,7 +195,7 @@ Partial Public Class frmPersonalLegajos
         End If
 
         ' The area code is the first two characters of the box. They are checked as numeric here
-        ' so that Short.Parse at 187 and 502 receives digits.
+        ' so that the Short.Parse calls below receive digits.
         If IsNumeric(Strings.Left(txtArea.Text, 2)) = 0 Then
             tbControl.SelectedIndex = 1
             MessageBox.Show("Código de área inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -231,7 +231,7 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        ' Situation date is optional in the same way, and is stored at 485.
+        ' Situation date is optional in the same way, and is stored in the save below.
         If txtFecha_situacion.Text <> "  /  /" Then
             If Not IsDate(txtFecha_situacion.Text) Then
                 MessageBox.Show("Fecha de situación incorrecta.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -241,7 +241,7 @@ Partial Public Class frmPersonalLegajos
         End If
 
         ' An empty description is taken to mean that the category code does not exist.
-        ' Integer.Parse of the code at 494 relies on this check having passed.
+        ' Integer.Parse of the code in the save relies on this check having passed.
         If txtDescripcion_categoria.Text = "" Then
             MessageBox.Show("Código de categoría inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbControl.SelectedIndex = 1
@@ -280,7 +280,7 @@ Partial Public Class frmPersonalLegajos
         End If
 
         ' Only regimes whose text starts with "1" or "6" are accepted. That first character is
-        ' what gets stored at 506.
+        ' what gets stored.
         If Strings.Left(txtDejos_regjub.Text, 1) <> "1" And Strings.Left(txtDejos_regjub.Text, 1) <> "6" Then
             tbControl.SelectedIndex = 3
             MessageBox.Show("Código de régimen de jubilación incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -323,7 +323,7 @@ Partial Public Class frmPersonalLegajos
             Exit Sub
         End If
 
-        ' An empty percentage becomes "0.00" before the numeric check and the parse at 528.
+        ' An empty percentage becomes "0.00" before the numeric check and the parse in the save.
         If txtSICOSS_porc_td.Text = "" Then
             txtSICOSS_porc_td.Text = Format(0, "0.00")
         End If
@@ -419,14 +419,14 @@ Partial Public Class frmPersonalLegajos
             End If
         End If
 
-        ' New records always start with SICOSS situation 1. This is written to the box before it
-        ' is read at 516.
+        ' New records always start with SICOSS situation 1. This is written to the box before the
+        ' save reads it.
         If LEGAJO = 0 Then
             txtSICOSS_Codigo_situacion.Text = 1
         End If
 
         ' Index 0 of the payment form list is not accepted. The stored value is the selected index
-        ' itself, at 531.
+        ' itself.
         If txtSICOSS_Forma_pago.SelectedIndex = 0 Then
             oMessageBox.MostrarError("Forma de pago invlálida.", "ARCHIVOS > PERSONAL > GRABAR")
             tbControl.SelectedTab = TabSICOSS2

@@ -156,8 +156,8 @@ Partial Public Class frmPersonalLegajos
             ' after it.
             If .cancelado = False Then
                 bAbortar = False
-                sMes_baja_ddjj = CStr(.txtMes_baja_ddjj.Text)
-                sComentarios_baja = CStr(.txtComentarios_baja.Text)
+                sMes_baja_ddjj = .txtMes_baja_ddjj.Text
+                sComentarios_baja = .txtComentarios_baja.Text
                 nTipos_baja = CInt(.txtTipos_baja.SelectedValue)
 
             Else

@@ -137,7 +137,7 @@ Partial Public Class frmPersonalLegajosHistorico
                     ' SelectedValue must convert to a Byte (0–255). A larger value throws
                     ' OverflowException.
                     CONDICION = CByte(Me.txtCondicion.SelectedValue)
-                    Dim aux As String = CStr(Me.txtFuncion.Text)
+                    Dim aux As String = Me.txtFuncion.Text
                     ANTIGUEDAD_ACUMULADA = Decimal.Parse(Me.txtAntiguedad_acumulada.Text)
                     SITUACION = CByte(Me.txtSituacion.SelectedValue)
                     If IsDate(Me.txtFecha_situacion.Text) = True Then

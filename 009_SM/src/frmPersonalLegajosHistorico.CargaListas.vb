@@ -208,10 +208,10 @@ Partial Public Class frmPersonalLegajosHistorico
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
 
-            Using cmClientes As SqlCommand = New SqlCommand("SELECT * FROM GRUPOS_LIQUIDACION WHERE DESCRIPCION <> 'NADIE' AND DESCRIPCION <> 'TODOS' ORDER BY DESCRIPCION", cn)
-                Dim ReaderClientes As SqlDataReader = cmClientes.ExecuteReader
-                While ReaderClientes.Read
-                    lbxGrupos.Items.Add(ReaderClientes("descripcion"))
+            Using cmGrupos As SqlCommand = New SqlCommand("SELECT * FROM GRUPOS_LIQUIDACION WHERE DESCRIPCION <> 'NADIE' AND DESCRIPCION <> 'TODOS' ORDER BY DESCRIPCION", cn)
+                Dim ReaderGrupos As SqlDataReader = cmGrupos.ExecuteReader
+                While ReaderGrupos.Read
+                    lbxGrupos.Items.Add(ReaderGrupos("descripcion"))
                 End While
             End Using
         End Using

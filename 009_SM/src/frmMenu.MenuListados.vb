@@ -525,7 +525,7 @@ Partial Public Class frmMenu
 
         Using oConeccion As New Data.SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConeccion.Open()
-            Using cmActualizaConcetpos As New SqlCommand("UPDATE CONCEPTOS SET SAC = 1 WHERE TIPO = " & 4, oConeccion)
+            Using cmActualizaConcetpos As New SqlCommand("UPDATE CONCEPTOS SET SAC = 1 WHERE TIPO = " & CStr(TipoConcepto.Noremunerativo4), oConeccion)
                 cmActualizaConcetpos.ExecuteNonQuery()
             End Using
         End Using
@@ -542,7 +542,7 @@ Partial Public Class frmMenu
 
         Using oConeccion As New Data.SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             oConeccion.Open()
-            Using cmActualizaConceto As New SqlCommand("UPDATE CONCEPTOS SET SAC = 0 WHERE TIPO = " & 4, oConeccion)
+            Using cmActualizaConceto As New SqlCommand("UPDATE CONCEPTOS SET SAC = 0 WHERE TIPO = " & CStr(TipoConcepto.Noremunerativo4), oConeccion)
                 cmActualizaConceto.ExecuteNonQuery()
             End Using
         End Using

@@ -173,28 +173,28 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
 
         txtTotal_recibos.Text = recibos.ToString
 
-        txtTotal_remunerativo.Text = Format(CDec(total_remunerativo), "#,###,##0.00")
-        txtTotal_sac.Text = Format(CDec(total_sac), "#,###,##0.00")
-        txtTotal_noremunerativo.Text = Format(CDec(total_noremunerativo), "#,###,##0.00")
-        txtTotal_apju.Text = Format(CDec(total_apju), "#,###,##0.00")
-        txtTotal_apos.Text = Format(CDec(total_apos), "#,###,##0.00")
-        txtTotal_apsf.Text = Format(CDec(total_apsf), "#,###,##0.00")
-        txtTotal_contju.Text = Format(CDec(total_contju), "#,###,##0.00")
-        txtTotal_contos.Text = Format(CDec(total_contos), "#,###,##0.00")
-        txtTotal_apadhsf.Text = Format(CDec(total_apadhsf), "#,###,##0.00")
-        txtTotal_apadhos.Text = Format(CDec(total_apadhos), "#,###,##0.00")
-        txtTotal_otap.Text = Format(CDec(total_otap), "#,###,##0.00")
+        txtTotal_remunerativo.Text = Format(total_remunerativo, "#,###,##0.00")
+        txtTotal_sac.Text = Format(total_sac, "#,###,##0.00")
+        txtTotal_noremunerativo.Text = Format(total_noremunerativo, "#,###,##0.00")
+        txtTotal_apju.Text = Format(total_apju, "#,###,##0.00")
+        txtTotal_apos.Text = Format(total_apos, "#,###,##0.00")
+        txtTotal_apsf.Text = Format(total_apsf, "#,###,##0.00")
+        txtTotal_contju.Text = Format(total_contju, "#,###,##0.00")
+        txtTotal_contos.Text = Format(total_contos, "#,###,##0.00")
+        txtTotal_apadhsf.Text = Format(total_apadhsf, "#,###,##0.00")
+        txtTotal_apadhos.Text = Format(total_apadhos, "#,###,##0.00")
+        txtTotal_otap.Text = Format(total_otap, "#,###,##0.00")
 
         ' Grand DDJJ total, built the same way as the per-row DDJJ column but from the running
         ' totals.
-        txtTotal_ddjj.Text = Format(CDec(total_apju +
-                                         total_apos +
-                                         total_apsf +
-                                         total_contju +
-                                         total_contos +
-                                         total_apadhsf +
-                                         total_apadhos +
-                                         total_otap), "###,###,##0.00")
+        txtTotal_ddjj.Text = Format(total_apju +
+                                    total_apos +
+                                    total_apsf +
+                                    total_contju +
+                                    total_contos +
+                                    total_apadhsf +
+                                    total_apadhos +
+                                    total_otap, "###,###,##0.00")
     End Sub
 
 #End Region

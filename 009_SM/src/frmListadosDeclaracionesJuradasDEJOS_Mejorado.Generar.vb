@@ -5,6 +5,7 @@ Imports System.Security
 Imports System.Data.SqlClient
 Imports BrimeLin
 Imports Sylania_Mensajes_Pantalla
+Imports Melrilia_Tipos_SM.mTipos
 
 Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
     Inherits System.Windows.Forms.Form
@@ -97,7 +98,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
         ' Code 0 means no concept is configured, and the type check is skipped. Any other code
         ' must have DEJOS type 2 or generation stops here.
         If DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO Then
-            If oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) <> 2 Then
+            If oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) <> TiposDejosEnum.NoRemunNoJerarquico Then
                 MessageBox.Show("El tipo Dejos del concepto " & CStr(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) & " indicado para acumular conceptos no es no remunerativo. Corrija este problema y reintente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If

@@ -187,7 +187,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_Mejorado
                             ' SUMA_DESCUENTO. It is stored negative and subtracted, so items of
                             ' 100 and 30 (tipo 2) give IMP values 100 and -30 and a remunerative
                             ' total of 70.
-                            If CByte(r_Conceptos.Item("tipo")) <> 2 Then
+                            If CByte(r_Conceptos.Item("tipo")) <> TiposConceptoENUM.DESCUENTO Then
                                 drow("IMP" & cantidad_conceptos) = CDec(r_Conceptos.Item("monto"))
                                 TotalRemunerativo = TotalRemunerativo + CDec(r_Conceptos.Item("monto"))
                             Else

@@ -3,6 +3,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Imports BrimeLin
 Imports BrimeLin.Module1
 Imports Sylania_Mensajes_Pantalla
+Imports Melrilia_Tipos_SM.mTipos
 
 ''' <summary>
 ''' The load, generate, spreadsheet and DEJOS buttons of this statement, as the improved DEJOS
@@ -92,7 +93,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         End If
 
         If DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO Then
-            If oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) <> 2 Then
+            If oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) <> TiposDejosEnum.ANR Then
                 MessageBox.Show("El tipo Dejos del concepto " & CStr(DEJOS_CODIGO_CONCEPTO_NO_REMUNERATIVO) & " indicado para acumular conceptos no es no remunerativo. Corrija este problema y reintente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If

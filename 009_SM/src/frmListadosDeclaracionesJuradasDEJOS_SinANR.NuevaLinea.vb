@@ -220,7 +220,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                             ' A concept classified R with TIPO 2 is stored negated and reduces the
                             ' base. This matches the control query, which subtracts TIPO 2
                             ' amounts.
-                            If CByte(DR2("tipo")) <> 2 Then
+                            If CByte(DR2("tipo")) <> TiposConceptoENUM.DESCUENTO Then
                                 FilaTXT("IMP" & numConcepto) = CDec(DR2("monto"))
                                 remunerativo += CDec(DR2("monto"))
                             Else

@@ -70,7 +70,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                     End Using
                     ' Runs on cn while dr is still open. SqlClient only allows this when the
                     ' connection enables multiple active result sets.
-                    Using cm_recibos As New SqlCommand("
+                    Using cm_sumas As New SqlCommand("
                SELECT 
                SUM(CASE WHEN CONCEPTOS.TIPO = 1 THEN MONTO WHEN CONCEPTOS.TIPO = 2 THEN MONTO * -1 ELSE 0 END) AS SUMA_REMUNERATIVO, 
                SUM(CASE WHEN CONCEPTOS.TIPO = 3 THEN MONTO ELSE 0 END) AS SUMA_SAC, 
@@ -88,10 +88,10 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
                ANIO = @ANIO AND 
                MES = @MES AND 
                LIQUIDACION = @LIQUIDACION", cn)
-                        cm_recibos.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
-                        cm_recibos.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
-                        cm_recibos.Parameters.AddWithValue("@LIQUIDACION", dr("liquidacion"))
-                        Dim dr_sumas As SqlDataReader = cm_recibos.ExecuteReader
+                        cm_sumas.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
+                        cm_sumas.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
+                        cm_sumas.Parameters.AddWithValue("@LIQUIDACION", dr("liquidacion"))
+                        Dim dr_sumas As SqlDataReader = cm_sumas.ExecuteReader
                         If dr_sumas.Read Then
                             lvi.SubItems.Add(Format(CDec(dr_sumas("suma_remunerativo")), "#,###,##0.00"))
                             lvi.SubItems.Add(Format(dr_sumas("suma_sac"), "#,###,##0.00"))

@@ -145,7 +145,7 @@ Partial Public Class frmListadosDeclaracionesJuradasDEJOS_SinANR
         txtTotal_apadhos.Text = Format(total_apadhos, "#,###,##0.00")
         txtTotal_otap.Text = Format(total_otap, "#,###,##0.00")
 
-        ' Grand total of the same eight contributions that column 115 adds up per row.
+        ' Grand total of the same eight contributions that the TOTAL IPS column adds up per row.
         txtTotal_ddjj.Text = Format(total_apju + total_apos + total_apsf + total_contju + total_contos + total_apadhsf + total_apadhos + total_otap, "###,###,##0.00")
 
     End Sub

@@ -276,8 +276,7 @@ Partial Public Class frmListadosMovimientosComparacionLiquidacion
 
     Private Sub cmdPadronImprimirAltas_Click(sender As Object, e As System.EventArgs) Handles cmdPadronImprimirAltas.Click
         ' Without print permission the handler returns before any report is built.
-        Dim allowed As Boolean = QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES")
-        If allowed = False Then Exit Sub
+        If QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES") = False Then Exit Sub
 
 
         Dim cReporte As New crComparacionLiquidacionAltaLegajos
@@ -303,8 +302,7 @@ Partial Public Class frmListadosMovimientosComparacionLiquidacion
     End Sub
 
     Private Sub cmdPadronImprimirBajas_Click(sender As Object, e As System.EventArgs) Handles cmdPadronImprimirBajas.Click
-        Dim allowed As Boolean = QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES")
-        If allowed = False Then Exit Sub
+        If QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES") = False Then Exit Sub
 
         Dim cReporte As New crComparacionLiquidacionBajaLegajos
         Dim strDescripcionLiquidacion As String = BrimeLin.oLIQUIDACIONES.SELECT_DESCRIPCION(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)
@@ -326,8 +324,7 @@ Partial Public Class frmListadosMovimientosComparacionLiquidacion
     End Sub
 
     Private Sub cmdPadronImprimirModificaciones_Click(sender As Object, e As System.EventArgs) Handles cmdPadronImprimirModificaciones.Click
-        Dim allowed As Boolean = QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES")
-        If allowed = False Then Exit Sub
+        If QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES") = False Then Exit Sub
 
         Dim cReporte As New crComparacionLiquidacionModificacionesLegajos
         Dim strDescripcionLiquidacion As String = BrimeLin.oLIQUIDACIONES.SELECT_DESCRIPCION(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)
@@ -349,8 +346,7 @@ Partial Public Class frmListadosMovimientosComparacionLiquidacion
     End Sub
 
     Private Sub cmdConceptosImprimirAltas_Click(sender As Object, e As System.EventArgs) Handles cmdConceptosImprimirAltas.Click
-        Dim allowed As Boolean = QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES")
-        If allowed = False Then Exit Sub
+        If QuaneVan.oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(BrimeLin.Module1.USUARIO, "SUELDOS", "LISTADOS", "COMPARACION DE LIQUIDACIONES") = False Then Exit Sub
 
         Dim cReporte As New crComparacionLiquidacionAltaConceptos
         Dim strDescripcionLiquidacion As String = BrimeLin.oLIQUIDACIONES.SELECT_DESCRIPCION(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)

@@ -1,4 +1,0 @@
-Partial Class frmLegajosConceptosMensualesPorLegajo
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmMenu
-    Inherits System.Windows.Forms.Form
-
-End Class

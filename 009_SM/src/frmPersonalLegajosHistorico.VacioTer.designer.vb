@@ -1,4 +1,0 @@
-Partial Class frmPersonalLegajosHistorico
-    Inherits System.Windows.Forms.Form
-
-End Class

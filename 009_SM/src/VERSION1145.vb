@@ -68,31 +68,31 @@ Module VERSION1145
                     )
         Next
 
-        Dim SINTES_0 As Decimal = 0
-        Dim SINTES_1 As Decimal = 76018.58D
-        Dim SINTES_2 As Decimal = 212852.03D
-        Dim SINTES_3 As Decimal = 395296.63D
-        Dim SINTES_4 As Decimal = 737380.26D
-        Dim SINTES_5 As Decimal = 2037298.04D
-        Dim SINTES_6 As Decimal = 3610882.72D
-        Dim SINTES_7 As Decimal = 6381760.09D
-        Dim SINTES_8 As Decimal = 11153826.67D
+        Dim MONTO_FIJO_0 As Decimal = 0
+        Dim MONTO_FIJO_1 As Decimal = 76018.58D
+        Dim MONTO_FIJO_2 As Decimal = 212852.03D
+        Dim MONTO_FIJO_3 As Decimal = 395296.63D
+        Dim MONTO_FIJO_4 As Decimal = 737380.26D
+        Dim MONTO_FIJO_5 As Decimal = 2037298.04D
+        Dim MONTO_FIJO_6 As Decimal = 3610882.72D
+        Dim MONTO_FIJO_7 As Decimal = 6381760.09D
+        Dim MONTO_FIJO_8 As Decimal = 11153826.67D
 
         ' Nine rows are written per month. Every amount is scaled by mes except bracket 9's
         ' 999999999, and the integer 5 to 35 stays the same each month.
         For mes As Integer = 1 To 12 Step 1
 
             ' In June, bracket 1's first amount is 126697.63916666666 * 6 = 760185.835. Its
-            ' SINTES_0 is 0, so the scaled value stays 0.
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 1, 126697.63916666666 * mes, SINTES_0, 5, 0)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 2, 253395.27833333332 * mes, SINTES_1 / 12 * mes, 9, 1520371.67D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 3, 380092.9175 * mes, SINTES_2 / 12 * mes, 12, 3040743.34D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 4, 570139.3766666666 * mes, SINTES_3 / 12 * mes, 15, 4561115.01D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 5, 1140278.7533333332 * mes, SINTES_4 / 12 * mes, 19, 6841672.52D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 6, 1710418.13 * mes, SINTES_5 / 12 * mes, 23, 13683345.04D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 7, 2565627.195 * mes, SINTES_6 / 12 * mes, 27, 20525017.56D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 8, 3848440.7933333335 * mes, SINTES_7 / 12 * mes, 31, 30787526.34D / 12 * mes)
-            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 9, 999999999, SINTES_8 / 12 * mes, 35, 46181289.52D / 12 * mes)
+            ' MONTO_FIJO_0 is 0, so the scaled value stays 0.
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 1, 126697.63916666666 * mes, MONTO_FIJO_0, 5, 0)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 2, 253395.27833333332 * mes, MONTO_FIJO_1 / 12 * mes, 9, 1520371.67D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 3, 380092.9175 * mes, MONTO_FIJO_2 / 12 * mes, 12, 3040743.34D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 4, 570139.3766666666 * mes, MONTO_FIJO_3 / 12 * mes, 15, 4561115.01D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 5, 1140278.7533333332 * mes, MONTO_FIJO_4 / 12 * mes, 19, 6841672.52D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 6, 1710418.13 * mes, MONTO_FIJO_5 / 12 * mes, 23, 13683345.04D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 7, 2565627.195 * mes, MONTO_FIJO_6 / 12 * mes, 27, 20525017.56D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 8, 3848440.7933333335 * mes, MONTO_FIJO_7 / 12 * mes, 31, 30787526.34D / 12 * mes)
+            BrimeLin.oGANANCIAS_ESCALA90.INSERT(trs, "2025/" & Format(mes, "00"), 9, 999999999, MONTO_FIJO_8 / 12 * mes, 35, 46181289.52D / 12 * mes)
 
         Next
 

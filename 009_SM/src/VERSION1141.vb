@@ -60,27 +60,27 @@ Module VERSION1141
         For MES As Integer = 1 To 12
             ' Each fixed amount equals the tax on the brackets below: month 1, bracket 2 is 100000
             ' × 5% = 5000.
-            Dim TOPE_DEDUCCION_PCT_1 As Decimal = 0
-            Dim TOPE_DEDUCCION_PCT_2 As Decimal = (60000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_3 As Decimal = (168000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_4 As Decimal = (312000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_5 As Decimal = (582000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_6 As Decimal = (1608000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_7 As Decimal = (2850000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_8 As Decimal = (5037000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_9 As Decimal = (8803500D / 12) * MES
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 1, 100000 * MES, TOPE_DEDUCCION_PCT_1, 5, 0)
+            Dim MONTO_FIJO_1 As Decimal = 0
+            Dim MONTO_FIJO_2 As Decimal = (60000D / 12) * MES
+            Dim MONTO_FIJO_3 As Decimal = (168000D / 12) * MES
+            Dim MONTO_FIJO_4 As Decimal = (312000D / 12) * MES
+            Dim MONTO_FIJO_5 As Decimal = (582000D / 12) * MES
+            Dim MONTO_FIJO_6 As Decimal = (1608000D / 12) * MES
+            Dim MONTO_FIJO_7 As Decimal = (2850000D / 12) * MES
+            Dim MONTO_FIJO_8 As Decimal = (5037000D / 12) * MES
+            Dim MONTO_FIJO_9 As Decimal = (8803500D / 12) * MES
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 1, 100000 * MES, MONTO_FIJO_1, 5, 0)
             ' The final argument is the lower limit, matching the upper limit of the bracket
             ' before it (month 2, bracket 3: 2400000 / 12 * 2 = 400000).
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 2, 200000 * MES, TOPE_DEDUCCION_PCT_2, 9, (1200000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 3, 300000 * MES, TOPE_DEDUCCION_PCT_3, 12, (2400000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 4, 450000 * MES, TOPE_DEDUCCION_PCT_4, 15, (3600000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 5, 900000 * MES, TOPE_DEDUCCION_PCT_5, 19, (5400000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 6, 1350000 * MES, TOPE_DEDUCCION_PCT_6, 23, (10800000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 7, 2025000 * MES, TOPE_DEDUCCION_PCT_7, 27, (16200000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 8, 3037500 * MES, TOPE_DEDUCCION_PCT_8, 31, (24300000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 2, 200000 * MES, MONTO_FIJO_2, 9, (1200000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 3, 300000 * MES, MONTO_FIJO_3, 12, (2400000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 4, 450000 * MES, MONTO_FIJO_4, 15, (3600000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 5, 900000 * MES, MONTO_FIJO_5, 19, (5400000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 6, 1350000 * MES, MONTO_FIJO_6, 23, (10800000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 7, 2025000 * MES, MONTO_FIJO_7, 27, (16200000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 8, 3037500 * MES, MONTO_FIJO_8, 31, (24300000D / 12) * MES)
             ' The upper limit 999999999 does not scale with MES, keeping the top bracket open.
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 9, 999999999, TOPE_DEDUCCION_PCT_9, 35, (36450000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 9, 999999999, MONTO_FIJO_9, 35, (36450000D / 12) * MES)
         Next
 
 

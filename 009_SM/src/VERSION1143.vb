@@ -61,27 +61,27 @@ Module VERSION1143
         For MES As Integer = 1 To 12
             ' Each fixed amount is the tax on all lower brackets: month 1, bracket 3 is 100000 ×
             ' 5% + 100000 × 9% = 14000.
-            Dim TOPE_DEDUCCION_PCT_1 As Decimal = 0
-            Dim TOPE_DEDUCCION_PCT_2 As Decimal = (60000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_3 As Decimal = (168000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_4 As Decimal = (312000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_5 As Decimal = (582000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_6 As Decimal = (1608000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_7 As Decimal = (2850000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_8 As Decimal = (5037000D / 12) * MES
-            Dim TOPE_DEDUCCION_PCT_9 As Decimal = (8803500D / 12) * MES
+            Dim MONTO_FIJO_1 As Decimal = 0
+            Dim MONTO_FIJO_2 As Decimal = (60000D / 12) * MES
+            Dim MONTO_FIJO_3 As Decimal = (168000D / 12) * MES
+            Dim MONTO_FIJO_4 As Decimal = (312000D / 12) * MES
+            Dim MONTO_FIJO_5 As Decimal = (582000D / 12) * MES
+            Dim MONTO_FIJO_6 As Decimal = (1608000D / 12) * MES
+            Dim MONTO_FIJO_7 As Decimal = (2850000D / 12) * MES
+            Dim MONTO_FIJO_8 As Decimal = (5037000D / 12) * MES
+            Dim MONTO_FIJO_9 As Decimal = (8803500D / 12) * MES
             ' The last argument is the bracket's lower limit, equal to the previous bracket's
             ' upper: month 1, bracket 2 gets 1200000 / 12 = 100000.
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 1, 100000 * MES, TOPE_DEDUCCION_PCT_1, 5, 0)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 2, 200000 * MES, TOPE_DEDUCCION_PCT_2, 9, (1200000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 3, 300000 * MES, TOPE_DEDUCCION_PCT_3, 12, (2400000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 4, 450000 * MES, TOPE_DEDUCCION_PCT_4, 15, (3600000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 5, 900000 * MES, TOPE_DEDUCCION_PCT_5, 19, (5400000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 6, 1350000 * MES, TOPE_DEDUCCION_PCT_6, 23, (10800000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 7, 2025000 * MES, TOPE_DEDUCCION_PCT_7, 27, (16200000D / 12) * MES)
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 8, 3037500 * MES, TOPE_DEDUCCION_PCT_8, 31, (24300000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 1, 100000 * MES, MONTO_FIJO_1, 5, 0)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 2, 200000 * MES, MONTO_FIJO_2, 9, (1200000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 3, 300000 * MES, MONTO_FIJO_3, 12, (2400000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 4, 450000 * MES, MONTO_FIJO_4, 15, (3600000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 5, 900000 * MES, MONTO_FIJO_5, 19, (5400000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 6, 1350000 * MES, MONTO_FIJO_6, 23, (10800000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 7, 2025000 * MES, MONTO_FIJO_7, 27, (16200000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 8, 3037500 * MES, MONTO_FIJO_8, 31, (24300000D / 12) * MES)
             ' 999999999 is not scaled by MES and leaves the top bracket open-ended.
-            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 9, 999999999, TOPE_DEDUCCION_PCT_9, 35, (36450000D / 12) * MES)
+            oGANANCIAS_ESCALA90.INSERT(trs, "2024/" & Format(MES, "00"), 9, 999999999, MONTO_FIJO_9, 35, (36450000D / 12) * MES)
         Next
 
 

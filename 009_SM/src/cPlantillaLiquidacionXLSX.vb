@@ -199,14 +199,14 @@ Public Class cPlantillaLiquidacionXLSX
         Dim xlSheet As Microsoft.Office.Interop.Excel.Worksheet
 
         Dim numWorkSheet As Integer = 0
-        Dim numFilaFila As Integer = 0
-        Dim numColumn As Integer = 0
+        Dim renglon As Integer = 0
+        Dim fila_titulos As Integer = 0
         Dim grupoActual As String = ""
 
         Dim totaliza_columnas As Boolean = False
         Dim totaliza_filas As Boolean = False
 
-        Dim render As Integer = 0
+        Dim nRegistro As Integer = 0
         Dim Rows() As DataRow
         Dim totalRegistros As Integer
 
@@ -244,22 +244,22 @@ Public Class cPlantillaLiquidacionXLSX
                 grupoActual = ""
             End If
         End If
-        GrabaXLSX_Titulos(anio, mes, liquidacion, xlSheet, dtDatosColumna, numColumn)
+        GrabaXLSX_Titulos(anio, mes, liquidacion, xlSheet, dtDatosColumna, fila_titulos)
 
         If totalRegistros > 0 Then
             For Each drowFila As DataRow In Rows
-                render = render + 1
+                nRegistro = nRegistro + 1
                 If Me.CampoGroupBy <> "" Then
                     If drowFila.Item("CAMPO_GROUP_BY").ToString() <> grupoActual Then
                         ' On a group change the finished sheet gets its totals and formatting
                         ' before the next sheet starts, because these steps work on the
                         ' current sheet and its row count.
-                        GrabarXLSX_CalcularTotalesColumna(xlSheet, dtDatosColumna, numColumn, numFilaFila, totaliza_columnas)
+                        GrabarXLSX_CalcularTotalesColumna(xlSheet, dtDatosColumna, fila_titulos, renglon, totaliza_columnas)
                         ' This runs after the column totals, so renglon already includes the
                         ' totals row, and the row total on that line adds the column totals
                         ' across.
-                        If Me.totales_fila Then GrabarXLSX_CalcularTotalesFila(xlSheet, dtDatosColumna, numColumn, numFilaFila, totaliza_filas)
-                        Me.GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, numColumn, numFilaFila, totaliza_columnas, totaliza_filas)
+                        If Me.totales_fila Then GrabarXLSX_CalcularTotalesFila(xlSheet, dtDatosColumna, fila_titulos, renglon, totaliza_filas)
+                        Me.GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, fila_titulos, renglon, totaliza_columnas, totaliza_filas)
                         numWorkSheet = numWorkSheet + 1
                         ' Sheets created by Workbooks.Add are reused first; a new sheet is
                         ' added only after the last existing one. Default sheets left unused
@@ -267,22 +267,22 @@ Public Class cPlantillaLiquidacionXLSX
                         If numWorkSheet > xlWorkBook.Worksheets.Count Then xlWorkBook.Worksheets.Add(, xlWorkBook.Worksheets.Item(numWorkSheet - 1)) ' introduce una hoja nueva despues de la hoja activa
                         xlSheet = xlWorkBook.Worksheets.Item(numWorkSheet)
                         xlSheet.Name = drowFila.Item("CAMPO_GROUP_BY").ToString()
-                        GrabaXLSX_Titulos(anio, mes, liquidacion, xlSheet, dtDatosColumna, numColumn)
+                        GrabaXLSX_Titulos(anio, mes, liquidacion, xlSheet, dtDatosColumna, fila_titulos)
                         grupoActual = drowFila.Item("CAMPO_GROUP_BY").ToString()
                         ' The row count restarts on each sheet, so interleaved shading and
                         ' totals are per group.
-                        numFilaFila = 0
+                        renglon = 0
                     End If
                 End If
-                numFilaFila = numFilaFila + 1
+                renglon = renglon + 1
                 For i As Integer = 0 To dtDatosColumna.Rows.Count - 1
                     ' Sheet column i+1 shows the dtOutput column named by dtDatosColumna row
                     ' i. The order of dtDatosColumna, not of dtOutput, sets the sheet columns.
-                    xlSheet.Cells(numColumn + numFilaFila, i + 1) = drowFila.Item(dtDatosColumna.Rows(i).Item("campo").ToString())
+                    xlSheet.Cells(fila_titulos + renglon, i + 1) = drowFila.Item(dtDatosColumna.Rows(i).Item("campo").ToString())
                 Next
                 ' The odd data rows of each sheet (1st, 3rd, ...) are shaded.
-                If Me.sombrear_intercalado AndAlso numFilaFila Mod 2 <> 0 Then
-                    With xlSheet.Range(xlSheet.Cells(numColumn + numFilaFila, 1), xlSheet.Cells(numColumn + numFilaFila, dtDatosColumna.Rows.Count)).Interior
+                If Me.sombrear_intercalado AndAlso renglon Mod 2 <> 0 Then
+                    With xlSheet.Range(xlSheet.Cells(fila_titulos + renglon, 1), xlSheet.Cells(fila_titulos + renglon, dtDatosColumna.Rows.Count)).Interior
                         .Pattern = Microsoft.Office.Interop.Excel.Constants.xlBoth
                         .PatternColorIndex = Microsoft.Office.Interop.Excel.Constants.xlAutomatic
                         .ThemeColor = Microsoft.Office.Interop.Excel.XlThemeColor.xlThemeColorDark1
@@ -290,17 +290,17 @@ Public Class cPlantillaLiquidacionXLSX
                         .PatternTintAndShade = 0
                     End With
                 End If
-                ' render counts rows across all sheets, so it runs from 1 up to
+                ' nRegistro counts rows across all sheets, so it runs from 1 up to
                 ' totalRegistros.
-                RaiseEvent Progreso(render, totalRegistros)
+                RaiseEvent Progreso(nRegistro, totalRegistros)
             Next
-            GrabarXLSX_CalcularTotalesColumna(xlSheet, dtDatosColumna, numColumn, numFilaFila, totaliza_columnas)
-            If Me.totales_fila Then GrabarXLSX_CalcularTotalesFila(xlSheet, dtDatosColumna, numColumn, numFilaFila, totaliza_filas)
+            GrabarXLSX_CalcularTotalesColumna(xlSheet, dtDatosColumna, fila_titulos, renglon, totaliza_columnas)
+            If Me.totales_fila Then GrabarXLSX_CalcularTotalesFila(xlSheet, dtDatosColumna, fila_titulos, renglon, totaliza_filas)
         End If
 
         ' Formats the last sheet, or the only one. With no rows, renglon is 0: only titles and
         ' headers are formatted and the sheet keeps its default name.
-        Me.GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, numColumn, numFilaFila, totaliza_columnas, totaliza_filas)
+        Me.GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, fila_titulos, renglon, totaliza_columnas, totaliza_filas)
 
         Try
             xlWorkBook.SaveAs(RutaArchivo)

@@ -807,7 +807,7 @@ Public Class cPlantillaLiquidacionXLSX
                 ' 4, index 1, k 2 and the text "=SUM(RC[-2]:RC[-1])", which covers the two
                 ' cells just left of this one. It counts dtOutput positions, so the sheet must
                 ' show those same columns directly to its left, in the same order.
-                drowOutput(1) = "=SUM(RC[-" + CType((dtOutput.Columns.Count - columnas_hacia_olvidar - 1), String).ToString.Trim + "]:RC[-1])"
+                drowOutput(1) = "=SUM(RC[-" + CType((dtOutput.Columns.Count - columnas_hacia_olvidar - 1), String).Trim + "]:RC[-1])"
             Next
         End If
 
@@ -1289,10 +1289,10 @@ Public Class cPlantillaLiquidacionXLSX
 
         plantilla_xml = DocX.SelectSingleNode("PLANTILLA_XLSX")
         ' The VERSION node is read but not used.
-        Valor = CType(plantilla_xml.ChildNodes.Item(0).InnerText, String) ' Este getNode de la version se debe ignorar
-        Me.titulo1 = CType(plantilla_xml.ChildNodes.Item(1).InnerText, String)
-        Me.titulo2 = CType(plantilla_xml.ChildNodes.Item(2).InnerText, String)
-        Me.titulo3 = CType(plantilla_xml.ChildNodes.Item(3).InnerText, String)
+        Valor = plantilla_xml.ChildNodes.Item(0).InnerText ' Este getNode de la version se debe ignorar
+        Me.titulo1 = plantilla_xml.ChildNodes.Item(1).InnerText
+        Me.titulo2 = plantilla_xml.ChildNodes.Item(2).InnerText
+        Me.titulo3 = plantilla_xml.ChildNodes.Item(3).InnerText
 
         Me.orientacion = Int16.Parse(plantilla_xml.ChildNodes.Item(4).InnerText)
         Me.tamano_papel = Int16.Parse(plantilla_xml.ChildNodes.Item(5).InnerText)
@@ -1305,7 +1305,7 @@ Public Class cPlantillaLiquidacionXLSX
         Me.ajustar_ancho = Int16.Parse(plantilla_xml.ChildNodes.Item(8).InnerText)
         Me.ajustar_largo = Int16.Parse(plantilla_xml.ChildNodes.Item(9).InnerText)
 
-        Me.fuente = CType(plantilla_xml.ChildNodes.Item(10).InnerText, String)
+        Me.fuente = plantilla_xml.ChildNodes.Item(10).InnerText
         ' Decimal.Parse and the ToString used when saving both follow the current culture. A
         ' fractional size is therefore read back correctly only under the same decimal
         ' separator.
@@ -1320,10 +1320,10 @@ Public Class cPlantillaLiquidacionXLSX
         Me.separar_columnas_lineas = Boolean.Parse(plantilla_xml.ChildNodes.Item(15).InnerText)
         Me.separar_filas_lineas = Boolean.Parse(plantilla_xml.ChildNodes.Item(16).InnerText)
 
-        Me.CampoOrderBy = CType(plantilla_xml.ChildNodes.Item(17).InnerText, String)
-        Me.CampoGroupBy = CType(plantilla_xml.ChildNodes.Item(18).InnerText, String)
+        Me.CampoOrderBy = plantilla_xml.ChildNodes.Item(17).InnerText
+        Me.CampoGroupBy = plantilla_xml.ChildNodes.Item(18).InnerText
 
-        Me.filtro = CType(plantilla_xml.ChildNodes.Item(19).InnerText, String)
+        Me.filtro = plantilla_xml.ChildNodes.Item(19).InnerText
 
         Me.totales_fila = Boolean.Parse(plantilla_xml.ChildNodes.Item(20).InnerText)
 
@@ -1333,13 +1333,13 @@ Public Class cPlantillaLiquidacionXLSX
 
         For i As Integer = 0 To columnas_xml.ChildNodes.Count - 1
             Dim drowColumnas As DataRow = Me.dtColumnas.NewRow
-            drowColumnas.Item("campo") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(0).InnerText, String)
-            drowColumnas.Item("leyenda") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(1).InnerText, String)
-            drowColumnas.Item("tipo") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(2).InnerText, String)
-            drowColumnas.Item("totaliza") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(3).InnerText, String)
+            drowColumnas.Item("campo") = columnas_xml.ChildNodes.Item(i).ChildNodes.Item(0).InnerText
+            drowColumnas.Item("leyenda") = columnas_xml.ChildNodes.Item(i).ChildNodes.Item(1).InnerText
+            drowColumnas.Item("tipo") = columnas_xml.ChildNodes.Item(i).ChildNodes.Item(2).InnerText
+            drowColumnas.Item("totaliza") = columnas_xml.ChildNodes.Item(i).ChildNodes.Item(3).InnerText
             ' The concept flags are attributes of the CAMPO element and are read only for
             ' TIPO_CONCEPTO rows; other rows keep DBNull in those columns.
-            If CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(2).InnerText, String) = "TIPO_CONCEPTO" Then
+            If columnas_xml.ChildNodes.Item(i).ChildNodes.Item(2).InnerText = "TIPO_CONCEPTO" Then
                 drowColumnas.Item("monto") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(0).Attributes("MONTO").InnerText, Boolean)
                 drowColumnas.Item("importe") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(0).Attributes("IMPORTE").InnerText, Boolean)
                 drowColumnas.Item("porcentaje") = CType(columnas_xml.ChildNodes.Item(i).ChildNodes.Item(0).Attributes("PORCENTAJE").InnerText, Boolean)

@@ -159,9 +159,7 @@ Public Class cPlantillaSumarizadoXLSX
             Dim dtColumn As DataTable = Nothing
             ' The tipo value chooses the builder. An unrecognized tipo leaves dtColumn Nothing and
             ' adds no dtDatosColumna row, so that template column does not appear in the sheet.
-            Dim campo As String = row("tipo").ToString
-
-            Select Case campo
+            Select Case row("tipo").ToString
                 Case "CAMPO_LEGAJO"
                     dtColumn = DataTableCampoLegajo(row, desde, hasta, dtDatosColumna)
                 Case "MONTO_CONCEPTO"

@@ -1028,20 +1028,21 @@ Public Class cPlantillaSumarizadoXLSX
         ' column of any other type, never reaching CLAVE at index 0. Decimal, Integer or String
         ' columns end the run, so only Double amounts are summed, and only columns from earlier
         ' template rows are seen.
-        Dim uu As Integer = dtOutput.Columns.Count - 1
-        While uu > 0
-            If dtOutput.Columns(uu).DataType.Name <> GetType(Double).Name Then Exit While
-            uu -= 1
+        Dim columnas_hacia_olvidar As Integer = dtOutput.Columns.Count - 1
+        While columnas_hacia_olvidar > 0
+            If dtOutput.Columns(columnas_hacia_olvidar).DataType.Name <> GetType(Double).Name Then Exit While
+            columnas_hacia_olvidar -= 1
         End While
 
-        If uu <= dtOutput.Columns.Count Then
+        If columnas_hacia_olvidar <= dtOutput.Columns.Count Then
 
             dtColumna.Columns.Add(New DataColumn(drow("campo").ToString, GetType(String)))
             For Each rowx As DataRow In dtColumna.Rows
                 ' The formula sums that many cells just to the left of the cell it lands in.
                 ' Example: CLAVE, NOMBRE and three Double columns give Count 5; the scan stops at
-                ' NOMBRE (uu 1), so 5 - 1 - 1 = 3 and every employee row gets =SUM(RC[-3]:RC[-1]).
-                rowx(1) = "=SUM(RC[-" & CStr(dtOutput.Columns.Count - uu - 1).ToString.Trim & "]:RC[-1])"
+                ' NOMBRE (columnas_hacia_olvidar 1), so 5 - 1 - 1 = 3 and every employee row gets
+                ' =SUM(RC[-3]:RC[-1]).
+                rowx(1) = "=SUM(RC[-" & CStr(dtOutput.Columns.Count - columnas_hacia_olvidar - 1).ToString.Trim & "]:RC[-1])"
             Next
 
         End If

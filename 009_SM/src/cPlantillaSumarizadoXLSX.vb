@@ -1042,7 +1042,7 @@ Public Class cPlantillaSumarizadoXLSX
                 ' Example: CLAVE, NOMBRE and three Double columns give Count 5; the scan stops at
                 ' NOMBRE (columnas_hacia_olvidar 1), so 5 - 1 - 1 = 3 and every employee row gets
                 ' =SUM(RC[-3]:RC[-1]).
-                rowx(1) = "=SUM(RC[-" & CStr(dtOutput.Columns.Count - columnas_hacia_olvidar - 1).ToString.Trim & "]:RC[-1])"
+                rowx(1) = "=SUM(RC[-" & CStr(dtOutput.Columns.Count - columnas_hacia_olvidar - 1).Trim & "]:RC[-1])"
             Next
 
         End If

@@ -22,7 +22,7 @@ Public Class frmArchivosGananciasDeduccionesTopesAnual2
             Using ConexionSQLServer As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 ConexionSQLServer.Open()
                 Using Cmd_BuscarRegistro As SqlCommand = New SqlCommand("SELECT * FROM GANANCIAS_TOPES_ANUALES WHERE EJERCICIO = @ejercicio", ConexionSQLServer)
-                    Cmd_BuscarRegistro.Parameters.AddWithValue("@ejercicio", parametro_ejercicio.ToString())
+                    Cmd_BuscarRegistro.Parameters.AddWithValue("@ejercicio", parametro_ejercicio)
                     Using Registro As SqlDataReader = Cmd_BuscarRegistro.ExecuteReader
                         Registro.Read()
                         txtEjercicio.Text = Registro("ejercicio").ToString()

@@ -63,10 +63,9 @@ Public Class frmArchivosListas_cr
             appsDataTable.DefaultView.Sort = "CODIGO"
             dg.DataSource = appsDataTable.DefaultView
             If codigo_actual <> 0 Then
-                Dim codigo_int As Integer = appsDataTable.DefaultView.Find(codigo_actual)
                 ' Setting CurrentCell fires CurrentCellChanged, which sets codigo back and reloads
                 ' the text boxes for this row.
-                dg.CurrentCell = dg.Rows(codigo_int).Cells(0)
+                dg.CurrentCell = dg.Rows(appsDataTable.DefaultView.Find(codigo_actual)).Cells(0)
             End If
         End Using
     End Sub

@@ -249,9 +249,9 @@ Public Class frmArchivosParametros
                 Exit Sub
             End If
 
-            ' A Dejos type of 2 is the one the message calls NO REMUNERATIVO. Any other type
-            ' rejects the code.
-            If (txtDejos_codigo_conepto_no_remunerativos.Text <> "" AndAlso oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(Integer.Parse(txtDejos_codigo_conepto_no_remunerativos.Text)) <> 2) Then
+            ' No_Remunerativo_Dejos is the Dejos type the message calls NO REMUNERATIVO. Any other
+            ' type rejects the code.
+            If (txtDejos_codigo_conepto_no_remunerativos.Text <> "" AndAlso oCONCEPTOS.SELECT_CONCEPTOS_TIPO_DEJOS(Integer.Parse(txtDejos_codigo_conepto_no_remunerativos.Text)) <> TiposDejosEnum.No_Remunerativo_Dejos) Then
                 TabControl1.SelectedIndex = 5
                 MessageBox.Show("El tipo Dejos del concepto debe ser NO REMUNERATIVO.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtDejos_codigo_conepto_no_remunerativos.Focus()

@@ -281,103 +281,103 @@ Public Class frmArchivosParametros
                 ' The statement has no WHERE clause, so it writes every row of PARAMETROS. The
                 ' load reads only the first row returned, so the table is meant to hold a single
                 ' row.
-                Using parameters As New SqlClient.SqlCommand("UPDATE PARAMETROS SET JEFE_PERSONAL = @JEFE_PERSONAL, DEPENDENCIA_AFIP = @DEPENDENCIA_AFIP, ANIO_LECTIVO = @ANIO_LECTIVO, CONSTANCIA_FINALIZACION = @CONSTANCIA_FINALIZACION, EDAD_HIJO_SE = @EDAD_HIJO_SE, EDAD_HIJO_CE = @EDAD_HIJO_CE, EDAD_ESCOLARIDAD_INFERIOR = @EDAD_ESCOLARIDAD_INFERIOR, EDAD_ESCOLARIDAD_SUPERIOR = @EDAD_ESCOLARIDAD_SUPERIOR, ARTFFE = @ARTFFE, ARTFIJO = @ARTFIJO, ARTPORCENTAJE = @ARTPORCENTAJE, SCVO = @SCVO, TIPO_EMPLEADOR = @TIPO_EMPLEADOR, DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL = @DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL, DEFAULT_SICOSS_CODIGO_ACTIVIDAD = @DEFAULT_SICOSS_CODIGO_ACTIVIDAD, DEFAULT_SICOSS_CODIGO_CONTRATACION = @DEFAULT_SICOSS_CODIGO_CONTRATACION, DEFAULT_SICOSS_LOCALIDAD = @DEFAULT_SICOSS_LOCALIDAD, DEFAULT_SICOSS_CODIGO_CONDICION = @DEFAULT_SICOSS_CODIGO_CONDICION, DEFAULT_SICOSS_CODIGO_SINIESTRADO = @DEFAULT_SICOSS_CODIGO_SINIESTRADO, DEFAULT_SICOSS_TRABAJADOR_CONVENCIONADO = @DEFAULT_SICOSS_TRABAJADOR_CONVENCIONADO, DEFAULT_SICOSS_SEGURO_VIDA = @DEFAULT_SICOSS_SEGURO_VIDA, FORMATO_RECIBO = @FORMATO_RECIBO, DEJOS_CONCEPTO_NO_REMUNERATIVO = @DEJOS_CONCEPTO_NO_REMUNERATIVO, CODIGO_DEPENDENCIA_NACION_SEGUROS = @CODIGO_DEPENDENCIA_NACION_SEGUROS, FTP_URL = @FTP_URL, FTP_USUARIO = @FTP_USUARIO, FTP_PASSWORD = @FTP_PASSWORD, FTP_FOLDER = @FTP_FOLDER, GANANCIAS_CALCULAR = @GANANCIAS_CALCULAR, MAX_NETO = @MAX_NETO, NUMERO_MUNICIPIO = @NUMERO_MUNICIPIO", cnn)
+                Using cmm As New SqlClient.SqlCommand("UPDATE PARAMETROS SET JEFE_PERSONAL = @JEFE_PERSONAL, DEPENDENCIA_AFIP = @DEPENDENCIA_AFIP, ANIO_LECTIVO = @ANIO_LECTIVO, CONSTANCIA_FINALIZACION = @CONSTANCIA_FINALIZACION, EDAD_HIJO_SE = @EDAD_HIJO_SE, EDAD_HIJO_CE = @EDAD_HIJO_CE, EDAD_ESCOLARIDAD_INFERIOR = @EDAD_ESCOLARIDAD_INFERIOR, EDAD_ESCOLARIDAD_SUPERIOR = @EDAD_ESCOLARIDAD_SUPERIOR, ARTFFE = @ARTFFE, ARTFIJO = @ARTFIJO, ARTPORCENTAJE = @ARTPORCENTAJE, SCVO = @SCVO, TIPO_EMPLEADOR = @TIPO_EMPLEADOR, DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL = @DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL, DEFAULT_SICOSS_CODIGO_ACTIVIDAD = @DEFAULT_SICOSS_CODIGO_ACTIVIDAD, DEFAULT_SICOSS_CODIGO_CONTRATACION = @DEFAULT_SICOSS_CODIGO_CONTRATACION, DEFAULT_SICOSS_LOCALIDAD = @DEFAULT_SICOSS_LOCALIDAD, DEFAULT_SICOSS_CODIGO_CONDICION = @DEFAULT_SICOSS_CODIGO_CONDICION, DEFAULT_SICOSS_CODIGO_SINIESTRADO = @DEFAULT_SICOSS_CODIGO_SINIESTRADO, DEFAULT_SICOSS_TRABAJADOR_CONVENCIONADO = @DEFAULT_SICOSS_TRABAJADOR_CONVENCIONADO, DEFAULT_SICOSS_SEGURO_VIDA = @DEFAULT_SICOSS_SEGURO_VIDA, FORMATO_RECIBO = @FORMATO_RECIBO, DEJOS_CONCEPTO_NO_REMUNERATIVO = @DEJOS_CONCEPTO_NO_REMUNERATIVO, CODIGO_DEPENDENCIA_NACION_SEGUROS = @CODIGO_DEPENDENCIA_NACION_SEGUROS, FTP_URL = @FTP_URL, FTP_USUARIO = @FTP_USUARIO, FTP_PASSWORD = @FTP_PASSWORD, FTP_FOLDER = @FTP_FOLDER, GANANCIAS_CALCULAR = @GANANCIAS_CALCULAR, MAX_NETO = @MAX_NETO, NUMERO_MUNICIPIO = @NUMERO_MUNICIPIO", cnn)
 
-                    parameters.Parameters.AddWithValue("@JEFE_PERSONAL", txtJefe_personal.Text)
-                    parameters.Parameters.AddWithValue("@DEPENDENCIA_AFIP", txtDependencia_afip.Text)
+                    cmm.Parameters.AddWithValue("@JEFE_PERSONAL", txtJefe_personal.Text)
+                    cmm.Parameters.AddWithValue("@DEPENDENCIA_AFIP", txtDependencia_afip.Text)
                     ' CShort throws OverflowException for values that pass IsNumeric but fall
                     ' outside -32768..32767. There is no handler here, so the click ends before
                     ' the UPDATE runs. Decimals are rounded to even, for example "2.5" gives 2 and
                     ' "3.5" gives 4.
-                    parameters.Parameters.AddWithValue("@ANIO_LECTIVO", CShort(txtAnio_lectivo.Text))
-                    parameters.Parameters.AddWithValue("@CONSTANCIA_FINALIZACION", chkConstancia_finalizacion.Checked)
-                    parameters.Parameters.AddWithValue("@EDAD_HIJO_SE", CShort(txtEdad_hijos_sin_escolaridad.Text))
-                    parameters.Parameters.AddWithValue("@EDAD_HIJO_CE", CShort(txtEdad_hijos_con_escolaridad.Text))
-                    parameters.Parameters.AddWithValue("@EDAD_ESCOLARIDAD_INFERIOR", CShort(txtEdad_escolaridad_inferior.Text))
-                    parameters.Parameters.AddWithValue("@EDAD_ESCOLARIDAD_SUPERIOR", CShort(txtEdad_escolaridad_superior.Text))
-                    parameters.Parameters.AddWithValue("@ARTFFE", CDec(txtARTFFE.Text))
-                    parameters.Parameters.AddWithValue("@ARTFIJO", CDec(txtARTFIJO.Text))
-                    parameters.Parameters.AddWithValue("@ARTPORCENTAJE", CDec(txtARTPORCENTAJE.Text))
-                    parameters.Parameters.AddWithValue("@SCVO", CDec(txtSCVO.Text))
-                    parameters.Parameters.AddWithValue("@TIPO_EMPLEADOR", tipo_empleador)
+                    cmm.Parameters.AddWithValue("@ANIO_LECTIVO", CShort(txtAnio_lectivo.Text))
+                    cmm.Parameters.AddWithValue("@CONSTANCIA_FINALIZACION", chkConstancia_finalizacion.Checked)
+                    cmm.Parameters.AddWithValue("@EDAD_HIJO_SE", CShort(txtEdad_hijos_sin_escolaridad.Text))
+                    cmm.Parameters.AddWithValue("@EDAD_HIJO_CE", CShort(txtEdad_hijos_con_escolaridad.Text))
+                    cmm.Parameters.AddWithValue("@EDAD_ESCOLARIDAD_INFERIOR", CShort(txtEdad_escolaridad_inferior.Text))
+                    cmm.Parameters.AddWithValue("@EDAD_ESCOLARIDAD_SUPERIOR", CShort(txtEdad_escolaridad_superior.Text))
+                    cmm.Parameters.AddWithValue("@ARTFFE", CDec(txtARTFFE.Text))
+                    cmm.Parameters.AddWithValue("@ARTFIJO", CDec(txtARTFIJO.Text))
+                    cmm.Parameters.AddWithValue("@ARTPORCENTAJE", CDec(txtARTPORCENTAJE.Text))
+                    cmm.Parameters.AddWithValue("@SCVO", CDec(txtSCVO.Text))
+                    cmm.Parameters.AddWithValue("@TIPO_EMPLEADOR", tipo_empleador)
 
                     If (txtDEFAULT_SICOSS_Codigo_os.Text <> "") Then
                         ' This code is parsed as Integer, while the other SICOSS codes use Short.
                         ' The box allows up to 6 digits, so 999999 still fits here but would not
                         ' fit in a Short.
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL", Integer.Parse(txtDEFAULT_SICOSS_Codigo_os.Text))
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL", Integer.Parse(txtDEFAULT_SICOSS_Codigo_os.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL", DBNull.Value)
                     End If
 
                     If (txtDEFAULT_SICOSS_Codigo_actividad.Text <> "") Then
                         ' Short.Parse throws above 32767, because the earlier check only ensured
                         ' the text was numeric.
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_ACTIVIDAD", Short.Parse(txtDEFAULT_SICOSS_Codigo_actividad.Text))
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_ACTIVIDAD", Short.Parse(txtDEFAULT_SICOSS_Codigo_actividad.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_ACTIVIDAD", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_ACTIVIDAD", DBNull.Value)
                     End If
 
                     If (txtDEFAULT_SICOSS_codigo_contratacion.Text <> "") Then
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONTRATACION", Short.Parse(txtDEFAULT_SICOSS_codigo_contratacion.Text))
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONTRATACION", Short.Parse(txtDEFAULT_SICOSS_codigo_contratacion.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONTRATACION", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONTRATACION", DBNull.Value)
                     End If
 
                     ' Unlike the codes, an empty locality is saved as an empty string, not as
                     ' NULL.
-                    parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_LOCALIDAD", txtDEFAULT_SICOSS_Localidad.Text)
+                    cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_LOCALIDAD", txtDEFAULT_SICOSS_Localidad.Text)
 
                     If (txtDEFAULT_SICOSS_Codigo_condicion.Text <> "") Then
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONDICION", Short.Parse(txtDEFAULT_SICOSS_Codigo_condicion.Text))
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONDICION", Short.Parse(txtDEFAULT_SICOSS_Codigo_condicion.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONDICION", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_CONDICION", DBNull.Value)
                     End If
 
                     If (txtDEFAULT_SICOSS_Codigo_siniestrado.Text <> "") Then
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_SINIESTRADO", Short.Parse(txtDEFAULT_SICOSS_Codigo_siniestrado.Text))
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_SINIESTRADO", Short.Parse(txtDEFAULT_SICOSS_Codigo_siniestrado.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_SINIESTRADO", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_CODIGO_SINIESTRADO", DBNull.Value)
                     End If
 
-                    parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_TRABAJADOR_CONVENCIONADO", chkDEFAULT_SICOSS_Trabajador_convencionado.Checked)
+                    cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_TRABAJADOR_CONVENCIONADO", chkDEFAULT_SICOSS_Trabajador_convencionado.Checked)
 
-                    parameters.Parameters.AddWithValue("@DEFAULT_SICOSS_SEGURO_VIDA", chkDEFAULT_SICOSS_scvo.Checked)
+                    cmm.Parameters.AddWithValue("@DEFAULT_SICOSS_SEGURO_VIDA", chkDEFAULT_SICOSS_scvo.Checked)
 
                     ' SelectedValue is Nothing when no item is selected (SelectedIndex -1), and
                     ' that case is stored as NULL. The DropDownList style keeps the user from
                     ' typing a value that is not in the list.
                     If Not (IsNothing(txtFormato_recibo.SelectedValue)) Then
-                        parameters.Parameters.AddWithValue("@FORMATO_RECIBO", txtFormato_recibo.SelectedValue)
+                        cmm.Parameters.AddWithValue("@FORMATO_RECIBO", txtFormato_recibo.SelectedValue)
                     Else
-                        parameters.Parameters.AddWithValue("@FORMATO_RECIBO", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@FORMATO_RECIBO", DBNull.Value)
                     End If
 
                     If (txtDejos_codigo_conepto_no_remunerativos.Text <> "") Then
-                        parameters.Parameters.AddWithValue("@DEJOS_CONCEPTO_NO_REMUNERATIVO", Integer.Parse(txtDejos_codigo_conepto_no_remunerativos.Text))
+                        cmm.Parameters.AddWithValue("@DEJOS_CONCEPTO_NO_REMUNERATIVO", Integer.Parse(txtDejos_codigo_conepto_no_remunerativos.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@DEJOS_CONCEPTO_NO_REMUNERATIVO", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@DEJOS_CONCEPTO_NO_REMUNERATIVO", DBNull.Value)
                     End If
 
                     If (txtCodigo_dependencia_nacion_seguros.Text <> "") Then
-                        parameters.Parameters.AddWithValue("@CODIGO_DEPENDENCIA_NACION_SEGUROS", Integer.Parse(txtCodigo_dependencia_nacion_seguros.Text))
+                        cmm.Parameters.AddWithValue("@CODIGO_DEPENDENCIA_NACION_SEGUROS", Integer.Parse(txtCodigo_dependencia_nacion_seguros.Text))
                     Else
-                        parameters.Parameters.AddWithValue("@CODIGO_DEPENDENCIA_NACION_SEGUROS", DBNull.Value)
+                        cmm.Parameters.AddWithValue("@CODIGO_DEPENDENCIA_NACION_SEGUROS", DBNull.Value)
                     End If
 
-                    parameters.Parameters.AddWithValue("@FTP_URL", txtFTP_URL.Text)
-                    parameters.Parameters.AddWithValue("@FTP_USUARIO", txtFTP_Usuario.Text)
-                    parameters.Parameters.AddWithValue("@FTP_PASSWORD", txtFTP_Password.Text)
-                    parameters.Parameters.AddWithValue("@FTP_FOLDER", txtFTP_Folder.Text)
+                    cmm.Parameters.AddWithValue("@FTP_URL", txtFTP_URL.Text)
+                    cmm.Parameters.AddWithValue("@FTP_USUARIO", txtFTP_Usuario.Text)
+                    cmm.Parameters.AddWithValue("@FTP_PASSWORD", txtFTP_Password.Text)
+                    cmm.Parameters.AddWithValue("@FTP_FOLDER", txtFTP_Folder.Text)
 
-                    parameters.Parameters.AddWithValue("@GANANCIAS_CALCULAR", chkGanancias_calcular.Checked)
-                    parameters.Parameters.AddWithValue("@MAX_NETO", max_neto)
+                    cmm.Parameters.AddWithValue("@GANANCIAS_CALCULAR", chkGanancias_calcular.Checked)
+                    cmm.Parameters.AddWithValue("@MAX_NETO", max_neto)
 
-                    parameters.Parameters.AddWithValue("@NUMERO_MUNICIPIO", Integer.Parse(txtNumero_municipio.Text))
+                    cmm.Parameters.AddWithValue("@NUMERO_MUNICIPIO", Integer.Parse(txtNumero_municipio.Text))
 
                     ' This runs as a single statement, so all columns in the SET list change
                     ' together or not at all.
-                    parameters.ExecuteNonQuery()
+                    cmm.ExecuteNonQuery()
 
                 End Using
 

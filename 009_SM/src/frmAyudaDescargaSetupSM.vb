@@ -48,7 +48,7 @@ Public Class frmAyudaDescargaSetupSM
                                PASSWORDInstaladores
                                )
 
-            Dim inv_fin As Boolean = False
+            Dim hubo_error As Boolean = False
             Try
                 ftp.DescargarArchivoFTP(osfdDialog.SelectedPath & "\" & NAMEInstaladorSM,
                                         PATHTInstaladorSM &
@@ -56,7 +56,7 @@ Public Class frmAyudaDescargaSetupSM
                                         )
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-                inv_fin = True
+                hubo_error = True
             End Try
 
             If Me.cmdCancelar.Visible Then
@@ -70,7 +70,7 @@ Public Class frmAyudaDescargaSetupSM
             Me.Cursor = Cursors.Default
             Me.cmdIniciarDescarga.Visible = True
 
-            If Not inv_fin Then
+            If Not hubo_error Then
                 If Not cancelado Then
                     MessageBox.Show("Descarga completa. Ahora puede instalar la actualización." & vbNewLine &
                                     "Su archivo es " & osfdDialog.SelectedPath & "\" & NAMEInstaladorSM & vbNewLine & vbNewLine &

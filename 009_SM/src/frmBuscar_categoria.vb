@@ -51,7 +51,6 @@ Public Class frmBuscar_categoria
     ''' '%50[%]''A%'.
     ''' </summary>
     Private Sub Filtro()
-        Dim cadena_busqueda As String
         Dim texto As String = ""
         For Each c As Char In txtDescripcion.Text
             Select Case c
@@ -63,9 +62,7 @@ Public Class frmBuscar_categoria
                     texto &= c
             End Select
         Next
-        cadena_busqueda = "DESCRIPCION LIKE '%" & texto & "%'"
-
-        bs.Filter = cadena_busqueda
+        bs.Filter = "DESCRIPCION LIKE '%" & texto & "%'"
     End Sub
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click

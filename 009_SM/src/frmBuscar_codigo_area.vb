@@ -50,8 +50,7 @@ Public Class frmBuscar_codigo_area
             End If
         Next
         ' Single quotes are doubled so a typed ' cannot end the string literal.
-        Dim Str As String = "DESCRIPCION LIKE '%" & Texto.ToString.Replace("'", "''") & "%'"
-        bs.Filter = Str
+        bs.Filter = "DESCRIPCION LIKE '%" & Texto.ToString.Replace("'", "''") & "%'"
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click

@@ -168,34 +168,34 @@ Public Class frmBuscar_legajo
 
         ' The name condition is always present. Empty text gives '%%', which still excludes rows
         ' whose NOMBRE is null.
-        Dim Folder As String = "NOMBRE Like '%" & EscaparFiltro(txtNombre.Text) & "%'"
+        Dim sFiltro As String = "NOMBRE Like '%" & EscaparFiltro(txtNombre.Text) & "%'"
 
-        If txtNumero_documento.Text <> "" Then Folder += " AND NUMERO_DOCUMENTO LIKE '%" & EscaparFiltro(txtNumero_documento.Text) & "%'"
-        If txtTipo_sexo.Text <> "" Then Folder += " AND DESCRIPCION_TIPO_SEXO LIKE '%" & EscaparFiltro(txtTipo_sexo.Text) & "%'"
-        If txtTipo_estado_civil.Text <> "" Then Folder += " AND DESCRIPCION_TIPO_ESTADO_CIVIL LIKE '%" & EscaparFiltro(txtTipo_estado_civil.Text) & "%'"
+        If txtNumero_documento.Text <> "" Then sFiltro += " AND NUMERO_DOCUMENTO LIKE '%" & EscaparFiltro(txtNumero_documento.Text) & "%'"
+        If txtTipo_sexo.Text <> "" Then sFiltro += " AND DESCRIPCION_TIPO_SEXO LIKE '%" & EscaparFiltro(txtTipo_sexo.Text) & "%'"
+        If txtTipo_estado_civil.Text <> "" Then sFiltro += " AND DESCRIPCION_TIPO_ESTADO_CIVIL LIKE '%" & EscaparFiltro(txtTipo_estado_civil.Text) & "%'"
         ' Strips the mask literals before matching. For example, "20-12345678-9" becomes "20" +
         ' "12345678" + "9" = "20123456789". There is only a leading %, so the stored CUIL must end
         ' with these digits.
-        If txtCuil.Text <> "  -        -" Then Folder += " AND CUIL LIKE '%" + Strings.Left(txtCuil.Text, 2) + Mid(txtCuil.Text, 4, 8) + Strings.Right(txtCuil.Text, 1) + "'"
-        If txtCodigo_situacion_revista.Text <> "" Then Folder += " AND DESCRIPCION_SITUACION_REVISTA LIKE '%" & EscaparFiltro(txtCodigo_situacion_revista.Text) & "%'"
-        If txtCodigo_condicion.Text <> "" Then Folder += " AND DESCRIPCION_CONDICION LIKE '%" & EscaparFiltro(txtCodigo_condicion.Text) & "%'"
-        If txtFuncion.Text <> "" Then Folder += " AND FUNCION LIKE '%" & EscaparFiltro(txtFuncion.Text) & "%'"
-        If txtCodigo_categoria.Text <> "" Then Folder += " AND DESCRIPCION_CATEGORIA LIKE '%" & EscaparFiltro(txtCodigo_categoria.Text) & "%'"
+        If txtCuil.Text <> "  -        -" Then sFiltro += " AND CUIL LIKE '%" + Strings.Left(txtCuil.Text, 2) + Mid(txtCuil.Text, 4, 8) + Strings.Right(txtCuil.Text, 1) + "'"
+        If txtCodigo_situacion_revista.Text <> "" Then sFiltro += " AND DESCRIPCION_SITUACION_REVISTA LIKE '%" & EscaparFiltro(txtCodigo_situacion_revista.Text) & "%'"
+        If txtCodigo_condicion.Text <> "" Then sFiltro += " AND DESCRIPCION_CONDICION LIKE '%" & EscaparFiltro(txtCodigo_condicion.Text) & "%'"
+        If txtFuncion.Text <> "" Then sFiltro += " AND FUNCION LIKE '%" & EscaparFiltro(txtFuncion.Text) & "%'"
+        If txtCodigo_categoria.Text <> "" Then sFiltro += " AND DESCRIPCION_CATEGORIA LIKE '%" & EscaparFiltro(txtCodigo_categoria.Text) & "%'"
 
         ' Dates are sent as yyyy-MM-dd text, so 15/03/2020 becomes '2020-03-15'.
-        If Ingreso_desde <> Nothing Then Folder += " AND INGRESO >= '" & Format(Ingreso_desde, "yyyy-MM-dd") & "'"
-        If Ingreso_hasta <> Nothing Then Folder += " AND INGRESO <= '" & Format(Ingreso_hasta, "yyyy-MM-dd") & "'"
-        If Egreso_desde <> Nothing Then Folder += " AND EGRESO >= '" & Format(Egreso_desde, "yyyy-MM-dd") & "'"
-        If Egreso_hasta <> Nothing Then Folder += " AND EGRESO <= '" & Format(Egreso_hasta, "yyyy-MM-dd") & "'"
+        If Ingreso_desde <> Nothing Then sFiltro += " AND INGRESO >= '" & Format(Ingreso_desde, "yyyy-MM-dd") & "'"
+        If Ingreso_hasta <> Nothing Then sFiltro += " AND INGRESO <= '" & Format(Ingreso_hasta, "yyyy-MM-dd") & "'"
+        If Egreso_desde <> Nothing Then sFiltro += " AND EGRESO >= '" & Format(Egreso_desde, "yyyy-MM-dd") & "'"
+        If Egreso_hasta <> Nothing Then sFiltro += " AND EGRESO <= '" & Format(Egreso_hasta, "yyyy-MM-dd") & "'"
 
         ' AND binds tighter than OR here, and the check boxes become constants. Only Activos
         ' checked gives "ACTIVO = 1 AND 1 = 1 OR ACTIVO = 0 AND 1 = 0", so only active rows. When
         ' neither is checked, no row matches. When both are checked, no condition is added at all.
-        If chkActivos.Checked = False Or chkBajas.Checked = False Then Folder += " AND (ACTIVO = 1 AND 1 = " & IIf(chkActivos.Checked, "1", "0").ToString & " OR ACTIVO = 0 AND 1 = " & IIf(chkBajas.Checked, "1", "0").ToString & ")"
+        If chkActivos.Checked = False Or chkBajas.Checked = False Then sFiltro += " AND (ACTIVO = 1 AND 1 = " & IIf(chkActivos.Checked, "1", "0").ToString & " OR ACTIVO = 0 AND 1 = " & IIf(chkBajas.Checked, "1", "0").ToString & ")"
 
         ' The whole filter is rebuilt from every control on each change, so clearing one field
         ' drops only its condition.
-        bs.Filter = Folder
+        bs.Filter = sFiltro
     End Sub
 
     Private Sub chkActivos_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkActivos.CheckedChanged

@@ -95,9 +95,7 @@ Public Class frmBuscar_prestadores
         ' Single quotes are doubled so the filter expression stays valid; O'HARA becomes
         ' TEXTO_BUSCAR LIKE '%O''HARA%'. Empty text gives LIKE '%%', which shows every row whose
         ' TEXTO_BUSCAR is not null.
-        Dim F As String = "TEXTO_BUSCAR LIKE '%" & EscaparLike(txtBuscar.Text) & "%'"
-
-        bsREGISTROS.Filter = F
+        bsREGISTROS.Filter = "TEXTO_BUSCAR LIKE '%" & EscaparLike(txtBuscar.Text) & "%'"
 
     End Sub
 

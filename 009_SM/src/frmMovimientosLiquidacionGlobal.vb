@@ -854,11 +854,10 @@ Public Class frmMovimientosLiquidacionGlobal
             End Using
         End Using
 
-        ' desde receives the period's last day and hasta its first day, so the entry test below
-        ' excludes anyone who starts after the period ends, and the exit test excludes anyone who
-        ' left before it began.
-        Dim desde As Date = periodo_hasta()
-        Dim hasta As Date = periodo_desde()
+        ' The entry test below excludes anyone who starts after the period ends, and the exit test
+        ' excludes anyone who left before it began.
+        Dim hasta As Date = periodo_hasta()
+        Dim desde As Date = periodo_desde()
 
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER())
             cn.Open()
@@ -878,14 +877,14 @@ Public Class frmMovimientosLiquidacionGlobal
                     If TablaLiquidacionGrabados.Rows.Find(New Object() {CType(dr("legajo"), Long)}) Is Nothing Then
 
                         ' Si la fecha de ingreso es superior al perído y aún no ha ingresado
-                        If CType(dr("ingreso"), Date) > desde Then
+                        If CType(dr("ingreso"), Date) > hasta Then
                             comentarios = "Fecha de Ingreso fuera de término. Aún no ingresado"
                             archivo_incluir = False
                         End If
                         ' Si la fecha de egreso del es menor al perído y ya no trabaja más
                         If archivo_incluir = True Then
                             If Not IsDBNull(dr("egreso")) Then
-                                If CType(dr("egreso"), Date) < hasta Then
+                                If CType(dr("egreso"), Date) < desde Then
                                     comentarios = "Fecha de Egreso fuera de término. Expiró"
                                     archivo_incluir = False
                                 End If
@@ -905,7 +904,7 @@ Public Class frmMovimientosLiquidacionGlobal
                             ' The employee is excluded when unpaid-leave days are greater than or
                             ' equal to the days active in the period, so an employee on leave for
                             ' the whole period is excluded while partial leave still pays.
-                            If oCodigo.DiasLicenciaSinGoceRapido(dr("legajo"), hasta, desde, TablaLiquidacionLicencias) >= oCodigo.DiasActivoLegajo(dr("legajo"), hasta, desde, CDate(dr("ingreso")), dr("egreso")) Then
+                            If oCodigo.DiasLicenciaSinGoceRapido(dr("legajo"), desde, hasta, TablaLiquidacionLicencias) >= oCodigo.DiasActivoLegajo(dr("legajo"), desde, hasta, CDate(dr("ingreso")), dr("egreso")) Then
                                 comentarios = "Legajo con licencia y/o suspención sin goce de haberes"
                                 archivo_incluir = False
                             End If

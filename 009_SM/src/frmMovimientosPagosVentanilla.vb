@@ -724,7 +724,7 @@ Public Class frmMovimientosPagosVentanilla
     End Function
 
     Private Sub cmdExportarXLSX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExportarXLSX.Click
-        Dim DEFECTO As Boolean = True
+        Dim ARCHIVO_GRABADO As Boolean = True
         If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_IMPRIMIR(USUARIO, "SUELDOS", "MOVIMIENTOS", "PAGOS POR VENTANILLA") Then
             If dg.Rows.Count = 0 Then
                 MessageBox.Show("No hay registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -813,9 +813,9 @@ Public Class frmMovimientosPagosVentanilla
                         Cursor = Cursors.Default
                         Try
                             xlW.SaveAs(NOMBRE_POR_DEFECTO)
-                            DEFECTO = True
+                            ARCHIVO_GRABADO = True
                         Catch ex As Exception
-                            DEFECTO = False
+                            ARCHIVO_GRABADO = False
                             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                         ' Excel is closed and quit whether or not SaveAs worked. The file is
@@ -824,7 +824,7 @@ Public Class frmMovimientosPagosVentanilla
                         xlWB.Quit()
                         xlWB = Nothing
                         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        If DEFECTO Then
+                        If ARCHIVO_GRABADO Then
                             AbrirArchivo(NOMBRE_POR_DEFECTO)
                         End If
                     End If

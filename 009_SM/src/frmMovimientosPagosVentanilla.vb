@@ -741,11 +741,11 @@ Public Class frmMovimientosPagosVentanilla
                     If .ShowDialog() <> DialogResult.Cancel Then
                         NOMBRE_POR_DEFECTO = .FileName
                         Cursor = Cursors.WaitCursor
-                        Dim xlWB As Excel.Application
-                        xlWB = New Excel.Application
+                        Dim xlApp As Excel.Application
+                        xlApp = New Excel.Application
                         Dim xlW As Excel.Workbook
                         Dim xlS As Excel.Worksheet
-                        xlW = xlWB.Workbooks.Add
+                        xlW = xlApp.Workbooks.Add
                         xlS = xlW.Worksheets(1)
                         xlS.Cells(1, 1) = oORGANIZACION.SELECT_PARAMETROS_NOMBRE
                         xlS.Cells(2, 1) = oORGANIZACION.SELECT_PARAMETROS_DIRECCION
@@ -821,8 +821,8 @@ Public Class frmMovimientosPagosVentanilla
                         ' Excel is closed and quit whether or not SaveAs worked. The file is
                         ' opened only when it was saved.
                         xlW.Close()
-                        xlWB.Quit()
-                        xlWB = Nothing
+                        xlApp.Quit()
+                        xlApp = Nothing
                         MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         If ARCHIVO_GRABADO Then
                             AbrirArchivo(NOMBRE_POR_DEFECTO)

@@ -90,9 +90,9 @@ Public Class frmMovimientosPrestamosMacroControldeCuentas
             .txtCantidad_registros.Text = (cantidad_impago + cantidad_descontado).ToString
 
             ' Unlike the grid, "0.00" has no thousands separator: 1234.5 shows as "1234.50".
-            .txtTotal_importe_descontado.Text = Format(CDec(importe_descontado), "0.00")
-            .txtTotal_importe_impago.Text = Format(CDec(importe_impago), "0.00")
-            .txtTotal_importe.Text = Format(CDec(importe_impago) + CDec(importe_descontado), "0.00")
+            .txtTotal_importe_descontado.Text = Format(importe_descontado, "0.00")
+            .txtTotal_importe_impago.Text = Format(importe_impago, "0.00")
+            .txtTotal_importe.Text = Format(importe_impago + importe_descontado, "0.00")
 
             .ShowDialog()
             .Close()

@@ -280,7 +280,7 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             Hoja.Cells(c, i + 1) = dg.Columns(i).HeaderText
         Next
 
-        Dim r1 As Excel.Range = DirectCast(Hoja.Range(Hoja.Cells(c, 1), Hoja.Cells(c, dg.Columns.Count)), Excel.Range)
+        Dim r1 As Excel.Range = Hoja.Range(Hoja.Cells(c, 1), Hoja.Cells(c, dg.Columns.Count))
 
         r1.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
@@ -307,8 +307,8 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             ' Only columns with a grid format get one in Excel. Here that is IMPORTE, with
             ' "#,###,##0.00".
             If dg.Columns(i).DefaultCellStyle.Format <> "" Then
-                DirectCast(DirectCast(Hoja.Range(Hoja.Cells(c + 1, i + 1),
-                                                Hoja.Cells(c + dg.Rows.Count, i + 1)), Excel.Range), Excel.Range).NumberFormat = dg.Columns(i).DefaultCellStyle.Format
+                Hoja.Range(Hoja.Cells(c + 1, i + 1),
+                                                Hoja.Cells(c + dg.Rows.Count, i + 1)).NumberFormat = dg.Columns(i).DefaultCellStyle.Format
             End If
 
         Next
@@ -317,16 +317,16 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
             If dg.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then
                 ' The range starts at c, so the header cell is right-aligned along with the
                 ' values.
-                DirectCast(DirectCast(Hoja.Range(Hoja.Cells(c, i + 1),
-                                                Hoja.Cells(c + dg.Rows.Count, i + 1)), Excel.Range), Excel.Range).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
+                Hoja.Range(Hoja.Cells(c, i + 1),
+                                                Hoja.Cells(c + dg.Rows.Count, i + 1)).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
             End If
         Next
 
-        Dim b2 As Microsoft.Office.Interop.Excel.Border = DirectCast(DirectCast(Hoja.Range(Hoja.Cells(c + dg.Rows.Count, 1), Hoja.Cells(c + dg.Rows.Count, dg.Columns.Count)), Microsoft.Office.Interop.Excel.Range), Microsoft.Office.Interop.Excel.Range).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
+        Dim b2 As Microsoft.Office.Interop.Excel.Border = Hoja.Range(Hoja.Cells(c + dg.Rows.Count, 1), Hoja.Cells(c + dg.Rows.Count, dg.Columns.Count)).Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeBottom)
         b2.LineStyle = Excel.XlLineStyle.xlContinuous
         b2.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
 
-        DirectCast(Hoja.Range(Hoja.Cells(c, 1), Hoja.Cells(c + dg.Rows.Count, Hoja.Columns.Count)), Excel.Range).Columns.AutoFit()
+        Hoja.Range(Hoja.Cells(c, 1), Hoja.Cells(c + dg.Rows.Count, Hoja.Columns.Count)).Columns.AutoFit()
         f.Cursor = Cursors.Default
 
         Try
@@ -348,8 +348,8 @@ Public Class frmMovimientosListasAcreditacionJudicialesMensual
     End Sub
 
     Private Sub ImprimirToolStripButton1_Click(sender As Object, e As EventArgs) Handles ImprimirToolStripButton1.Click
-        ' CInt drops leading zeros, so month 03 is passed as "3-" followed by the year.
-        Imprimir(Me, dg, dsLista, New crMovimientosListasAcreditacionJudicialesMensual(), CInt(GetMesPeriodo(txtPeriodo.Text)) & "-" & CInt(GetAnioPeriodo(txtPeriodo.Text)))
+        ' The month has no leading zeros, so month 03 is passed as "3-" followed by the year.
+        Imprimir(Me, dg, dsLista, New crMovimientosListasAcreditacionJudicialesMensual(), GetMesPeriodo(txtPeriodo.Text) & "-" & GetAnioPeriodo(txtPeriodo.Text))
     End Sub
 
     Friend Shared Sub Imprimir(f As Form, dg As DataGridView, dsLista As DataSetMovimientosListaAcreditacionJudicialesPorLiquidacion, rpt As CrystalDecisions.CrystalReports.Engine.ReportClass, Periodo As String)

@@ -46,7 +46,7 @@ Public Class frmMovimientosPrestadores931
                 ' The name is padded with 30 spaces and then cut to 30 characters, so it always
                 ' takes exactly 30 characters. For example, "ANA" becomes "ANA" plus 27 spaces,
                 ' and a name longer than 30 characters loses its tail.
-                outFile.Write(CStr(row("NOMBRE").ToString & Space(30)).Substring(0, 30))
+                outFile.Write((row("NOMBRE").ToString & Space(30)).Substring(0, 30))
                 outFile.Write("F") '84
                 ' Always writes "00".
                 outFile.Write(Format(0 + 0 + 0, "00")) '140
@@ -66,7 +66,7 @@ Public Class frmMovimientosPrestadores931
                 outFile.Write(FormateaRemuneracion(0, 9))
                 outFile.Write(FormateaRemuneracion(0, 9))
                 ' The fixed text is padded and cut to exactly 50 characters.
-                outFile.Write((CStr("Misiones" & Space(50)).Substring(0, 50)))
+                outFile.Write((("Misiones" & Space(50)).Substring(0, 50)))
                 outFile.Write(FormateaRemuneracion(CDec(row("IMPORTE")), 12)) 'Sis3
                 outFile.Write(FormateaRemuneracion(CDec(row("IMPORTE")), 12)) 'Sis4
                 outFile.Write(FormateaRemuneracion(CDec(row("IMPORTE")), 12))

@@ -300,7 +300,7 @@ Public Class frmMovimientosF649Final
         For i As Integer = 0 To lvPendientes.CheckedItems.Count - 1
 
             Try
-                LiquidacionGanancias(Long.Parse(lvPendientes.CheckedItems(i).SubItems.Item(1).Text), Strings.Left(txtPeriodo.Text, 4), 2, 0, txtPeriodo.Text, Resultado)
+                LiquidacionGanancias(Long.Parse(lvPendientes.CheckedItems(i).SubItems.Item(1).Text), Strings.Left(txtPeriodo.Text, 4), Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.FINAL, 0, txtPeriodo.Text, Resultado)
                 ' The bar advances only after LiquidacionGanancias returns. Its maximum is the
                 ' checked count set above.
                 ToolStripProgressBar1.Value = i + 1

@@ -334,9 +334,7 @@ Public Class frmMovimientosPrestadores931
                 dg.CurrentRow.Selected = True
             End If
         End If
-        Dim respu As DialogResult
-        respu = MessageBox.Show("Está seguro que desea eliminar el registro ?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-        If respu = Windows.Forms.DialogResult.No Then
+        If MessageBox.Show("Está seguro que desea eliminar el registro ?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)

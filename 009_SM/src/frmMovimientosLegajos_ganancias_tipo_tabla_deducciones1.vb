@@ -33,8 +33,7 @@ Public Class frmMovimientosLegajos_ganancias_tipo_tabla_deducciones1
                 If MessageBox.Show("Está seguro de borrar el registro?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.No Then
                     ' The fiscal year is read from the row's EJERCICIO value and, together with
                     ' the employee number, picks the entry to delete.
-                    Dim ParametroEjercicio As String = dg.CurrentRow.Cells("dgcEjercicio").Value.ToString()
-                    BrimeLin.oLEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS.DELETE_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS(parametro_legajo, ParametroEjercicio)
+                    BrimeLin.oLEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS.DELETE_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS(parametro_legajo, dg.CurrentRow.Cells("dgcEjercicio").Value.ToString())
                     ' The row is removed from the grid directly rather than reloading the list, so
                     ' the grid reflects the delete without another query.
                     dg.Rows.Remove(dg.CurrentRow)

@@ -421,8 +421,8 @@ Module mMovimientosLiquidacionF649
         especial = especial + suma_ganancia_no_imponible
 
 
-        Dim memb, epar As Decimal
-        Dim mesh, mesc, mesf, memf As Decimal
+        Dim mes_actual_h, mes_anterior_h As Decimal
+        Dim mes_anterior_c, mes_actual_c, mes_anterior_f, mes_actual_f As Decimal
 
         Dim incremento_h, incremento_c, incremento_f As Decimal
         Dim suma_incremento_h, suma_incremento_c, suma_incremento_f As Decimal
@@ -448,13 +448,13 @@ Module mMovimientosLiquidacionF649
                         cm.Parameters.AddWithValue("@TABLA", CInt(tabla))
                         Dim dr4 As SqlClient.SqlDataReader = cm.ExecuteReader
                         dr4.Read()
-                        epar = CDec(dr4("hijo"))
-                        mesh = CDec(dr4("conyuge"))
-                        mesf = CDec(dr4("familiar"))
+                        mes_anterior_h = CDec(dr4("hijo"))
+                        mes_anterior_c = CDec(dr4("conyuge"))
+                        mes_anterior_f = CDec(dr4("familiar"))
                         dr4.Close()
                     End Using
                 Else
-                    epar = 0 : mesh = 0 : mesf = 0
+                    mes_anterior_h = 0 : mes_anterior_c = 0 : mes_anterior_f = 0
                 End If
 
                 ' MES ACTUAL
@@ -463,9 +463,9 @@ Module mMovimientosLiquidacionF649
                     cm.Parameters.AddWithValue("@TABLA", CInt(tabla))
                     Dim dr4 As SqlClient.SqlDataReader = cm.ExecuteReader
                     dr4.Read()
-                    memb = CDec(dr4("hijo"))
-                    mesc = CDec(dr4("conyuge"))
-                    memf = CDec(dr4("familiar"))
+                    mes_actual_h = CDec(dr4("hijo"))
+                    mes_actual_c = CDec(dr4("conyuge"))
+                    mes_actual_f = CDec(dr4("familiar"))
                     dr4.Close()
                 End Using
 
@@ -503,13 +503,13 @@ Module mMovimientosLiquidacionF649
                             ' mes + 1 yields the last day of month mes: 29 Feb 2024 for mes 2, and
                             ' 31 Dec for mes 12.
                             If Anios(CDate(dr4("nacimiento")), DateSerial(CInt(ejercicio), mes + 1, 0)) < 24 Or CBool(dr4("incapacitado")) Then
-                                suma_incremento_h = suma_incremento_h + memb - epar + incremento_h
+                                suma_incremento_h = suma_incremento_h + mes_actual_h - mes_anterior_h + incremento_h
                             End If
                         ElseIf dr4("parentesco").ToString = "CONYUGE" Then
                             ' A spouse is counted with no age or incapacity test.
-                            suma_incremento_c = suma_incremento_c + mesc - mesh + incremento_c
+                            suma_incremento_c = suma_incremento_c + mes_actual_c - mes_anterior_c + incremento_c
                         ElseIf InStr("NIETO BISNIETO HERMANO YERNO NUERA", dr4("parentesco").ToString) <> 0 And Anios(CDate(dr4("nacimiento")), DateSerial(Integer.Parse(ejercicio), mes + 1, 0)) < 24 Or CBool(dr4("incapacitado")) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", dr4("parentesco").ToString) <> 0 Then
-                            suma_incremento_f = suma_incremento_f + memf - mesf + incremento_f
+                            suma_incremento_f = suma_incremento_f + mes_actual_f - mes_anterior_f + incremento_f
                         End If
                     Loop
                     dr4.Close()

@@ -320,16 +320,16 @@ Module mMovimientosLiquidacionF649
         End Using
 
 
-        Dim deduccion_especial, monto_gastos_medicos, monto_gastos_medicos_total As Decimal
+        Dim base_topes, monto_gastos_medicos, total_deducciones As Decimal
 
-        ' deduccion_especial is gross gain less the capped funeral, mortgage-interest and
-        ' domestic-staff amounts. The donation and medical-dues limits below are taken as percentages of it.
-        deduccion_especial = ganancia_bruta - suma_sepelio - suma_intereses - suma_personal
-        If suma_donaciones > (deduccion_especial * donaciones) / 100 Then suma_donaciones = (deduccion_especial * donaciones) / 100
-        If suma_medicas > (deduccion_especial * cuotas_medicas) / 100 Then suma_medicas = (deduccion_especial * cuotas_medicas) / 100
+        ' Gross gain less the capped funeral, mortgage-interest and domestic-staff amounts. The
+        ' donation and medical-dues limits below are taken as percentages of it.
+        base_topes = ganancia_bruta - suma_sepelio - suma_intereses - suma_personal
+        If suma_donaciones > (base_topes * donaciones) / 100 Then suma_donaciones = (base_topes * donaciones) / 100
+        If suma_medicas > (base_topes * cuotas_medicas) / 100 Then suma_medicas = (base_topes * cuotas_medicas) / 100
 
 
-        Dim porcentaje_gastos_medicos As Decimal
+        Dim tope_gastos_medicos As Decimal
 
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
@@ -340,7 +340,7 @@ Module mMovimientosLiquidacionF649
                 dr4.Read()
                 ' Multiplying before dividing keeps Decimal precision. Example: 1,020,000 * 5 /
                 ' 100 = 51,000.
-                porcentaje_gastos_medicos = (ganancia_bruta * CDec(dr4("gastos_medicos"))) / 100
+                tope_gastos_medicos = (ganancia_bruta * CDec(dr4("gastos_medicos"))) / 100
                 dr4.Close()
             End Using
         End Using
@@ -359,7 +359,7 @@ Module mMovimientosLiquidacionF649
                 If Not IsDBNull(dr4(0)) Then
                     ' Takes the smaller of the declared medical expenses and the percentage cap.
                     ' When the two are equal, the cap is used, which is the same value.
-                    If CDec(dr4(0)) < porcentaje_gastos_medicos Then monto_gastos_medicos = CDec(dr4(0)) Else monto_gastos_medicos = porcentaje_gastos_medicos
+                    If CDec(dr4(0)) < tope_gastos_medicos Then monto_gastos_medicos = CDec(dr4(0)) Else monto_gastos_medicos = tope_gastos_medicos
                 Else
                     monto_gastos_medicos = 0
                 End If
@@ -367,10 +367,10 @@ Module mMovimientosLiquidacionF649
             End Using
         End Using
 
-        monto_gastos_medicos_total = suma_sepelio + suma_intereses + suma_medicas + suma_personal + suma_donaciones + monto_gastos_medicos + suma_seguro_vida
+        total_deducciones = suma_sepelio + suma_intereses + suma_medicas + suma_personal + suma_donaciones + monto_gastos_medicos + suma_seguro_vida
 
         Dim total_rubro2 As Decimal
-        total_rubro2 = ganancia_bruta - monto_gastos_medicos_total
+        total_rubro2 = ganancia_bruta - total_deducciones
 
 
         Dim tabla As Melrilia_Tipos_SM.mTipos.GananciasTablasENUM

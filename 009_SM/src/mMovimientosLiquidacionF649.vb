@@ -61,7 +61,7 @@ Module mMovimientosLiquidacionF649
         Dim coleccion_empleador As New Collection
         Dim coleccion_otras_retenciones_pagadas As New Collection
         Dim mcl As ClassEmpleador
-        Dim idx, idx_orp, idx_empleador As Integer
+        Dim cantidad_retenciones, idx_orp, idx_empleador As Integer
         Dim suma_ganancia_no_imponible As Decimal
         Dim concepto_ganancia As Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM
 
@@ -565,9 +565,9 @@ Module mMovimientosLiquidacionF649
         monto50 = 0
         monto50_P = 0
         monto50_X = 0
-        ' idx counts every row found by the withholding queries below. Any row at all, even with a
+        ' Every row found by the withholding queries below is counted. Any row at all, even with a
         ' zero amount, makes the certificate be produced.
-        idx = 0
+        cantidad_retenciones = 0
 
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
@@ -583,7 +583,7 @@ Module mMovimientosLiquidacionF649
                     ' the next query. In monto50 + monto50_X they cancel out. Example: anticipos
                     ' 8,000 and incentivos 2,000 give monto50 10,000, monto50_X -2,000, net 8,000.
                     monto50 += CDec(dr4("monto"))
-                    idx += 1
+                    cantidad_retenciones += 1
                 End While
                 dr4.Close()
             End Using
@@ -594,7 +594,7 @@ Module mMovimientosLiquidacionF649
                 Dim dr4 As SqlClient.SqlDataReader = cm.ExecuteReader
                 While dr4.Read
                     monto50_X += CDec(dr4("monto")) * -1
-                    idx += 1
+                    cantidad_retenciones += 1
                 End While
                 dr4.Close()
             End Using
@@ -611,7 +611,7 @@ Module mMovimientosLiquidacionF649
                     Dim dr4 As SqlClient.SqlDataReader = cm.ExecuteReader
                     While dr4.Read
                         monto50_P += CDec(dr4("monto"))
-                        idx += 1
+                        cantidad_retenciones += 1
                     End While
                     dr4.Close()
                 End Using
@@ -623,7 +623,7 @@ Module mMovimientosLiquidacionF649
                     Dim dr4 As SqlClient.SqlDataReader = cm.ExecuteReader
                     While dr4.Read
                         monto50_X += CDec(dr4("monto")) * -1
-                        idx += 1
+                        cantidad_retenciones += 1
                     End While
                     dr4.Close()
                 End Using
@@ -631,7 +631,7 @@ Module mMovimientosLiquidacionF649
             End If
 
             ' This query has no lower period bound, unlike the other other-employer query. Every
-            ' row counts toward idx even when RETENCION_GA is zero.
+            ' row counts toward cantidad_retenciones even when RETENCION_GA is zero.
             Using cm As New SqlClient.SqlCommand("SELECT RETENCION_GA FROM LEGAJOS_F572_OTROS_EMPLEADORES WHERE LEGAJO = @LEGAJO AND EJERCICIO = @EJERCICIO AND PERIODO <= @PERIODO_HASTA", cn)
                 cm.Parameters.AddWithValue("@LEGAJO", legajo)
                 cm.Parameters.AddWithValue("@EJERCICIO", ejercicio)
@@ -639,7 +639,7 @@ Module mMovimientosLiquidacionF649
                 Dim dr4 As SqlClient.SqlDataReader = cm.ExecuteReader
                 Do While dr4.Read
                     monto50 += CDec(dr4("retencion_ga"))
-                    idx += 1
+                    cantidad_retenciones += 1
                 Loop
                 dr4.Close()
             End Using
@@ -650,7 +650,7 @@ Module mMovimientosLiquidacionF649
         Dim reporte_mostrar As Boolean
         ' With no withholding rows, a certificate is still written when the computed tax is
         ' non-zero.
-        If idx > 0 Then
+        If cantidad_retenciones > 0 Then
             reporte_mostrar = True
             reporte = ""
         Else

@@ -165,7 +165,7 @@ Module mMovimientosLiquidacionF649
                         End If
                     Next
                     ' Same pattern as the other-withholdings list: after a loop with no match,
-                    ' idx_employer is Count + 1, the index of the item about to be added.
+                    ' idx_empleador is Count + 1, the index of the item about to be added.
                     If idx_empleador > coleccion_empleador.Count Then
                         Dim mcl2 As New ClassEmpleador
                         mcl2.Nombre = dr4("nombre").ToString

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The sheet picker of the spreadsheet imports, shared by the fixed-concept and the variable-concept
-''' screens (moved here from frmLegajosConceptosFijosPorConcepto so both call the same one).
+''' screens.
 ''' </summary>
 Module mQueLibro
     ''' <summary>

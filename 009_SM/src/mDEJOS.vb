@@ -4,8 +4,8 @@ Imports BrimeLin.Module1
 
 ''' <summary>
 ''' The DEJOS (dBASE) writers both declaration screens use, frmListadosDeclaracionesJuradasDEJOS_Mejorado
-''' and frmListadosDeclaracionesJuradasDEJOS_SinANR (moved here from the first so the second calls the
-''' same ones). INSERT_TRAB takes the screen's table, period, selected liquidation and progress bar.
+''' and frmListadosDeclaracionesJuradasDEJOS_SinANR. INSERT_TRAB takes the screen's table, period,
+''' selected liquidation and progress bar.
 ''' </summary>
 Module mDEJOS
 

@@ -10,9 +10,9 @@ Module mQueLibro
     Public Function QueLibro(ArchivoXLS As String) As String
         Dim vlibro As String = ""
         Dim xlApp As New Microsoft.Office.Interop.Excel.Application
-        Dim ojb As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Open(ArchivoXLS)
-        If ojb.Sheets.Count > 1 Then
-            For Each libro As Microsoft.Office.Interop.Excel.Worksheet In ojb.Sheets
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Open(ArchivoXLS)
+        If xlWorkBook.Sheets.Count > 1 Then
+            For Each libro As Microsoft.Office.Interop.Excel.Worksheet In xlWorkBook.Sheets
                 ' The names go into the picker's default instance, which is disposed after use so
                 ' the list does not pile up between imports.
                 frmBuscarLibroExcel.lb.Items.Add(libro.Name)
@@ -24,11 +24,11 @@ Module mQueLibro
             End With
         Else
             ' Worksheets is 1-based, so this is the first sheet.
-            vlibro = CType(ojb.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
+            vlibro = CType(xlWorkBook.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
         End If
         ' The workbook is closed and Excel quit before the caller opens the same file through
         ' OleDb.
-        ojb.Close()
+        xlWorkBook.Close()
         xlApp.Quit()
         Return vlibro
     End Function

@@ -249,7 +249,7 @@ Public Class oContabilidadTrimestre
         ' NULL when FECHA_SITUACION is NULL. A family member with NULL PARENTESCO is counted in
         ' neither CANTIDAD_HIJOS nor CANTIDAD_OTRAS_CARGAS_FAMILIARES, because the comparison with
         ' 'HIJO' is unknown.
-        Dim AA As String = "
+        Dim sql As String = "
             WITH PADRON AS (
                   SELECT
                      @NUMERO_MUNICIPIO AS NUMERO_MUNICIPIO,
@@ -298,7 +298,7 @@ Public Class oContabilidadTrimestre
                 rn = 1
             "
 
-        Using dta As New SqlDataAdapter(AA, CADENA_CONEXION_SQLSERVER())
+        Using dta As New SqlDataAdapter(sql, CADENA_CONEXION_SQLSERVER())
             dta.SelectCommand.Parameters.AddWithValue("@ANIO", anio)
             dta.SelectCommand.Parameters.AddWithValue("@MES", mes)
             dta.SelectCommand.Parameters.AddWithValue("@NUMERO_MUNICIPIO", oPARAMETROS.SELECT_NUMERO_MUNICIPIO())

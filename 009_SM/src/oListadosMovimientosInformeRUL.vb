@@ -28,7 +28,7 @@ Public Class oListadosMovimientosInformeRUL
 
         ' ds is shared, so each run replaces the result seen by every caller.
         ds.INFORME.Clear()
-        Dim canceled As Integer
+        Dim procesados As Integer
         Dim dt As New DataTable
 
         Using cnnnomina = New SqlClient.SqlConnection(BrimeLin.CADENA_CONEXION_SQLSERVER())
@@ -53,7 +53,7 @@ Public Class oListadosMovimientosInformeRUL
             End Using
         End Using
 
-        canceled = 0
+        procesados = 0
 
         For Each dr As DataRow In dt.Rows
             Dim reg As INFORMERow
@@ -153,15 +153,15 @@ Public Class oListadosMovimientosInformeRUL
             Dim cancelar As Boolean
             ' The handler receives the total and the zero-based index of the row just added, and
             ' sets cancelar to stop.
-            RaiseEvent Avance(dt.Rows.Count, canceled, cancelar)
+            RaiseEvent Avance(dt.Rows.Count, procesados, cancelar)
             If cancelar Then Exit For
-            canceled += 1
+            procesados += 1
         Next
 
         ' The counter only reaches the row count when no handler cancelled the employee loop, so
         ' providers are loaded only after a full pass. With no employees, 0 >= 0 holds and
         ' providers still load.
-        If canceled >= dt.Rows.Count Then
+        If procesados >= dt.Rows.Count Then
             Dim dt2 As New DataTable
 
             Using cnnnomina = New SqlClient.SqlConnection(BrimeLin.CADENA_CONEXION_SQLSERVER())
@@ -180,7 +180,7 @@ Public Class oListadosMovimientosInformeRUL
             End Using
 
             ' Progress restarts at 0 against the provider count.
-            canceled = 0
+            procesados = 0
 
             For Each dr As DataRow In dt2.Rows
                 Dim reg As INFORMERow
@@ -220,12 +220,12 @@ Public Class oListadosMovimientosInformeRUL
                 ds.INFORME.AddINFORMERow(reg)
 
                 Dim cancelar As Boolean
-                RaiseEvent Avance(dt2.Rows.Count, canceled, cancelar)
+                RaiseEvent Avance(dt2.Rows.Count, procesados, cancelar)
                 If cancelar Then
                     ' Provider rows added so far stay in ds.INFORME.
                     Return False
                 End If
-                canceled += 1
+                procesados += 1
             Next
             Return True
         Else

@@ -108,15 +108,15 @@ Friend Class oListadosMovimientosRecibosRDC
 
         ' These names must match the data set names defined in the report, or the viewer cannot
         ' bind them when rendering.
-        Dim rdsPRUEBA1 = New ReportDataSource("DataSetRECIBOS", CType(ds.RECIBOS, DataTable))
-        Dim rdsPRUEBA2 = New ReportDataSource("DataSetREGISTROS", CType(ds.REGISTROS, DataTable))
+        Dim rdsRECIBOS = New ReportDataSource("DataSetRECIBOS", CType(ds.RECIBOS, DataTable))
+        Dim rdsREGISTROS = New ReportDataSource("DataSetREGISTROS", CType(ds.REGISTROS, DataTable))
 
         With Form1.ReportViewer1.LocalReport
             ' Form1 is reused across calls, so sources left from an earlier print are removed
             ' before the new ones are added.
             .DataSources.Clear()
-            .DataSources.Add(rdsPRUEBA1)
-            .DataSources.Add(rdsPRUEBA2)
+            .DataSources.Add(rdsRECIBOS)
+            .DataSources.Add(rdsREGISTROS)
         End With
 
         ' ShowDialog blocks until the viewer window is closed, so the dataset stays in use only

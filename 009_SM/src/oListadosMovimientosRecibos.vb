@@ -261,19 +261,19 @@ Friend Class oListadosMovimientosRecibos
             dsFiltrado.Tables("CONCEPTOS").ImportRow(drConcepto)
         Next
 
-        For Each drDistribucion As DataRow In dsRECIBOS.Tables("LIQUIDACIONES").Rows
-            dsFiltrado.Tables("LIQUIDACIONES").ImportRow(drDistribucion)
+        For Each drLiquidacion As DataRow In dsRECIBOS.Tables("LIQUIDACIONES").Rows
+            dsFiltrado.Tables("LIQUIDACIONES").ImportRow(drLiquidacion)
         Next
 
-        For Each drPersonal As DataRow In dsRECIBOS.Tables("LIQUIDACIONES_RECIBOS").Rows
-            If legajosFiltrados.Contains(CLng(drPersonal("LEGAJO"))) Then
-                dsFiltrado.Tables("LIQUIDACIONES_RECIBOS").ImportRow(drPersonal)
+        For Each drLiquidacionRecibo As DataRow In dsRECIBOS.Tables("LIQUIDACIONES_RECIBOS").Rows
+            If legajosFiltrados.Contains(CLng(drLiquidacionRecibo("LEGAJO"))) Then
+                dsFiltrado.Tables("LIQUIDACIONES_RECIBOS").ImportRow(drLiquidacionRecibo)
             End If
         Next
 
-        For Each drDistribucion As DataRow In dsRECIBOS.Tables("LIQUIDACIONES_RECIBOS_CONCEPTOS").Rows
-            If legajosFiltrados.Contains(CLng(drDistribucion("LEGAJO"))) Then
-                dsFiltrado.Tables("LIQUIDACIONES_RECIBOS_CONCEPTOS").ImportRow(drDistribucion)
+        For Each drReciboConcepto As DataRow In dsRECIBOS.Tables("LIQUIDACIONES_RECIBOS_CONCEPTOS").Rows
+            If legajosFiltrados.Contains(CLng(drReciboConcepto("LEGAJO"))) Then
+                dsFiltrado.Tables("LIQUIDACIONES_RECIBOS_CONCEPTOS").ImportRow(drReciboConcepto)
             End If
         Next
 

@@ -50,9 +50,9 @@ Public Class frmSJ_Buscar_recibo1
             txtSituacion.SelectedIndex = 0
         End Using
 
-        Using oAdaptador34 As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION", CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using oAdaptadorTipo_condicion As New SqlClient.SqlDataAdapter("SELECT TIPO, DESCRIPCION FROM TIPOS_CONDICION", CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Dim dt As New DataTable
-            oAdaptador34.Fill(dt)
+            oAdaptadorTipo_condicion.Fill(dt)
             'Orden
             Dim bsTipo_condicion As New BindingSource
             bsTipo_condicion.DataSource = dt

@@ -73,8 +73,6 @@ Public Class frmPersonalLegajosLicencias2
         If desde = CDate(Nothing) And hasta = CDate(Nothing) Then
             Using oConn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 oConn.Open()
-                Dim strDESDE As String = Format(desde, "yyyyMMyy")
-                Dim strHASTA As String = Format(hasta, "yyyyMMyy")
                 ' Two ranges overlap when each starts on or before the other ends. Existing
                 ' 10/03–20/03 against new 15/03–25/03 gives 10/03 <= 25/03 and 20/03 >= 15/03, so
                 ' it is rejected. The bounds are inclusive, so a leave ending on the new start day
@@ -92,8 +90,6 @@ Public Class frmPersonalLegajosLicencias2
         Else
             Using oConn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
                 oConn.Open()
-                Dim strDESDE As String = Format(desde, "yyyyMMyy")
-                Dim strHASTA As String = Format(hasta, "yyyyMMyy")
                 ' The row being edited is left out by its original dates. Any row whose DESDE
                 ' equals the original desde, or whose HASTA equals the original hasta, is not
                 ' counted.

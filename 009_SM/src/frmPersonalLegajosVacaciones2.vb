@@ -86,8 +86,6 @@ Public Class frmPersonalLegajosVacaciones2
                 cn.Open()
 
                 'Verifica existencia de la fecha Desde/Hasta ingresada
-                Dim desde_texto = Format(desde, "yyyyMMyy")
-                Dim hasta_texto = Format(hasta, "yyyyMMyy")
 
                 ' The ranges are compared inclusively at both ends. For example, a stored range of
                 ' 01/03 to 10/03 and a new range of 10/03 to 15/03 conflict because both contain
@@ -121,8 +119,6 @@ Public Class frmPersonalLegajosVacaciones2
             cn.Open()
 
             'Verifica existencia de la fecha Desde/Hasta ingresada
-            Dim desde_texto = Format(desde, "yyyyMMyy")
-            Dim hasta_texto = Format(hasta, "yyyyMMyy")
 
             ' This is an edit, so the record being changed is left out of the overlap check by its
             ' original desde and hasta dates.

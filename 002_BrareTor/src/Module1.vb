@@ -31,7 +31,7 @@ Public Module Module1
     Public Function AntiguedadLegajo(ByVal legajo As Long, ByVal anio As Short, ByVal mes As Short) As Integer
         Dim fecha_ingreso As Date
         Dim fecha_hasta As Date
-        Dim anios As Double
+        Dim meses As Double
         Dim antiguedad_acumulada As Decimal
         Dim dias_licencia_sin_goce As Integer
         Dim anios_licencia_sin_goce As Double
@@ -52,11 +52,11 @@ Public Module Module1
         ' of the next year. So 2024 and 2 give 29 Feb 2024, and 2024 and 12 give 31 Dec 2024.
         fecha_hasta = DateSerial(anio, mes + 1, 0)
 
-        ' This holds months, not years. DateDiff counts month boundaries crossed rather than whole
-        ' months, so the next line takes one off when the end day falls before the hire day.
-        anios = DateDiff("m", fecha_ingreso, fecha_hasta)
+        ' DateDiff counts month boundaries crossed rather than whole months, so the next line takes
+        ' one off when the end day falls before the hire day.
+        meses = DateDiff("m", fecha_ingreso, fecha_hasta)
         ' Both sides are two-digit strings, so text order matches numeric order.
-        If Format(fecha_hasta, "dd") < Format(fecha_ingreso, "dd") Then anios -= 1
+        If Format(fecha_hasta, "dd") < Format(fecha_ingreso, "dd") Then meses -= 1
 
         ' Unpaid leave is counted over the whole span from hire to the end of the requested month.
         dias_licencia_sin_goce = DiasLicenciaSinGoce(legajo, fecha_ingreso, DateSerial(anio, mes + 1, 0))
@@ -66,7 +66,7 @@ Public Module Module1
         ' Int floors the total, and antiguedad_acumulada is added directly as years. Hire on 15
         ' Mar 2010 up to 29 Feb 2024 is 167 months, or 13.92 years; with 90 unpaid days it drops
         ' to 13.67 and 13 is returned.
-        Return Int(CDec((anios / 12) + antiguedad_acumulada - anios_licencia_sin_goce))
+        Return Int(CDec((meses / 12) + antiguedad_acumulada - anios_licencia_sin_goce))
     End Function
 
     Public Function CalculaEdad(ByVal Desde As Date, ByVal Hasta As Date) As Short

@@ -18,9 +18,8 @@ Public Module Module3_F572
     Public Const CONCEPTO_F572_APORTES_CAJA_PREVISION As String = "APORTES CAJA PREVISION"
     Public Const CONCEPTO_F572_ALQUILER_VIVIENDA As String = "ALQUILER VIVIENDA"
     ''' <summary>
-    ''' This text is longer than the constant's name suggests. Refer to it by the constant, not by
-    ''' retyping the text.
+    ''' Refer to this text by the constant, not by retyping the text.
     ''' </summary>
-    Public Const CONCEPTO_F572_VIATICOS As String = "VIATICOS PAGADOS POR EMPLEADOR"
+    Public Const CONCEPTO_F572_VIATICOS_PAGADOS_POR_EMPLEADOR As String = "VIATICOS PAGADOS POR EMPLEADOR"
     Public Const CONCEPTO_F572_INDUMENTARIA_TRABAJO As String = "INDUMENTARIA TRABAJO"
 End Module

@@ -10,7 +10,7 @@ Public Module M_GANANCIAS
 
         cgA = New ClassGanancias
         ' Uses the current period and the concepts of the liquidation in progress.
-        resultado = cgA.Calcular(M_LEGAJOS.LEGAJO, M_PERIODO.ANIO, M_PERIODO.MES, 3, M_CONCEPTOS.ColeccionConceptosLiquidacion, False)
+        resultado = cgA.Calcular(M_LEGAJOS.LEGAJO, M_PERIODO.ANIO, M_PERIODO.MES, TiposLiquidacionGananciasENUM.Mensual, M_CONCEPTOS.ColeccionConceptosLiquidacion, False)
         cgA = Nothing
 
         Return resultado
@@ -21,7 +21,7 @@ Public Module M_GANANCIAS
 
         Dim clase As ClassGanancias2021 = Nothing
         clase = New ClassGanancias2021()
-        importete = clase.Impuesto(M_LEGAJOS.LEGAJO, p_anio, p_mes, 3, M_CONCEPTOS.ColeccionConceptosLiquidacion)
+        importete = clase.Impuesto(M_LEGAJOS.LEGAJO, p_anio, p_mes, TiposLiquidacionGananciasENUM.Mensual, M_CONCEPTOS.ColeccionConceptosLiquidacion)
         clase = Nothing
 
         Return importete
@@ -35,7 +35,7 @@ Public Module M_GANANCIAS
 
         ' Always settles the previous fiscal year as a whole: for period 2025 it calculates
         ' 2024, month 12, with no concept collection.
-        resultado = cg.Calcular(M_LEGAJOS.LEGAJO, M_PERIODO.ANIO - 1, 12, 1, Nothing, False)
+        resultado = cg.Calcular(M_LEGAJOS.LEGAJO, M_PERIODO.ANIO - 1, 12, TiposLiquidacionGananciasENUM.ANUAL, Nothing, False)
         cg = Nothing
 
 
@@ -56,7 +56,7 @@ Public Module M_GANANCIAS
 
                 ' The final settlement runs to December of the exit year, not to the period
                 ' being liquidated.
-                resultado = cg.Calcular(M_LEGAJOS.LEGAJO, Year(M_LEGAJOS.EGRE), 12, 2, M_CONCEPTOS.ColeccionConceptosLiquidacion, False)
+                resultado = cg.Calcular(M_LEGAJOS.LEGAJO, Year(M_LEGAJOS.EGRE), 12, TiposLiquidacionGananciasENUM.FINAL, M_CONCEPTOS.ColeccionConceptosLiquidacion, False)
                 cg = Nothing
 
             Else

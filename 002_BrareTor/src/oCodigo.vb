@@ -51,26 +51,26 @@ Public Class oCodigo
         ' the next year, so this gives 31 Dec.
         hasta = DateSerial(anio, mes + 1, 0)
 
-        Dim cantidad_anios As Double
+        Dim cantidad_meses As Double
 
         ' DateDiff "m" counts month boundaries crossed, not full months. The next check takes one
         ' off when the day of the month has not been reached. For example, hire 31 Jan 2020 to 29
         ' Feb 2024 gives 49 boundaries, and "29" < "31" makes it 48.
-        cantidad_anios = DateDiff("m", ingreso, hasta)
+        cantidad_meses = DateDiff("m", ingreso, hasta)
         If Format(hasta, "dd") < Format(ingreso, "dd") Then
-            cantidad_anios = cantidad_anios - 1
+            cantidad_meses = cantidad_meses - 1
         End If
 
         Dim dias_licencia_sin_goce As Integer
-        Dim antig As Double
+        Dim anios_licencia_sin_goce As Double
 
         ' Unpaid leave is counted only from the hire date to the end of the requested month.
         dias_licencia_sin_goce = DiasLicenciaSinGoce(legajo, ingreso, DateSerial(anio, mes + 1, 0))
         ' Unpaid leave is converted to years on a 360-day basis, so 90 days give 0.25.
-        antig = dias_licencia_sin_goce / 30 / 12
+        anios_licencia_sin_goce = dias_licencia_sin_goce / 30 / 12
         ' Int floors the sum. For example, 46 months (3.83) plus 1.5 accumulated minus 0.25 gives
         ' 5.08, returned as 5.
-        Return CInt(Int(CDec(cantidad_anios / 12 + CDbl(antiguedad_acumulada) - antig)))
+        Return CInt(Int(CDec(cantidad_meses / 12 + CDbl(antiguedad_acumulada) - anios_licencia_sin_goce)))
     End Function
     '##################################################################################################################
     Public Shared Function CalculaEdad(ByVal Desde As Date, ByVal Hasta As Date) As Short

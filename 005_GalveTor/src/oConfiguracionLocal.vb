@@ -149,14 +149,14 @@ Public Class oConfiguracionLocal
             For Each empresaNode As System.Xml.XmlNode In empresasNodes
 
                 ' Verificación de Nodo PATH_DOCUMENTOS 
-                Dim appwebPathNode As System.Xml.XmlNode = empresaNode.SelectSingleNode("PATH_DOCUMENTOS")
-                If appwebPathNode Is Nothing Then
+                Dim pathDocumentosNode As System.Xml.XmlNode = empresaNode.SelectSingleNode("PATH_DOCUMENTOS")
+                If pathDocumentosNode Is Nothing Then
                     ' Creamos el elemento y asignamos el valor por defecto
-                    Dim nuevoPortNode As System.Xml.XmlElement = XmlConfiguracion.CreateElement("PATH_DOCUMENTOS")
-                    nuevoPortNode.InnerText = "F:\01 SUELDOS\01 NOMBRE ENTIDAD"
+                    Dim nuevoPathNode As System.Xml.XmlElement = XmlConfiguracion.CreateElement("PATH_DOCUMENTOS")
+                    nuevoPathNode.InnerText = "F:\01 SUELDOS\01 NOMBRE ENTIDAD"
 
                     ' Agregamos al XML
-                    empresaNode.AppendChild(nuevoPortNode)
+                    empresaNode.AppendChild(nuevoPathNode)
                 End If
 
             Next

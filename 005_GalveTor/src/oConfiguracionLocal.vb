@@ -406,8 +406,8 @@ Public Class oConfiguracionLocal
                 empresa.AppendChild(XmlConfiguracion.CreateElement("DEJOS")).AppendChild(XmlConfiguracion.CreateTextNode(empresaEnum.dejos))
                 empresa.AppendChild(XmlConfiguracion.CreateElement("PATH_GANANCIAS")).AppendChild(XmlConfiguracion.CreateTextNode(empresaEnum.path_ganancias))
                 empresa.AppendChild(XmlConfiguracion.CreateElement("EMAIL")).AppendChild(XmlConfiguracion.CreateTextNode(empresaEnum.email))
-                If anteriores.ContainsKey(CStr(empresaEnum.id)) Then
-                    For Each hijo As Xml.XmlNode In anteriores(CStr(empresaEnum.id)).ChildNodes
+                If anteriores.ContainsKey(empresaEnum.id) Then
+                    For Each hijo As Xml.XmlNode In anteriores(empresaEnum.id).ChildNodes
                         If hijo.NodeType = Xml.XmlNodeType.Element AndAlso empresa.SelectSingleNode(hijo.Name) Is Nothing Then empresa.AppendChild(hijo.CloneNode(True))
                     Next
                 End If

@@ -51,13 +51,13 @@ Public Class oTIPOS_FORMATO_RECIBOS
         cmd.ExecuteNonQuery()
       End Using
     End Using
-    INSERT(trs, 1, "A4: ORIGINAL Y COPIA EN HOJAS SEPARADAS VERTICAL (ARIAL NARROW 8)")
-    INSERT(trs, 2, "OFICIO: APAISADO (ARIAL NARROW 8)")
-    INSERT(trs, 3, "OFICIO: APAISADO (ARIAL NARROW 7)")
-    INSERT(trs, 4, "OFICIO: PIL (ARIAL NARROW 7)")
-    INSERT(trs, 5, "OFICIO: APAISADO CALIBRI 7 SIN FUNCION")
-    INSERT(trs, 6, "OFICIO: CALIBRI 8 SIN CAMPO FUNCION VERTICAL")
-    INSERT(trs, 7, "A4: APAISADO CALIBRI 8")
+    INSERT(trs, mTipos.TiposFormatoRecibo.hojaA4Vertical, "A4: ORIGINAL Y COPIA EN HOJAS SEPARADAS VERTICAL (ARIAL NARROW 8)")
+    INSERT(trs, mTipos.TiposFormatoRecibo.oficioApaisadoArialNarrow8, "OFICIO: APAISADO (ARIAL NARROW 8)")
+    INSERT(trs, mTipos.TiposFormatoRecibo.oficioApaisadoArialNarrow7, "OFICIO: APAISADO (ARIAL NARROW 7)")
+    INSERT(trs, mTipos.TiposFormatoRecibo.oficioApaisadoArialNarrow7PIL, "OFICIO: PIL (ARIAL NARROW 7)")
+    INSERT(trs, mTipos.TiposFormatoRecibo.oficioApaisadoCalibri7SinFuncion, "OFICIO: APAISADO CALIBRI 7 SIN FUNCION")
+    INSERT(trs, mTipos.TiposFormatoRecibo.oficioVerticalCalibri8, "OFICIO: CALIBRI 8 SIN CAMPO FUNCION VERTICAL")
+    INSERT(trs, mTipos.TiposFormatoRecibo.a4ApaisadoCalibri8, "A4: APAISADO CALIBRI 8")
   End Sub
 End Class
 Public Class oTIPOS_MES

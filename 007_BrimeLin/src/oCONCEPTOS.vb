@@ -232,7 +232,7 @@ Public Class oCONCEPTOS
                                       ByVal codigo As Long,
                                       ByVal descripcion As String,
                                       ByVal formula_monto As String,
-                                      ByVal fomrula_incluir As String,
+                                      ByVal formula_incluir As String,
                                       ByVal formula_valida As String,
                                       ByVal mensaje_valida As String,
                                       ByVal formula_importe As String,
@@ -326,7 +326,7 @@ Public Class oCONCEPTOS
 
          command.Parameters.AddWithValue("@DESCRIPCION", descripcion)
          command.Parameters.AddWithValue("@FORMULA_MONTO", formula_monto)
-         command.Parameters.AddWithValue("@FORMULA_INCLUIR", fomrula_incluir)
+         command.Parameters.AddWithValue("@FORMULA_INCLUIR", formula_incluir)
          command.Parameters.AddWithValue("@FORMULA_VALIDO", formula_valida)
          command.Parameters.AddWithValue("@MENSAJE_VALIDO", mensaje_valida)
          command.Parameters.AddWithValue("@FORMULA_IMPORTE", formula_importe)

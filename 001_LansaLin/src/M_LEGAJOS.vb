@@ -1761,11 +1761,11 @@ Public Module M_LEGAJOS
 
                     If CInt(sql_dr("CODIGO")) <> codigo_mayor_dedicacion Then
 
-                        If CByte(sql_dr("tipo")) = 1 Then
+                        If CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_REMUNERATIVO Then
                             monto_remun_i = monto_remun_i + CDec(sql_dr("monto"))
-                        ElseIf CByte(sql_dr("tipo")) = 2 Then
+                        ElseIf CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_DESCUENTO Then
                             monto_remun_i = monto_remun_i - CDec(sql_dr("monto"))
-                        ElseIf CByte(sql_dr("tipo")) = 4 Then
+                        ElseIf CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_NO_REMUNERATIVO Then
                             monto_remun_i = monto_remun_i + CDec(sql_dr("monto"))
                             monto_remun_iNR = monto_remun_iNR + CDec(sql_dr("monto"))
                         End If
@@ -1781,11 +1781,11 @@ Public Module M_LEGAJOS
 
                         If conc.Codigo <> codigo_mayor_dedicacion Then
                             If conc.computa_SAC Then
-                                If conc.tipo = 1 Then
+                                If conc.tipo = oCONCEPTOS.TIPO_REMUNERATIVO Then
                                     monto_remun_i = monto_remun_i + conc.ValorMonto
-                                ElseIf conc.tipo = 2 Then
+                                ElseIf conc.tipo = oCONCEPTOS.TIPO_DESCUENTO Then
                                     monto_remun_i = monto_remun_i - conc.ValorMonto
-                                ElseIf conc.tipo = 4 Then
+                                ElseIf conc.tipo = oCONCEPTOS.TIPO_NO_REMUNERATIVO Then
                                     monto_remun_i = monto_remun_i + conc.ValorMonto
                                     monto_remun_iNR = monto_remun_iNR + conc.ValorMonto
                                 End If
@@ -1878,13 +1878,13 @@ Public Module M_LEGAJOS
                 monto_remun_iNR = 0.0#
 
                 Do While sql_dr.Read
-                    If CByte(sql_dr("tipo")) = 1 Then
+                    If CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_REMUNERATIVO Then
                         monto_remun_i = monto_remun_i + CDec(sql_dr("monto"))
                         monto_remun_iNR = monto_remun_iNR + CDec(sql_dr("monto"))
-                    ElseIf CByte(sql_dr("tipo")) = 2 Then
+                    ElseIf CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_DESCUENTO Then
                         monto_remun_i = monto_remun_i - CDec(sql_dr("monto"))
                         monto_remun_iNR = monto_remun_iNR - CDec(sql_dr("monto"))
-                    ElseIf CByte(sql_dr("tipo")) = 4 Then
+                    ElseIf CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_NO_REMUNERATIVO Then
                         monto_remun_i = monto_remun_i + CDec(sql_dr("monto"))
                     End If
                 Loop
@@ -1892,13 +1892,13 @@ Public Module M_LEGAJOS
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = mes Then
                     For Each conc In ColeccionConceptosLiquidacion
                         If conc.computa_SAC = True Then
-                            If conc.tipo = 1 Then
+                            If conc.tipo = oCONCEPTOS.TIPO_REMUNERATIVO Then
                                 monto_remun_i = monto_remun_i + conc.ValorMonto
                                 monto_remun_iNR = monto_remun_iNR + conc.ValorMonto
-                            ElseIf conc.tipo = 2 Then
+                            ElseIf conc.tipo = oCONCEPTOS.TIPO_DESCUENTO Then
                                 monto_remun_i = monto_remun_i - conc.ValorMonto
                                 monto_remun_iNR = monto_remun_iNR - conc.ValorMonto
-                            ElseIf conc.tipo = 4 Then
+                            ElseIf conc.tipo = oCONCEPTOS.TIPO_NO_REMUNERATIVO Then
                                 monto_remun_i = monto_remun_i + conc.ValorMonto
                             End If
                         End If
@@ -1973,11 +1973,11 @@ Public Module M_LEGAJOS
                 monto_remun_iNR = 0.0#
 
                 Do While sql_dr.Read
-                    If CByte(sql_dr("tipo")) = 1 Then
+                    If CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_REMUNERATIVO Then
                         monto_remun_i = monto_remun_i + CDec(sql_dr("monto"))
-                    ElseIf CByte(sql_dr("tipo")) = 2 Then
+                    ElseIf CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_DESCUENTO Then
                         monto_remun_i = monto_remun_i - CDec(sql_dr("monto"))
-                    ElseIf CByte(sql_dr("tipo")) = 4 Then
+                    ElseIf CByte(sql_dr("tipo")) = oCONCEPTOS.TIPO_NO_REMUNERATIVO Then
                         monto_remun_i = monto_remun_i + CDec(sql_dr("monto"))
                         monto_remun_iNR = monto_remun_iNR + CDec(sql_dr("monto"))
                     End If
@@ -1986,11 +1986,11 @@ Public Module M_LEGAJOS
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = mes Then
                     For Each conc In ColeccionConceptosLiquidacion
                         If conc.computa_SAC = True Then
-                            If conc.tipo = 1 Then
+                            If conc.tipo = oCONCEPTOS.TIPO_REMUNERATIVO Then
                                 monto_remun_i = monto_remun_i + conc.ValorMonto
-                            ElseIf conc.tipo = 2 Then
+                            ElseIf conc.tipo = oCONCEPTOS.TIPO_DESCUENTO Then
                                 monto_remun_i = monto_remun_i - conc.ValorMonto
-                            ElseIf conc.tipo = 4 Then
+                            ElseIf conc.tipo = oCONCEPTOS.TIPO_NO_REMUNERATIVO Then
                                 monto_remun_i = monto_remun_i + conc.ValorMonto
                                 monto_remun_iNR = monto_remun_iNR + conc.ValorMonto
                             End If

@@ -710,7 +710,7 @@ Public Module M_LEGAJOS
     Public Function HIJOSPREN(Optional grupo_familiar As Integer = Integer.MinValue) As Short
         Dim intCantidad As Short = 0
 
-        Dim intEdadHijoEscolaridadesdeNSDesdeIN = M_FUCIONES.SELECT_PARAMETROS_EDAD_ESCOLARIDAD_INFERIOR()
+        Dim intEdadHijoEscolaridadDesdeNS = M_FUCIONES.SELECT_PARAMETROS_EDAD_ESCOLARIDAD_INFERIOR()
         Dim intAnioLectivo As Short = M_FUCIONES.SELECT_PARAMETROS_ANIO_LECTIVO()
         Dim blnConstanciasFinalizacion As Boolean = M_FUCIONES.SELECT_PARAMETROS_CONSTANCIA_FINALIZACION()
 
@@ -729,7 +729,7 @@ Public Module M_LEGAJOS
 
 
             Dim intEdad As Short = BrareTor.oCodigo.CalculaEdad(CDate(drowFamiliar("NACIMIENTO")), M_PERIODO.LIQD)
-            If intEdad <= intEdadHijoEscolaridadesdeNSDesdeIN Then
+            If intEdad <= intEdadHijoEscolaridadDesdeNS Then
                 Dim intAnio As Short = CShort(drowFamiliar("ANIO_LECTIVO"))
                 Dim byteConstancia As Byte = CByte(drowFamiliar("TIPO_CONSTANCIA_ESCOLAR"))
 

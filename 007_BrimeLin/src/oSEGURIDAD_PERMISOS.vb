@@ -92,10 +92,10 @@ Public Class oSEGURIDAD_PERMISOS
     End Sub
 
     ''' <summary>
-    ''' Despite the name this only reads. It returns True when a row exists for the full key and
-    ''' False otherwise, on its own connection outside any caller transaction.
+    ''' Returns True when a row exists for the full key and False otherwise, on its own
+    ''' connection outside any caller transaction.
     ''' </summary>
-    Public Shared Function INSERT(ByVal grupo As String, ByVal sistema As String, ByVal menu As String, ByVal modulo As String) As Boolean
+    Public Shared Function EXISTE(ByVal grupo As String, ByVal sistema As String, ByVal menu As String, ByVal modulo As String) As Boolean
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
             cnn.Open()
             Using sqlcmd As New SqlCommand("SELECT COUNT(*) FROM SEGURIDAD_PERMISOS WHERE GRUPO = @GRUPO AND SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO", cnn)

@@ -100,7 +100,7 @@ Public Class oLIQUIDACIONES_PAGOS2
                 "LIQUIDACIONES_PAGOS2.MES = " & mes & " AND " &
                 "LIQUIDACIONES_PAGOS2.LIQUIDACION = " & liquidacion & " AND " &
                 "LIQUIDACIONES_PAGOS2.LEGAJO = " & legajo & " AND " &
-                "LIQUIDACIONES_PAGOS1.TIPO_PAGO = " & CByte(1)
+                "LIQUIDACIONES_PAGOS1.TIPO_PAGO = " & CByte(Melrilia_Tipos_SM.TiposPagoSueldoENUM.PAGO_A_CUENTA)
             Using cmd As New SqlCommand(sql, cnn)
                 Return (CLng(cmd.ExecuteScalar()) > 0)
             End Using

@@ -422,8 +422,8 @@ Public Class oLIQUIDACIONES_RECIBOS
         Dim cant As Long
         Dim dr As SqlDataReader
 
-        Using cnn As New SqlCommand("SELECT CODIGO_PARTICION, CODIGO_AREA FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
-            dr = cnn.ExecuteReader
+        Using cmd As New SqlCommand("SELECT CODIGO_PARTICION, CODIGO_AREA FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
+            dr = cmd.ExecuteReader
             ' The receipt must exist: with no row, Read is false and reading the columns
             ' throws before anything is deleted.
             dr.Read()
@@ -436,20 +436,20 @@ Public Class oLIQUIDACIONES_RECIBOS
             cant = cmd.ExecuteScalar
         End Using
 
-        Using cnn3 As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
-            cnn3.ExecuteNonQuery()
+        Using cmd As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
+            cmd.ExecuteNonQuery()
         End Using
 
-        Using cnn5 As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
-            cnn5.ExecuteNonQuery()
+        Using cmd As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
+            cmd.ExecuteNonQuery()
         End Using
 
-        Using cnn7 As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS_FAMILIARES WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
-            cnn7.ExecuteNonQuery()
+        Using cmd As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS_FAMILIARES WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
+            cmd.ExecuteNonQuery()
         End Using
 
-        Using cnn8 As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS_GANANCIAS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
-            cnn8.ExecuteNonQuery()
+        Using cmd As New SqlCommand("DELETE FROM LIQUIDACIONES_RECIBOS_GANANCIAS WHERE ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo, trs.Connection, trs)
+            cmd.ExecuteNonQuery()
         End Using
     End Sub
 

@@ -152,16 +152,16 @@ Public Class oORGANIZACION
     End Function
 
     Public Shared Function SELECT_PARAMETROS_CUIT() As String
-        Using adaptador As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         Dim datos As SqlDataReader
-        Dim comando As New SqlCommand("SELECT CUIT FROM ORGANIZACION", adaptador)
-        adaptador.Open()
+        Dim comando As New SqlCommand("SELECT CUIT FROM ORGANIZACION", cn)
+        cn.Open()
         datos = comando.ExecuteReader()
         ' Same empty-table and NULL behaviour as the other SELECT_PARAMETROS_* readers.
         datos.Read()
         Dim cuit = datos.Item("cuit").ToString
         datos.Close()
-        adaptador.Close()
+        cn.Close()
         Return cuit
         End Using
     End Function

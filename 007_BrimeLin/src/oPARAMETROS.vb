@@ -606,9 +606,9 @@ Public Class oPARAMETROS
                 rd.Read()
 
                 If Not IsDBNull(rd("dejos_concepto_no_remunerativo")) Then
-                    Dim dejos_concepto_remunerativo As Integer = rd("dejos_concepto_no_remunerativo")
+                    Dim dejos_concepto_no_remunerativo As Integer = rd("dejos_concepto_no_remunerativo")
                     rd.Close()
-                    Return dejos_concepto_remunerativo
+                    Return dejos_concepto_no_remunerativo
                 Else
                     rd.Close()
                     Return 0

@@ -8,7 +8,7 @@ Public Class oPLANILLAS_PRESTAMOS_MACRO
     ''' Rewrites the payer, amount, discount flag and comments, and stamps F_MODI and USUARIO.
     ''' F_ALTA is left untouched. If no row matches the key, nothing changes and no error is raised.
     ''' </summary>
-    Public Shared Sub UPDATE_PLANILLAS_PRESTAMOS_MACRO(anio As Short, mes As Short, legajo As Long, numero_prestamo As String, cargo_pagador As Long, importe As Decimal, descontar As Boolean,
+    Public Shared Sub UPDATE_PLANILLAS_PRESTAMOS_MACRO(anio As Short, mes As Short, legajo As Long, numero_prestamo As String, legajo_pagador As Long, importe As Decimal, descontar As Boolean,
                                            comentarios As String)
 
         Using cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
@@ -20,8 +20,8 @@ Public Class oPLANILLAS_PRESTAMOS_MACRO
 
                 ' Long.MinValue means "no payer" and is stored as NULL. Any other value, including
                 ' 0, is stored as given.
-                If (cargo_pagador <> Long.MinValue) Then
-                    cmd.Parameters.AddWithValue("@LEGAJO_PAGADOR", cargo_pagador)
+                If (legajo_pagador <> Long.MinValue) Then
+                    cmd.Parameters.AddWithValue("@LEGAJO_PAGADOR", legajo_pagador)
                 Else
                     cmd.Parameters.AddWithValue("@LEGAJO_PAGADOR", DBNull.Value)
                 End If

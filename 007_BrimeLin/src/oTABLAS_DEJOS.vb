@@ -19,16 +19,16 @@ Public Class oTABLAS_DEJOS
     End Function
 
     Public Shared Function DESC(ByVal codigo As Integer) As String
-        Dim adaptador As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+        Dim cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
         ' DESC is bracketed because it is a T-SQL reserved word. An unknown code leaves the result
         ' as Nothing, not an empty string.
-        Dim comando As New SqlCommand("SELECT [DESC] FROM TAB_PORC WHERE CODIGO = @CODIGO", adaptador)
+        Dim comando As New SqlCommand("SELECT [DESC] FROM TAB_PORC WHERE CODIGO = @CODIGO", cn)
         comando.Parameters.AddWithValue("@CODIGO", codigo)
-        adaptador.Open()
+        cn.Open()
         Try
             DESC = comando.ExecuteScalar
         Finally
-            adaptador.Close()
+            cn.Close()
         End Try
     End Function
 

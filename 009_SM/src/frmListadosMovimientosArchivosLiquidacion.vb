@@ -361,7 +361,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
         End If
         ' attach grows to exactly one entry per file, in enumeration order.
         Dim attach(0) As String
-        For i As Integer = 0 To CInt(files.Count - 1)
+        For i As Integer = 0 To files.Count - 1
           ReDim Preserve attach(i)
           attach(i) = files(i)
         Next

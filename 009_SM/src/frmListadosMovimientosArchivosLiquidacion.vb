@@ -580,7 +580,7 @@ Public Class frmListadosMovimientosArchivosLiquidacion
     End Using
     For fila = 0 To dt.Rows.Count - 1
       Dim drow As DataRow = dt(fila)
-      If oPARAMETROS.SELECT_FORMATO_LISTA_ACREDITACION() = 2 Then
+      If oPARAMETROS.SELECT_FORMATO_LISTA_ACREDITACION() = Melrilia_Tipos_SM.mTipos.TiposFormatoAcreditacionENUM.Nuevo Then
         Dim nombre_archivo_PDF_NUEVO As String = PathArchivos & "\" + oMovimientos_listas_acreditacion.NOMBRE_NUEVO((CShort(drow("ANIO"))), CShort(drow("MES")), CShort(drow("NUMERO")), CInt(drow("NUMERO_CONVENIO")))
         oMovimientos_listas_acreditacion.GenerarNuevo(CShort(drow("ANIO")), CShort(drow("MES")), CShort(drow("LIQUIDACION")), CShort(drow("NUMERO")), nombre_archivo_PDF_NUEVO)
       Else

@@ -150,7 +150,7 @@ Public Class frmExportarTrimestre
         Dim NOMBRE_ARCHIVO_XLSX_ARCHIVOS_MAESTIRSO_1 As String = "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(mes, "00")
         Dim NOMBRE_ARCHIVO_XLSX_ARCHIVOS_MAESTIRSO_2 As String = "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(mes + 1, "00")
         Dim NOMBRE_ARCHIVO_XLSX_ARCHIVOS_MAESTIRSO_3 As String = "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(mes + 2, "00")
-        Dim NOMBRE_ARCHIVO_ZIP_ARCHIVOS_MAESTROS As String = "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(Format(GetMesPeriodo(txtPeriodo.Text), "00"))
+        Dim NOMBRE_ARCHIVO_ZIP_ARCHIVOS_MAESTROS As String = "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
 
 
         Dim NOMBRE_ARCHIVO_ZIP_TXTs As String = "MacroTXT Trimestre " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")

@@ -275,7 +275,7 @@ Public Class frmHerramientasAsistentesRetencionAlimentos
                                             "MONTO <> 0", "SI", "", sIMPORTE, Str(nPORCENTAJE).TrimStart, sFORMULA, "0.00", TiposConceptoENUM.CUOTA, False,
                                             TiposConceptoTCENUM.NO_GRABA, True, "4206", "0000/00", "9999/99", False, True, False, "",
                                             "EXPTE ALIMENTOS L-" & txtLegajo.Text & " " & oLEGAJOS.SELECT_NOMBRE(lLEGAJO), Date.Now(),
-                                            TiposDejosEnum.SIN_DEJO, 0S, False, False, False, False, False, False, False, False, False, False,
+                                            TiposDejosEnum.SIN_DEJO, TiposConceptoSicossEnum.SIN_CONTROL, False, False, False, False, False, False, False, False, False, False,
                                             False, TiposConceptoGananciaENUM.SIN_CONTROL, False, txtNombre_judicial.Text,
                                             txtCuenta_judicial.Text, txtCbu_judicial.Text, nLEGAJOS_TIPOS_LIQUIDACION, New Collection)
 

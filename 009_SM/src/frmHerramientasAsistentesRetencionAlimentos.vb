@@ -409,9 +409,7 @@ Public Class frmHerramientasAsistentesRetencionAlimentos
 
             If .cancelado = False Then
 
-                Dim nCodigo As Integer = .codigo
-
-                txtCodigo.Text = nCodigo.ToString
+                txtCodigo.Text = .codigo.ToString
 
                 txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(.codigo)
 

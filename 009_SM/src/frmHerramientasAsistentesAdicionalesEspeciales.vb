@@ -62,23 +62,23 @@ Public Class frmHerramientasAsistentesAdicionalesEspeciales
             ' 2160–2199. The first code with no concept wins and is written back into txtCodigo.
             ' If all 180 codes are taken, txtCodigo stays empty and the parse below rejects it as
             ' an invalid code.
-            For componente_codigo = 160 To 199
-                If Not oCONCEPTOS.EXISTE(componente_codigo) Then
-                    txtCodigo.Text = componente_codigo.ToString
+            For codigo_candidato = 160 To 199
+                If Not oCONCEPTOS.EXISTE(codigo_candidato) Then
+                    txtCodigo.Text = codigo_candidato.ToString
                     Exit For
                 End If
             Next
             If txtCodigo.Text = "" Then
-                For componente_codigo = 300 To 399
-                    If Not oCONCEPTOS.EXISTE(componente_codigo) Then
-                        txtCodigo.Text = componente_codigo.ToString
+                For codigo_candidato = 300 To 399
+                    If Not oCONCEPTOS.EXISTE(codigo_candidato) Then
+                        txtCodigo.Text = codigo_candidato.ToString
                         Exit For
                     End If
                 Next
                 If txtCodigo.Text = "" Then
-                    For componente_codigo = 2160 To 2199
-                        If Not oCONCEPTOS.EXISTE(componente_codigo) Then
-                            txtCodigo.Text = componente_codigo.ToString
+                    For codigo_candidato = 2160 To 2199
+                        If Not oCONCEPTOS.EXISTE(codigo_candidato) Then
+                            txtCodigo.Text = codigo_candidato.ToString
                             Exit For
                         End If
                     Next

@@ -293,8 +293,7 @@ Public Class frmHerramientasAsistentesAdicionalesEspeciales
         With frmBuscarConceptos1
             .ShowDialog()
             If Not .cancelado Then
-                Dim concepto As Integer = .codigo
-                txtCodigo.Text = concepto.ToString
+                txtCodigo.Text = .codigo.ToString
                 txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(.codigo)
                 txtCodigo.Focus()
                 SendKeys.Send("{TAB}")

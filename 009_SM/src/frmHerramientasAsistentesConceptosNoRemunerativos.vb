@@ -257,9 +257,7 @@ Public Class frmHerramientasAsistentesConceptosNoRemunerativos
 
         If Not frm.cancelado Then
 
-            Dim i_codigo As Integer = frm.codigo
-
-            txtCodigo.Text = i_codigo.ToString
+            txtCodigo.Text = frm.codigo.ToString
 
             txtDescripcion.Text = oCONCEPTOS.SELECT_DESCRIPCION(frm.codigo)
 

@@ -19,22 +19,22 @@ Public Class frmHerramientasCambioCodigoArea
     Private Sub cmdIniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIniciar.Click
 
 
-        Dim iLegajo_original, iLegajo_nuevo As Integer
+        Dim iCodigo_area_original, iCodigo_area_nuevo As Integer
 
 
-        If Integer.TryParse(txtCodigo_area_original.Text, iLegajo_original) = False Then
+        If Integer.TryParse(txtCodigo_area_original.Text, iCodigo_area_original) = False Then
             MessageBox.Show("Legajo incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo_area_original.Focus()
             Exit Sub
         End If
-        If Integer.TryParse(txtCodigo_area.Text, iLegajo_nuevo) = False Then
+        If Integer.TryParse(txtCodigo_area.Text, iCodigo_area_nuevo) = False Then
             MessageBox.Show("Area incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo_area.Focus()
             Exit Sub
         End If
 
 
-        If oAREAS.EXISTE(iLegajo_original) = False Then
+        If oAREAS.EXISTE(iCodigo_area_original) = False Then
             MessageBox.Show("Area inexisntente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo_area_original.Focus()
             Exit Sub
@@ -42,7 +42,7 @@ Public Class frmHerramientasCambioCodigoArea
 
         ' The new code must be unused, so renaming the AREAS row below cannot collide with an
         ' existing area.
-        If oAREAS.EXISTE(iLegajo_nuevo) = True Then
+        If oAREAS.EXISTE(iCodigo_area_nuevo) = True Then
             MessageBox.Show("Area existente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo_area.Focus()
             Exit Sub
@@ -69,8 +69,8 @@ Public Class frmHerramientasCambioCodigoArea
                 ' The table name is taken from the item's second column, so every listed table
                 ' must have a CODIGO_AREA column.
                 Using oCommand As New SqlCommand("UPDATE " & oItem.SubItems(1).Text & " SET CODIGO_AREA = @CODIGO_AREA_NUEVO WHERE CODIGO_AREA = @CODIGO_AREA_ORIGINAL", oConn, oTransa)
-                    oCommand.Parameters.AddWithValue("@CODIGO_AREA_NUEVO", iLegajo_nuevo)
-                    oCommand.Parameters.AddWithValue("@CODIGO_AREA_ORIGINAL", iLegajo_original)
+                    oCommand.Parameters.AddWithValue("@CODIGO_AREA_NUEVO", iCodigo_area_nuevo)
+                    oCommand.Parameters.AddWithValue("@CODIGO_AREA_ORIGINAL", iCodigo_area_original)
                     oCommand.ExecuteNonQuery()
                 End Using
                 oItem.Checked = True
@@ -82,13 +82,13 @@ Public Class frmHerramientasCambioCodigoArea
 
 
             Using oCommand As New SqlClient.SqlCommand("UPDATE AREAS SET CODIGO = @CODIGO_NUEVO WHERE CODIGO = @CODIGO_ORIGINAL", oTransa.Connection, oTransa)
-                oCommand.Parameters.AddWithValue("@CODIGO_NUEVO", iLegajo_nuevo)
-                oCommand.Parameters.AddWithValue("@CODIGO_ORIGINAL", iLegajo_original)
+                oCommand.Parameters.AddWithValue("@CODIGO_NUEVO", iCodigo_area_nuevo)
+                oCommand.Parameters.AddWithValue("@CODIGO_ORIGINAL", iCodigo_area_original)
                 oCommand.ExecuteNonQuery()
             End Using
             Using oCommand As New SqlClient.SqlCommand("UPDATE AREAS_PARTICIONES SET CODIGO = @CODIGO_NUEVO WHERE CODIGO = @CODIGO_ORIGINAL", oTransa.Connection, oTransa)
-                oCommand.Parameters.AddWithValue("@CODIGO_NUEVO", iLegajo_nuevo)
-                oCommand.Parameters.AddWithValue("@CODIGO_ORIGINAL", iLegajo_original)
+                oCommand.Parameters.AddWithValue("@CODIGO_NUEVO", iCodigo_area_nuevo)
+                oCommand.Parameters.AddWithValue("@CODIGO_ORIGINAL", iCodigo_area_original)
                 oCommand.ExecuteNonQuery()
             End Using
 

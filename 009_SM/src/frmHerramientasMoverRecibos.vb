@@ -146,7 +146,7 @@ Public Class frmHerramientasMoverRecibos
             Exit Sub
         End If
 
-        If e.NewValue = 0 Then
+        If e.NewValue = CheckState.Unchecked Then
             Exit Sub
         End If
 

@@ -84,9 +84,9 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
                 oMessageBox.MostrarError("Registro inexistente.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
             Else
-                Dim tmpID = ws.RECIBOS_COUNT(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)
-                If tmpID > 0 Then
-                    oMessageBox.MostrarError("Se encontraron " & tmpID.ToString & " registros en el web service correspondiente al período.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
+                Dim tmpCantidadRecibos = ws.RECIBOS_COUNT(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)
+                If tmpCantidadRecibos > 0 Then
+                    oMessageBox.MostrarError("Se encontraron " & tmpCantidadRecibos.ToString & " registros en el web service correspondiente al período.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                     Return
                 Else
                     ws.LIQUIDACIONES_DELETE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO)

@@ -247,7 +247,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
         Dim ws = New WSSM.WSSM
         Dim tmpContador As Integer = 0
-        Dim tmpCuantosGrabados As Integer = 0
+        Dim tmpCuantosBorrados As Integer = 0
 
         Try
             ws.LOGIN("SM", "<WS_PASSWORD>")
@@ -263,7 +263,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
                 If ws.RECIBOS_EXISTE(tmpAnio, tmpMes, tmpLiquidacion, tmpLegajo) Then
                     ws.RECIBOS_DELETE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO, tmpLegajo)
-                    tmpCuantosGrabados = tmpCuantosGrabados + 1
+                    tmpCuantosBorrados = tmpCuantosBorrados + 1
                 End If
 
                 tmpContador = tmpContador + 1
@@ -272,7 +272,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Excepción mientras se intentaba eliminar el registro.", "HERRAMIENTAS > Web Service SM > Borrar período", ex, "Revise las conexiones a Internet y reintente.")
         End Try
-        oMessageBox.MostrarInformacion(tmpCuantosGrabados.ToString & " de " & tmpContador.ToString & " registros seleccionados han sido encontrados y eliminados.", "HERRAMIENTAS > Web Service SM")
+        oMessageBox.MostrarInformacion(tmpCuantosBorrados.ToString & " de " & tmpContador.ToString & " registros seleccionados han sido encontrados y eliminados.", "HERRAMIENTAS > Web Service SM")
         Me.Cursor = Cursors.Default
         PBToolStripProgressBar1.Visible = False
         ws = Nothing

@@ -93,11 +93,11 @@ Public Class frmLegajosConceptosFijosPorConceptoIncluir
 
     Private Sub cmdBuscarLegajo_Click(sender As Object, e As EventArgs) Handles cmdBuscarLegajo.Click
 
-        Dim Tmp As Long = BuscarLegajo(True, False)
+        Dim legajo As Long = BuscarLegajo(True, False)
         ' Zero means the search returned no employee.
-        If (Tmp <> 0) Then
-            txtLegajo.Text = Tmp.ToString
-            txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(Tmp)
+        If (legajo <> 0) Then
+            txtLegajo.Text = legajo.ToString
+            txtNombre.Text = oLEGAJOS.SELECT_NOMBRE(legajo)
             txtLegajo.Focus()
             SendTab()
         End If

@@ -32,7 +32,7 @@ Public Class frmListadosArchivosGruposLiquidacion
             ' file always matches a fresh query.
             MostrarToolStripButton_Click(sender, e)
 
-            Dim bError As Boolean
+            Dim bExportOK As Boolean
             Dim sNombreArchivoExcel As String = ""
 
             sNombreArchivoExcel = "GRUPOS DE LIQUIDACION"
@@ -108,9 +108,9 @@ Public Class frmListadosArchivosGruposLiquidacion
             Try
                 oLibro.SaveAs(sNombreArchivoExcel, objError, objError, objError, objError, objError, Excel.XlSaveAsAccessMode.xlNoChange, objError, objError, objError, objError, objError)
                 ' True here means the save worked. Only then is the file opened.
-                bError = True
+                bExportOK = True
             Catch ex As Exception
-                bError = False
+                bExportOK = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             ' The workbook is closed and Excel quit whether or not the save failed.
@@ -118,7 +118,7 @@ Public Class frmListadosArchivosGruposLiquidacion
             oApp.Quit()
             oApp = Nothing
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            If bError = True Then AbrirArchivo(sNombreArchivoExcel)
+            If bExportOK = True Then AbrirArchivo(sNombreArchivoExcel)
         End If
     End Sub
 

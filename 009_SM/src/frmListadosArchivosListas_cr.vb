@@ -75,14 +75,12 @@ Public Class frmListadosArchivosListas_cr
                 With .Range(.Cells(Fila, 1), .Cells(Fila, dg.Columns.Count))
                     .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
-                        .LineStyle = 1
-                        ' LineStyle 1 is a continuous line and -4105 is Excel's automatic color
-                        ' index.
-                        .ColorIndex = -4105
+                        .LineStyle = Excel.XlLineStyle.xlContinuous
+                        .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                     End With
                     With .Borders(Excel.XlBordersIndex.xlEdgeBottom)
-                        .LineStyle = 1
-                        .ColorIndex = -4105
+                        .LineStyle = Excel.XlLineStyle.xlContinuous
+                        .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                     End With
                 End With
 
@@ -98,8 +96,8 @@ Public Class frmListadosArchivosListas_cr
                 ' empty grid the bottom border lands on the header row 7.
                 With .Range(.Cells(Fila + dg.Rows.Count, 1), .Cells(Fila + dg.Rows.Count, dg.Columns.Count))
                     With .Borders(Excel.XlBordersIndex.xlEdgeBottom)
-                        .LineStyle = 1
-                        .ColorIndex = -4105
+                        .LineStyle = Excel.XlLineStyle.xlContinuous
+                        .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                     End With
                 End With
                 .Range(.Cells(Fila, 1), .Cells(Fila + dg.Rows.Count, .Columns.Count)).Columns.AutoFit()

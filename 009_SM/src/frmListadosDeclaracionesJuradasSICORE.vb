@@ -97,9 +97,8 @@ Public Class frmListadosDeclaracionesJuradasSICORE
                             Comando2.Parameters.AddWithValue("@mes", GetMesPeriodo(txtPeriodo.Text))
                             Comando2.Parameters.AddWithValue("@liquidacion", DR("LIQUIDACION"))
                             Comando2.Parameters.AddWithValue("@legajo", DR("LEGAJO"))
-                            ' hayError stays True when the employee's tax-id type is CUIL or CUIT.
-                            ' Only then is the row added.
-                            Dim hayError As Boolean = True
+                            ' Only an employee whose tax-id type is CUIL or CUIT gets a row.
+                            Dim tipoCuilValido As Boolean = True
                             Dim DR2 As SqlClient.SqlDataReader = Comando2.ExecuteReader
                             DR2.Read()
                             Dim codigoDeclaracionImpositiva As Short
@@ -124,11 +123,11 @@ Public Class frmListadosDeclaracionesJuradasSICORE
                             ' 0 steps back to 31 December.
                             Dim fechaGeneracion As Date = DateSerial(CInt(Mid(txtPeriodo.Text, 1, 4)), CInt(Strings.Right(txtPeriodo.Text, 2)) + 1, 0)
                             If tipo_cuil <> "CUIL" And tipo_cuil <> "CUIT" Then
-                                hayError = False
+                                tipoCuilValido = False
                                 mensaje_errores.AppendLine("El tipo de CUIL/CUIT no ha sido establecido en el Legajo " & legajo.ToString & " - " & nombre)
                                 cuenta_errores += 1
                             End If
-                            If hayError Then
+                            If tipoCuilValido Then
                                 ' Positive amounts are code 7 with the amount as the retention.
                                 ' Negative ones are code 8, stored as a positive BASE_CALCULO with
                                 ' IMPORTE_RETENCION left at 0. Totaliza relies on this split.

@@ -28,7 +28,7 @@ Public Class frmListadosMovimientosEmitirEnviarMesListadosPorConcepto
 
                 If Not Salir Then
                     Dim ITEM_ As ListViewItem
-                    ITEM_ = Me.lv.Items.Add(CODIGO.ToString)
+                    ITEM_ = Me.lv.Items.Add(CODIGO)
                     ITEM_.SubItems.Add(CODIGO)
                     ITEM_.SubItems.Add(.txtDescripcion.Text)
 

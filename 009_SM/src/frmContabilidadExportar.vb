@@ -332,7 +332,7 @@ Public Class frmContabilidadExportar
     ''' instance is closed after its export.
     ''' </summary>
     Private Sub GenerarTotalesGeneralesPDF(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Dim rc As New crTotalesGeneralesLiquidacion_planilla
             rc.DataSourceConnections.Item(0).SetConnection(CONFIG_SERVIDOR_INSTANCIA, CONFIG_BASE_SUELDOS, False)
             rc.DataSourceConnections.Item(0).SetLogon(CONFIG_USUARIO, CONFIG_CONTRASENIA)
@@ -345,10 +345,10 @@ Public Class frmContabilidadExportar
             rc.SetParameterValue("CUIT_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_CUIT)
             rc.SetParameterValue("ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
             rc.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
-            rc.SetParameterValue("LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+            rc.SetParameterValue("LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
             Dim DiskOpts As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim formatoOpts As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-            DiskOpts.DiskFileName = PathArchivos + "\TOTALES GENERALES POR AREA - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".pdf"
+            DiskOpts.DiskFileName = PathArchivos + "\TOTALES GENERALES POR AREA - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".pdf"
             Dim expOpts As ExportOptions
             expOpts = rc.ExportOptions
             expOpts.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
@@ -368,10 +368,10 @@ Public Class frmContabilidadExportar
             r.SetParameterValue("CUIT_EMPRESA", oORGANIZACION.SELECT_PARAMETROS_CUIT)
             r.SetParameterValue("ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
             r.SetParameterValue("MES", GetMesPeriodo(Me.txtPeriodo.Text))
-            r.SetParameterValue("LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+            r.SetParameterValue("LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
             DiskOpts = New CrystalDecisions.Shared.DiskFileDestinationOptions()
             formatoOpts = New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-            DiskOpts.DiskFileName = PathArchivos + "\TOTALES GENERALES RESUMIDO - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & "- LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".pdf"
+            DiskOpts.DiskFileName = PathArchivos + "\TOTALES GENERALES RESUMIDO - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & "- LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".pdf"
             expOpts = r.ExportOptions
             expOpts.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
             expOpts.ExportFormatType = CrystalDecisions.Shared.ExportFormatType.PortableDocFormat
@@ -386,7 +386,7 @@ Public Class frmContabilidadExportar
     ''' Skips settlements with no concepts of TIPO 1 to 7, so no empty sheet PDF is written.
     ''' </summary>
     Private Sub GenerarPlanillaLiquidacionHaberesPDFs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Dim DiskOpts As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim formatoOpts As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
             Dim cantidadRegistros As Integer
@@ -395,15 +395,15 @@ Public Class frmContabilidadExportar
                 Using sqlComm As SqlCommand = New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO >= 1 AND TIPO <= 7", sqlConn)
                     sqlComm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
                     sqlComm.Parameters.AddWithValue("@MES", GetMesPeriodo(Me.txtPeriodo.Text))
-                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
                     cantidadRegistros = sqlComm.ExecuteScalar()
                 End Using
             End Using
             If cantidadRegistros > 0 Then
-                Dim rplh As crPlanillaLiquidacionHaberes = oListadosMovimientosPlanillaLiquidacionHaberes.Reporte(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                Dim rplh As crPlanillaLiquidacionHaberes = oListadosMovimientosPlanillaLiquidacionHaberes.Reporte(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text))
                 DiskOpts = New CrystalDecisions.Shared.DiskFileDestinationOptions()
                 formatoOpts = New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-                DiskOpts.DiskFileName = PathArchivos + "\PLANILLA DE LIQUIDACION DE HABERES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".pdf"
+                DiskOpts.DiskFileName = PathArchivos + "\PLANILLA DE LIQUIDACION DE HABERES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".pdf"
                 Dim expOpts As ExportOptions
                 expOpts = rplh.ExportOptions
                 expOpts.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
@@ -420,14 +420,14 @@ Public Class frmContabilidadExportar
     ''' without a count check.
     ''' </summary>
     Private Sub GenerarPlanillaImputacionContablePDFs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Dim DiskOpts As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim formatoOpts As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
 
-            Dim rplic As crPlanillaImputacionContable = oListadosMovimientosPlanillaImputacionContable.Reporte(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+            Dim rplic As crPlanillaImputacionContable = oListadosMovimientosPlanillaImputacionContable.Reporte(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text))
             DiskOpts = New CrystalDecisions.Shared.DiskFileDestinationOptions()
             formatoOpts = New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-            DiskOpts.DiskFileName = PathArchivos + "\PLANILLA DE IMPUTACION CONTABLE - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".pdf"
+            DiskOpts.DiskFileName = PathArchivos + "\PLANILLA DE IMPUTACION CONTABLE - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".pdf"
             Dim expOpts As ExportOptions
             expOpts = rplic.ExportOptions
             expOpts.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
@@ -439,14 +439,14 @@ Public Class frmContabilidadExportar
         Next
     End Sub
     Private Sub GenerarMaestroLiquidacionPDFs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Dim DiskOpts As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim formatoOpts As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
 
-            Dim rml As crPadron_liquidacion = oListadosLiquidacionPadron.ReporteNoAgrupado(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+            Dim rml As crPadron_liquidacion = oListadosLiquidacionPadron.ReporteNoAgrupado(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text))
             DiskOpts = New CrystalDecisions.Shared.DiskFileDestinationOptions()
             formatoOpts = New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-            DiskOpts.DiskFileName = PathArchivos + "\MAESTRO DE PERSONAL - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".pdf"
+            DiskOpts.DiskFileName = PathArchivos + "\MAESTRO DE PERSONAL - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".pdf"
             Dim expOpts As ExportOptions
             expOpts = rml.ExportOptions
             expOpts.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
@@ -461,7 +461,7 @@ Public Class frmContabilidadExportar
     ''' Skips settlements with no concepts of TIPO 1 to 7.
     ''' </summary>
     Private Sub GenerarLibroSueldosPDFs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Dim DiskOpts As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim formatoOpts As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
 
@@ -471,15 +471,15 @@ Public Class frmContabilidadExportar
                 Using sqlComm As SqlCommand = New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO >= 1 AND TIPO <= 7", sqlConn)
                     sqlComm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
                     sqlComm.Parameters.AddWithValue("@MES", GetMesPeriodo(Me.txtPeriodo.Text))
-                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
                     cantidadRegistros = sqlComm.ExecuteScalar()
                 End Using
             End Using
             If cantidadRegistros > 0 Then
-                Dim rls As crLibroSueldos_agrupado_liquidacion = oInformesMensualesLibroSueldos.ReportPorLiquidacion(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                Dim rls As crLibroSueldos_agrupado_liquidacion = oInformesMensualesLibroSueldos.ReportPorLiquidacion(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text))
                 DiskOpts = New CrystalDecisions.Shared.DiskFileDestinationOptions()
                 formatoOpts = New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-                DiskOpts.DiskFileName = PathArchivos + "\LIBRO DE SUELDOS - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".pdf"
+                DiskOpts.DiskFileName = PathArchivos + "\LIBRO DE SUELDOS - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".pdf"
                 Dim expOpts As ExportOptions
                 expOpts = rls.ExportOptions
                 expOpts.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
@@ -1045,48 +1045,48 @@ Public Class frmContabilidadExportar
     ''' Skips settlements with no concepts of TIPO 1 to 7.
     ''' </summary>
     Private Sub GeneraPlanillaHaberesXLSXs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Using sqlConn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 sqlConn.Open()
                 Using sqlComm As SqlCommand = New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO >= 1 AND TIPO <= 7", sqlConn)
                     sqlComm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
                     sqlComm.Parameters.AddWithValue("@MES", GetMesPeriodo(Me.txtPeriodo.Text))
-                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
                     Dim cantidadRegistros As Integer = sqlComm.ExecuteScalar()
                     If cantidadRegistros > 0 Then
-                        oListadosMovimientosPlanillaLiquidacionHaberes.ExportarExcel(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text), PathArchivos + "\PLANILLA DE LIQUIDACION DE HABERES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".XLSX")
+                        oListadosMovimientosPlanillaLiquidacionHaberes.ExportarExcel(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text), PathArchivos + "\PLANILLA DE LIQUIDACION DE HABERES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".XLSX")
                     End If
                 End Using
             End Using
         Next
     End Sub
     Private Sub GeneraNuevaPlanillaHaberesXLSXs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Using sqlConn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 sqlConn.Open()
                 Using sqlComm As SqlCommand = New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO >= 1 AND TIPO <= 7", sqlConn)
                     sqlComm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
                     sqlComm.Parameters.AddWithValue("@MES", GetMesPeriodo(Me.txtPeriodo.Text))
-                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
                     Dim cantidadRegistros As Integer = sqlComm.ExecuteScalar()
                     If cantidadRegistros > 0 Then
-                        oListadosMovimientosPlanillaLiquidacionHaberes.ExportarExcel(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text), PathArchivos + "\PLANILLA DE LIQUIDACION DE HABERES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".XLSX")
+                        oListadosMovimientosPlanillaLiquidacionHaberes.ExportarExcel(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text), PathArchivos + "\PLANILLA DE LIQUIDACION DE HABERES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".XLSX")
                     End If
                 End Using
             End Using
         Next
     End Sub
     Private Sub GeneraLibroSueldosXLSXs(PathArchivos As String)
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Using sqlConn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 sqlConn.Open()
                 Using sqlComm As SqlCommand = New SqlCommand("SELECT COUNT(*) FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO >= 1 AND TIPO <= 7", sqlConn)
                     sqlComm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(Me.txtPeriodo.Text))
                     sqlComm.Parameters.AddWithValue("@MES", GetMesPeriodo(Me.txtPeriodo.Text))
-                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacionBorrar.SubItems(1).Text))
+                    sqlComm.Parameters.AddWithValue("@LIQUIDACION", Short.Parse(lviLiquidacion.SubItems(1).Text))
                     Dim cantidadRegistros As Integer = sqlComm.ExecuteScalar()
                     If cantidadRegistros > 0 Then
-                        oListados_movimientos_liquidacion_libro_sueldos.GenerarXLSx(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text), PathArchivos + "\ARCHIVO DE LIQUIDACIONES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".XLSX")
+                        oListados_movimientos_liquidacion_libro_sueldos.GenerarXLSx(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text), PathArchivos + "\ARCHIVO DE LIQUIDACIONES - PERIODO " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".XLSX")
                     End If
                 End Using
             End Using
@@ -1098,7 +1098,7 @@ Public Class frmContabilidadExportar
     ''' </summary>
     Private Sub GenerarPlanillaArchivoMaestro(PathArchivos As String)
         Dim planillaArchivoMaestro As New cPlantillaLiquidacionXLSX
-        For Each lviLiquidacionBorrar As ListViewItem In Me.lv1.Items
+        For Each lviLiquidacion As ListViewItem In Me.lv1.Items
             Dim planillaCadenaXML As String
             Using sqlConn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER())
                 sqlConn.Open()
@@ -1107,7 +1107,7 @@ Public Class frmContabilidadExportar
                     planillaCadenaXML = sqlComm.ExecuteScalar()
 
                     planillaArchivoMaestro.LoadCadenaXML(planillaCadenaXML)
-                    planillaArchivoMaestro.GenerarXLSX(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacionBorrar.SubItems(1).Text), PathArchivos + "\PLANILLA ARCHIVO MAESTRO DE SUELDOS " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacionBorrar.SubItems(1).Text & ".XLSX")
+                    planillaArchivoMaestro.GenerarXLSX(GetAnioPeriodo(Me.txtPeriodo.Text), GetMesPeriodo(Me.txtPeriodo.Text), Short.Parse(lviLiquidacion.SubItems(1).Text), PathArchivos + "\PLANILLA ARCHIVO MAESTRO DE SUELDOS " & Format(GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & " - LIQUIDACION " & lviLiquidacion.SubItems(1).Text & ".XLSX")
 
                 End Using
             End Using

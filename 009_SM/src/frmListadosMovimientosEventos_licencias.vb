@@ -139,12 +139,12 @@ Public Class frmListadosMovimientosEventos_licencias
 
                         Dim FiltroLegajosRow As DataSetListadosMovimientos_licencias.FILTRO_LEGAJOSRow
 
-                        For Each transaccion As ListViewItem In lvLegajos.CheckedItems
+                        For Each oListviewItem As ListViewItem In lvLegajos.CheckedItems
                             FiltroLegajosRow = FiltroLegajos.NewFILTRO_LEGAJOSRow
                             ' SubItems(1) is the number and SubItems(2) the name. Index 0 is the
                             ' empty checkbox column.
-                            FiltroLegajosRow.LEGAJO = Long.Parse(transaccion.SubItems(1).Text)
-                            FiltroLegajosRow.NOMBRE = transaccion.SubItems(2).Text
+                            FiltroLegajosRow.LEGAJO = Long.Parse(oListviewItem.SubItems(1).Text)
+                            FiltroLegajosRow.NOMBRE = oListviewItem.SubItems(2).Text
                             FiltroLegajos.Rows.Add(FiltroLegajosRow)
                         Next
 

@@ -151,18 +151,18 @@ Public Class frmInformesXMLImprimir
 
     Private Sub lv_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lv.SelectedIndexChanged
         If lv.SelectedItems.Count = 0 Then Exit Sub
-        Dim oStream As String = ""
+        Dim strPlantillaXML As String = ""
         '------------------------------------------------------
         Using oConn As New SqlClient.SqlConnection(BrimeLin.CADENA_CONEXION_SQLSERVER)
             oConn.Open()
             Using oCmd As New SqlClient.SqlCommand("SELECT PLANTILLA FROM PLANTILLAS_REPORTE WHERE NOMBRE = @NOMBRE", oConn)
                 ' Templates are identified by NOMBRE, the same text loaded into lv at form load.
                 oCmd.Parameters.AddWithValue("@NOMBRE", lv.SelectedItems(0).Text)
-                oStream = CType(oCmd.ExecuteScalar(), String)
+                strPlantillaXML = CType(oCmd.ExecuteScalar(), String)
             End Using
         End Using
         '------------------------------------------------------
-        oPlantilla.LoadCadenaXML(oStream)
+        oPlantilla.LoadCadenaXML(strPlantillaXML)
         '------------------------------------------------------
         lvParametros.Items.Clear()
         '------------------------------------------------------

@@ -85,7 +85,7 @@ Public Class frmListadosArchivosConvenios
                     .Cells(3, 1) = "'" & SELECT_PARAMETROS_CUIT()
 
                     .Cells(5, 1) = "CONVENIOS"
-                    CType(.Range(.Cells(5, 1), .Cells(5, 1)), Excel.Range).Font.Underline = XlUnderlineStyle.xlUnderlineStyleSingle
+                    .Range(.Cells(5, 1), .Cells(5, 1)).Font.Underline = XlUnderlineStyle.xlUnderlineStyleSingle
 
                     ' The header row is 7 and data starts on row 8. For example, 3 agreements fill
                     ' rows 8 to 10.
@@ -97,13 +97,13 @@ Public Class frmListadosArchivosConvenios
                         .Cells(pIndex0, pIndex + 1) = dg.Columns(pIndex).HeaderText
                     Next
 
-                    Dim Region As Excel.Range = CType(.Range(.Cells(pIndex0, 1), .Cells(pIndex0, dg.Columns.Count)), Excel.Range)
+                    Dim Region As Excel.Range = .Range(.Cells(pIndex0, 1), .Cells(pIndex0, dg.Columns.Count))
                     Region.VerticalAlignment = XlVAlign.xlVAlignTop
-                    With CType(Region.Borders(XlBordersIndex.xlEdgeTop), Excel.Border)
+                    With Region.Borders(XlBordersIndex.xlEdgeTop)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic
                     End With
-                    With CType(Region.Borders(XlBordersIndex.xlEdgeBottom), Excel.Border)
+                    With Region.Borders(XlBordersIndex.xlEdgeBottom)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic
                     End With
@@ -121,15 +121,15 @@ Public Class frmListadosArchivosConvenios
 
                     'LE AGREGO UN BORDE AL PIE
 
-                    With CType(.Range(.Cells(pIndex0 + dg.Rows.Count, 1), .Cells(pIndex0 + dg.Rows.Count, dg.Columns.Count)), Excel.Range)
-                        With CType(.Borders(XlBordersIndex.xlEdgeBottom), Excel.Border)
+                    With .Range(.Cells(pIndex0 + dg.Rows.Count, 1), .Cells(pIndex0 + dg.Rows.Count, dg.Columns.Count))
+                        With .Borders(XlBordersIndex.xlEdgeBottom)
                             .LineStyle = XlLineStyle.xlContinuous
                             .ColorIndex = XlColorIndex.xlColorIndexAutomatic
                         End With
                     End With
 
                     'ME FIJO LO ANCHO DE LAS COLUMNAS
-                    CType(.Range(.Cells(pIndex0, 1), .Cells(pIndex0 + dg.Rows.Count, .Columns.Count)), Excel.Range).Columns.AutoFit()
+                    .Range(.Cells(pIndex0, 1), .Cells(pIndex0 + dg.Rows.Count, .Columns.Count)).Columns.AutoFit()
 
                 End With
 

@@ -796,8 +796,6 @@ Public Class ClassGananciasHastaJulio2023
             cn.Open()
 
             ' These MONTO, PORCENTAJE and EXCEDENTE values drive the tax formula in
-            ' Calcular_ganancias. In this method the name horas_extras_dias_habiles_acumuladas
-            ' resolves to the class field, not to the local of the same name in
             ' Calcular_ganancias.
             Dim instruccion As String = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM GANANCIAS_ESCALA90 WHERE PERIODO = '" & Format(anio, "0000") & "/" & Format(mes, "00") & "' AND HASTA >= " & Str(remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas) & " AND EXCEDENTE < " & Str(remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas)
             Using lq_gan_tope_retension As New SqlClient.SqlCommand(instruccion, cn)
@@ -935,7 +933,7 @@ Public Class ClassGananciasHastaJulio2023
       'PROYECTADAS**************************
 
       Dim COD_RG245_DEDUCCION_ESPECIAL_PROYECTADA As Decimal = 0
-      Dim remuneracion_neta_proyectada1, remuneracion_neta_proyectada2, remuneracion_neta_proyectada3, horas_extras_dias_habiles_acumulada, horas_extras_dias_no_habiles_acumuladas As Decimal
+      Dim remuneracion_neta_proyectada1, remuneracion_neta_proyectada2, remuneracion_neta_proyectada3, remuneracion_bruta_referencia, horas_extras_dias_no_habiles_acumuladas As Decimal
       Dim imponible_acumula_mes, imponible_No_sac As Decimal
       ' Overtime on non-working days counts at half. For example, 10000 adds 5000.
       Dim remuneracion_bruta As Decimal = remuneracion_con_descuento(mes) + remuneracion_sin_descuento_computable_sac_si(mes) + remuneracion_sin_descuento_computable_sac_no(mes) + horas_extras_dias_habiles(mes) + (horas_extras_dias_no_habiles(mes) / 2) + remuneracion_con_descuento_empleadores(mes) + remuneracion_sin_descuento_empleadores(mes) + horas_extras_dias_habiles_empleadores(mes) + (horas_extras_dias_no_habiles_empleadores(mes) / 2)
@@ -955,37 +953,37 @@ Public Class ClassGananciasHastaJulio2023
          remuneracion_neta_proyectada2 += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 6 + 1))) 'PROYECTADA DEL MES
       Next
 
-      Dim horas_extras_dias_habiles_acumuladas As Decimal = 0
+      Dim remuneracion_promedio_tramo As Decimal = 0
 
       Dim mesfin As Integer
 
-      ' Despite its name, this holds the average monthly gross over the band that contains mes.
+      ' This is the average monthly gross over the band that contains mes.
       ' For mes <= 5 it covers months 1..mes divided by mes. From 6 to 10 it covers months 6..mes
       ' divided by mes - 5. For 11 and 12 it covers months 11..mes divided by mes - 10. For
       ' example, mes 8 gives months 6 to 8 divided by 3.
       If mes <= 5 Then
          If mes >= 5 Then mesfin = 5 Else mesfin = mes
          For nh As Integer = 1 To mesfin
-            horas_extras_dias_habiles_acumuladas += (((remuneracion_con_descuento(nh) + remuneracion_sin_descuento_computable_sac_si(nh) + remuneracion_sin_descuento_computable_sac_no(nh) + horas_extras_dias_habiles(nh) + (horas_extras_dias_no_habiles(nh) / 2) + remuneracion_con_descuento_empleadores(nh) + remuneracion_sin_descuento_empleadores(nh) + horas_extras_dias_habiles_empleadores(nh) + (horas_extras_dias_no_habiles_empleadores(nh) / 2)) / (mes))) 'PROYECTADA DEL MES
+            remuneracion_promedio_tramo += (((remuneracion_con_descuento(nh) + remuneracion_sin_descuento_computable_sac_si(nh) + remuneracion_sin_descuento_computable_sac_no(nh) + horas_extras_dias_habiles(nh) + (horas_extras_dias_no_habiles(nh) / 2) + remuneracion_con_descuento_empleadores(nh) + remuneracion_sin_descuento_empleadores(nh) + horas_extras_dias_habiles_empleadores(nh) + (horas_extras_dias_no_habiles_empleadores(nh) / 2)) / (mes))) 'PROYECTADA DEL MES
          Next
       ElseIf mes <= 10 Then
          If mes >= 10 Then mesfin = 10 Else mesfin = mes
          For n As Integer = 6 To mesfin
-            horas_extras_dias_habiles_acumuladas += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 6 + 1))) 'PROYECTADA DEL MES
+            remuneracion_promedio_tramo += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 6 + 1))) 'PROYECTADA DEL MES
          Next
       Else
          If mes >= 12 Then mesfin = 12 Else mesfin = mes
          For n As Integer = 11 To mesfin
-            horas_extras_dias_habiles_acumuladas += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 11 + 1))) 'PROYECTADA DEL MES
+            remuneracion_promedio_tramo += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 11 + 1))) 'PROYECTADA DEL MES
          Next
       End If
 
       ' This keeps the lower of that average and this month's gross. For example, an average of
       ' 500000 and a gross of 450000 keep 450000. The result selects the increment band below.
-      If remuneracion_bruta > horas_extras_dias_habiles_acumuladas Then
-         horas_extras_dias_habiles_acumulada = horas_extras_dias_habiles_acumuladas
+      If remuneracion_bruta > remuneracion_promedio_tramo Then
+         remuneracion_bruta_referencia = remuneracion_promedio_tramo
       Else
-         horas_extras_dias_habiles_acumulada = remuneracion_bruta
+         remuneracion_bruta_referencia = remuneracion_bruta
       End If
 
       Dim base_con_descuento As Decimal = 0
@@ -1124,38 +1122,38 @@ Public Class ClassGananciasHastaJulio2023
       ' becomes increment uno. Between the two bounds, the table result becomes increment dos.
       ' Above the second bound, both stay 0. At most one of the two is ever nonzero.
       If mes < 5 Then
-         If horas_extras_dias_habiles_acumulada <= PRIMER_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO1 Then
             If base_ganancias > 0 Then
                incremento_deduccion_especial_uno_ley_20628 = base_ganancias
             Else
                incremento_deduccion_especial_uno_ley_20628 = 0
             End If
-         ElseIf horas_extras_dias_habiles_acumulada <= PRIMER_LIMITE_SUELDO_NETO2 Then
-            incremento_deduccion_especial_dos_ley_20628 = M_GANANCIAS.TABLA_RG_DEDU_2023_01(horas_extras_dias_habiles_acumulada)
+         ElseIf remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO2 Then
+            incremento_deduccion_especial_dos_ley_20628 = M_GANANCIAS.TABLA_RG_DEDU_2023_01(remuneracion_bruta_referencia)
          Else
             incremento_deduccion_especial_dos_ley_20628 = 0
          End If
       ElseIf mes >= 5 And mes < 12 Then
-         If horas_extras_dias_habiles_acumulada <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
             If base_ganancias > 0 Then
                incremento_deduccion_especial_uno_ley_20628 = base_ganancias
             Else
                incremento_deduccion_especial_uno_ley_20628 = 0
             End If
-         ElseIf horas_extras_dias_habiles_acumulada <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
-            incremento_deduccion_especial_dos_ley_20628 = M_GANANCIAS.TABLA_RG_DEDU_2023_05(horas_extras_dias_habiles_acumulada)
+         ElseIf remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
+            incremento_deduccion_especial_dos_ley_20628 = M_GANANCIAS.TABLA_RG_DEDU_2023_05(remuneracion_bruta_referencia)
          Else
             incremento_deduccion_especial_dos_ley_20628 = 0
          End If
       Else
-         If horas_extras_dias_habiles_acumulada <= TERCER_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO1 Then
             If base_ganancias > 0 Then
                incremento_deduccion_especial_uno_ley_20628 = base_ganancias
             Else
                incremento_deduccion_especial_uno_ley_20628 = 0
             End If
-         ElseIf horas_extras_dias_habiles_acumulada <= TERCER_LIMITE_SUELDO_NETO2 Then
-            incremento_deduccion_especial_dos_ley_20628 = M_GANANCIAS.TABLA_RG_DEDU_2023_05(horas_extras_dias_habiles_acumulada)
+         ElseIf remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO2 Then
+            incremento_deduccion_especial_dos_ley_20628 = M_GANANCIAS.TABLA_RG_DEDU_2023_05(remuneracion_bruta_referencia)
          Else
             incremento_deduccion_especial_dos_ley_20628 = 0
          End If

@@ -933,7 +933,7 @@ Public Class ClassGananciasHastaJulio2023
       'PROYECTADAS**************************
 
       Dim COD_RG245_DEDUCCION_ESPECIAL_PROYECTADA As Decimal = 0
-      Dim remuneracion_neta_proyectada1, remuneracion_neta_proyectada2, remuneracion_neta_proyectada3, remuneracion_bruta_referencia, horas_extras_dias_no_habiles_acumuladas As Decimal
+      Dim remuneracion_neta_proyectada1, remuneracion_neta_proyectada2, remuneracion_neta_proyectada3, remuneracion_bruta_referencia, horas_extras_dias_habiles_todos_los_meses As Decimal
       Dim imponible_acumula_mes, imponible_No_sac As Decimal
       ' Overtime on non-working days counts at half. For example, 10000 adds 5000.
       Dim remuneracion_bruta As Decimal = remuneracion_con_descuento(mes) + remuneracion_sin_descuento_computable_sac_si(mes) + remuneracion_sin_descuento_computable_sac_no(mes) + horas_extras_dias_habiles(mes) + (horas_extras_dias_no_habiles(mes) / 2) + remuneracion_con_descuento_empleadores(mes) + remuneracion_sin_descuento_empleadores(mes) + horas_extras_dias_habiles_empleadores(mes) + (horas_extras_dias_no_habiles_empleadores(mes) / 2)
@@ -1060,7 +1060,7 @@ Public Class ClassGananciasHastaJulio2023
 
       'For que acumula horas extras
       For n As Integer = 1 To mes
-         horas_extras_dias_no_habiles_acumuladas = horas_extras_dias_no_habiles_acumuladas + horas_extras_dias_habiles(n) + horas_extras_dias_habiles_empleadores(n)
+         horas_extras_dias_habiles_todos_los_meses = horas_extras_dias_habiles_todos_los_meses + horas_extras_dias_habiles(n) + horas_extras_dias_habiles_empleadores(n)
       Next
 
       'CONCEPTOS A REPORTAR EN GANANCIAS

@@ -86,7 +86,7 @@ Public Class ClassGanancias2023
    '---
    Const PRIMER_LIMITE_SUELDO_NETO1 As Decimal = 404062
    ''' <summary>
-   ''' Each band's NETO1 and NETO2 split remuneracion_bruta_mayor_a_devengada into three tiers for
+   ''' Each band's NETO1 and NETO2 split remuneracion_bruta_referencia into three tiers for
    ''' the special increment. The fourth pair is equal, so its middle tier is empty.
    ''' </summary>
    Const PRIMER_LIMITE_SUELDO_NETO2 As Decimal = 466017
@@ -1289,7 +1289,7 @@ Public Class ClassGanancias2023
          remuneracion_neta_prorrateada_acumulada = remuneracion_neta_prorrateada_acumulada + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
       Next
 
-      Dim remuneracion_movilidad_viaticos_exento_maximo_cinco_meses As Decimal = 0.0
+      Dim remuneracion_promedio_tramo As Decimal = 0.0
 
       ' A gross average over a window tied to the run month. Up to May it covers months 1 to mes
       ' divided by mes. In June and July it covers months 6 to mes divided by mes − 5. From August
@@ -1297,26 +1297,26 @@ Public Class ClassGanancias2023
       ' expressions in the loop bounds always come out as mes.
       If mes <= 5 Then
          For i = 1 To If(mes >= 5, 5, mes)
-            remuneracion_movilidad_viaticos_exento_maximo_cinco_meses = remuneracion_movilidad_viaticos_exento_maximo_cinco_meses + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / mes
+            remuneracion_promedio_tramo = remuneracion_promedio_tramo + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / mes
          Next
       ElseIf mes <= 7 Then
          For i = 6 To If(mes >= 10, 10, mes)
-            remuneracion_movilidad_viaticos_exento_maximo_cinco_meses = remuneracion_movilidad_viaticos_exento_maximo_cinco_meses + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
+            remuneracion_promedio_tramo = remuneracion_promedio_tramo + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
          Next
       Else
          For i = 8 To If(mes >= 12, 12, mes) ' prorrateo desde ago hasta dic
-            remuneracion_movilidad_viaticos_exento_maximo_cinco_meses = remuneracion_movilidad_viaticos_exento_maximo_cinco_meses + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 8 + 1)
+            remuneracion_promedio_tramo = remuneracion_promedio_tramo + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 8 + 1)
          Next
       End If
 
-      Dim remuneracion_bruta_mayor_a_devengada As Decimal
+      Dim remuneracion_bruta_referencia As Decimal
       ' Keeps the smaller of this month's gross and the window average. That value picks the tier
       ' of the special deduction increment, so a high one-off month cannot push the employee past
       ' a limit alone. Both values include other employers' pay.
-      If remuneracion_bruta_real <= remuneracion_movilidad_viaticos_exento_maximo_cinco_meses Then
-         remuneracion_bruta_mayor_a_devengada = remuneracion_bruta_real
+      If remuneracion_bruta_real <= remuneracion_promedio_tramo Then
+         remuneracion_bruta_referencia = remuneracion_bruta_real
       Else
-         remuneracion_bruta_mayor_a_devengada = remuneracion_movilidad_viaticos_exento_maximo_cinco_meses
+         remuneracion_bruta_referencia = remuneracion_promedio_tramo
       End If
 
       Dim remuneracion_conceptos_no_habituales_con_descuento As Decimal = 0
@@ -1514,55 +1514,55 @@ Public Class ClassGanancias2023
       ' dos from that band's table function. Anything above gets neither. A gross exactly at a
       ' limit falls in the lower tier.
       If mes < 5 Then
-         If remuneracion_bruta_mayor_a_devengada <= PRIMER_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO1 Then
             If DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628 > 0 Then
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628
             Else
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = 0
             End If
-         ElseIf remuneracion_bruta_mayor_a_devengada <= PRIMER_LIMITE_SUELDO_NETO2 Then
+         ElseIf remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO2 Then
             ' The band's table function, given this gross, returns the value that becomes
             ' increment dos.
-            DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = M_GANANCIAS.TABLA_RG_DEDU_2023_01(remuneracion_bruta_mayor_a_devengada)
+            DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = M_GANANCIAS.TABLA_RG_DEDU_2023_01(remuneracion_bruta_referencia)
          Else
             DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = 0
          End If
       ElseIf mes >= 5 And mes < 7 Then
-         If remuneracion_bruta_mayor_a_devengada <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
             If DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628 > 0 Then
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628
             Else
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = 0
             End If
 
-         ElseIf remuneracion_bruta_mayor_a_devengada <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
-            DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = M_GANANCIAS.TABLA_RG_DEDU_2023_05(remuneracion_bruta_mayor_a_devengada)
+         ElseIf remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
+            DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = M_GANANCIAS.TABLA_RG_DEDU_2023_05(remuneracion_bruta_referencia)
          Else
             DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = 0
          End If
 
       ElseIf mes >= 8 And mes < 10 Then
-         If remuneracion_bruta_mayor_a_devengada <= TERCER_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO1 Then
             If DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628 > 0 Then
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628
             Else
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = 0
             End If
-         ElseIf remuneracion_bruta_mayor_a_devengada <= TERCER_LIMITE_SUELDO_NETO2 Then
-            DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = M_GANANCIAS.TABLA_RG_DEDU_2023_08(remuneracion_bruta_mayor_a_devengada)
+         ElseIf remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO2 Then
+            DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = M_GANANCIAS.TABLA_RG_DEDU_2023_08(remuneracion_bruta_referencia)
          Else
             DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = 0
          End If
       Else
          ' In the last band increment dos is 0 on both sides of CUARTO_LIMITE_SUELDO_NETO2, so
          ' only increment uno can be non-zero in July and from October on.
-         If remuneracion_bruta_mayor_a_devengada <= CUARTO_LIMITE_SUELDO_NETO1 Then
+         If remuneracion_bruta_referencia <= CUARTO_LIMITE_SUELDO_NETO1 Then
             If DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628 > 0 Then
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = DESDUCCION_ESPECIAL_INCREMENTADA_LEY20628
             Else
                DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628 = 0
             End If
-         ElseIf remuneracion_bruta_mayor_a_devengada <= CUARTO_LIMITE_SUELDO_NETO2 Then
+         ElseIf remuneracion_bruta_referencia <= CUARTO_LIMITE_SUELDO_NETO2 Then
             DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = 0
          Else
             DEDUCCION_ESPECIAL_INCREMENTADA_LEY20628_DOS = 0

@@ -1258,8 +1258,8 @@ Public Class ClassGanancias2023
 
       ' los primeros primera parte ganancias
       '--------------------------------------------------------------------------------
-      Dim remuneracion_neta_real_acumulada As Decimal = 0.0
-      Dim remuneracion_neta_prorrateada_acumulada As Decimal = 0.0
+      Dim remuneracion_promedio_primer_semestre As Decimal = 0.0
+      Dim remuneracion_promedio_segundo_semestre As Decimal = 0.0
       Dim remuneracion_gravada_acumulada As Decimal = 0
       Dim descuentos_acumulados As Decimal = 0
       Dim horas_extras_dias_habiles_acumulados As Decimal = 0
@@ -1280,13 +1280,13 @@ Public Class ClassGanancias2023
          ' maximo_mes before adding. Example for mes = 4: (m1 + m2 + m3 + m4) / 4. From July on it
          ' stays the January to June average. Non-working-day overtime counts at half, from this
          ' and from other employers.
-         remuneracion_neta_real_acumulada = remuneracion_neta_real_acumulada + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / maximo_mes
+         remuneracion_promedio_primer_semestre = remuneracion_promedio_primer_semestre + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / maximo_mes
       Next
       For i = 7 To mes
          ' Months 7 to mes, each divided by mes − 5. Example for mes = 9: (m7 + m8 + m9) / 4. For
          ' mes up to 6 the loop does not run and the value stays 0. It is compared only for months
          ' after June.
-         remuneracion_neta_prorrateada_acumulada = remuneracion_neta_prorrateada_acumulada + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
+         remuneracion_promedio_segundo_semestre = remuneracion_promedio_segundo_semestre + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
       Next
 
       Dim remuneracion_promedio_tramo As Decimal = 0.0
@@ -1383,14 +1383,14 @@ Public Class ClassGanancias2023
             ' The first-half SAC enters the base only when the January to June average is above
             ' LIMITE_1ERSAC_NETO, and at exactly the limit it stays out. Regular and non-habitual
             ' pay enter either way.
-            If remuneracion_neta_real_acumulada <= LIMITE_1ERSAC_NETO Then
+            If remuneracion_promedio_primer_semestre <= LIMITE_1ERSAC_NETO Then
                remuneracion_gravada_acumulada = remuneracion_gravada_acumulada + remuneracion_conceptos_no_habituales_con_descuento + remuneracion_conceptos_no_habituales_con_descuento_prorrateo
             Else
                remuneracion_gravada_acumulada = remuneracion_gravada_acumulada + remuneracion_conceptos_no_habituales_con_descuento + remuneracion_conceptos_no_habituales_con_descuento_prorrateo + SAC_CON_DESCUENTO + SAC_SIN_DESCUENTO
             End If
          Else
             ' Same rule from July on, against the months 7 to mes average and LIMITE_2DOSAC_NETO.
-            If remuneracion_neta_prorrateada_acumulada <= LIMITE_2DOSAC_NETO Then
+            If remuneracion_promedio_segundo_semestre <= LIMITE_2DOSAC_NETO Then
                remuneracion_gravada_acumulada = remuneracion_gravada_acumulada + remuneracion_conceptos_no_habituales_con_descuento + remuneracion_conceptos_no_habituales_con_descuento_prorrateo
             Else
                remuneracion_gravada_acumulada = remuneracion_gravada_acumulada + remuneracion_conceptos_no_habituales_con_descuento + remuneracion_conceptos_no_habituales_con_descuento_prorrateo + SAC_CON_DESCUENTO + SAC_SIN_DESCUENTO
@@ -1758,7 +1758,7 @@ Public Class ClassGanancias2023
          ' 12) and paid SAC after. Final runs report paid SAC.
          If tipo_liquidacion <> TiposLiquidacionGananciasENUM.liquidacion_final Then
             If iMES <= 6 Then
-               If remuneracion_neta_real_acumulada > LIMITE_1ERSAC_NETO Then
+               If remuneracion_promedio_primer_semestre > LIMITE_1ERSAC_NETO Then
                   If mes < 6 Then
                      RESULTADO_REMUNERACION_SAC_1RACUOTA = RESULTADO_REMUNERACION_SAC_1RACUOTA + remuneracion_provision_sac_con_descuento(iMES) + remuneracion_provision_sac_sin_descuento(iMES)
                   Else
@@ -1772,7 +1772,7 @@ Public Class ClassGanancias2023
                   End If
                End If
             Else
-               If remuneracion_neta_prorrateada_acumulada > LIMITE_2DOSAC_NETO Then
+               If remuneracion_promedio_segundo_semestre > LIMITE_2DOSAC_NETO Then
                   If mes < 12 Then
                      RESULTADO_REMUNERACION_SAC_2DACUOTA = RESULTADO_REMUNERACION_SAC_2DACUOTA + remuneracion_provision_sac_con_descuento(iMES) + remuneracion_provision_sac_sin_descuento(iMES)
                   Else
@@ -1789,13 +1789,13 @@ Public Class ClassGanancias2023
             End If
          Else
             If iMES <= 6 Then
-               If remuneracion_neta_real_acumulada > LIMITE_1ERSAC_NETO Then
+               If remuneracion_promedio_primer_semestre > LIMITE_1ERSAC_NETO Then
                   RESULTADO_REMUNERACION_SAC_1RACUOTA = RESULTADO_REMUNERACION_SAC_1RACUOTA + remuneracion_sac_con_descuento(iMES) + remuneracion_sac_sin_descuento(iMES)
                Else
                   RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO = RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO + remuneracion_sac_con_descuento(iMES) + remuneracion_sac_sin_descuento(iMES)
                End If
             Else
-               If remuneracion_neta_prorrateada_acumulada > LIMITE_2DOSAC_NETO Then
+               If remuneracion_promedio_segundo_semestre > LIMITE_2DOSAC_NETO Then
                   RESULTADO_REMUNERACION_SAC_2DACUOTA = RESULTADO_REMUNERACION_SAC_2DACUOTA + remuneracion_sac_con_descuento(iMES) + remuneracion_sac_sin_descuento(iMES)
                Else
                   RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO = RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO + remuneracion_sac_con_descuento(iMES) + remuneracion_sac_sin_descuento(iMES)

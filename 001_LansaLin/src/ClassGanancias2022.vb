@@ -1278,32 +1278,32 @@ Public Class ClassGanancias2022
          remuneracion_sujeta_impuesto_jubilaciones_otros_empleadores += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
       Next
 
-      ' n2 averages the months of the period that contains mes: January to May, June to October,
+      ' This averages the months of the period that contains mes: January to May, June to October,
       ' or November and December. These are the same three periods that choose the thresholds for
       ' the special deduction increments further down. With mes = 8, months 6, 7 and 8 are summed
       ' and divided by 3.
-      Dim n2 As Decimal = 0
+      Dim remuneracion_promedio_tramo As Decimal = 0
       If mes <= 5 Then
          For i As Integer = 1 To If(mes >= 5, 5, mes)
-            n2 += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / mes
+            remuneracion_promedio_tramo += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / mes
          Next
       ElseIf mes <= 10 Then
          For i As Integer = 6 To If(mes >= 10, 10, mes)
-            n2 += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
+            remuneracion_promedio_tramo += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
          Next
       Else
          For i As Integer = 11 To If(mes >= 12, 12, mes)
-            n2 += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 11 + 1)
+            remuneracion_promedio_tramo += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 11 + 1)
          Next
       End If
-      Dim remuneracion_sujeta_impuesto_jubilaciones_total As Decimal
+      Dim remuneracion_bruta_referencia As Decimal
       ' The smaller of the current month and the period average is compared with the band
       ' thresholds, so one high month does not by itself move the employee to a higher band. A
       ' month of 300000 with an average of 250000 gives 250000.
-      If remuneracion_sujeta_impuesto_mes > n2 Then
-         remuneracion_sujeta_impuesto_jubilaciones_total = n2
+      If remuneracion_sujeta_impuesto_mes > remuneracion_promedio_tramo Then
+         remuneracion_bruta_referencia = remuneracion_promedio_tramo
       Else
-         remuneracion_sujeta_impuesto_jubilaciones_total = remuneracion_sujeta_impuesto_mes
+         remuneracion_bruta_referencia = remuneracion_sujeta_impuesto_mes
       End If
       '-----------------------------------------------------------------------------------------------
       Dim remuneracion_net_gravada_mensual_propios As Decimal = 0
@@ -1499,38 +1499,38 @@ Public Class ClassGanancias2022
       ' two increments is non-zero. The literals 225937, 280792 and 330000 repeat the values of
       ' PRIMER, SEGUNDO and TERCER_LIMITE_SUELDO_NETO1.
       If mes <= 5 Then                    'DE ENERO A MAYO
-         If remuneracion_sujeta_impuesto_jubilaciones_total <= 225937 Then
+         If remuneracion_bruta_referencia <= 225937 Then
             If deduccion_personal_total_acumuladas > 0 Then
                incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
             Else
                incrementoDeduccionEspecialUnoLey20628 = 0
             End If
-         ElseIf remuneracion_sujeta_impuesto_jubilaciones_total <= PRIMER_LIMITE_SUELDO_NETO2 Then
-            incrementoDeduccionEspecialDosLey20628 = M_GANANCIAS.TABLA_RG_5076_2022_01(remuneracion_sujeta_impuesto_jubilaciones_total)
+         ElseIf remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO2 Then
+            incrementoDeduccionEspecialDosLey20628 = M_GANANCIAS.TABLA_RG_5076_2022_01(remuneracion_bruta_referencia)
          Else
             incrementoDeduccionEspecialDosLey20628 = 0
          End If
       ElseIf mes > 5 And mes < 11 Then                 'DE JUNIO A OCTUBRE
-         If remuneracion_sujeta_impuesto_jubilaciones_total <= 280792 Then
+         If remuneracion_bruta_referencia <= 280792 Then
             If deduccion_personal_total_acumuladas > 0 Then
                incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
             Else
                incrementoDeduccionEspecialUnoLey20628 = 0
             End If
-         ElseIf remuneracion_sujeta_impuesto_jubilaciones_total <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
-            incrementoDeduccionEspecialDosLey20628 = M_GANANCIAS.TABLA_RG_5076_2022_06(remuneracion_sujeta_impuesto_jubilaciones_total)
+         ElseIf remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
+            incrementoDeduccionEspecialDosLey20628 = M_GANANCIAS.TABLA_RG_5076_2022_06(remuneracion_bruta_referencia)
          Else
             incrementoDeduccionEspecialDosLey20628 = 0
          End If
       Else      '                                   NOVIEMBRE Y DICIEMBRE
-         If remuneracion_sujeta_impuesto_jubilaciones_total <= 330000 Then
+         If remuneracion_bruta_referencia <= 330000 Then
             If deduccion_personal_total_acumuladas > 0 Then
                incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
             Else
                incrementoDeduccionEspecialUnoLey20628 = 0
             End If
-         ElseIf remuneracion_sujeta_impuesto_jubilaciones_total <= TERCER_LIMITE_SUELDO_NETO2 Then
-            incrementoDeduccionEspecialDosLey20628 = M_GANANCIAS.TABLA_RG_5076_2022_11(remuneracion_sujeta_impuesto_jubilaciones_total)
+         ElseIf remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO2 Then
+            incrementoDeduccionEspecialDosLey20628 = M_GANANCIAS.TABLA_RG_5076_2022_11(remuneracion_bruta_referencia)
          Else
             incrementoDeduccionEspecialDosLey20628 = 0
          End If

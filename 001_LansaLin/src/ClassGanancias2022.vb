@@ -1256,8 +1256,8 @@ Public Class ClassGanancias2022
    ''' instance holds.
    ''' </summary>
    Public Function Calcular_ganancias() As Decimal
-      Dim remuneracion_sujeta_impuesto_jubilaciones_datos_propios As Decimal = 0
-      Dim remuneracion_sujeta_impuesto_jubilaciones_otros_empleadores As Decimal = 0
+      Dim remuneracion_promedio_primer_semestre As Decimal = 0
+      Dim remuneracion_promedio_segundo_semestre As Decimal = 0
       Dim remuneracion_sujeta_impuesto_mensual_propio As Decimal = 0
       Dim deducciones_mensuales_acumuladas As Decimal = 0
 
@@ -1269,13 +1269,13 @@ Public Class ClassGanancias2022
       ' to 6 after that. With mes = 4 and monthly amounts of 200000, 220000, 240000 and 260000 the
       ' result is 230000. This decides whether the first-semester SAC enters the taxable total.
       For i As Integer = 1 To If(mes > 6, 6, mes)
-         remuneracion_sujeta_impuesto_jubilaciones_datos_propios += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / If(mes > 6, 6, mes)
+         remuneracion_promedio_primer_semestre += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / If(mes > 6, 6, mes)
       Next
       ' The loop is empty while mes is 6 or less, so the value stays 0. From July on the sum is
       ' divided by mes - 5, and the result decides whether the second-semester SAC enters the
       ' taxable total.
       For i As Integer = 7 To mes
-         remuneracion_sujeta_impuesto_jubilaciones_otros_empleadores += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
+         remuneracion_promedio_segundo_semestre += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
       Next
 
       ' This averages the months of the period that contains mes: January to May, June to October,
@@ -1370,7 +1370,7 @@ Public Class ClassGanancias2022
          ' below the limit, only the monthly pay is added. The first semester compares with
          ' PRIMER_LIMITE_SUELDO_NETO1.
          If i <= 6 Then
-            If remuneracion_sujeta_impuesto_jubilaciones_datos_propios <= PRIMER_LIMITE_SUELDO_NETO1 Then
+            If remuneracion_promedio_primer_semestre <= PRIMER_LIMITE_SUELDO_NETO1 Then
                remuneracion_sujeta_impuesto_mensual_propio += remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia
             Else
                remuneracion_sujeta_impuesto_mensual_propio += (remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia + remuneracion_sac_provision_mes_propia + remuneracion_sac_provision_mes_propio_sin_descuento)
@@ -1379,7 +1379,7 @@ Public Class ClassGanancias2022
             ' The literal 330000 has the same value as TERCER_LIMITE_SUELDO_NETO1 but is not tied
             ' to it. The same literal also appears in the SAC result fields and in the
             ' November-December band, so a change to it must be made in every place.
-            If remuneracion_sujeta_impuesto_jubilaciones_otros_empleadores <= 330000 Then
+            If remuneracion_promedio_segundo_semestre <= 330000 Then
                remuneracion_sujeta_impuesto_mensual_propio += remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia
             Else
                remuneracion_sujeta_impuesto_mensual_propio += (remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia + remuneracion_sac_provision_mes_propia + remuneracion_sac_provision_mes_propio_sin_descuento)
@@ -1727,7 +1727,7 @@ Public Class ClassGanancias2022
             ' The SAC result fields follow the same semester limits as the taxable total, and SAC
             ' at or below the limit is reported as exempt.
             If i <= 6 Then                                   'CALCULA EL MONTO IMPUTADO AL PRIMER O SEGUNDO SEMESTRE DEL SAC 1ERA O 2DA CUOTA
-               If remuneracion_sujeta_impuesto_jubilaciones_datos_propios > PRIMER_LIMITE_SUELDO_NETO1 Then      'SI LA REMUNERACIÓN SUJETA AL IMPUESTO SUPERA EL PRIMER LÍMITE
+               If remuneracion_promedio_primer_semestre > PRIMER_LIMITE_SUELDO_NETO1 Then      'SI LA REMUNERACIÓN SUJETA AL IMPUESTO SUPERA EL PRIMER LÍMITE
                   If mes < 6 Then
                      RESULTADO_REMUNERACION_SAC_1RACUOTA += remuneracion_provision_sac_con_descuento(i) + remuneracion_provision_sac_sin_descuento(i)
                   Else
@@ -1742,7 +1742,7 @@ Public Class ClassGanancias2022
                End If
             Else
 
-               If remuneracion_sujeta_impuesto_jubilaciones_otros_empleadores > 330000 Then
+               If remuneracion_promedio_segundo_semestre > 330000 Then
                   If mes < 12 Then
                      RESULTADO_REMUNERACION_SAC_2DACUOTA += remuneracion_provision_sac_con_descuento(i) + remuneracion_provision_sac_sin_descuento(i)
                   Else
@@ -1759,13 +1759,13 @@ Public Class ClassGanancias2022
          Else
             'AJUSTE
             If i <= 6 Then
-               If remuneracion_sujeta_impuesto_jubilaciones_datos_propios > PRIMER_LIMITE_SUELDO_NETO1 Then
+               If remuneracion_promedio_primer_semestre > PRIMER_LIMITE_SUELDO_NETO1 Then
                   RESULTADO_REMUNERACION_SAC_1RACUOTA += remuneracion_sac_con_descuento(i) + remuneracion_sac_sin_descuento(i)
                Else
                   RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO += remuneracion_sac_con_descuento(i) + remuneracion_sac_sin_descuento(i)
                End If
             Else
-               If remuneracion_sujeta_impuesto_jubilaciones_otros_empleadores > 330000 Then
+               If remuneracion_promedio_segundo_semestre > 330000 Then
                   RESULTADO_REMUNERACION_SAC_2DACUOTA += remuneracion_sac_con_descuento(i) + remuneracion_sac_sin_descuento(i)
                Else
                   RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO += remuneracion_sac_con_descuento(i) + remuneracion_sac_sin_descuento(i)

@@ -1377,8 +1377,8 @@ Public Class ClassGanancias2022
             End If
          Else
             ' The literal 330000 has the same value as TERCER_LIMITE_SUELDO_NETO1 but is not tied
-            ' to it. The same literal also appears in the SAC result fields and in the
-            ' November-December band, so a change to it must be made in every place.
+            ' to it. The same literal also appears in the SAC result fields, so a change to it must
+            ' be made in every place.
             If remuneracion_promedio_segundo_semestre <= 330000 Then
                remuneracion_sujeta_impuesto_mensual_propio += remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia
             Else
@@ -1496,10 +1496,9 @@ Public Class ClassGanancias2022
       ' Each period has two thresholds on the averaged amount. At or below the first, the employee
       ' gets increment one. Above the first and up to the second, increment two comes from the
       ' table function for that period. Above the second, neither applies, so at most one of the
-      ' two increments is non-zero. The literals 225937, 280792 and 330000 repeat the values of
-      ' PRIMER, SEGUNDO and TERCER_LIMITE_SUELDO_NETO1.
+      ' two increments is non-zero.
       If mes <= 5 Then                    'DE ENERO A MAYO
-         If remuneracion_bruta_referencia <= 225937 Then
+         If remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO1 Then
             If deduccion_personal_total_acumuladas > 0 Then
                incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
             Else
@@ -1511,7 +1510,7 @@ Public Class ClassGanancias2022
             incrementoDeduccionEspecialDosLey20628 = 0
          End If
       ElseIf mes > 5 And mes < 11 Then                 'DE JUNIO A OCTUBRE
-         If remuneracion_bruta_referencia <= 280792 Then
+         If remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
             If deduccion_personal_total_acumuladas > 0 Then
                incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
             Else
@@ -1523,7 +1522,7 @@ Public Class ClassGanancias2022
             incrementoDeduccionEspecialDosLey20628 = 0
          End If
       Else      '                                   NOVIEMBRE Y DICIEMBRE
-         If remuneracion_bruta_referencia <= 330000 Then
+         If remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO1 Then
             If deduccion_personal_total_acumuladas > 0 Then
                incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
             Else

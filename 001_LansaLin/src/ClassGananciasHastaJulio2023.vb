@@ -933,7 +933,7 @@ Public Class ClassGananciasHastaJulio2023
       'PROYECTADAS**************************
 
       Dim COD_RG245_DEDUCCION_ESPECIAL_PROYECTADA As Decimal = 0
-      Dim remuneracion_neta_proyectada1, remuneracion_neta_proyectada2, remuneracion_neta_proyectada3, remuneracion_bruta_referencia, horas_extras_dias_habiles_todos_los_meses As Decimal
+      Dim remuneracion_promedio_primer_semestre, remuneracion_promedio_segundo_semestre, remuneracion_neta_proyectada3, remuneracion_bruta_referencia, horas_extras_dias_habiles_todos_los_meses As Decimal
       Dim imponible_acumula_mes, imponible_No_sac As Decimal
       ' Overtime on non-working days counts at half. For example, 10000 adds 5000.
       Dim remuneracion_bruta As Decimal = remuneracion_con_descuento(mes) + remuneracion_sin_descuento_computable_sac_si(mes) + remuneracion_sin_descuento_computable_sac_no(mes) + horas_extras_dias_habiles(mes) + (horas_extras_dias_no_habiles(mes) / 2) + remuneracion_con_descuento_empleadores(mes) + remuneracion_sin_descuento_empleadores(mes) + horas_extras_dias_habiles_empleadores(mes) + (horas_extras_dias_no_habiles_empleadores(mes) / 2)
@@ -945,12 +945,12 @@ Public Class ClassGananciasHastaJulio2023
       ' This is the average monthly gross over months 1..min(mes, 6). For example, with mes 4 it
       ' is the sum of months 1 to 4 divided by 4.
       For nr1 As Integer = 1 To mesfinpriemestre
-         remuneracion_neta_proyectada1 += (remuneracion_con_descuento(nr1) + remuneracion_sin_descuento_computable_sac_si(nr1) + remuneracion_sin_descuento_computable_sac_no(nr1) + horas_extras_dias_habiles(nr1) + (horas_extras_dias_no_habiles(nr1) / 2) + remuneracion_con_descuento_empleadores(nr1) + remuneracion_sin_descuento_empleadores(nr1) + horas_extras_dias_habiles_empleadores(nr1) + (horas_extras_dias_no_habiles_empleadores(nr1) / 2)) / If(mes > 6, 6, mes)
+         remuneracion_promedio_primer_semestre += (remuneracion_con_descuento(nr1) + remuneracion_sin_descuento_computable_sac_si(nr1) + remuneracion_sin_descuento_computable_sac_no(nr1) + horas_extras_dias_habiles(nr1) + (horas_extras_dias_no_habiles(nr1) / 2) + remuneracion_con_descuento_empleadores(nr1) + remuneracion_sin_descuento_empleadores(nr1) + horas_extras_dias_habiles_empleadores(nr1) + (horas_extras_dias_no_habiles_empleadores(nr1) / 2)) / If(mes > 6, 6, mes)
       Next
 
       ' This stays 0 when mes <= 6, because the loop does not run.
       For n As Integer = 7 To mes
-         remuneracion_neta_proyectada2 += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 6 + 1))) 'PROYECTADA DEL MES
+         remuneracion_promedio_segundo_semestre += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 6 + 1))) 'PROYECTADA DEL MES
       Next
 
       Dim remuneracion_promedio_tramo As Decimal = 0
@@ -1043,13 +1043,13 @@ Public Class ClassGananciasHastaJulio2023
          ' LIMITE_1ERSAC_NETO (first half) or LIMITE_2DOSAC_NETO (second half). Otherwise only the
          ' regular bases are added.
          If n <= 6 Then
-            If remuneracion_neta_proyectada1 > LIMITE_1ERSAC_NETO Then
+            If remuneracion_promedio_primer_semestre > LIMITE_1ERSAC_NETO Then
                remuneracion_neta_proyectada3 = remuneracion_neta_proyectada3 + base_con_descuento + base_sin_descuento_computable_sac + imponible_acumula_mes + imponible_No_sac
             Else
                remuneracion_neta_proyectada3 = remuneracion_neta_proyectada3 + base_con_descuento + base_sin_descuento_computable_sac
             End If
          Else
-            If remuneracion_neta_proyectada2 > LIMITE_2DOSAC_NETO Then
+            If remuneracion_promedio_segundo_semestre > LIMITE_2DOSAC_NETO Then
                remuneracion_neta_proyectada3 = remuneracion_neta_proyectada3 + base_con_descuento + base_sin_descuento_computable_sac + imponible_acumula_mes + imponible_No_sac
             Else
                remuneracion_neta_proyectada3 = remuneracion_neta_proyectada3 + base_con_descuento + base_sin_descuento_computable_sac
@@ -1336,7 +1336,7 @@ Public Class ClassGananciasHastaJulio2023
          ' LIMITE_2DOSAC_NETO instead.
          If tipo_liquidacion <> TiposLiquidacionGananciasENUM.Proyectada_Anual Then
             If n <= 6 Then
-               If remuneracion_neta_proyectada1 > PRIMER_LIMITE_SUELDO_NETO1 Then
+               If remuneracion_promedio_primer_semestre > PRIMER_LIMITE_SUELDO_NETO1 Then
                   If mes < 6 Then
                      RESULTADO_REMUNERACION_SAC_1RACUOTA = RESULTADO_REMUNERACION_SAC_1RACUOTA + remuneracion_provision_sac_con_descuento(n) + remuneracion_provision_sac_sin_descuento(n)
                   Else
@@ -1350,7 +1350,7 @@ Public Class ClassGananciasHastaJulio2023
                   End If
                End If
             Else
-               If remuneracion_neta_proyectada2 > SEGUNDO_LIMITE_SUELDO_NETO1 Then
+               If remuneracion_promedio_segundo_semestre > SEGUNDO_LIMITE_SUELDO_NETO1 Then
                   If mes < 12 Then
                      RESULTADO_REMUNERACION_SAC_2DACUOTA = RESULTADO_REMUNERACION_SAC_2DACUOTA + remuneracion_provision_sac_con_descuento(n) + remuneracion_provision_sac_sin_descuento(n)
                   Else
@@ -1366,13 +1366,13 @@ Public Class ClassGananciasHastaJulio2023
             End If
          Else
             If n <= 6 Then
-               If remuneracion_neta_proyectada1 > PRIMER_LIMITE_SUELDO_NETO1 Then
+               If remuneracion_promedio_primer_semestre > PRIMER_LIMITE_SUELDO_NETO1 Then
                   RESULTADO_REMUNERACION_SAC_1RACUOTA = RESULTADO_REMUNERACION_SAC_1RACUOTA + remuneracion_sac_con_descuento(n) + remuneracion_sac_sin_descuento(n)
                Else
                   RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO = RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO + remuneracion_sac_con_descuento(n) + remuneracion_sac_sin_descuento(n)
                End If
             Else
-               If remuneracion_neta_proyectada2 > SEGUNDO_LIMITE_SUELDO_NETO1 Then
+               If remuneracion_promedio_segundo_semestre > SEGUNDO_LIMITE_SUELDO_NETO1 Then
                   RESULTADO_REMUNERACION_SAC_2DACUOTA = RESULTADO_REMUNERACION_SAC_2DACUOTA + remuneracion_sac_con_descuento(n) + remuneracion_sac_sin_descuento(n)
                Else
                   RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO = RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO + remuneracion_sac_con_descuento(n) + remuneracion_sac_sin_descuento(n)

@@ -1021,19 +1021,19 @@ Public Class ClassGanancias
   ''' </summary>
   Public Function Calcular_ganancias() As Decimal
     Dim remuneracion_bruta_acumulada As Decimal = 0
-    Dim remuneracion_acumulada_para_deducciones As Decimal = 0
+    Dim descuentos_acumulados As Decimal = 0
     Dim remuneracion_bruta_del_mes As Decimal = remuneracion_con_descuento(mes) + remuneracion_sin_descuento_computable_sac_si(mes) + remuneracion_sin_descuento_computable_sac_no(mes) + horas_extras_dias_habiles(mes) + (horas_extras_dias_no_habiles(mes) / 2) + Me.remuneracion_con_descuento_empleadores(mes) + Me.remuneracion_sin_descuento_empleadores(mes) + Me.horas_extras_dias_habiles_empleadores(mes) + (horas_extras_dias_no_habiles_empleadores(mes) / 2)
-    Dim remuneracion_bruta, remuneracion_bruta_eventual, remuneracion_empleadores, remuneracion_sac1, remuneracion_sac2 As Decimal
+    Dim remuneracion_bruta, remuneracion_bruta_eventual, descuentos_mes, remuneracion_sac1, remuneracion_sac2 As Decimal
     remuneracion_bruta = 0
     remuneracion_bruta_eventual = 0
-    remuneracion_empleadores = 0
+    descuentos_mes = 0
     remuneracion_sac1 = 0
     remuneracion_sac2 = 0
 
     For K = 1 To mes
       remuneracion_bruta = remuneracion_con_descuento(K) + remuneracion_con_descuento_prorrateo_no_habitual(K) + horas_extras_dias_habiles(K) + (horas_extras_dias_no_habiles(K) / 2) + remuneracion_con_descuento_empleadores(K) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(K) + horas_extras_dias_habiles_empleadores(K) + (horas_extras_dias_no_habiles_empleadores(K) / 2)
       remuneracion_bruta_eventual = remuneracion_sin_descuento_computable_sac_si(K) + remuneracion_sin_descuento_computable_sac_no(K) + remuneracion_sin_descuento_no_habitual(K) + remuneracion_sin_descuento_empleadores(K) + remuneracion_sin_descuento_no_habitual_empleadores(K)
-      remuneracion_empleadores = ju(K) + ju_prorrateo_no_habitual(K) + ju_empleadores(K) + ju_prorrateo_no_habitual_empleadores(K) + os(K) + os_prorrateo_no_habitual(K) + os_empleadores(K) + os_prorrateo_no_habitual_empleadores(K) + gr(K) + gr_prorrateo_no_habitual(K) + gr_empleadores(K) + gr_prorrateo_no_habitual_empleadores(K) + otros_descuentos(K) + otros_descuentos_empleadores(K)
+      descuentos_mes = ju(K) + ju_prorrateo_no_habitual(K) + ju_empleadores(K) + ju_prorrateo_no_habitual_empleadores(K) + os(K) + os_prorrateo_no_habitual(K) + os_empleadores(K) + os_prorrateo_no_habitual_empleadores(K) + gr(K) + gr_prorrateo_no_habitual(K) + gr_empleadores(K) + gr_prorrateo_no_habitual_empleadores(K) + otros_descuentos(K) + otros_descuentos_empleadores(K)
 
       ' Months 6 and 12 carry the SAC actually paid, so no provision is computed for them. Their
       ' provision stays at the zero set by Calcular.
@@ -1079,7 +1079,7 @@ Public Class ClassGanancias
         remuneracion_sac2 = remuneracion_provision_sac_sin_descuento(K)
       End If
       remuneracion_bruta_acumulada += remuneracion_bruta + remuneracion_bruta_eventual + remuneracion_sac1 + remuneracion_sac2
-      remuneracion_acumulada_para_deducciones += remuneracion_empleadores
+      descuentos_acumulados += descuentos_mes
     Next
     ' Only weekday overtime (own and other employers) is accumulated. This total must be ready
     ' before EstablecerTramoTablaDeEscala, which subtracts it when choosing the bracket.
@@ -1151,7 +1151,7 @@ Public Class ClassGanancias
 
     ' This net is the base for the 5% caps below. It already has the general deductions taken off,
     ' but not medical quotas or donations.
-    Dim remuneracion_neta_sujeta_impuesto_despues_deducciones As Decimal = remuneracion_bruta_acumulada - remuneracion_acumulada_para_deducciones - deduccion_personal_domestico_aplica - deduccion_sepelio_aplica - deduccion_seguro_vida_aplica - deduccion_intereses_hipotecarios_aplica - deduccion_rodados - deduccion_aportes_capital_social - deduccion_aportes_cajas_previsionales - deduccion_aportes_cajas_previsionales_exento - deduccion_alquiler_vivienda - deduccion_indumentaria_trabajo - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
+    Dim remuneracion_neta_sujeta_impuesto_despues_deducciones As Decimal = remuneracion_bruta_acumulada - descuentos_acumulados - deduccion_personal_domestico_aplica - deduccion_sepelio_aplica - deduccion_seguro_vida_aplica - deduccion_intereses_hipotecarios_aplica - deduccion_rodados - deduccion_aportes_capital_social - deduccion_aportes_cajas_previsionales - deduccion_aportes_cajas_previsionales_exento - deduccion_alquiler_vivienda - deduccion_indumentaria_trabajo - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
 
     ' Medical quotas and donations are each capped at 5% of the net above. For example, a net of
     ' 200000 caps each at 10000.
@@ -1171,7 +1171,7 @@ Public Class ClassGanancias
     ' example, 120000 becomes 129999.9999999996 instead of exactly 130000.
     Dim remuneracion_neta_sujeta_impuesto_luego_deduccion_especial_incrementada As Decimal = (deduccion_minimo + deduccion_especial + deduccion_hijos + deduccion_conyuge + deduccion_familiar) * 1.08333333333333D
 
-    remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_bruta_acumulada - remuneracion_acumulada_para_deducciones - remuneracion_neta_sujeta_impuesto_antes_deduccion_especial_incrementada - remuneracion_neta_sujeta_impuesto_luego_deduccion_especial_incrementada
+    remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_bruta_acumulada - descuentos_acumulados - remuneracion_neta_sujeta_impuesto_antes_deduccion_especial_incrementada - remuneracion_neta_sujeta_impuesto_luego_deduccion_especial_incrementada
 
     ' This call reads
     ' remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628, so that

@@ -1165,13 +1165,13 @@ Public Class ClassGanancias
     Else
       deduccion_donaciones_tope = deduccion_donaciones
     End If
-    Dim remuneracion_neta_sujeta_impuesto_antes_deduccion_especial_incrementada As Decimal = deduccion_personal_domestico_aplica + deduccion_sepelio_aplica + deduccion_seguro_vida_aplica + deduccion_intereses_hipotecarios_aplica + deduccion_rodados + deduccion_aportes_capital_social + deduccion_aportes_cajas_previsionales + deduccion_aportes_cajas_previsionales_exento + deduccion_alquiler_vivienda + deduccion_indumentaria_trabajo + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + deduccion_cuotas_medicas_tope + deduccion_donaciones_tope
+    Dim total_deduccion_general_mas_donaciones As Decimal = deduccion_personal_domestico_aplica + deduccion_sepelio_aplica + deduccion_seguro_vida_aplica + deduccion_intereses_hipotecarios_aplica + deduccion_rodados + deduccion_aportes_capital_social + deduccion_aportes_cajas_previsionales + deduccion_aportes_cajas_previsionales_exento + deduccion_alquiler_vivienda + deduccion_indumentaria_trabajo + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + deduccion_cuotas_medicas_tope + deduccion_donaciones_tope
 
     ' Personal deductions are scaled by 1.08333333333333, which is 13/12 rounded to 14 places. For
     ' example, 120000 becomes 129999.9999999996 instead of exactly 130000.
-    Dim remuneracion_neta_sujeta_impuesto_luego_deduccion_especial_incrementada As Decimal = (deduccion_minimo + deduccion_especial + deduccion_hijos + deduccion_conyuge + deduccion_familiar) * 1.08333333333333D
+    Dim total_deduccion_personal As Decimal = (deduccion_minimo + deduccion_especial + deduccion_hijos + deduccion_conyuge + deduccion_familiar) * 1.08333333333333D
 
-    remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_bruta_acumulada - descuentos_acumulados - remuneracion_neta_sujeta_impuesto_antes_deduccion_especial_incrementada - remuneracion_neta_sujeta_impuesto_luego_deduccion_especial_incrementada
+    remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_bruta_acumulada - descuentos_acumulados - total_deduccion_general_mas_donaciones - total_deduccion_personal
 
     ' This call reads
     ' remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628, so that

@@ -1378,7 +1378,7 @@ Public Class ClassGanancias2024
       End If
 
       ' Every general deduction after its cap, including the 5%-limited ones.
-      Dim universo_imponible_restante As Decimal = deduccion_personalDomestico + deduccion_GastosSepelio + primas_seguros_vida + Deduccion_InteresesHipotecarios + deduccion_GastosAmortizacionRodados + Deduccion_AportesCapitalSocial + Deduccion_AportesCajaPrevision + deduccion_GastosBarrioCerrado + deduccion_GastosCuotapartes + deduccion_GastosIndumentaria + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + Deduccion_GastosMedicosRestantes + Deduccion_DonacionesARestar
+      Dim total_deduccion_general_mas_donaciones As Decimal = deduccion_personalDomestico + deduccion_GastosSepelio + primas_seguros_vida + Deduccion_InteresesHipotecarios + deduccion_GastosAmortizacionRodados + Deduccion_AportesCapitalSocial + Deduccion_AportesCajaPrevision + deduccion_GastosBarrioCerrado + deduccion_GastosCuotapartes + deduccion_GastosIndumentaria + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + Deduccion_GastosMedicosRestantes + Deduccion_DonacionesARestar
 
 
       'Remuneración neta sujeta al Impuesto (L91024)
@@ -1388,7 +1388,7 @@ Public Class ClassGanancias2024
 
       ' EstablecerTramoTablaDeEscala reads this field, so it must be set before that call. The net
       ' can come out negative; the tax is then 0 and the screen shows 0.
-      Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = acumulado_imponibles_ancho_rango_60_365L20628 - acumulado_otras_deducciones_personales - universo_imponible_restante - acumulado_deducciones_personales
+      Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = acumulado_imponibles_ancho_rango_60_365L20628 - acumulado_otras_deducciones_personales - total_deduccion_general_mas_donaciones - acumulado_deducciones_personales
 
       'Tramo de la tabla de escala
       Call EstablecerTramoTablaDeEscala()

@@ -1211,7 +1211,7 @@ Public Class ClassGanancias2024
 
       ' Running taxable total for months 1..mes, including SAC and informed amounts.
       Dim acumulado_imponibles_ancho_rango_60_365L20628 As Decimal = 0
-      Dim acumulado_otras_deducciones_personales As Decimal = 0
+      Dim descuentos_acumulados As Decimal = 0
 
       ' Only the current month counts here, and overtime on non-working days counts at half.
       ' Example: 100,000 base plus 20,000 of non-working-day overtime gives 110,000. This figure
@@ -1224,7 +1224,7 @@ Public Class ClassGanancias2024
       Dim sac_neto As Decimal = 0
       Dim sac_exento_neto As Decimal = 0
 
-      Dim acumulado_deducciones_generales As Decimal = 0
+      Dim descuentos_mes As Decimal = 0
 
       Dim multiplicador_porcentaje_mensuales_sac As Decimal
 
@@ -1235,7 +1235,7 @@ Public Class ClassGanancias2024
 
          acumulado_exentos = Me.remuneracion_sin_descuento_computable_sac_si(mes_leer_recibo) + Me.remuneracion_sin_descuento_computable_sac_no(mes_leer_recibo) + Me.remuneracion_sin_descuento_no_habitual(mes_leer_recibo) + Me.remuneracion_sin_descuento_empleadores(mes_leer_recibo) + Me.remuneracion_sin_descuento_no_habitual_empleadores(mes_leer_recibo)
 
-         acumulado_deducciones_generales = Me.ju(mes_leer_recibo) + Me.ju_prorrateo_no_habitual(mes_leer_recibo) + Me.ju_empleadores(mes_leer_recibo) + Me.ju_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.os(mes_leer_recibo) + Me.os_prorrateo_no_habitual(mes_leer_recibo) + Me.os_empleadores(mes_leer_recibo) + Me.os_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.gr(mes_leer_recibo) + Me.gr_prorrateo_no_habitual(mes_leer_recibo) + Me.gr_empleadores(mes_leer_recibo) + Me.gr_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.otros_descuentos(mes_leer_recibo) + Me.otros_descuentos_empleadores(mes_leer_recibo)
+         descuentos_mes = Me.ju(mes_leer_recibo) + Me.ju_prorrateo_no_habitual(mes_leer_recibo) + Me.ju_empleadores(mes_leer_recibo) + Me.ju_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.os(mes_leer_recibo) + Me.os_prorrateo_no_habitual(mes_leer_recibo) + Me.os_empleadores(mes_leer_recibo) + Me.os_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.gr(mes_leer_recibo) + Me.gr_prorrateo_no_habitual(mes_leer_recibo) + Me.gr_empleadores(mes_leer_recibo) + Me.gr_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.otros_descuentos(mes_leer_recibo) + Me.otros_descuentos_empleadores(mes_leer_recibo)
          'Provision sac
          If mes_leer_recibo <> 6 And mes_leer_recibo <> 12 Then
             ' The provision is computed only for months other than 6 and 12; in June and December
@@ -1289,7 +1289,7 @@ Public Class ClassGanancias2024
          ' line below.
          acumulado_imponibles_ancho_rango_60_365L20628 = acumulado_imponibles_ancho_rango_60_365L20628 + acumulado_brutos + acumulado_exentos + sac_neto + sac_exento_neto
 
-         acumulado_otras_deducciones_personales += acumulado_deducciones_generales
+         descuentos_acumulados += descuentos_mes
       Next
 
       'Horas extras
@@ -1357,7 +1357,7 @@ Public Class ClassGanancias2024
       ' Base for the 5% limits: the taxable total less contributions and every other general
       ' deduction, but before medical fees and donations. Example: a base of 2,000,000 limits each
       ' of the two to 100,000, so 150,000 of donations counts as 100,000.
-      Dim saldo_totales As Decimal = acumulado_imponibles_ancho_rango_60_365L20628 - acumulado_otras_deducciones_personales - deduccion_personalDomestico - deduccion_GastosSepelio - primas_seguros_vida - Deduccion_InteresesHipotecarios - deduccion_GastosAmortizacionRodados - Deduccion_AportesCapitalSocial - Deduccion_AportesCajaPrevision - deduccion_GastosBarrioCerrado - deduccion_GastosCuotapartes - deduccion_GastosIndumentaria - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
+      Dim saldo_totales As Decimal = acumulado_imponibles_ancho_rango_60_365L20628 - descuentos_acumulados - deduccion_personalDomestico - deduccion_GastosSepelio - primas_seguros_vida - Deduccion_InteresesHipotecarios - deduccion_GastosAmortizacionRodados - Deduccion_AportesCapitalSocial - Deduccion_AportesCajaPrevision - deduccion_GastosBarrioCerrado - deduccion_GastosCuotapartes - deduccion_GastosIndumentaria - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
 
       Dim Deduccion_GastosMedicosRestantes As Decimal
       Dim Deduccion_DonacionesARestar As Decimal
@@ -1388,7 +1388,7 @@ Public Class ClassGanancias2024
 
       ' EstablecerTramoTablaDeEscala reads this field, so it must be set before that call. The net
       ' can come out negative; the tax is then 0 and the screen shows 0.
-      Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = acumulado_imponibles_ancho_rango_60_365L20628 - acumulado_otras_deducciones_personales - total_deduccion_general_mas_donaciones - acumulado_deducciones_personales
+      Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = acumulado_imponibles_ancho_rango_60_365L20628 - descuentos_acumulados - total_deduccion_general_mas_donaciones - acumulado_deducciones_personales
 
       'Tramo de la tabla de escala
       Call EstablecerTramoTablaDeEscala()

@@ -1218,8 +1218,8 @@ Public Class ClassGanancias2024
       ' is used only for the MENSUAL cap.
       Dim remuneracion_bruta_mes As Decimal = Me.remuneracion_con_descuento(Me.mes) + Me.remuneracion_sin_descuento_computable_sac_si(Me.mes) + Me.remuneracion_sin_descuento_computable_sac_no(Me.mes) + Me.horas_extras_dias_habiles(Me.mes) + Me.horas_extras_dias_no_habiles(Me.mes) / 2 + Me.remuneracion_con_descuento_empleadores(Me.mes) + Me.remuneracion_sin_descuento_empleadores(Me.mes) + Me.horas_extras_dias_habiles_empleadores(Me.mes) + Me.horas_extras_dias_no_habiles_empleadores(Me.mes) / 2
 
-      Dim acumulado_brutos As Decimal = 0
-      Dim acumulado_exentos As Decimal = 0
+      Dim base_con_descuento As Decimal = 0
+      Dim base_sin_descuento_computable_sac As Decimal = 0
 
       Dim sac_neto As Decimal = 0
       Dim sac_exento_neto As Decimal = 0
@@ -1231,9 +1231,9 @@ Public Class ClassGanancias2024
       For mes_leer_recibo As Integer = 1 To Me.mes
          ' Each month counts only its prorated share of non-habitual pay, not the amount paid in
          ' that month. Non-working-day overtime counts at half.
-         acumulado_brutos = Me.remuneracion_con_descuento(mes_leer_recibo) + Me.remuneracion_con_descuento_prorrateo_no_habitual(mes_leer_recibo) + Me.horas_extras_dias_habiles(mes_leer_recibo) + Me.horas_extras_dias_no_habiles(mes_leer_recibo) / 2 + Me.remuneracion_con_descuento_empleadores(mes_leer_recibo) + Me.remuneracion_con_descuento_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.horas_extras_dias_habiles_empleadores(mes_leer_recibo) + Me.horas_extras_dias_no_habiles_empleadores(mes_leer_recibo) / 2
+         base_con_descuento = Me.remuneracion_con_descuento(mes_leer_recibo) + Me.remuneracion_con_descuento_prorrateo_no_habitual(mes_leer_recibo) + Me.horas_extras_dias_habiles(mes_leer_recibo) + Me.horas_extras_dias_no_habiles(mes_leer_recibo) / 2 + Me.remuneracion_con_descuento_empleadores(mes_leer_recibo) + Me.remuneracion_con_descuento_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.horas_extras_dias_habiles_empleadores(mes_leer_recibo) + Me.horas_extras_dias_no_habiles_empleadores(mes_leer_recibo) / 2
 
-         acumulado_exentos = Me.remuneracion_sin_descuento_computable_sac_si(mes_leer_recibo) + Me.remuneracion_sin_descuento_computable_sac_no(mes_leer_recibo) + Me.remuneracion_sin_descuento_no_habitual(mes_leer_recibo) + Me.remuneracion_sin_descuento_empleadores(mes_leer_recibo) + Me.remuneracion_sin_descuento_no_habitual_empleadores(mes_leer_recibo)
+         base_sin_descuento_computable_sac = Me.remuneracion_sin_descuento_computable_sac_si(mes_leer_recibo) + Me.remuneracion_sin_descuento_computable_sac_no(mes_leer_recibo) + Me.remuneracion_sin_descuento_no_habitual(mes_leer_recibo) + Me.remuneracion_sin_descuento_empleadores(mes_leer_recibo) + Me.remuneracion_sin_descuento_no_habitual_empleadores(mes_leer_recibo)
 
          descuentos_mes = Me.ju(mes_leer_recibo) + Me.ju_prorrateo_no_habitual(mes_leer_recibo) + Me.ju_empleadores(mes_leer_recibo) + Me.ju_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.os(mes_leer_recibo) + Me.os_prorrateo_no_habitual(mes_leer_recibo) + Me.os_empleadores(mes_leer_recibo) + Me.os_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.gr(mes_leer_recibo) + Me.gr_prorrateo_no_habitual(mes_leer_recibo) + Me.gr_empleadores(mes_leer_recibo) + Me.gr_prorrateo_no_habitual_empleadores(mes_leer_recibo) + Me.otros_descuentos(mes_leer_recibo) + Me.otros_descuentos_empleadores(mes_leer_recibo)
          'Provision sac
@@ -1241,10 +1241,10 @@ Public Class ClassGanancias2024
             ' The provision is computed only for months other than 6 and 12; in June and December
             ' it stays at the zero set by Calcular. A zero denominator leaves the multiplier at 0
             ' instead of dividing by zero.
-            If acumulado_brutos + Me.remuneracion_sac_con_descuento(mes_leer_recibo) <> 0 Then
+            If base_con_descuento + Me.remuneracion_sac_con_descuento(mes_leer_recibo) <> 0 Then
                ' The multiplier is this employer's own contributions as a percentage of gross plus
                ' SAC. Example: 17,000 of contributions on 100,000 gives 17.
-               multiplicador_porcentaje_mensuales_sac = (Me.ju(mes_leer_recibo) + Me.os(mes_leer_recibo) + Me.gr(mes_leer_recibo)) / (acumulado_brutos + Me.remuneracion_sac_con_descuento(mes_leer_recibo)) * 100
+               multiplicador_porcentaje_mensuales_sac = (Me.ju(mes_leer_recibo) + Me.os(mes_leer_recibo) + Me.gr(mes_leer_recibo)) / (base_con_descuento + Me.remuneracion_sac_con_descuento(mes_leer_recibo)) * 100
             Else
                multiplicador_porcentaje_mensuales_sac = 0
             End If
@@ -1252,7 +1252,7 @@ Public Class ClassGanancias2024
             ' Monthly SAC provision is one twelfth of the month's pay, net of the contribution
             ' percentage. Example with no other-employer amounts: 120,000 / 12 * (1 - 17 / 100) =
             ' 8,300.
-            Me.remuneracion_provision_sac_con_descuento(mes_leer_recibo) = acumulado_brutos / 12 * (1 - multiplicador_porcentaje_mensuales_sac / 100)
+            Me.remuneracion_provision_sac_con_descuento(mes_leer_recibo) = base_con_descuento / 12 * (1 - multiplicador_porcentaje_mensuales_sac / 100)
 
             ' The provision without discount covers only the SAC-computable informed amounts plus
             ' other employers' amounts without discount.
@@ -1287,7 +1287,7 @@ Public Class ClassGanancias2024
 
          ' These per-month totals are reassigned on each pass and only accumulate here and on the
          ' line below.
-         acumulado_imponibles_ancho_rango_60_365L20628 = acumulado_imponibles_ancho_rango_60_365L20628 + acumulado_brutos + acumulado_exentos + sac_neto + sac_exento_neto
+         acumulado_imponibles_ancho_rango_60_365L20628 = acumulado_imponibles_ancho_rango_60_365L20628 + base_con_descuento + base_sin_descuento_computable_sac + sac_neto + sac_exento_neto
 
          descuentos_acumulados += descuentos_mes
       Next

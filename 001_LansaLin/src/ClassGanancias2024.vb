@@ -1309,7 +1309,7 @@ Public Class ClassGanancias2024
       Dim deduccion_GastosAmortizacionRodados As Decimal = 0
       Dim Deduccion_AportesCapitalSocial As Decimal = 0
       Dim Deduccion_AportesCajaPrevision As Decimal = 0
-      Dim deduccion_GastosBarrioCerrado As Decimal = 0
+      Dim deduccion_GastosAlquilerVivienda As Decimal = 0
       Dim deduccion_GastosCuotapartes As Decimal = 0
       Dim deduccion_GastosIndumentaria As Decimal = 0
       Dim primas_seguros_vida As Decimal
@@ -1322,7 +1322,7 @@ Public Class ClassGanancias2024
          deduccion_GastosAmortizacionRodados += Me.gastosamortizacionrodados(mes_leer_recibo)
          Deduccion_AportesCapitalSocial += Me.aportescapitalsocial(mes_leer_recibo)
          Deduccion_AportesCajaPrevision += Me.aportescajaprevision(mes_leer_recibo)
-         deduccion_GastosBarrioCerrado += Me.gastosalquilervivienda(mes_leer_recibo) * 0.4D
+         deduccion_GastosAlquilerVivienda += Me.gastosalquilervivienda(mes_leer_recibo) * 0.4D
          deduccion_GastosIndumentaria += Me.gastosindumentariatrabajo(mes_leer_recibo)
          deduccion_GastosMedicos += Me.cuotasmedicoasistenciales(mes_leer_recibo)
       Next
@@ -1357,7 +1357,7 @@ Public Class ClassGanancias2024
       ' Base for the 5% limits: the taxable total less contributions and every other general
       ' deduction, but before medical fees and donations. Example: a base of 2,000,000 limits each
       ' of the two to 100,000, so 150,000 of donations counts as 100,000.
-      Dim saldo_totales As Decimal = acumulado_imponibles_ancho_rango_60_365L20628 - descuentos_acumulados - deduccion_personalDomestico - deduccion_GastosSepelio - primas_seguros_vida - Deduccion_InteresesHipotecarios - deduccion_GastosAmortizacionRodados - Deduccion_AportesCapitalSocial - Deduccion_AportesCajaPrevision - deduccion_GastosBarrioCerrado - deduccion_GastosCuotapartes - deduccion_GastosIndumentaria - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
+      Dim saldo_totales As Decimal = acumulado_imponibles_ancho_rango_60_365L20628 - descuentos_acumulados - deduccion_personalDomestico - deduccion_GastosSepelio - primas_seguros_vida - Deduccion_InteresesHipotecarios - deduccion_GastosAmortizacionRodados - Deduccion_AportesCapitalSocial - Deduccion_AportesCajaPrevision - deduccion_GastosAlquilerVivienda - deduccion_GastosCuotapartes - deduccion_GastosIndumentaria - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
 
       Dim Deduccion_GastosMedicosRestantes As Decimal
       Dim Deduccion_DonacionesARestar As Decimal
@@ -1378,7 +1378,7 @@ Public Class ClassGanancias2024
       End If
 
       ' Every general deduction after its cap, including the 5%-limited ones.
-      Dim total_deduccion_general_mas_donaciones As Decimal = deduccion_personalDomestico + deduccion_GastosSepelio + primas_seguros_vida + Deduccion_InteresesHipotecarios + deduccion_GastosAmortizacionRodados + Deduccion_AportesCapitalSocial + Deduccion_AportesCajaPrevision + deduccion_GastosBarrioCerrado + deduccion_GastosCuotapartes + deduccion_GastosIndumentaria + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + Deduccion_GastosMedicosRestantes + Deduccion_DonacionesARestar
+      Dim total_deduccion_general_mas_donaciones As Decimal = deduccion_personalDomestico + deduccion_GastosSepelio + primas_seguros_vida + Deduccion_InteresesHipotecarios + deduccion_GastosAmortizacionRodados + Deduccion_AportesCapitalSocial + Deduccion_AportesCajaPrevision + deduccion_GastosAlquilerVivienda + deduccion_GastosCuotapartes + deduccion_GastosIndumentaria + Me.gastos_medicos_anual + Me.cuota_partes_fondos_inversion_anual + Me.plan_retiro_privado_anual + Deduccion_GastosMedicosRestantes + Deduccion_DonacionesARestar
 
 
       'Remuneración neta sujeta al Impuesto (L91024)

@@ -1210,7 +1210,7 @@ Public Class ClassGanancias2024
       End If
 
       ' Running taxable total for months 1..mes, including SAC and informed amounts.
-      Dim acumulado_imponibles_ancho_rango_60_365L20628 As Decimal = 0
+      Dim acumulado_imponibles As Decimal = 0
       Dim descuentos_acumulados As Decimal = 0
 
       ' Only the current month counts here, and overtime on non-working days counts at half.
@@ -1287,7 +1287,7 @@ Public Class ClassGanancias2024
 
          ' These per-month totals are reassigned on each pass and only accumulate here and on the
          ' line below.
-         acumulado_imponibles_ancho_rango_60_365L20628 = acumulado_imponibles_ancho_rango_60_365L20628 + base_con_descuento + base_sin_descuento_computable_sac + sac_neto + sac_exento_neto
+         acumulado_imponibles = acumulado_imponibles + base_con_descuento + base_sin_descuento_computable_sac + sac_neto + sac_exento_neto
 
          descuentos_acumulados += descuentos_mes
       Next
@@ -1357,7 +1357,7 @@ Public Class ClassGanancias2024
       ' Base for the 5% limits: the taxable total less contributions and every other general
       ' deduction, but before medical fees and donations. Example: a base of 2,000,000 limits each
       ' of the two to 100,000, so 150,000 of donations counts as 100,000.
-      Dim saldo_totales As Decimal = acumulado_imponibles_ancho_rango_60_365L20628 - descuentos_acumulados - deduccion_personalDomestico - deduccion_GastosSepelio - primas_seguros_vida - Deduccion_InteresesHipotecarios - deduccion_GastosAmortizacionRodados - Deduccion_AportesCapitalSocial - Deduccion_AportesCajaPrevision - deduccion_GastosAlquilerVivienda - deduccion_GastosCuotapartes - deduccion_GastosIndumentaria - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
+      Dim saldo_totales As Decimal = acumulado_imponibles - descuentos_acumulados - deduccion_personalDomestico - deduccion_GastosSepelio - primas_seguros_vida - Deduccion_InteresesHipotecarios - deduccion_GastosAmortizacionRodados - Deduccion_AportesCapitalSocial - Deduccion_AportesCajaPrevision - deduccion_GastosAlquilerVivienda - deduccion_GastosCuotapartes - deduccion_GastosIndumentaria - Me.gastos_medicos_anual - Me.cuota_partes_fondos_inversion_anual - Me.plan_retiro_privado_anual
 
       Dim Deduccion_GastosMedicosRestantes As Decimal
       Dim Deduccion_DonacionesARestar As Decimal
@@ -1388,7 +1388,7 @@ Public Class ClassGanancias2024
 
       ' EstablecerTramoTablaDeEscala reads this field, so it must be set before that call. The net
       ' can come out negative; the tax is then 0 and the screen shows 0.
-      Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = acumulado_imponibles_ancho_rango_60_365L20628 - descuentos_acumulados - total_deduccion_general_mas_donaciones - acumulado_deducciones_personales
+      Me.remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = acumulado_imponibles - descuentos_acumulados - total_deduccion_general_mas_donaciones - acumulado_deducciones_personales
 
       'Tramo de la tabla de escala
       Call EstablecerTramoTablaDeEscala()

@@ -1416,7 +1416,7 @@ Public Class ClassGanancias2022
       Dim gastos_medicos_minimo_5_porciento As Decimal
       Dim donaciones_fisco_minimo_5_porciento As Decimal
       Dim deduccion_general_total_anual_sin_deducciones_incrementadas_L20628 As Decimal
-      Dim deduccion_personal_total As Decimal
+      Dim total_deduccion_general_mas_donaciones As Decimal
       For i As Integer = 1 To mes
          donaciones_mensual += donacionesfisco(i)
          sum_personal_domestico_tope += personaldomestico(i)
@@ -1481,7 +1481,7 @@ Public Class ClassGanancias2022
       End If
 
 
-      deduccion_personal_total = personal_domestico_mensual_tope + gastos_sepelio_tope + seguro_vida_contratado_tope + intereses_hipotecarios_minimo_30_porciento + gastos_amortizacion_rodados_mensual + aporte_capital_social_mensual + aportes_caja_prevision_mensual + aportes_caja_prevision_mensual_decremento + gastos_alquileres_vivienda_sin_tope + gastos_indumentaria_trabajo_sin_tope + gastos_medicos_anual + cuota_partes_fondos_inversion_anual + plan_retiro_privado_anual + gastos_medicos_minimo_5_porciento + donaciones_fisco_minimo_5_porciento
+      total_deduccion_general_mas_donaciones = personal_domestico_mensual_tope + gastos_sepelio_tope + seguro_vida_contratado_tope + intereses_hipotecarios_minimo_30_porciento + gastos_amortizacion_rodados_mensual + aporte_capital_social_mensual + aportes_caja_prevision_mensual + aportes_caja_prevision_mensual_decremento + gastos_alquileres_vivienda_sin_tope + gastos_indumentaria_trabajo_sin_tope + gastos_medicos_anual + cuota_partes_fondos_inversion_anual + plan_retiro_privado_anual + gastos_medicos_minimo_5_porciento + donaciones_fisco_minimo_5_porciento
       ' Reads the increments already stored for earlier months of the year. It relies on anio, mes
       ' and legajo having been set by Calcular.
       LeerDeduccionEspecialIncrementadaAcumuladaLey20628()
@@ -1535,15 +1535,15 @@ Public Class ClassGanancias2022
          End If
       End If
 
-      Dim deudcion_personal_total_cargar As Decimal
+      Dim total_deduccion_personal As Decimal
       ' Personal deductions to date: the minimum, special, children, spouse and other-relative
       ' amounts, plus the increments stored for earlier months and the ones computed for this
       ' month.
-      deudcion_personal_total_cargar = deduccion_minimo + deduccion_especial + deduccion_hijos + deduccion_conyuge + deduccion_familiar + deduccion_especial_incrementada_uno_ley_20628_acumulada + deduccion_especial_incrementada_dos_ley_20628_acumulada + incrementoDeduccionEspecialUnoLey20628 + incrementoDeduccionEspecialDosLey20628
+      total_deduccion_personal = deduccion_minimo + deduccion_especial + deduccion_hijos + deduccion_conyuge + deduccion_familiar + deduccion_especial_incrementada_uno_ley_20628_acumulada + deduccion_especial_incrementada_dos_ley_20628_acumulada + incrementoDeduccionEspecialUnoLey20628 + incrementoDeduccionEspecialDosLey20628
 
       ' Net taxable income used to pick the scale band. It can be negative, and in that case no
       ' tax is determined.
-      remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_sujeta_impuesto_mensual_propio - deducciones_mensuales_acumuladas - deduccion_personal_total - deudcion_personal_total_cargar
+      remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = remuneracion_sujeta_impuesto_mensual_propio - deducciones_mensuales_acumuladas - total_deduccion_general_mas_donaciones - total_deduccion_personal
 
       ' Must run after the net amount is set, because the band lookup uses that amount.
       EstablecerTramoTablaDeEscala()

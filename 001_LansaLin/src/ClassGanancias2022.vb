@@ -1485,10 +1485,10 @@ Public Class ClassGanancias2022
       ' Reads the increments already stored for earlier months of the year. It relies on anio, mes
       ' and legajo having been set by Calcular.
       LeerDeduccionEspecialIncrementadaAcumuladaLey20628()
-      Dim deduccion_personal_total_acumuladas As Decimal
+      Dim base_ganancias As Decimal
       ' The surplus of month mes alone: its pay minus its contributions and the monthly shares of
       ' the personal deductions. Only a positive surplus becomes increment one.
-      deduccion_personal_total_acumuladas = remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia - deducciones_mensuales - deduccion_minimo_prorrateo_mensual - deduccion_especial_prorrateo_mensual - deduccion_hijos_prorrateo_mensual - deduccion_conyuge_prorrateo_mensual - deduccion_familiar_prorrateo_mensuala
+      base_ganancias = remuneracion_net_gravada_mensual_propios + remuneracion_sin_descuento_mensual_propia - deducciones_mensuales - deduccion_minimo_prorrateo_mensual - deduccion_especial_prorrateo_mensual - deduccion_hijos_prorrateo_mensual - deduccion_conyuge_prorrateo_mensual - deduccion_familiar_prorrateo_mensuala
 
       Dim incrementoDeduccionEspecialUnoLey20628 As Decimal = 0
       Dim incrementoDeduccionEspecialDosLey20628 As Decimal = 0
@@ -1499,8 +1499,8 @@ Public Class ClassGanancias2022
       ' two increments is non-zero.
       If mes <= 5 Then                    'DE ENERO A MAYO
          If remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO1 Then
-            If deduccion_personal_total_acumuladas > 0 Then
-               incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
+            If base_ganancias > 0 Then
+               incrementoDeduccionEspecialUnoLey20628 = base_ganancias
             Else
                incrementoDeduccionEspecialUnoLey20628 = 0
             End If
@@ -1511,8 +1511,8 @@ Public Class ClassGanancias2022
          End If
       ElseIf mes > 5 And mes < 11 Then                 'DE JUNIO A OCTUBRE
          If remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
-            If deduccion_personal_total_acumuladas > 0 Then
-               incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
+            If base_ganancias > 0 Then
+               incrementoDeduccionEspecialUnoLey20628 = base_ganancias
             Else
                incrementoDeduccionEspecialUnoLey20628 = 0
             End If
@@ -1523,8 +1523,8 @@ Public Class ClassGanancias2022
          End If
       Else      '                                   NOVIEMBRE Y DICIEMBRE
          If remuneracion_bruta_referencia <= TERCER_LIMITE_SUELDO_NETO1 Then
-            If deduccion_personal_total_acumuladas > 0 Then
-               incrementoDeduccionEspecialUnoLey20628 = deduccion_personal_total_acumuladas
+            If base_ganancias > 0 Then
+               incrementoDeduccionEspecialUnoLey20628 = base_ganancias
             Else
                incrementoDeduccionEspecialUnoLey20628 = 0
             End If

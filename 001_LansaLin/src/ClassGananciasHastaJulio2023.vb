@@ -321,30 +321,30 @@ Public Class ClassGananciasHastaJulio2023
    ''' remaining months.
    ''' </summary>
    Private Sub CalcularProrrateosConceptosNoHabituales()
-      Dim mes_rasante As Integer
+      Dim meses_por_prorratear As Integer
 
       For n As Integer = 1 To mes
 
          For mes_no_habitual As Integer = 1 To n
-            mes_rasante = 12 - mes_no_habitual + 1
+            meses_por_prorratear = 12 - mes_no_habitual + 1
             ' An amount booked in month m is spread evenly over the months left in the year, m
             ' included, so the divisor is 12 - m + 1. Month n receives a share from every month
             ' 1..n. For example, 1200 booked in month 3 has a divisor of 10, so 120 is added to
             ' each of months 3 through mes. The divisor is never below 1, because m never exceeds
             ' 12.
-            remuneracion_con_descuento_prorrateo_no_habitual(n) += remuneracion_con_descuento_no_habitual(mes_no_habitual) / mes_rasante
-            remuneracion_sin_descuento_prorrateo_no_habitual(n) += remuneracion_sin_descuento_no_habitual(mes_no_habitual) / mes_rasante
+            remuneracion_con_descuento_prorrateo_no_habitual(n) += remuneracion_con_descuento_no_habitual(mes_no_habitual) / meses_por_prorratear
+            remuneracion_sin_descuento_prorrateo_no_habitual(n) += remuneracion_sin_descuento_no_habitual(mes_no_habitual) / meses_por_prorratear
 
-            remuneracion_con_descuento_prorrateo_no_habitual_empleadores(n) += remuneracion_con_descuento_no_habitual_empleadores(mes_no_habitual) / mes_rasante
-            remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(n) += remuneracion_sin_descuento_no_habitual_empleadores(mes_no_habitual) / mes_rasante
+            remuneracion_con_descuento_prorrateo_no_habitual_empleadores(n) += remuneracion_con_descuento_no_habitual_empleadores(mes_no_habitual) / meses_por_prorratear
+            remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(n) += remuneracion_sin_descuento_no_habitual_empleadores(mes_no_habitual) / meses_por_prorratear
 
-            ju_prorrateo_no_habitual(n) += ju_no_habitual(mes_no_habitual) / mes_rasante
-            os_prorrateo_no_habitual(n) += os_no_habitual(mes_no_habitual) / mes_rasante
-            gr_prorrateo_no_habitual(n) += gr_no_habitual(mes_no_habitual) / mes_rasante
+            ju_prorrateo_no_habitual(n) += ju_no_habitual(mes_no_habitual) / meses_por_prorratear
+            os_prorrateo_no_habitual(n) += os_no_habitual(mes_no_habitual) / meses_por_prorratear
+            gr_prorrateo_no_habitual(n) += gr_no_habitual(mes_no_habitual) / meses_por_prorratear
 
-            ju_prorrateo_no_habitual_empleadores(n) += ju_no_habitual_empleadores(mes_no_habitual) / mes_rasante
-            os_prorrateo_no_habitual_empleadores(n) += os_no_habitual_empleadores(mes_no_habitual) / mes_rasante
-            gr_prorrateo_no_habitual_empleadores(n) += gr_no_habitual_empleadores(mes_no_habitual) / mes_rasante
+            ju_prorrateo_no_habitual_empleadores(n) += ju_no_habitual_empleadores(mes_no_habitual) / meses_por_prorratear
+            os_prorrateo_no_habitual_empleadores(n) += os_no_habitual_empleadores(mes_no_habitual) / meses_por_prorratear
+            gr_prorrateo_no_habitual_empleadores(n) += gr_no_habitual_empleadores(mes_no_habitual) / meses_por_prorratear
          Next
 
       Next

@@ -482,24 +482,25 @@ Public Class ClassGanancias2023
    Private Sub CalcularProrrateosConceptosNoHabituales()
 
       For iMes = 1 To mes
-         For izz = 1 To iMes
-            ' Spreads a non-habitual amount paid in month izz evenly over months izz to 12, so
-            ' factor is the number of months left including izz. Month iMes collects a share from
+         For mes_no_habitual = 1 To iMes
+            ' Spreads a non-habitual amount paid in month mes_no_habitual evenly over months
+            ' mes_no_habitual to 12, so factor is the number of months left including
+            ' mes_no_habitual. Month iMes collects a share from
             ' every month up to and including itself. Example: 1,200 paid in March gives factor
             ' 10, so 120 lands in each month from March on, and a run for May counts 360 of it.
-            Dim factor = 12 - izz + 1
-            remuneracion_con_descuento_prorrateo_no_habitual(iMes) += (remuneracion_con_descuento_no_habitual(izz) / factor)
-            remuneracion_sin_descuento_prorrateo_no_habitual(iMes) += (remuneracion_sin_descuento_no_habitual(izz) / factor)
-            remuneracion_con_descuento_prorrateo_no_habitual_empleadores(iMes) += (remuneracion_con_descuento_no_habitual_empleadores(izz) / factor)
-            remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(iMes) += (remuneracion_sin_descuento_no_habitual_empleadores(izz) / factor)
+            Dim factor = 12 - mes_no_habitual + 1
+            remuneracion_con_descuento_prorrateo_no_habitual(iMes) += (remuneracion_con_descuento_no_habitual(mes_no_habitual) / factor)
+            remuneracion_sin_descuento_prorrateo_no_habitual(iMes) += (remuneracion_sin_descuento_no_habitual(mes_no_habitual) / factor)
+            remuneracion_con_descuento_prorrateo_no_habitual_empleadores(iMes) += (remuneracion_con_descuento_no_habitual_empleadores(mes_no_habitual) / factor)
+            remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(iMes) += (remuneracion_sin_descuento_no_habitual_empleadores(mes_no_habitual) / factor)
 
-            ju_prorrateo_no_habitual(iMes) += (ju_no_habitual(izz) / factor)
-            os_prorrateo_no_habitual(iMes) += (os_no_habitual(izz) / factor)
-            gr_prorrateo_no_habitual(iMes) += (gr_no_habitual(izz) / factor)
+            ju_prorrateo_no_habitual(iMes) += (ju_no_habitual(mes_no_habitual) / factor)
+            os_prorrateo_no_habitual(iMes) += (os_no_habitual(mes_no_habitual) / factor)
+            gr_prorrateo_no_habitual(iMes) += (gr_no_habitual(mes_no_habitual) / factor)
 
-            ju_prorrateo_no_habitual_empleadores(iMes) += (ju_no_habitual_empleadores(izz) / factor)
-            os_prorrateo_no_habitual_empleadores(iMes) += (os_no_habitual_empleadores(izz) / factor)
-            gr_prorrateo_no_habitual_empleadores(iMes) += (gr_no_habitual_empleadores(izz) / factor)
+            ju_prorrateo_no_habitual_empleadores(iMes) += (ju_no_habitual_empleadores(mes_no_habitual) / factor)
+            os_prorrateo_no_habitual_empleadores(iMes) += (os_no_habitual_empleadores(mes_no_habitual) / factor)
+            gr_prorrateo_no_habitual_empleadores(iMes) += (gr_no_habitual_empleadores(mes_no_habitual) / factor)
          Next
       Next
 

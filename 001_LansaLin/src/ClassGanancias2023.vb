@@ -824,7 +824,7 @@ Public Class ClassGanancias2023
                      If InStr("NIETO BISNIETO HERMANO YERNO NUERA", DR3("PARENTESCO").ToString) <> 0 And _
                         (BrareTor.Module2.Anios(DR3("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(DR3("incapacitado"))) Or _
                      InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", DR3("PARENTESCO").ToString) <> 0 Then
-                        Dim facu_alta As Decimal = 0
+                        Dim familiar_alta As Decimal = 0
                         Dim mes_alta As Integer = Month(DR3("fecha_alta"))
                         If Year(DR3("fecha_alta")) < anio Then mes_alta = 1
                         If mes_alta > 1 Then
@@ -835,14 +835,14 @@ Public Class ClassGanancias2023
                               cmd31b.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_alta - 1, "00"))
                               Dim DR3b As SqlClient.SqlDataReader = cmd31b.ExecuteReader
                               DR3b.Read()
-                              facu_alta = CDec(DR3b("familiar"))
+                              familiar_alta = CDec(DR3b("familiar"))
                               DR3b.Close()
                            End Using
                         Else
-                           facu_alta = 0
+                           familiar_alta = 0
                         End If
 
-                        Dim facu_baja As Decimal = 0
+                        Dim familiar_baja As Decimal = 0
                         Dim mes_baja As Integer = Month(DR3("fecha_baja"))
                         If mes_baja > mes Then
                            mes_baja = mes
@@ -855,10 +855,10 @@ Public Class ClassGanancias2023
                            cmd31c.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(mes_baja, "00"))
                            Dim DR3c As SqlClient.SqlDataReader = cmd31c.ExecuteReader
                            DR3c.Read()
-                           facu_baja = CDec(DR3c("familiar"))
+                           familiar_baja = CDec(DR3c("familiar"))
                            DR3c.Close()
                         End Using
-                        deduccion_familiar = deduccion_familiar + (facu_baja - facu_alta)
+                        deduccion_familiar = deduccion_familiar + (familiar_baja - familiar_alta)
 
                         'familiar incremental
                         Using cmd33d = New SqlClient.SqlCommand("SELECT SUM(FAMILIAR) AS SUMA_FAMILIAR FROM LEGAJOS_GANANCIAS_INCREMENTO_DEDUCCIONES WHERE LEGAJO = @LEGAJO AND PERIODO >= @DESDE AND PERIODO <= @HASTA", cn3)

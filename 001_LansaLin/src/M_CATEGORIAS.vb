@@ -30,11 +30,9 @@ Public Module M_CATEGORIAS
     ''' <param name="codigo">Codigo de la categoria a consultar</param>
     ''' <returns>Valor en euros del sueldo base</returns>
     Public Function BASICOS(codigo As Integer) As Decimal
-        Dim valor As Decimal
         ' Find returns Nothing for an unknown code, so the indexer raises NullReferenceException.
         ' A NULL basico makes CDec throw.
-        valor = CDec(dt.Rows.Find(codigo)("basico"))
-        Return valor
+        Return CDec(dt.Rows.Find(codigo)("basico"))
     End Function
     ''' <summary>
     ''' Retorna los euros de corrector para las categorias de auxiliar, oficial, especialista y personal de limpieza
@@ -42,9 +40,7 @@ Public Module M_CATEGORIAS
     ''' <param name="codigo">Codigo de la categoria a consultar</param>
     ''' <returns>Euros a cobrar por corrector </returns>
     Public Function CORRECTORES(codigo As Integer) As Decimal
-        Dim valor As Decimal
-        valor = CDec(dt.Rows.Find(codigo)("corrector"))
-        Return valor
+        Return CDec(dt.Rows.Find(codigo)("corrector"))
     End Function
     ''' <summary>
     ''' Retorna el tipo de categoria A:Administrativa o P:Personal de limpieza
@@ -52,9 +48,7 @@ Public Module M_CATEGORIAS
     ''' <param name="codigo">Codigo de la categoria a consultar</param>
     ''' <returns>Tipo de categoria</returns>
     Public Function TIPOSCAT(codigo As Integer) As String
-        Dim valor As String
-        valor = dt.Rows.Find(codigo)("tipo").ToString()
-        Return valor
+        Return dt.Rows.Find(codigo)("tipo").ToString()
     End Function
 
 

@@ -1128,8 +1128,8 @@ Public Class ClassGananciasANTES
         tipo_liquidacion = p_tipo_liquidacion
         _CONCEPTOS = oCONCEPTOS
 
-        Dim remuneracion_bruta_acumulada_hasta_sem As Decimal
-        Dim remuneracion_bruta_sin_aguinaldo_acumulada As Decimal
+        Dim remuneracion_promedio_primer_semestre As Decimal
+        Dim remuneracion_promedio_segundo_semestre As Decimal
         Dim remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem As Decimal
         Dim remuneracion_bruta_acumulada As Decimal
         Dim deduccion_jubilacion_acumulada As Decimal
@@ -1227,8 +1227,8 @@ Public Class ClassGananciasANTES
             LeerRentecionesGanancias()
         End If
 
-        remuneracion_bruta_acumulada_hasta_sem = 0
-        remuneracion_bruta_sin_aguinaldo_acumulada = 0
+        remuneracion_promedio_primer_semestre = 0
+        remuneracion_promedio_segundo_semestre = 0
         remuneracion_bruta_acumulada = 0
         deduccion_jubilacion_acumulada = 0
         deduccion_obra_social_acumulada = 0
@@ -1253,7 +1253,7 @@ Public Class ClassGananciasANTES
         ' 100, 200, 300 and 400, the average is 1000 / 4 = 250. From month 6 on, the average
         ' always covers months 1 to 6.
         For t As Integer = 1 To Math.Min(mes, 6)
-            remuneracion_bruta_acumulada_hasta_sem = remuneracion_bruta_acumulada_hasta_sem + (remuneracion_con_descuento(t) _
+            remuneracion_promedio_primer_semestre = remuneracion_promedio_primer_semestre + (remuneracion_con_descuento(t) _
                                                                                               + remuneracion_sin_descuento_computable_sac(t) _
                                                                                               + remuneracion_sin_descuento_no_computable_sac(t) _
                                                                                               + horas_extras_dias_habiles(t) _
@@ -1269,7 +1269,7 @@ Public Class ClassGananciasANTES
         ' divides the sum of months 6, 7 and 8 by 3. Before month 6 the loop does not run and the
         ' value stays 0.
         For t = 6 To mes
-            remuneracion_bruta_sin_aguinaldo_acumulada = remuneracion_bruta_sin_aguinaldo_acumulada + (remuneracion_con_descuento(t) _
+            remuneracion_promedio_segundo_semestre = remuneracion_promedio_segundo_semestre + (remuneracion_con_descuento(t) _
                                                                                               + remuneracion_sin_descuento_computable_sac(t) _
                                                                                               + remuneracion_sin_descuento_no_computable_sac(t) _
                                                                                               + horas_extras_dias_habiles(t) _
@@ -1374,7 +1374,7 @@ Public Class ClassGananciasANTES
 
                     ' SAC counts toward gross only when the first-half average exceeds the limit.
                     ' An average equal to the limit is treated as below it.
-                    If remuneracion_bruta_acumulada_hasta_sem <= PRIMER_LIMITE_SUELDO_NETO1 Then
+                    If remuneracion_promedio_primer_semestre <= PRIMER_LIMITE_SUELDO_NETO1 Then
                         remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento
                     Else
                         remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento + ajuste_remuneracion_sac_con_descuento_anual + ajuste_remuneracion_sac_sin_descuento_anual
@@ -1401,7 +1401,7 @@ Public Class ClassGananciasANTES
                         ajuste_deduccion_cuota_sindical_prorrateo_no_habitual = gr(aux_mes) + gr_prorrateo_no_habitual(aux_mes) + gr_empleadores(aux_mes) + gr_prorrateo_no_habitual_empleadores(aux_mes)
                         ajuste_otros_conceptos_remunerativos_y_no_habituales_conceptos = otros_descuentos(aux_mes) + otros_descuentos_empleadores(aux_mes)
 
-                        If remuneracion_bruta_acumulada_hasta_sem <= PRIMER_LIMITE_SUELDO_NETO1 Then
+                        If remuneracion_promedio_primer_semestre <= PRIMER_LIMITE_SUELDO_NETO1 Then
                             remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento
                         Else
                             remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento + ajuste_remuneracion_sac_con_descuento_anual + ajuste_remuneracion_sac_sin_descuento_anual
@@ -1442,7 +1442,7 @@ Public Class ClassGananciasANTES
 
                         ' Months after 6 test the average of months 6 to mes against the second
                         ' limit, not the first-half average.
-                        If remuneracion_bruta_sin_aguinaldo_acumulada <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
+                        If remuneracion_promedio_segundo_semestre <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
                             remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento
                         Else
                             remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento + ajuste_remuneracion_sac_con_descuento_anual + ajuste_remuneracion_sac_sin_descuento_anual
@@ -1470,7 +1470,7 @@ Public Class ClassGananciasANTES
                     ajuste_deduccion_cuota_sindical_prorrateo_no_habitual = gr(aux_mes) + gr_prorrateo_no_habitual(aux_mes) + gr_empleadores(aux_mes) + gr_prorrateo_no_habitual_empleadores(aux_mes)
                     ajuste_otros_conceptos_remunerativos_y_no_habituales_conceptos = otros_descuentos(aux_mes) + otros_descuentos_empleadores(aux_mes)
 
-                    If remuneracion_bruta_acumulada_hasta_sem <= PRIMER_LIMITE_SUELDO_NETO1 Then
+                    If remuneracion_promedio_primer_semestre <= PRIMER_LIMITE_SUELDO_NETO1 Then
                         remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento
                     Else
                         remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento + ajuste_remuneracion_sac_con_descuento_anual + ajuste_remuneracion_sac_sin_descuento_anual
@@ -1490,7 +1490,7 @@ Public Class ClassGananciasANTES
                     ajuste_deduccion_cuota_sindical_prorrateo_no_habitual = gr(aux_mes) + gr_prorrateo_no_habitual(aux_mes) + gr_empleadores(aux_mes) + gr_prorrateo_no_habitual_empleadores(aux_mes)
                     ajuste_otros_conceptos_remunerativos_y_no_habituales_conceptos = otros_descuentos(aux_mes) + otros_descuentos_empleadores(aux_mes)
 
-                    If remuneracion_bruta_sin_aguinaldo_acumulada <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
+                    If remuneracion_promedio_segundo_semestre <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
                         remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento
                     Else
                         remuneracion_bruta_acumulada = remuneracion_bruta_acumulada + ajuste_remuneracion_con_descuento + ajuste_remuneracion_sin_descuento + ajuste_remuneracion_sac_con_descuento_anual + ajuste_remuneracion_sac_sin_descuento_anual
@@ -1886,7 +1886,7 @@ Public Class ClassGananciasANTES
             ' that decided whether it counted in gross. Runs that are not FINAL add the
             ' provisions.
             If T <= 6 Then
-                If remuneracion_bruta_acumulada_hasta_sem > PRIMER_LIMITE_SUELDO_NETO1 Then
+                If remuneracion_promedio_primer_semestre > PRIMER_LIMITE_SUELDO_NETO1 Then
                     If tipo_liquidacion <> Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.FINAL Then
                         RESULTADO_REMUNERACION_SAC_1RACUOTA = RESULTADO_REMUNERACION_SAC_1RACUOTA + remuneracion_sac_con_descuento(T) + remuneracion_sac_sin_descuento(T) + remuneracion_provision_sac_con_descuento(T) + remuneracion_provision_sac_sin_descuento(T)
                     Else
@@ -1902,7 +1902,7 @@ Public Class ClassGananciasANTES
                 End If
             Else
 
-                If remuneracion_bruta_sin_aguinaldo_acumulada > SEGUNDO_LIMITE_SUELDO_NETO1 Then
+                If remuneracion_promedio_segundo_semestre > SEGUNDO_LIMITE_SUELDO_NETO1 Then
                     If tipo_liquidacion <> Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.FINAL Then
                         RESULTADO_REMUNERACION_SAC_2DACUOTA = RESULTADO_REMUNERACION_SAC_2DACUOTA + remuneracion_sac_con_descuento(T) + remuneracion_sac_sin_descuento(T) + remuneracion_provision_sac_con_descuento(T) + remuneracion_provision_sac_sin_descuento(T)
                     Else

@@ -1130,7 +1130,7 @@ Public Class ClassGananciasANTES
 
         Dim remuneracion_promedio_primer_semestre As Decimal
         Dim remuneracion_promedio_segundo_semestre As Decimal
-        Dim remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem As Decimal
+        Dim remuneracion_bruta_referencia As Decimal
         Dim remuneracion_bruta_acumulada As Decimal
         Dim deduccion_jubilacion_acumulada As Decimal
         Dim deduccion_obra_social_acumulada As Decimal
@@ -1138,7 +1138,7 @@ Public Class ClassGananciasANTES
         Dim deduccion_otros_descuentos_acumulada As Decimal
         Dim horas_extras_dias_habiles_todos_los_meses As Decimal
         Dim remuneracion_bruta_mes As Decimal
-        Dim remuneracion_semestral As Decimal
+        Dim remuneracion_promedio_anual As Decimal
 
         ' Every monthly array accumulates with +=. Without this reset, a second call on the same
         ' instance would add each month twice.
@@ -1281,10 +1281,10 @@ Public Class ClassGananciasANTES
                                                                                               ) / (mes - 6 + 1)
         Next
 
-        remuneracion_semestral = 0
+        remuneracion_promedio_anual = 0
         ' Average gross over months 1 to mes, used only for the minimum below.
         For t As Integer = 1 To mes
-            remuneracion_semestral = remuneracion_semestral + (remuneracion_con_descuento(t) _
+            remuneracion_promedio_anual = remuneracion_promedio_anual + (remuneracion_con_descuento(t) _
                                                                                               + remuneracion_sin_descuento_computable_sac(t) _
                                                                                               + remuneracion_sin_descuento_no_computable_sac(t) _
                                                                                               + horas_extras_dias_habiles(t) _
@@ -1298,10 +1298,10 @@ Public Class ClassGananciasANTES
 
         ' Takes the smaller of this month's gross and the year average. Example: a month of 300
         ' against an average of 250 uses 250.
-        If remuneracion_bruta_mes <= remuneracion_semestral Then
-            remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem = remuneracion_bruta_mes
+        If remuneracion_bruta_mes <= remuneracion_promedio_anual Then
+            remuneracion_bruta_referencia = remuneracion_bruta_mes
         Else
-            remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem = remuneracion_semestral
+            remuneracion_bruta_referencia = remuneracion_promedio_anual
         End If
 
         Dim ajuste_remuneracion_con_descuento As Decimal
@@ -1652,7 +1652,7 @@ Public Class ClassGananciasANTES
         ' second pair and the RG_5206 table. The amount compared is the smaller of this month's
         ' gross and the average gross, not the SAC threshold average.
         If mes <= 5 Then
-            If remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem <= PRIMER_LIMITE_SUELDO_NETO1 Then
+            If remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO1 Then
                 If remuneracion_neta_sujeta_impuesto_mensual > 0 Then
                     ' At or under the lower limit, the whole positive monthly net becomes the
                     ' increase. This cancels the month's taxable net. A zero or negative net adds
@@ -1662,20 +1662,20 @@ Public Class ClassGananciasANTES
                 Else
                     incremento_deduccion_incremento_especial_uno_ley20628 = 0
                 End If
-            ElseIf remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem <= PRIMER_LIMITE_SUELDO_NETO2 Then
-                incremento_deduccion_incremento_especial_dos_ley20628 = BrimeLin.oTABLA_RG_5076_2022_01.SELECT_DEDUCCION_ESPECIAL(anio, remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem)
+            ElseIf remuneracion_bruta_referencia <= PRIMER_LIMITE_SUELDO_NETO2 Then
+                incremento_deduccion_incremento_especial_dos_ley20628 = BrimeLin.oTABLA_RG_5076_2022_01.SELECT_DEDUCCION_ESPECIAL(anio, remuneracion_bruta_referencia)
             Else
                 incremento_deduccion_incremento_especial_dos_ley20628 = 0
             End If
         Else
-            If remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
+            If remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
                 If remuneracion_neta_sujeta_impuesto_mensual > 0 Then
                     incremento_deduccion_incremento_especial_uno_ley20628 = remuneracion_neta_sujeta_impuesto_mensual
                 Else
                     incremento_deduccion_incremento_especial_uno_ley20628 = 0
                 End If
-            ElseIf remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
-                incremento_deduccion_incremento_especial_dos_ley20628 = BrimeLin.oTABLA_RG_5206_2022_06.SELECT_DEDUCCION_ESPECIAL(anio, remuneracion_bruta_sin_aguinaldo_acumulada_hasta_sem)
+            ElseIf remuneracion_bruta_referencia <= SEGUNDO_LIMITE_SUELDO_NETO2 Then
+                incremento_deduccion_incremento_especial_dos_ley20628 = BrimeLin.oTABLA_RG_5206_2022_06.SELECT_DEDUCCION_ESPECIAL(anio, remuneracion_bruta_referencia)
             Else
                 incremento_deduccion_incremento_especial_dos_ley20628 = 0
             End If

@@ -1580,7 +1580,7 @@ Public Class ClassGananciasANTES
         End If
 
         Dim remuneracion_bruta_acumulada_neta_donaciones_al_fisco_honorarios_medicos_interses_hipotecario_actuales As Decimal
-        Dim cantidad_dada_baja_declarada_honorarios_medicos As Decimal
+        Dim cuotas_medicoasistenciales_computable As Decimal
         Dim donaciones_fisco_computable As Decimal
         Dim total_deducciones_generales As Decimal
 
@@ -1600,9 +1600,9 @@ Public Class ClassGananciasANTES
         ' Medical-assistance quotas count up to 5 percent of the base. Example: a base of 1000000
         ' caps them at 50000.
         If cuotas_medicoasistenciales_anual > ((remuneracion_bruta_acumulada_neta_donaciones_al_fisco_honorarios_medicos_interses_hipotecario_actuales * 5) / 100) Then
-            cantidad_dada_baja_declarada_honorarios_medicos = ((remuneracion_bruta_acumulada_neta_donaciones_al_fisco_honorarios_medicos_interses_hipotecario_actuales * 5) / 100)
+            cuotas_medicoasistenciales_computable = ((remuneracion_bruta_acumulada_neta_donaciones_al_fisco_honorarios_medicos_interses_hipotecario_actuales * 5) / 100)
         Else
-            cantidad_dada_baja_declarada_honorarios_medicos = cuotas_medicoasistenciales_anual
+            cuotas_medicoasistenciales_computable = cuotas_medicoasistenciales_anual
         End If
 
         ' Donations have their own 5 percent cap on the same base, independent of the
@@ -1621,7 +1621,7 @@ Public Class ClassGananciasANTES
                 aportes_caja_prevision_anual + aportes_caja_prevision_anual_incrementado +
                 gastos_alquiler_vivienda_anual + gastos_indumentaria_trabajo_anual +
                 gastos_medicos_anual + cuota_partes_fondos_inversion_anual +
-                plan_retiro_privado_anual + cantidad_dada_baja_declarada_honorarios_medicos +
+                plan_retiro_privado_anual + cuotas_medicoasistenciales_computable +
                 donaciones_fisco_computable
 
         ' Must run before the personal-deduction total, which adds the increments accumulated in

@@ -304,12 +304,12 @@ Public Class frmMoimientosF649Anual
         ' TIPO 2 amounts are subtracted and all other types are added, only for TIPO_GANANCIAS 10
         ' or 11 of the ejercicio. Example: 600.000 + 500.000 with a TIPO 2 of 50.000 gives
         ' 1.050.000.
-        Dim sql As String = "SELECT SUM(CASE WHEN TIPO <> " & CStr(2) & " THEN MONTO ELSE -MONTO END) " & _
+        Dim sql As String = "SELECT SUM(CASE WHEN TIPO <> " & CStr(oCONCEPTOS.TIPO_DESCUENTO) & " THEN MONTO ELSE -MONTO END) " & _
     "FROM LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
     "WHERE LEGAJO = @legajo" & _
     " AND ANIO = @anio" & _
-    " AND (TIPO_GANANCIAS = " & CStr(10) & _
-    " OR TIPO_GANANCIAS = " & CStr(11) & ")"
+    " AND (TIPO_GANANCIAS = " & CStr(Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_BRUTA) & _
+    " OR TIPO_GANANCIAS = " & CStr(Melrilia_Tipos_SM.mTipos.TiposConceptoGananciaENUM.REMUNERACION_NO_HABITUAL) & ")"
 
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()

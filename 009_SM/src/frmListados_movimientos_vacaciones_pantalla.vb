@@ -9,12 +9,12 @@ Public Class frmListados_movimientos_vacaciones_pantalla
     Public fecha_hasta As Date
 
     Private Sub frmListadosMovimientosEventos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Using domi As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            domi.Open()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+            cn.Open()
             ' Keeps every period that overlaps the range: for 1–10 March, 25 Feb–3 Mar is listed.
             ' LEFT JOIN keeps periods without a matching employee, with an empty name.
             Dim sqlstr As String = "SELECT LEGAJOS_VACACIONES.*, LEGAJOS.NOMBRE FROM LEGAJOS_VACACIONES LEFT JOIN LEGAJOS ON LEGAJOS.LEGAJO = LEGAJOS_VACACIONES.LEGAJO WHERE DESDE <= @FECHA_HASTA AND HASTA >= @FECHA_DESDE ORDER BY LEGAJOS.NOMBRE"
-            Using sda As New SqlDataAdapter(sqlstr, domi)
+            Using sda As New SqlDataAdapter(sqlstr, cn)
                 sda.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(fecha_hasta, "yyyyMMdd"))
                 sda.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(fecha_desde, "yyyyMMdd"))
                 Dim dt As New DataTable

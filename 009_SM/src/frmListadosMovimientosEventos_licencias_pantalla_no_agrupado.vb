@@ -9,8 +9,8 @@ Public Class frmListadosMovimientosEventos_licencias_pantalla_no_agrupado
     Private Sub frmListadosMovimientosEventos_Load(sender As Object, e As EventArgs) Handles Me.Load
         Using Cn As New SqlConnection(BrimeLin.Module1.CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             Cn.Open()
-            Dim C As String = "SELECT LEGAJOS_LICENCIAS.*, LEGAJOS.NOMBRE, TIPOS_LICENCIA.DESCRIPCION AS DESCRIPCION_TIPO_LICENCIA FROM LEGAJOS_LICENCIAS INNER JOIN LEGAJOS ON LEGAJOS.LEGAJO = LEGAJOS_LICENCIAS.LEGAJO INNER JOIN TIPOS_LICENCIA ON TIPOS_LICENCIA.TIPO = LEGAJOS_LICENCIAS.TIPO WHERE DESDE >= @DESDE_DESDE AND DESDE <= @DESDE_HASTA AND HASTA >= @HASTA_DESDE AND HASTA <= @HASTA_HASTA AND " & FiltroSelect & " ORDER BY LEGAJOS_LICENCIAS.DESDE, LEGAJOS.NOMBRE"
-            Using Da As New SqlDataAdapter(C, Cn)
+            Dim SQL As String = "SELECT LEGAJOS_LICENCIAS.*, LEGAJOS.NOMBRE, TIPOS_LICENCIA.DESCRIPCION AS DESCRIPCION_TIPO_LICENCIA FROM LEGAJOS_LICENCIAS INNER JOIN LEGAJOS ON LEGAJOS.LEGAJO = LEGAJOS_LICENCIAS.LEGAJO INNER JOIN TIPOS_LICENCIA ON TIPOS_LICENCIA.TIPO = LEGAJOS_LICENCIAS.TIPO WHERE DESDE >= @DESDE_DESDE AND DESDE <= @DESDE_HASTA AND HASTA >= @HASTA_DESDE AND HASTA <= @HASTA_HASTA AND " & FiltroSelect & " ORDER BY LEGAJOS_LICENCIAS.DESDE, LEGAJOS.NOMBRE"
+            Using Da As New SqlDataAdapter(SQL, Cn)
                 Da.SelectCommand.Parameters.Add("@DESDE_DESDE", SqlDbType.DateTime).Value = fecha_desde_desde.Date
                 Da.SelectCommand.Parameters.Add("@DESDE_HASTA", SqlDbType.DateTime).Value = fecha_desde_hasta.Date
                 Da.SelectCommand.Parameters.Add("@HASTA_DESDE", SqlDbType.DateTime).Value = fecha_hasta_desde.Date

@@ -97,7 +97,7 @@ Public Class frmListadosMovimientosInformeRUL
         ' Only digits are accepted, and the mask supplies the slash.
         Comunes.KeyPressed(e, Comunes.KeyPressedEnum.Entero)
     End Sub
-    Private Sub txtPeriodo_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPeriodo.TextChanged
+    Private Sub txtPeriodo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPeriodo.TextChanged
         oListadosMovimientosInformeRUL.ds.INFORME.Clear()
         ExcelToolStripButton1.Enabled = False
         MailToolStripButton2.Enabled = False

@@ -149,7 +149,7 @@ Public Class frmListadosMovimientosEventos_licencias
                         Next
 
                         With frmListadosMovimientosEventos_licencias_pantalla_por_legajo
-                            .DataGrid1 = FiltroLegajos
+                            .FiltroLegajos = FiltroLegajos
                             .FiltroSelect = FiltroSelect
                             ' ValidaDatos has already confirmed that all four boxes parse, so
                             ' these calls do not see unparsable text.

@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Imports BrimeLin
 
 Public Class frmListadosMovimientosEventos_licencias_pantalla_por_legajo
-    Public DataGrid1 As DataSetListadosMovimientos_licencias.FILTRO_LEGAJOSDataTable
+    Public FiltroLegajos As DataSetListadosMovimientos_licencias.FILTRO_LEGAJOSDataTable
     Public FiltroSelect As String
     Public fecha_desde_desde As Date
     Public fecha_desde_hasta As Date
@@ -12,7 +12,7 @@ Public Class frmListadosMovimientosEventos_licencias_pantalla_por_legajo
 
     Private Sub frmListadosMovimientosEventos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dg1.AutoGenerateColumns = False
-        dg1.DataSource = DataGrid1
+        dg1.DataSource = FiltroLegajos
         If Me.dg1.Rows.Count > 0 Then
             Me.dg1.CurrentCell = Me.dg1.Rows(0).Cells(0)
         End If

@@ -479,7 +479,7 @@ Public Class frmMoimientosF1357A
     End Sub
 
     Private Sub GenerarDDJJSIRADIGToolStripButton1_Click(sender As Object, e As EventArgs) Handles GenerarDDJJSIRADIGToolStripButton1.Click
-        Dim ANUAL As Short
+        Dim SECUENCIA As Short
         If Short.TryParse(Me.txtAnio.Text, Nothing) = False Then
             MessageBox.Show("Ejercicio incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtAnio.Focus()
@@ -491,17 +491,17 @@ Public Class frmMoimientosF1357A
         If DDIALOGO.CANCELADO = False Then
             ' CByte throws for values outside 0 to 255, so any sequence that gets past here fits
             ' the four-digit file suffix.
-            ANUAL = CByte(DDIALOGO.txtSecuencia.Value)
+            SECUENCIA = CByte(DDIALOGO.txtSecuencia.Value)
         Else
             ' -1 marks a cancelled dialog, because a sequence that gets past CByte is never
             ' negative.
-            ANUAL = -1
+            SECUENCIA = -1
         End If
 
         DDIALOGO.Dispose()
         DDIALOGO = Nothing
 
-        If ANUAL < 0 Then
+        If SECUENCIA < 0 Then
             Exit Sub
         End If
 
@@ -516,7 +516,7 @@ Public Class frmMoimientosF1357A
         ' The CUIT must be at least 13 characters, with separators at positions 2 and 11. For
         ' example, "20-12345678-9" yields 20123456789, and year 2023 with sequence 1 gives
         ' F1357.20123456789.20230000.0001.
-        SFD.FileName = "F1357." + oORGANIZACION.SELECT_PARAMETROS_CUIT().Substring(0, 2) + oORGANIZACION.SELECT_PARAMETROS_CUIT().Substring(3, 8) + oORGANIZACION.SELECT_PARAMETROS_CUIT().Substring(12, 1) + "." + Format(Int32.Parse(Me.txtAnio.Text), "0000") + Format(0, "0000") + "." + Format(ANUAL, "0000")
+        SFD.FileName = "F1357." + oORGANIZACION.SELECT_PARAMETROS_CUIT().Substring(0, 2) + oORGANIZACION.SELECT_PARAMETROS_CUIT().Substring(3, 8) + oORGANIZACION.SELECT_PARAMETROS_CUIT().Substring(12, 1) + "." + Format(Int32.Parse(Me.txtAnio.Text), "0000") + Format(0, "0000") + "." + Format(SECUENCIA, "0000")
 
         If SFD.ShowDialog() = Windows.Forms.DialogResult.Cancel OrElse SFD.FileName = "" Then
             Exit Sub
@@ -525,7 +525,7 @@ Public Class frmMoimientosF1357A
         oMovimientosF135DDJJ.PARAMETRO_ANIO = Short.Parse(Me.txtAnio.Text)
         oMovimientosF135DDJJ.PARAMETRO_MES = 0
         oMovimientosF135DDJJ.PARAMETRO_TIPO = Melrilia_Tipos_SM.mTipos.TiposLiquidacionGananciasENUM.A
-        oMovimientosF135DDJJ.PARAMETRO_SECUENCIA = CByte(ANUAL)
+        oMovimientosF135DDJJ.PARAMETRO_SECUENCIA = CByte(SECUENCIA)
         oMovimientosF135DDJJ.PARAMETRO_ARCHIVO = SFD.FileName
         Call oMovimientosF135DDJJ.Generar()
 

@@ -818,8 +818,8 @@ Public Class frmListados_movimientos_lsd_v41b
                         VALIDO = False
                     End If
 
-                    ' This CBU check applies only to forma de pago 3.
-                    If FORMA_PAGO = 3 Then
+                    ' This CBU check applies only to payment by accreditation.
+                    If FORMA_PAGO = TiposSicossFormaPagoENUM.Acreditacion Then
                         If dr1.Item("CR_CBU") Is DBNull.Value Then
                             DESCRIPCION_ERROR.Append("La forma de pago está establecida como acreditación pero la CBU no fue informada." & vbNewLine)
                             VALIDO = False

@@ -319,12 +319,12 @@ Public Class frmListados_movimientos_lsd_v41b
 
         ' Each slot is exactly 2 characters, because record 04 writes them without padding. An
         ' empty slot is "  " with day "00".
-        Dim CANTIDAD_CODIGO_SITUACION_REVISTA(3) As String                'Códigos de situación de revista del mes.
+        Dim CODIGOS_SITUACION_REVISTA(3) As String                'Códigos de situación de revista del mes.
         Dim DIAS_CODIGO_SITUACION_REVISTA(3) As String                'Día desde el que rige cada situación de revista.
         Dim CANTIDAD_SITUACIONES_SICOSS As Integer = 0
 
         For i As Integer = 1 To 3
-            CANTIDAD_CODIGO_SITUACION_REVISTA(i) = "  "
+            CODIGOS_SITUACION_REVISTA(i) = "  "
             DIAS_CODIGO_SITUACION_REVISTA(i) = "00"
         Next
 
@@ -650,8 +650,8 @@ Public Class frmListados_movimientos_lsd_v41b
                     CANTIDAD_HIJOS = cm_tiene_hijos.ExecuteScalar
                 End Using
 
-                CANTIDAD_CODIGO_SITUACION_REVISTA(2) = "  "
-                CANTIDAD_CODIGO_SITUACION_REVISTA(3) = "  "
+                CODIGOS_SITUACION_REVISTA(2) = "  "
+                CODIGOS_SITUACION_REVISTA(3) = "  "
 
 
                 'Situaciones de revista
@@ -665,7 +665,7 @@ Public Class frmListados_movimientos_lsd_v41b
                     dr_situaciones_sicoss.Read()
 
                     'Si hay una licencia con fecha anterior a la fecha del sistema la graba.
-                    CANTIDAD_CODIGO_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("CODIGO"), "00")
+                    CODIGOS_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("CODIGO"), "00")
                     ' The newest situation goes first. Its day is used only when it starts inside
                     ' the activated month; otherwise it has covered the month since day "01".
                     If Year(CDate(dr_situaciones_sicoss.Item("fecha"))) = ANIO_ACTIVADO And Month(CDate(dr_situaciones_sicoss.Item("FECHA"))) = MES_ACTIVADO Then
@@ -683,11 +683,11 @@ Public Class frmListados_movimientos_lsd_v41b
                     ' inside the month, slot 1 becomes 01 on its own day and slot 2 becomes 05/15.
                     If dr_situaciones_sicoss.Read Then
                         If Year(CDate(dr_situaciones_sicoss.Item("FECHA"))) = ANIO_ACTIVADO And Month(CDate(dr_situaciones_sicoss.Item("FECHA"))) = MES_ACTIVADO Then
-                            Dim S1 As String = CANTIDAD_CODIGO_SITUACION_REVISTA(1)
+                            Dim S1 As String = CODIGOS_SITUACION_REVISTA(1)
                             Dim D1 As String = DIAS_CODIGO_SITUACION_REVISTA(1)
-                            CANTIDAD_CODIGO_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("CODIGO"), "00")
+                            CODIGOS_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("CODIGO"), "00")
                             DIAS_CODIGO_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("FECHA"), "dd")
-                            CANTIDAD_CODIGO_SITUACION_REVISTA(2) = S1
+                            CODIGOS_SITUACION_REVISTA(2) = S1
                             DIAS_CODIGO_SITUACION_REVISTA(2) = D1
                             CANTIDAD_SITUACIONES_SICOSS = 2
                         End If
@@ -695,15 +695,15 @@ Public Class frmListados_movimientos_lsd_v41b
                         ' A third row in the month shifts the two filled slots down again. At most
                         ' three situations are reported, and any older rows are never read.
                         If dr_situaciones_sicoss.Read AndAlso (Year(CDate(dr_situaciones_sicoss.Item("FECHA"))) = ANIO_ACTIVADO And Month(CDate(dr_situaciones_sicoss.Item("FECHA"))) = MES_ACTIVADO) Then
-                            Dim S1 As String = CANTIDAD_CODIGO_SITUACION_REVISTA(1)
+                            Dim S1 As String = CODIGOS_SITUACION_REVISTA(1)
                             Dim D1 As String = DIAS_CODIGO_SITUACION_REVISTA(1)
-                            Dim S2 As String = CANTIDAD_CODIGO_SITUACION_REVISTA(2)
+                            Dim S2 As String = CODIGOS_SITUACION_REVISTA(2)
                             Dim D2 As String = DIAS_CODIGO_SITUACION_REVISTA(2)
-                            CANTIDAD_CODIGO_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("CODIGO"), "00")
+                            CODIGOS_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("CODIGO"), "00")
                             DIAS_CODIGO_SITUACION_REVISTA(1) = Format(dr_situaciones_sicoss.Item("FECHA"), "dd")
-                            CANTIDAD_CODIGO_SITUACION_REVISTA(2) = S1
+                            CODIGOS_SITUACION_REVISTA(2) = S1
                             DIAS_CODIGO_SITUACION_REVISTA(2) = D1
-                            CANTIDAD_CODIGO_SITUACION_REVISTA(3) = S2
+                            CODIGOS_SITUACION_REVISTA(3) = S2
                             DIAS_CODIGO_SITUACION_REVISTA(3) = D2
                             CANTIDAD_SITUACIONES_SICOSS = 3
                         End If
@@ -1006,11 +1006,11 @@ Public Class frmListados_movimientos_lsd_v41b
                 ' without a DBNull check, so these columns must hold values.
                 obj1.ADHERENTES_OS = dr1.Item("ADHERENTES_OS")
 
-                obj1.CODIGO_SITUACION_REVISTA1 = CANTIDAD_CODIGO_SITUACION_REVISTA(1)
+                obj1.CODIGO_SITUACION_REVISTA1 = CODIGOS_SITUACION_REVISTA(1)
                 obj1.DIA_SITUACION_REVISTA1 = DIAS_CODIGO_SITUACION_REVISTA(1)
-                obj1.CODIGO_SITUACION_REVISTA2 = CANTIDAD_CODIGO_SITUACION_REVISTA(2)
+                obj1.CODIGO_SITUACION_REVISTA2 = CODIGOS_SITUACION_REVISTA(2)
                 obj1.DIA_SITUACION_REVISTA2 = DIAS_CODIGO_SITUACION_REVISTA(2)
-                obj1.CODIGO_SITUACION_REVISTA3 = CANTIDAD_CODIGO_SITUACION_REVISTA(3)
+                obj1.CODIGO_SITUACION_REVISTA3 = CODIGOS_SITUACION_REVISTA(3)
                 obj1.DIA_SITUACION_REVISTA3 = DIAS_CODIGO_SITUACION_REVISTA(3)
                 obj1.DIAS_TRABAJADOS = DIAS_TRABAJADOS_MES
                 obj1.HORAS_TRABAJADAS_MES = HORAS_TRABAJADAS_MES

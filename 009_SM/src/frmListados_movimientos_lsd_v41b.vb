@@ -978,118 +978,118 @@ Public Class frmListados_movimientos_lsd_v41b
                 Dim REMUNERACION_ESPERADA_9 As Decimal = REMUNERATIVOS - DESCUENTO + SAC + NO_IMPONIBLE_REMUNERATIVO + REDONDEO - NO_IMPONIBLE_INDEMNIZACIONES - NO_IMPONIBLE_OMITIR_931 - TIPO_SICOSS_OTROS_NO_IMPONIBLES
 
                 'Levantamos los datos del LEGAJO.
-                Dim obj1 As DataSetListados_libro_sueldos_digital.PADRONRow = dtPADRON.NewPADRONRow
-                obj1.LEGAJO = legajo
-                obj1.CUIL = dr1.Item("cuil").ToString
-                obj1.NOMBRE = dr1.Item("nombre").ToString
-                obj1.LOCALIDAD = dr1.Item("sicoss_localidad").ToString
-                obj1.CONYUGE = TIENE_CONYUGE
-                obj1.CANTIDAD_HIJOS = CANTIDAD_HIJOS
+                Dim drPadron As DataSetListados_libro_sueldos_digital.PADRONRow = dtPADRON.NewPADRONRow
+                drPadron.LEGAJO = legajo
+                drPadron.CUIL = dr1.Item("cuil").ToString
+                drPadron.NOMBRE = dr1.Item("nombre").ToString
+                drPadron.LOCALIDAD = dr1.Item("sicoss_localidad").ToString
+                drPadron.CONYUGE = TIENE_CONYUGE
+                drPadron.CANTIDAD_HIJOS = CANTIDAD_HIJOS
                 ' Null codes leave the typed column unset instead of writing zero; VALIDO already
                 ' flags them when checks are on.
-                If dr1.Item("SICOSS_CODIGO_SITUACION") IsNot DBNull.Value Then obj1.CODIGO_SITUACION = dr1.Item("SICOSS_CODIGO_SITUACION")
-                If dr1.Item("SICOSS_CODIGO_CONDICION") IsNot DBNull.Value Then obj1.CODIGO_CONDICION = dr1.Item("SICOSS_CODIGO_CONDICION")
-                If dr1.Item("SICOSS_CODIGO_ACTIVIDAD") IsNot DBNull.Value Then obj1.CODIGO_ACTIVIDAD = dr1.Item("SICOSS_CODIGO_ACTIVIDAD")
-                If dr1.Item("SICOSS_CODIGO_SINIESTRADO") IsNot DBNull.Value Then obj1.CODIGO_SINIESTRADO = dr1.Item("SICOSS_CODIGO_SINIESTRADO")
-                obj1.CODIGO_ZONA = CODIGO_ZONA
+                If dr1.Item("SICOSS_CODIGO_SITUACION") IsNot DBNull.Value Then drPadron.CODIGO_SITUACION = dr1.Item("SICOSS_CODIGO_SITUACION")
+                If dr1.Item("SICOSS_CODIGO_CONDICION") IsNot DBNull.Value Then drPadron.CODIGO_CONDICION = dr1.Item("SICOSS_CODIGO_CONDICION")
+                If dr1.Item("SICOSS_CODIGO_ACTIVIDAD") IsNot DBNull.Value Then drPadron.CODIGO_ACTIVIDAD = dr1.Item("SICOSS_CODIGO_ACTIVIDAD")
+                If dr1.Item("SICOSS_CODIGO_SINIESTRADO") IsNot DBNull.Value Then drPadron.CODIGO_SINIESTRADO = dr1.Item("SICOSS_CODIGO_SINIESTRADO")
+                drPadron.CODIGO_ZONA = CODIGO_ZONA
 
-                If dr1.Item("SICOSS_PORC_APORTE_ADICIONAL_SS") IsNot DBNull.Value Then obj1.PORCENTAJE_APORTE_ADICIONAL_SS = dr1.Item("SICOSS_PORC_APORTE_ADICIONAL_SS")
-                If dr1.Item("SICOSS_CODIGO_CONTRATACION") IsNot DBNull.Value Then obj1.CODIGO_CONTRATACION = dr1.Item("SICOSS_CODIGO_CONTRATACION")
+                If dr1.Item("SICOSS_PORC_APORTE_ADICIONAL_SS") IsNot DBNull.Value Then drPadron.PORCENTAJE_APORTE_ADICIONAL_SS = dr1.Item("SICOSS_PORC_APORTE_ADICIONAL_SS")
+                If dr1.Item("SICOSS_CODIGO_CONTRATACION") IsNot DBNull.Value Then drPadron.CODIGO_CONTRATACION = dr1.Item("SICOSS_CODIGO_CONTRATACION")
                 If dr1.Item("SICOSS_CODIGO_OS").ToString <> "" Then
-                    obj1.CODIGO_OBRA_SOCIAL = dr1.Item("SICOSS_CODIGO_OS").ToString
+                    drPadron.CODIGO_OBRA_SOCIAL = dr1.Item("SICOSS_CODIGO_OS").ToString
                 End If
 
-                If dr1.Item("SICOSS_CORRESPONDE_REDUCCION") IsNot DBNull.Value Then obj1.CORRESPONDE_REDUCCION = dr1.Item("SICOSS_CORRESPONDE_REDUCCION")
-                If dr1.Item("SICOSS_TRABAJADOR_CONVENCIONADO") IsNot DBNull.Value Then obj1.TRABAJADOR_CONVENCIONADO = dr1.Item("SICOSS_TRABAJADOR_CONVENCIONADO")
-                obj1.TIPO_EMPLEADOR = TIPO_EMPLEADOR
+                If dr1.Item("SICOSS_CORRESPONDE_REDUCCION") IsNot DBNull.Value Then drPadron.CORRESPONDE_REDUCCION = dr1.Item("SICOSS_CORRESPONDE_REDUCCION")
+                If dr1.Item("SICOSS_TRABAJADOR_CONVENCIONADO") IsNot DBNull.Value Then drPadron.TRABAJADOR_CONVENCIONADO = dr1.Item("SICOSS_TRABAJADOR_CONVENCIONADO")
+                drPadron.TIPO_EMPLEADOR = TIPO_EMPLEADOR
                 ' ADHERENTES_OS, SICOSS_PORC_TD, SICOSS_SCVO and sicoss_omitir_931 are assigned
                 ' without a DBNull check, so these columns must hold values.
-                obj1.ADHERENTES_OS = dr1.Item("ADHERENTES_OS")
+                drPadron.ADHERENTES_OS = dr1.Item("ADHERENTES_OS")
 
-                obj1.CODIGO_SITUACION_REVISTA1 = CODIGOS_SITUACION_REVISTA(1)
-                obj1.DIA_SITUACION_REVISTA1 = DIAS_CODIGO_SITUACION_REVISTA(1)
-                obj1.CODIGO_SITUACION_REVISTA2 = CODIGOS_SITUACION_REVISTA(2)
-                obj1.DIA_SITUACION_REVISTA2 = DIAS_CODIGO_SITUACION_REVISTA(2)
-                obj1.CODIGO_SITUACION_REVISTA3 = CODIGOS_SITUACION_REVISTA(3)
-                obj1.DIA_SITUACION_REVISTA3 = DIAS_CODIGO_SITUACION_REVISTA(3)
-                obj1.DIAS_TRABAJADOS = DIAS_TRABAJADOS_MES
-                obj1.HORAS_TRABAJADAS_MES = HORAS_TRABAJADAS_MES
-                obj1.CANTIDAD_HORAS_EXTRAS = CANTIDAD_HORAS_EXTRAS
-                obj1.PORCENTAJE_TAREA_DIFERENCIAL = dr1.Item("SICOSS_PORC_TD")
-                obj1.SCVO = dr1.Item("SICOSS_SCVO")
+                drPadron.CODIGO_SITUACION_REVISTA1 = CODIGOS_SITUACION_REVISTA(1)
+                drPadron.DIA_SITUACION_REVISTA1 = DIAS_CODIGO_SITUACION_REVISTA(1)
+                drPadron.CODIGO_SITUACION_REVISTA2 = CODIGOS_SITUACION_REVISTA(2)
+                drPadron.DIA_SITUACION_REVISTA2 = DIAS_CODIGO_SITUACION_REVISTA(2)
+                drPadron.CODIGO_SITUACION_REVISTA3 = CODIGOS_SITUACION_REVISTA(3)
+                drPadron.DIA_SITUACION_REVISTA3 = DIAS_CODIGO_SITUACION_REVISTA(3)
+                drPadron.DIAS_TRABAJADOS = DIAS_TRABAJADOS_MES
+                drPadron.HORAS_TRABAJADAS_MES = HORAS_TRABAJADAS_MES
+                drPadron.CANTIDAD_HORAS_EXTRAS = CANTIDAD_HORAS_EXTRAS
+                drPadron.PORCENTAJE_TAREA_DIFERENCIAL = dr1.Item("SICOSS_PORC_TD")
+                drPadron.SCVO = dr1.Item("SICOSS_SCVO")
 
                 ' Needs columns REMUNERACION_TIPO1..31 and REMUNERACION1..11 in the typed table.
                 ' Slot 0 of both arrays is not copied.
                 For id As Integer = 1 To 31
-                    obj1.Item("REMUNERACION_TIPO" & id) = SICOSS_TIPO_REM(id)
+                    drPadron.Item("REMUNERACION_TIPO" & id) = SICOSS_TIPO_REM(id)
                 Next
-                obj1.REMUNERACION_TOTAL = TOTAL_REMUNERACION
+                drPadron.REMUNERACION_TOTAL = TOTAL_REMUNERACION
 
                 ' Slot 10 always carries 0 from the loop above.
                 For id As Integer = 1 To 11
-                    obj1.Item("REMUNERACION" & id) = REMUNERACION(id)
+                    drPadron.Item("REMUNERACION" & id) = REMUNERACION(id)
                 Next
                 ' TIPO_SICOSS 15 and 16 feed the LRT fixed and variable amounts shown in the
                 ' summary.
-                obj1.LRT_FIJO_PAGADO = SICOSS_TIPO_REM(15)
-                obj1.LRT_VARIABLE_PAGADO = SICOSS_TIPO_REM(16)
-                obj1.LRT_TOTAL_PAGADO = SICOSS_TIPO_REM(15) + SICOSS_TIPO_REM(16)
+                drPadron.LRT_FIJO_PAGADO = SICOSS_TIPO_REM(15)
+                drPadron.LRT_VARIABLE_PAGADO = SICOSS_TIPO_REM(16)
+                drPadron.LRT_TOTAL_PAGADO = SICOSS_TIPO_REM(15) + SICOSS_TIPO_REM(16)
 
-                obj1.SCVO_PAGADO = SICOSS_TIPO_REM(TiposSicossENUM.SCVO)
+                drPadron.SCVO_PAGADO = SICOSS_TIPO_REM(TiposSicossENUM.SCVO)
 
                 ' Rows with this flag go to dtOMITIDOS regardless of VALIDO.
-                obj1.OMITIR931 = dr1.Item("sicoss_omitir_931")
+                drPadron.OMITIR931 = dr1.Item("sicoss_omitir_931")
 
-                obj1.REMUNERATIVOS = REMUNERATIVOS
-                obj1.DESCUENTO = DESCUENTO
-                obj1.SAC = SAC
-                obj1.NO_REMUNERATIVOS = NO_IMPONIBLE_REMUNERATIVO
-                obj1.REDONDEO = REDONDEO
-                obj1.NO_IMPONIBLE_INDEMNIZACIONES = NO_IMPONIBLE_INDEMNIZACIONES
-                obj1.TIPO_SICOSS_OTROS_NO_IMPONIBLES = TIPO_SICOSS_OTROS_NO_IMPONIBLES
+                drPadron.REMUNERATIVOS = REMUNERATIVOS
+                drPadron.DESCUENTO = DESCUENTO
+                drPadron.SAC = SAC
+                drPadron.NO_REMUNERATIVOS = NO_IMPONIBLE_REMUNERATIVO
+                drPadron.REDONDEO = REDONDEO
+                drPadron.NO_IMPONIBLE_INDEMNIZACIONES = NO_IMPONIBLE_INDEMNIZACIONES
+                drPadron.TIPO_SICOSS_OTROS_NO_IMPONIBLES = TIPO_SICOSS_OTROS_NO_IMPONIBLES
                 ' For example, 200000 remunerative, 20000 discount, 10000 non-remunerative, 0.50
                 ' rounding and 5000 other non-taxable give 185000.50. An omitted legajo also
                 ' subtracts its whole signed total.
-                obj1.REMUNERACION_ESPERADA_9 = REMUNERACION_ESPERADA_9
-                obj1.RENGLON = 0
+                drPadron.REMUNERACION_ESPERADA_9 = REMUNERACION_ESPERADA_9
+                drPadron.RENGLON = 0
 
                 ' Cut to 50 characters to fit the DEPENDENCIA field of record 02.
-                obj1.DEPENDENCIA = Strings.Left(oAREAS.SELECT_DESCRIPCION(oLEGAJOS.SELECT_CODIGO_AREA(legajo)), 50)
-                obj1.FECHA_INGRESO = INGRESO
+                drPadron.DEPENDENCIA = Strings.Left(oAREAS.SELECT_DESCRIPCION(oLEGAJOS.SELECT_CODIGO_AREA(legajo)), 50)
+                drPadron.FECHA_INGRESO = INGRESO
                 ' #12:00:00 AM# is Date.MinValue, the marker set above for a legajo with no
                 ' EGRESO, so those rows get a null egress date.
                 If EGRESO <> #12:00:00 AM# Then
-                    obj1.FECHA_EGRESO = EGRESO
+                    drPadron.FECHA_EGRESO = EGRESO
                 Else
-                    obj1("FECHA_EGRESO") = DBNull.Value
+                    drPadron("FECHA_EGRESO") = DBNull.Value
                 End If
                 ' A full month of 30 days is reported as 0 days operating in the tope.
                 If CANTIDAD_DIAS_TOPES_TRABAJADOS = 30 Then
-                    obj1.CANTIDAD_DIAS_TOPES = 0
+                    drPadron.CANTIDAD_DIAS_TOPES = 0
                 Else
-                    obj1.CANTIDAD_DIAS_TOPES = CANTIDAD_DIAS_TOPES_TRABAJADOS
+                    drPadron.CANTIDAD_DIAS_TOPES = CANTIDAD_DIAS_TOPES_TRABAJADOS
                 End If
 
-                obj1.EXISTE_RECIBO = RECIBO_EXISTE
-                obj1.FECHA_PAGO = FECHA_PAGO
-                obj1.FORMA_PAGO = FORMA_PAGO
+                drPadron.EXISTE_RECIBO = RECIBO_EXISTE
+                drPadron.FECHA_PAGO = FECHA_PAGO
+                drPadron.FORMA_PAGO = FORMA_PAGO
 
                 ' A CBU is reported only for accreditation. Otherwise 22 spaces fill the
                 ' fixed-width CBU field of record 02.
                 If FORMA_PAGO = TiposSicossFormaPagoENUM.Acreditacion Then
                     If dr1.Item("CR_CBU") IsNot DBNull.Value Then
-                        obj1.CBU = dr1.Item("CR_CBU").ToString
+                        drPadron.CBU = dr1.Item("CR_CBU").ToString
                     Else
-                        obj1.CBU = Space(22)
+                        drPadron.CBU = Space(22)
                     End If
                 Else
-                    obj1.CBU = Space(22)
+                    drPadron.CBU = Space(22)
                 End If
 
-                obj1.VALIDO = VALIDO
-                obj1.DESCRIPCION_ERROR = DESCRIPCION_ERROR.ToString
+                drPadron.VALIDO = VALIDO
+                drPadron.DESCRIPCION_ERROR = DESCRIPCION_ERROR.ToString
 
-                dtPADRON.Rows.Add(obj1)
+                dtPADRON.Rows.Add(drPadron)
             End Using
 
         End Using

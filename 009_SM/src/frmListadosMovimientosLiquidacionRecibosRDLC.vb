@@ -113,13 +113,13 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
   Private Function CrearDataSet() As DataSetImprimir_recibos
     Dim dsImprimirRecibos As New DataSetImprimir_recibos
 
-    For Each der As DataGridViewRow In dg.SelectedRows
+    For Each dgr As DataGridViewRow In dg.SelectedRows
       Dim drNew As DataSetImprimir_recibos.REGISTROSRow = dsImprimirRecibos.REGISTROS.NewREGISTROSRow()
 
-      drNew.ANIO = der.Cells("dgcAnio").Value
-      drNew.MES = der.Cells("dgcMes").Value
-      drNew.LIQUIDACION = der.Cells("dgcLiquidacion").Value
-      drNew.LEGAJO = der.Cells("dgcLegajo").Value
+      drNew.ANIO = dgr.Cells("dgcAnio").Value
+      drNew.MES = dgr.Cells("dgcMes").Value
+      drNew.LIQUIDACION = dgr.Cells("dgcLiquidacion").Value
+      drNew.LEGAJO = dgr.Cells("dgcLegajo").Value
       dsImprimirRecibos.REGISTROS.AddREGISTROSRow(drNew)
     Next
 
@@ -149,11 +149,11 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
     PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count
     PBToolStripProgressBar1.Visible = True
 
-    For Each der As DataGridViewRow In dg.SelectedRows
-      Dim ANIO As Short = der.Cells("dgcAnio").Value
-      Dim MES As Short = der.Cells("dgcMes").Value
-      Dim LIQUIDACION As Short = der.Cells("dgcLiquidacion").Value
-      Dim LEGAJO As Long = der.Cells("dgcLegajo").Value
+    For Each dgr As DataGridViewRow In dg.SelectedRows
+      Dim ANIO As Short = dgr.Cells("dgcAnio").Value
+      Dim MES As Short = dgr.Cells("dgcMes").Value
+      Dim LIQUIDACION As Short = dgr.Cells("dgcLiquidacion").Value
+      Dim LEGAJO As Long = dgr.Cells("dgcLegajo").Value
 
       Dim EMAIL As String = oLEGAJOS.SELECT_EMAIL(LEGAJO)
 
@@ -246,16 +246,16 @@ Public Class frmListadosMovimientosLiquidacionRecibosRDLC
 
     Dim dtParametroLegajos As New DataSetReciboF1357.PARAMETRO_LEGAJOSDataTable
 
-    For Each der As DataGridViewRow In dg.SelectedRows
-      Dim LEGAJO As Long = der.Cells("dgcLegajo").Value
+    For Each dgr As DataGridViewRow In dg.SelectedRows
+      Dim LEGAJO As Long = dgr.Cells("dgcLegajo").Value
 
-      If oLIQUIDACIONES_RECIBOS_GANANCIAS.EXISTE(der.Cells("dgcAnio").Value, der.Cells("dgcMes").Value, der.Cells("dgcLiquidacion").Value, LEGAJO) Then
+      If oLIQUIDACIONES_RECIBOS_GANANCIAS.EXISTE(dgr.Cells("dgcAnio").Value, dgr.Cells("dgcMes").Value, dgr.Cells("dgcLiquidacion").Value, LEGAJO) Then
         Dim newRowParametroLegajos As DataSetReciboF1357.PARAMETRO_LEGAJOSRow = dtParametroLegajos.NewPARAMETRO_LEGAJOSRow
 
-        newRowParametroLegajos.ANIO = der.Cells("dgcAnio").Value
-        newRowParametroLegajos.MES = der.Cells("dgcMes").Value
-        newRowParametroLegajos.LIQUIDACION = der.Cells("dgcLiquidacion").Value
-        newRowParametroLegajos.LEGAJO = der.Cells("dgcLegajo").Value
+        newRowParametroLegajos.ANIO = dgr.Cells("dgcAnio").Value
+        newRowParametroLegajos.MES = dgr.Cells("dgcMes").Value
+        newRowParametroLegajos.LIQUIDACION = dgr.Cells("dgcLiquidacion").Value
+        newRowParametroLegajos.LEGAJO = dgr.Cells("dgcLegajo").Value
         dtParametroLegajos.AddPARAMETRO_LEGAJOSRow(newRowParametroLegajos)
       End If
     Next

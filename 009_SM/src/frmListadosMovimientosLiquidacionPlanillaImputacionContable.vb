@@ -146,7 +146,7 @@ Public Class frmListadosMovimientosLiquidacionPlanillaImputacionContable
     Private Sub Imprimir()
         Me.Cursor = Cursors.WaitCursor
         Dim ds As New DataSetListadosImputacionContable
-        Dim oRFA As crPlanillaImputacionContable
+        Dim oReporte As crPlanillaImputacionContable
 
         For Each oI As ListViewItem In lvAreas.CheckedItems
             Dim oRow As DataSetListadosImputacionContable.TABLA_AREASRow = ds.TABLA_AREAS.NewTABLA_AREASRow
@@ -156,10 +156,10 @@ Public Class frmListadosMovimientosLiquidacionPlanillaImputacionContable
             ds.TABLA_AREAS.AddTABLA_AREASRow(oRow)
         Next
 
-        oRFA = oListadosMovimientosPlanillaImputacionContable.ReportePorParticion(ds, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))
+        oReporte = oListadosMovimientosPlanillaImputacionContable.ReportePorParticion(ds, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))
 
         With frmReportesViewer
-            .crv.ReportSource = oRFA
+            .crv.ReportSource = oReporte
             .WindowState = FormWindowState.Maximized
             .Text = Me.Text
             .ShowDialog()

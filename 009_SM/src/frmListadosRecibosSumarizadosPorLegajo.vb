@@ -128,7 +128,7 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
         Dim NoRemuneratiVos As Decimal = 0
         Dim DeduccionesNoRemuneratiVas As Decimal = 0
         Dim AFAMILIARES As Decimal = 0
-        Dim DescUOK As Decimal = 0
+        Dim RETENCIONES As Decimal = 0
         Dim CONTRIB As Decimal = 0
         Dim PROV_SAC As Decimal = 0
         Dim OTROS As Decimal = 0
@@ -193,7 +193,7 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
                             AFAMILIARES += CDec(DR("suma_monto"))
                         Case 7
                             dg.Rows(FILA).Cells("dgcRetenciones").Value = CDec(DR("suma_monto"))
-                            DescUOK += CDec(DR("suma_monto"))
+                            RETENCIONES += CDec(DR("suma_monto"))
                         Case 8
                             dg.Rows(FILA).Cells("dgcContribuciones").Value = CDec(DR("suma_monto"))
                             CONTRIB += CDec(DR("suma_monto"))
@@ -222,14 +222,14 @@ Public Class frmListadosRecibosSumarizadosPorLegajo
         ' Kind 5 is added with the sign it has in the database.
         txtNoremunerativos.Text = Format((NoRemuneratiVos + DeduccionesNoRemuneratiVas), "#,###,##0.00")
         txtAsignacionesfamiliares.Text = Format((AFAMILIARES), "#,###,##0.00")
-        txtRetenciones.Text = Format((DescUOK), "#,###,##0.00")
+        txtRetenciones.Text = Format((RETENCIONES), "#,###,##0.00")
         txtContribuciones.Text = Format((CONTRIB), "#,###,##0.00")
         txtProvision_sac.Text = Format((PROV_SAC), "#,###,##0.00")
         txtOtros.Text = Format((OTROS), "#,###,##0.00")
         ' The net leaves out contributions, bonus provision and others. For example, 1,000 with
         ' contributions, 100 deductions, 50 bonus, 200 without contributions, 30 family allowance
         ' and 150 withholdings give 1,000 - 100 + 50 + 200 + 30 - 150 = 1,030.
-        txtNeto.Text = Format((RemuneratiVos - DeduccionesRemunerativas + SAC + NoRemuneratiVos + DeduccionesNoRemuneratiVas + AFAMILIARES - DescUOK), "#,###,##0.00")
+        txtNeto.Text = Format((RemuneratiVos - DeduccionesRemunerativas + SAC + NoRemuneratiVos + DeduccionesNoRemuneratiVas + AFAMILIARES - RETENCIONES), "#,###,##0.00")
         RegistrosToolStripStatusLabel.Text = "Registros: " & dg.Rows.Count.ToString
 
     End Sub

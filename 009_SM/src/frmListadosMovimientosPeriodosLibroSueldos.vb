@@ -81,9 +81,9 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
     ''' changed. If Desde is later than Hasta, every query returns no rows and the lists stay empty.
     ''' </summary>
     Private Sub CargarLV()
-        Dim ds As New DataTable
-        Dim ds_2 As New DataTable
-        Dim ds_3 As New DataTable
+        Dim dtAreas As New DataTable
+        Dim dtCategorias As New DataTable
+        Dim dtSituacion As New DataTable
         lvAreas.Items.Clear()
         lvCategorias.Items.Clear()
         lvSituacion.Items.Clear()
@@ -105,7 +105,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
                                                "ORDER BY LIQUIDACIONES_RECIBOS.CODIGO_AREA", cn)
                     da.SelectCommand.Parameters.AddWithValue("@desde", txtDesde.Text)
                     da.SelectCommand.Parameters.AddWithValue("@hasta", txtHasta.Text)
-                    da.Fill(ds)
+                    da.Fill(dtAreas)
                 End Using
                 Using da As New SqlDataAdapter("SELECT LIQUIDACIONES_RECIBOS.CODIGO_CATEGORIA AS CODIGO, CATEGORIAS.DESCRIPCION FROM LIQUIDACIONES_RECIBOS " +
                                                "INNER JOIN CATEGORIAS ON CATEGORIAS.CODIGO = LIQUIDACIONES_RECIBOS.CODIGO_CATEGORIA " +
@@ -120,7 +120,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
                                                "ORDER BY LIQUIDACIONES_RECIBOS.CODIGO_CATEGORIA", cn)
                     da.SelectCommand.Parameters.AddWithValue("@desde", txtDesde.Text)
                     da.SelectCommand.Parameters.AddWithValue("@hasta", txtHasta.Text)
-                    da.Fill(ds_2)
+                    da.Fill(dtCategorias)
                 End Using
                 Using da As New SqlDataAdapter("SELECT LIQUIDACIONES_RECIBOS.CODIGO_SITUACION AS CODIGO, SITUACIONES_REVISTA.DESCRIPCION FROM LIQUIDACIONES_RECIBOS " +
                                                "INNER JOIN SITUACIONES_REVISTA ON SITUACIONES_REVISTA.CODIGO = LIQUIDACIONES_RECIBOS.CODIGO_SITUACION " +
@@ -135,7 +135,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
                                                "ORDER BY LIQUIDACIONES_RECIBOS.CODIGO_SITUACION", cn)
                     da.SelectCommand.Parameters.AddWithValue("@desde", txtDesde.Text)
                     da.SelectCommand.Parameters.AddWithValue("@hasta", txtHasta.Text)
-                    da.Fill(ds_3)
+                    da.Fill(dtSituacion)
                 End Using
             End Using
         Catch ex As Exception
@@ -148,7 +148,7 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
         ' The lists are filled only after all three queries succeed, so a failure in any one of
         ' them leaves all three empty, not partly loaded.
         If Not existe_error Then
-            For Each dr As DataRow In ds.Rows
+            For Each dr As DataRow In dtAreas.Rows
                 ' Row layout: the empty first column holds the check box, SubItems(1) is the code
                 ' and SubItems(2) the description. The Imprimir* filters read the code from
                 ' SubItems(1), so the column order must stay as it is.
@@ -156,12 +156,12 @@ Public Class frmListadosMovimientosPeriodosLibroSueldos
                 item.SubItems.Add(dr("codigo").ToString)
                 item.SubItems.Add(dr("descripcion").ToString)
             Next
-            For Each dr As DataRow In ds_2.Rows
+            For Each dr As DataRow In dtCategorias.Rows
                 Dim item As ListViewItem = lvCategorias.Items.Add("")
                 item.SubItems.Add(dr("codigo").ToString)
                 item.SubItems.Add(dr("descripcion").ToString)
             Next
-            For Each dr As DataRow In ds_3.Rows
+            For Each dr As DataRow In dtSituacion.Rows
                 Dim item As ListViewItem = lvSituacion.Items.Add("")
                 item.SubItems.Add(dr("codigo").ToString)
                 item.SubItems.Add(dr("descripcion").ToString)

@@ -194,6 +194,22 @@ Public Class WebServicesTests
     End Sub
 
     <Test>
+    Public Sub W03b_WSSM_Liquidaciones_AsignacionFamiliarSoloDeSuLiquidacion()
+        Liquidacion()
+        ' Family allowance (kind 6) for legajo 29001 in this liquidation and in another of the same month.
+        For Each l In {({liq, 1000}), ({liq + 1, 500})}
+            Programa.Consultar(String.Format("INSERT INTO LIQUIDACIONES_RECIBOS_CONCEPTOS (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, TIPO, MONTO) VALUES (2044, 3, {0}, 29001, 29003, 'ASIGNACION WS', 6, {1})", l(0), l(1)))
+        Next
+        Dim f = Programa.Formulario("frmHerramientas_webservice_WSSM_liquidaciones")
+        f.MdiParent = Programa.AbrirMenu()
+        f.Show()
+        Dim fila = CType(Programa.Control(f, "dg"), DataGridView).Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 29001)
+        Dim total = CType(fila.DataBoundItem, DataRowView)("TOTAL_ASIGNACION_FAMILIAR")
+        f.Close()
+        Assert.AreEqual(1000D, CDec(total))
+    End Sub
+
+    <Test>
     Public Sub W04_WSSM_BorrarPeriodo_SoloSinRecibos()
         Liquidacion()
         Dim ws As Object = Activator.CreateInstance(Programa.SM.GetType("SM.WSSM.WSSM"))   ' the program's own proxy, on its setting

@@ -210,6 +210,27 @@ Public Class WebServicesTests
     End Sub
 
     <Test>
+    Public Sub W03c_WSSM_RecibosInsertAsync_SubeElRecibo()
+        Dim ws As Object = Activator.CreateInstance(Programa.SM.GetType("SM.WSSM.WSSM"))   ' the program's own proxy, on its setting
+        Dim alta = CType(ws.GetType(), Type).GetMethods().First(Function(m) m.Name = "RECIBOS_INSERTAsync" AndAlso m.GetParameters().Last().Name <> "userState")
+        ' A payslip of legajo 29003 for 2044/05-01, the other values left at their type's default.
+        Dim valores = alta.GetParameters().Select(Function(p) If(p.ParameterType Is GetType(String), "", If(p.ParameterType.IsValueType, Activator.CreateInstance(p.ParameterType), Nothing))).ToArray()
+        valores(0) = ANIO : valores(1) = 5S : valores(2) = 1S : valores(3) = 29003L
+        Dim fin As System.ComponentModel.AsyncCompletedEventArgs = Nothing
+        Dim terminado As System.ComponentModel.AsyncCompletedEventHandler = Sub(s, e) fin = e
+        Dim evento = CType(ws.GetType(), Type).GetEvent("RECIBOS_INSERTCompleted")
+        evento.AddEventHandler(ws, [Delegate].CreateDelegate(evento.EventHandlerType, terminado.Target, terminado.Method))
+        alta.Invoke(ws, valores)
+        Dim hasta = DateTime.Now.AddSeconds(30)
+        Do While fin Is Nothing AndAlso DateTime.Now < hasta
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.IsNull(fin?.Error, fin?.Error?.ToString())
+        Assert.IsTrue(ws.RECIBOS_EXISTE(ANIO, 5S, 1S, 29003L))
+    End Sub
+
+    <Test>
     Public Sub W04_WSSM_BorrarPeriodo_SoloSinRecibos()
         Liquidacion()
         Dim ws As Object = Activator.CreateInstance(Programa.SM.GetType("SM.WSSM.WSSM"))   ' the program's own proxy, on its setting

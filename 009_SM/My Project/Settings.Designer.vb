@@ -77,6 +77,33 @@ Namespace My
                 Return CType(Me("SM_WSVersion_ServiceVersion"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("SM")>  _
+        Public ReadOnly Property WSSM_USUARIO() As String
+            Get
+                Return CType(Me("WSSM_USUARIO"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("indatabase")>  _
+        Public ReadOnly Property WSSM_PASSWORD_USUARIOS() As String
+            Get
+                Return CType(Me("WSSM_PASSWORD_USUARIOS"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<WS_PASSWORD>")>  _
+        Public ReadOnly Property WSSM_PASSWORD_LIQUIDACIONES() As String
+            Get
+                Return CType(Me("WSSM_PASSWORD_LIQUIDACIONES"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -33,7 +33,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
         Dim ws = New WSSM.WSSM
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
 
             If ws.LIQUIDACIONES_EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) Then
                 PeriodoCargadoToolStripLabel1.Text = "(*) Período cargado"
@@ -61,7 +61,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
     Private Sub SubirPeriodoToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles SubirPeriodoToolStripButton1.Click
         Dim ws As New WSSM.WSSM
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
             If ws.LIQUIDACIONES_EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) Then
                 oMessageBox.MostrarError("Registro existente.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
@@ -79,7 +79,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
     Private Sub BorrarPeriodoToolStripButton2_Click(sender As System.Object, e As System.EventArgs) Handles BorrarPeriodoToolStripButton2.Click
         Dim ws = New WSSM.WSSM
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
             If Not ws.LIQUIDACIONES_EXISTE(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) Then
                 oMessageBox.MostrarError("Registro inexistente.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
@@ -106,7 +106,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
         Dim ws = New WSSM.WSSM
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
             If ws.RECIBOS_COUNT(ANIO_ACTIVADO, MES_ACTIVADO, LIQUIDACION_ACTIVADO) = 0 Then
                 oMessageBox.MostrarError("No se encontraron registros en el web service correspondiente al período.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Borrar período", "", Nothing)
                 Return
@@ -140,7 +140,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
 
         Dim ws = New WSSM.WSSM
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
         Catch ex As Exception
             oMessageBox.MostrarExepcion("Error al subir los datos del recibo.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Subir recibos.", ex, "Revise las conexiones a Internet y reintente.")
             Return
@@ -250,7 +250,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         Dim tmpCuantosBorrados As Integer = 0
 
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
             Me.Cursor = Cursors.WaitCursor
             PBToolStripProgressBar1.Minimum = 0
             PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count
@@ -330,7 +330,7 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         Dim tmpCuantosGrabados As Integer = 0
 
         Try
-            ws.LOGIN("SM", "<WS_PASSWORD>")
+            ws.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_LIQUIDACIONES)
             Me.Cursor = Cursors.WaitCursor
             PBToolStripProgressBar1.Minimum = 0
             PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count

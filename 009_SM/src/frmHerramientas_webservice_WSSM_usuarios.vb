@@ -59,7 +59,7 @@ Public Class frmHerramientas_webservice_WSSM_usuarios
 
         Dim oWS_WSSM As New WSSM.WSSM
         Try
-            oWS_WSSM.LOGIN("SM", "indatabase")
+            oWS_WSSM.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_USUARIOS)
 
             '--------------------------------------------------------------
             'Subir nuevos empleados
@@ -112,7 +112,7 @@ Public Class frmHerramientas_webservice_WSSM_usuarios
 
         Dim oWS_WSSM As New WSSM.WSSM
         Try
-            oWS_WSSM.LOGIN("SM", "indatabase")
+            oWS_WSSM.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_USUARIOS)
 
             '--------------------------------------------------------------
             'Borrar empleados
@@ -184,7 +184,7 @@ Public Class frmHerramientas_webservice_WSSM_usuarios
 
         Dim iRegistros As Integer = 0, iCargados As Integer = 0
         Try
-            oWS_WSSM.LOGIN("SM", "indatabase")
+            oWS_WSSM.LOGIN(My.Settings.WSSM_USUARIO, My.Settings.WSSM_PASSWORD_USUARIOS)
             Me.Cursor = Cursors.WaitCursor
 
             PBToolStripProgressBar1.Minimum = 0

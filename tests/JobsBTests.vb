@@ -291,6 +291,32 @@ Public Class JobsBTests
     End Sub
 
     <Test>
+    Public Sub B14b_Areas_ParticionesSinPermisoNoCambian()
+        Dim f = Abrir("AreasToolStripMenuItem", "frmArchivosAreas")
+        Clic(f, "cmdNuevo")
+        Programa.Control(f, "txtCodigo").Text = "29"
+        Programa.Control(f, "txtDescripcion").Text = "AREA SIN PERMISO JOBSB"
+        Clic(f, "cmdGrabar")
+        CType(Programa.Control(f, "TabControl1"), TabControl).SelectedIndex = 1
+        Dim particion = Sub(d As Form)
+                            Programa.Control(d, "txtCodigo").Text = CStr(Valor("SELECT COUNT(*) + 1 FROM AREAS_PARTICIONES WHERE CODIGO = 29"))
+                            Programa.Control(d, "txtDescripcion").Text = "PARTICION JOBSB"
+                            Pulsar(d, "cmdAceptar")
+                        End Sub
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregarParticion"), Button).PerformClick(), particion)
+        ' A user in no group has no rights on areas.
+        QuaneVan.mSeguridad.INSERT_SEGURIDAD_USUARIO("B14USR", Fenix_Encripta_Lib.oEncripta.EncriptaPassword("clave14"), "Usuario B14")
+        Programa.IniciarSesion("B14USR", "clave14")
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdAgregarParticion"), Button).PerformClick(), particion)
+        Programa.Ejecutar(Sub() CType(Programa.Control(f, "cmdQuitarParticion"), Button).PerformClick())
+        Programa.IniciarSesion()
+        Assert.AreEqual({"No tiene permisos para realizar esta operación.", "No tiene permisos para realizar esta operación."}, Programa.Mensajes.ToArray())
+        Assert.AreEqual(1, CInt(Valor("SELECT COUNT(*) FROM AREAS_PARTICIONES WHERE CODIGO = 29 AND CODIGO_PARTICION = 1")))
+        Assert.AreEqual(1, CInt(Valor("SELECT COUNT(*) FROM AREAS_PARTICIONES WHERE CODIGO = 29")))
+    End Sub
+
+    <Test>
     Public Sub B15_Parametros_Grabar()
         Dim f = Abrir("ArchivosParametrosToolStripMenuItem", "frmArchivosParametros")
         Programa.Control(f, "txtJefe_personal").Text = "JEFE JOBSB"

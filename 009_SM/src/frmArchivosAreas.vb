@@ -297,6 +297,7 @@ Public Class frmArchivosAreas
     End Sub
 
     Private Sub cmdAgregarParticion_Click(sender As Object, e As EventArgs) Handles cmdAgregarParticion.Click
+        If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "ARCHIVOS", "AREAS") Then Return
         If codigo = 0 Then Return
         ' Uses the form's default instance. Disposing it below makes the next access create a
         ' fresh dialog with empty boxes.
@@ -319,6 +320,7 @@ Public Class frmArchivosAreas
     End Sub
 
     Private Sub cmdModificarParticion_Click(sender As Object, e As EventArgs) Handles cmdModificarParticion.Click
+        If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_MODIFICAR(USUARIO, "SUELDOS", "ARCHIVOS", "AREAS") Then Return
         If dgParticiones.CurrentRow IsNot Nothing Then
 
 
@@ -348,6 +350,7 @@ Public Class frmArchivosAreas
     ''' Removal is refused while active legajos use this area and partition.
     ''' </summary>
     Private Sub cmdQuitarParticion_Click(sender As Object, e As EventArgs) Handles cmdQuitarParticion.Click
+        If Not oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_BORRAR(USUARIO, "SUELDOS", "ARCHIVOS", "AREAS") Then Return
         If dgParticiones.CurrentRow IsNot Nothing Then
 
             Dim Existe As Long

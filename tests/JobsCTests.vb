@@ -689,6 +689,36 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C20c_ConceptosFijosPorConcepto_CopiaSinPermisoDeFijosNoCopia()
+        AltaLegajo(6703, "FIJOS, SINPERMISO", 30116703)
+        Programa.Item(Menu(), "ConceptosFijosPorConceptoToolStripMenuItem").PerformClick()
+        Dim f = Programa.Hijo("frmLegajosConceptosFijosPorConcepto")
+        Escribir(f, "txtCodigo", "5001")
+        Ejecutar(Sub() Clic(f, "cmdNuevoImporte"),
+                 Sub(d)
+                     Escribir(d, "txtLegajo", "6703")
+                     Programa.Control(d, "txtImporte").Text = "150"
+                     CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                 End Sub)
+        ' A user who may add variable concepts but has no rights on fixed ones.
+        QuaneVan.mSeguridad.INSERT_SEGURIDAD_USUARIO("C20USR", Fenix_Encripta_Lib.oEncripta.EncriptaPassword("clave20"), "Usuario C20")
+        QuaneVan.mSeguridad.INSERT_SEGURIDAD_GRUPOS("C20 GRUPO", "")
+        QuaneVan.mSeguridad.INSERT_SEGURIDAD_USUARIOS_GRUPOS("C20USR", "C20 GRUPO")
+        QuaneVan.mSeguridad.INSERT_SEGURIDAD_PERMISOS("C20 GRUPO", "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO", True, True, True, True, True)
+        Programa.IniciarSesion("C20USR", "clave20")
+        Escribir(f, "txtCodigo", "5000")
+        Programa.Mensajes.Clear()
+        Ejecutar(Sub() Clic(f, "cmdCopiarImporte"),
+                 Sub(d)
+                     Escribir(d, "txtCodigo", "5001")
+                     CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                 End Sub)
+        Programa.IniciarSesion()
+        Assert.AreEqual({"No tiene permisos para realizar esta operación."}, Programa.Mensajes.ToArray())
+        Assert.AreEqual(0, Programa.Consultar("SELECT * FROM LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE LEGAJO = 6703 AND CODIGO = 5000").Rows.Count)
+    End Sub
+
+    <Test>
     Public Sub C22_ConceptosMensualesPorLegajo_ImportePorRangoDeMeses()
         AltaLegajo(5024, "MENSUALES, EMA", 30111244)
         Programa.Item(Menu(), "PersonalConceptosMensualesCodigoToolStripMenuItem").PerformClick()

@@ -282,7 +282,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
         End If
     End Sub
     Private Sub cmdCopiarImporte_Click(sender As Object, e As EventArgs) Handles cmdCopiarImporte.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If txtDescripcion.Text = "" Then MessageBox.Show("No indicó el código.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand) : txtCodigo.Focus() : Exit Sub
         With frmLegajosConceptosFijosPorConcepto_DialogoCopiar_campo
             .txtCampo.Text = "IMPORTE"
@@ -325,7 +325,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     End Sub
 
     Private Sub cmdCopiarPorcentaje_Click(sender As Object, e As EventArgs) Handles cmdCopiarPorcentaje.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If txtDescripcion.Text = "" Then MessageBox.Show("No indicó el código.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand) : txtCodigo.Focus() : Exit Sub
         With frmLegajosConceptosFijosPorConcepto_DialogoCopiar_campo
             .txtCampo.Text = "PORCENTAJE"
@@ -356,7 +356,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     End Sub
 
     Private Sub cmdCopiarPrecio_Click(sender As Object, e As EventArgs) Handles cmdCopiarPrecio.Click
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then Exit Sub
         If txtDescripcion.Text = "" Then MessageBox.Show("No indicó el código.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand) : txtCodigo.Focus() : Exit Sub
         With frmLegajosConceptosFijosPorConcepto_DialogoCopiar_campo
             .txtCampo.Text = "PRECIO"

@@ -12,7 +12,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     ''' </summary>
     Private Sub cmdCopiarCantidad_Click(sender As Object, e As EventArgs) Handles cmdCopiarCantidad.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 
@@ -82,7 +82,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     ''' </summary>
     Private Sub cmdCopiarMonto_Click(sender As Object, e As EventArgs) Handles cmdCopiarMonto.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 
@@ -139,7 +139,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     ''' </summary>
     Private Sub cmdCopiarIncluir_Click(sender As Object, e As EventArgs) Handles cmdCopiarIncluir.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 
@@ -203,7 +203,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     ''' </summary>
     Private Sub cmdCopiarValido_Click(sender As Object, e As EventArgs) Handles cmdCopiarValido.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 

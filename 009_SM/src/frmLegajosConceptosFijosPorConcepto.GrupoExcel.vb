@@ -149,7 +149,7 @@ Partial Public Class frmLegajosConceptosFijosPorConcepto
     ''' </summary>
     Private Sub cmdCopiarVigencia_Click(sender As Object, e As EventArgs) Handles cmdCopiarVigencia.Click
 
-        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then
+        If oSeguridad.SELECT_SEGURIDAD_PERMISOS_USUARIO_AGREGAR(USUARIO, "SUELDOS", "PERSONAL", "CONCEPTOS FIJOS") = False Then
             Exit Sub
         End If
 

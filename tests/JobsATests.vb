@@ -134,6 +134,18 @@ Public Class JobsATests
     End Sub
 
     <Test>
+    Public Sub A02b_Empresas_LeerLaListaConservaLoCambiadoSinGrabar()
+        GalveTor.oConfiguracionLocal.Init()
+        Try
+            GalveTor.oConfiguracionLocal.PATH_CROSSCHEX = "/tmp/crosschex-a02b"
+            Assert.IsTrue(GalveTor.oConfiguracionLocal.Empresas.Contains("SM"))
+            Assert.AreEqual("/tmp/crosschex-a02b", GalveTor.oConfiguracionLocal.PATH_CROSSCHEX)
+        Finally
+            GalveTor.oConfiguracionLocal.Init()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub A03_Login_RechazaLaClaveErradaYAceptaLaCorrecta()
         Dim intentos = 0
         Programa.Mensajes.Clear()

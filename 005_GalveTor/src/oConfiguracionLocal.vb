@@ -352,7 +352,7 @@ Public Class oConfiguracionLocal
 
     Public Shared Property Empresas() As VB.Collection
         Get
-            XmlConfiguracion.Load(PATH_CONFIGURACION_XML)
+            If XmlConfiguracion.DocumentElement Is Nothing Then XmlConfiguracion.Load(PATH_CONFIGURACION_XML)
 
             Dim oEmpresas As New VB.Collection()
             Dim nodoEmpresas As Xml.XmlNode = XmlConfiguracion.SelectSingleNode("//EMPRESAS")

@@ -195,6 +195,25 @@ Public Class EventosTests
     End Sub
 
     <Test>
+    Public Sub DejosSinANR_IndiceQueEscribeMuchoTerminaSinColgarse()
+        ' The DEJOS folder's index tool stands in as a script that writes more than a pipe holds to each stream.
+        Programa.AbrirMenu()
+        Dim carpeta = IO.Path.Combine(Programa.Carpeta, "dejos")
+        IO.Directory.CreateDirectory(carpeta)
+        Dim herramienta = IO.Path.Combine(carpeta, "PACK_NTX.EXE")
+        IO.File.WriteAllText(herramienta, "#!/bin/sh" & vbLf & "head -c 200000 /dev/zero" & vbLf & "head -c 200000 /dev/zero >&2" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & herramienta & """").WaitForExit()
+        Dim antes = CONFIG_PATH_DEJOS
+        CONFIG_PATH_DEJOS = carpeta
+        Try
+            Dim pack = Programa.SM.GetType("SM.mDEJOS").GetMethod("PackNTX", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static)
+            Assert.IsTrue(Threading.Tasks.Task.Run(Sub() pack.Invoke(Nothing, Nothing)).Wait(TimeSpan.FromSeconds(60)))
+        Finally
+            CONFIG_PATH_DEJOS = antes
+        End Try
+    End Sub
+
+    <Test>
     Public Sub TotalesGeneralesMensual_DeseleccionarTodo()
         Periodo()
         If Programa.Consultar("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2036 AND MES = 1").Rows.Count = 0 Then

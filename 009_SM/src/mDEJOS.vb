@@ -257,6 +257,8 @@ Module mDEJOS
         _oprocess.StartInfo.RedirectStandardError = True
         _oprocess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
         _oprocess.Start()
+        _oprocess.BeginErrorReadLine()
+        _oprocess.StandardOutput.ReadToEnd()
         _oprocess.WaitForExit(Integer.MaxValue)
         _oprocess.Close()
 

@@ -508,6 +508,32 @@ Public Class JobsBTests
     End Sub
 
     <Test>
+    Public Sub B22b_Prestadores_AltaSinFechaDeBaja()
+        Programa.IniciarSesion()
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() Programa.Item(Programa.AbrirMenu(), "TablaDePerstadoresDeServiciosRULSIAPToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              Select Case d.Name
+                                  Case "frmTablaPrestadores"
+                                      Programa.Item(d, "NuevoToolStripButton1").PerformClick()
+                                      Programa.Item(d, "SalirToolStripButton4").PerformClick()
+                                  Case "frmTablaPrestadoresGrabar"
+                                      ' The end date is left blank.
+                                      Programa.Control(d, "txtNombre").Text = "PRESTADOR SIN BAJA"
+                                      Programa.Control(d, "txtCUIT").Text = "20384000380"
+                                      Programa.Control(d, "txtNumero_documento").Text = "38400038"
+                                      Programa.Control(d, "txtFecha_alta").Text = "01/01/2058"
+                                      Programa.Control(d, "txtImporte").Text = "1000"
+                                      Pulsar(d, "cmdGrabar")
+                                      If d.Visible Then Pulsar(d, "cmdCancelar")
+                              End Select
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT NOMBRE, FECHA_BAJA FROM TABLA_PRESTADORES WHERE CUIT = '20384000380'").Rows
+        Assert.AreEqual(1, r.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.IsTrue(IsDBNull(r(0)("FECHA_BAJA")))
+    End Sub
+
+    <Test>
     Public Sub B23_Conceptos_DescripcionConComillas_SeGrabaYCompila()
         NuevoConcepto(380, "HORAS ""EXTRA"" JOBSB", "1500")
         Assert.AreEqual("HORAS ""EXTRA"" JOBSB", Valor("SELECT DESCRIPCION FROM CONCEPTOS WHERE CODIGO = 380"))

@@ -80,7 +80,7 @@ Public Class frmTablaPrestadoresGrabar
             Return
         End If
         Dim vFECHA_BAJA As Date
-        If Not Date.TryParse(txtFecha_baja.Text, vFECHA_BAJA) Then
+        If txtFecha_baja.Text <> "  /  /" AndAlso Not Date.TryParse(txtFecha_baja.Text, vFECHA_BAJA) Then
             oMessageBox.MostrarError("Fecha de baja inválida.", "ARCHIVOS > PRESTADORES DE SERVICIO DE SERVICIO > Grabar")
             txtFecha_baja.Focus()
             Return
@@ -113,9 +113,9 @@ Public Class frmTablaPrestadoresGrabar
             If PARAMETRO_REGISTRO = 0 Then
                 ' Keeping the returned key means a second save from this form updates the new row
                 ' instead of inserting it again.
-                PARAMETRO_REGISTRO = oTABLA_PRESTADORES.INSERT(oTR, txtNombre.Text, txtCUIT.Text, txtNumero_documento.Text, Date.Parse(txtFecha_alta.Text), Date.Parse(txtFecha_baja.Text), txtCuenta.Text, Decimal.Parse(txtImporte.Text))
+                PARAMETRO_REGISTRO = oTABLA_PRESTADORES.INSERT(oTR, txtNombre.Text, txtCUIT.Text, txtNumero_documento.Text, Date.Parse(txtFecha_alta.Text), vFECHA_BAJA, txtCuenta.Text, Decimal.Parse(txtImporte.Text))
             Else
-                oTABLA_PRESTADORES.UPDATE(oTR, PARAMETRO_REGISTRO, txtNombre.Text, txtCUIT.Text, txtNumero_documento.Text, Date.Parse(txtFecha_alta.Text), Date.Parse(txtFecha_baja.Text), txtCuenta.Text, Decimal.Parse(txtImporte.Text))
+                oTABLA_PRESTADORES.UPDATE(oTR, PARAMETRO_REGISTRO, txtNombre.Text, txtCUIT.Text, txtNumero_documento.Text, Date.Parse(txtFecha_alta.Text), vFECHA_BAJA, txtCuenta.Text, Decimal.Parse(txtImporte.Text))
             End If
             oTR.Commit()
             vCUIT_ORIGINAL = txtCUIT.Text

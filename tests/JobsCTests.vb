@@ -473,6 +473,38 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C14b_HistorialDeCategorias_SinFechaSeGrabaYSeModifica()
+        AltaLegajo(6703, "CATEGORIAS, SIN FECHA", 30116703)
+        Dim f = Eventos(6703)
+        Programa.Mensajes.Clear()
+        Ejecutar(Sub() Clic(f, "cmdHistorialCategorias"),
+                          Sub(d)
+                              If BuscarCategoria(d, 51) Then Return
+                              If d.GetType().Name = "frmPersonalLegajosHistorialCategorias" Then
+                                  CType(Programa.Control(d, "cmdNuevo"), Button).PerformClick()
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  Dim fila = dg.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(x) CInt(x.Cells("dgcRegistro").Value) = 2)
+                                  If fila IsNot Nothing Then
+                                      dg.CurrentCell = fila.Cells(0)
+                                      CType(Programa.Control(d, "cmdModificar"), Button).PerformClick()
+                                  End If
+                                  d.Close()
+                              ElseIf Programa.Control(d, "txtFecha_categoria").Enabled Then
+                                  ' The date is left blank.
+                                  CType(Programa.Control(d, "cmdBuscarCategoria"), Button).PerformClick()
+                                  Programa.Control(d, "txtResolucion_categoria").Text = "RES SIN FECHA"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              Else
+                                  Programa.Control(d, "txtResolucion_categoria").Text = "RES CORREGIDA"
+                                  CType(Programa.Control(d, "cmdGrabar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT CODIGO, RESOLUCION, FECHA FROM LEGAJOS_CATEGORIAS WHERE LEGAJO = 6703 AND REGISTRO = 2").Rows
+        Assert.AreEqual(1, r.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("51|RES CORREGIDA|True", r(0)(0) & "|" & r(0)(1) & "|" & IsDBNull(r(0)(2)), String.Join(" | ", Programa.Mensajes))
+    End Sub
+
+    <Test>
     Public Sub C15_HistorialDeBajas_AltaDeUnaAnterior()
         AltaLegajo(5016, "BAJAS, ELSA", 30111236)
         Dim f = Eventos(5016)

@@ -34,12 +34,12 @@ Public Class frmPersonalLegajosHistorialCategorias
 												   Integer.Parse(.txtCategoria1.Text),
 												   .txtCategoria2.Text,
 												   .txtResolucion_categoria.Text,
-												   Date.Parse(.txtFecha_categoria.Text),
+												   If(IsDate(.txtFecha_categoria.Text), Date.Parse(.txtFecha_categoria.Text), Date.MinValue),
 												   False)
 
 
 						oTran.Commit()
-						FillDataGrid(Date.Parse(.txtFecha_categoria.Text))
+						FillDataGrid(If(IsDate(.txtFecha_categoria.Text), Date.Parse(.txtFecha_categoria.Text), Date.MinValue))
 					End Using
 					MessageBox.Show("El registro has sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -98,10 +98,10 @@ Public Class frmPersonalLegajosHistorialCategorias
 													   Integer.Parse(.txtCategoria1.Text),
 													   .txtCategoria2.Text,
 													   .txtResolucion_categoria.Text,
-													   Date.Parse(.txtFecha_categoria.Text),
+													   If(IsDate(.txtFecha_categoria.Text), Date.Parse(.txtFecha_categoria.Text), Date.MinValue),
 													   False)
 							oTran.Commit()
-							FillDataGrid(Date.Parse(.txtFecha_categoria.Text))
+							FillDataGrid(If(IsDate(.txtFecha_categoria.Text), Date.Parse(.txtFecha_categoria.Text), Date.MinValue))
 						End Using
 						MessageBox.Show("El registro has sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

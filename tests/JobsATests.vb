@@ -146,6 +146,29 @@ Public Class JobsATests
     End Sub
 
     <Test>
+    Public Sub A02c_Empresas_CarpetaCanceladaNoCambiaLaRuta()
+        Dim sel = Programa.Formulario("frmSeleccionEmpresa")
+        sel.Show()
+        Dim ganancias = "", dejos = ""
+        ' The income-tax folder is picked, then the DEJOS folder dialog (the same one) is cancelled.
+        Programa.Ejecutar(Sub() Programa.Item(sel, "AgregarBaseDeDatosToolStripMenuItem1").PerformClick(),
+                          Sub(f)
+                              If f.GetType().Name = "frmSeleccionEmpresasNuevo" Then
+                                  Clic(f, "cmdBuscarRutaGanancias")
+                                  Programa.Ejecutar(Sub() Clic(f, "cmdBuscarDejos"), Sub(c) c.DialogResult = DialogResult.Cancel)
+                                  ganancias = Programa.Control(f, "txtPathGanancias").Text
+                                  dejos = Programa.Control(f, "txtPathDejos").Text
+                                  Clic(f, "cmdCancelar")
+                              Else
+                                  CType(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), FolderBrowserDialog).SelectedPath = Programa.Carpeta
+                                  f.DialogResult = DialogResult.OK
+                              End If
+                          End Sub)
+        sel.Close()
+        Assert.AreEqual(Programa.Carpeta & "|", ganancias & "|" & dejos)
+    End Sub
+
+    <Test>
     Public Sub A03_Login_RechazaLaClaveErradaYAceptaLaCorrecta()
         Dim intentos = 0
         Programa.Mensajes.Clear()

@@ -62,8 +62,7 @@ Public Class frmSeleccionEmpresasNuevo
     Private Sub cmdBuscarDejos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarDejos.Click
         ' The three browse buttons share FolderDlg, so SelectedPath may still hold the folder
         ' chosen earlier.
-        FolderDlg.ShowDialog()
-        If FolderDlg.SelectedPath <> "" Then
+        If FolderDlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso FolderDlg.SelectedPath <> "" Then
             txtPathDejos.Text = FolderDlg.SelectedPath
         End If
     End Sub
@@ -76,8 +75,7 @@ Public Class frmSeleccionEmpresasNuevo
     End Sub
 
     Private Sub cmdBuscarRutaGanancias_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarRutaGanancias.Click
-        FolderDlg.ShowDialog()
-        If FolderDlg.SelectedPath <> "" Then
+        If FolderDlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso FolderDlg.SelectedPath <> "" Then
             txtPathGanancias.Text = FolderDlg.SelectedPath
         End If
     End Sub

@@ -603,6 +603,24 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D18b_PrestamosMacro_ControlMuestraElPagadorDelPrestamo()
+        ' 8001 owes the loan and 8002 pays it.
+        If Programa.Consultar("SELECT * FROM LEGAJOS_PRESTAMOS_MACRO WHERE NUMERO_PRESTAMO = '0000008002'").Rows.Count = 0 Then
+            oLEGAJOS.INSERT_PRESTAMOS_MACRO(8001, "0000008002", New Date(2033, 1, 10), 8002, True, "")
+            oPLANILLAS_PRESTAMOS_MACRO.INSERT_PLANILLAS_PRESTAMOS_MACRO(2033, 11, 8001, "0000008002", 8002, 2000D, True, "")
+        End If
+        Dim f = Abrir("PrestamosBancoMacroControldeDescuentosToolStripMenuItem", "frmMovimientosPrestamosMacroControldeCuentas")
+        Ejecutar(Sub() CType(Programa.Control(f, "cmdBuscar"), Button).PerformClick(),
+                          Sub(d)
+                              Programa.Control(d, "txtPrestamo").Text = "0000008002"
+                              CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                          End Sub)
+        Dim filas = CType(CType(Programa.Control(f, "dg"), DataGridView).DataSource, DataTable)
+        Assert.AreEqual(1, filas.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("PEREZ JUAN|8002|GOMEZ ANA", filas.Rows(0)("NOMBRE") & "|" & filas.Rows(0)("LEGAJO_PAGADOR") & "|" & filas.Rows(0)("NOMBRE_PAGADOR"))
+    End Sub
+
+    <Test>
     Public Sub D19_F572_CargaDeFamiliares()
         Activar(12)
         Dim f = Abrir("F572CargaDeFormulariosToolStripMenuItem", "frmMovimientosF572")

@@ -313,6 +313,24 @@ Public Class JobsFGH2Tests
         StringAssert.Contains("filename=2038_03.TXT", mail)
         StringAssert.DoesNotContain("filename=2038_02", mail)   ' February has no liquidation: no file
     End Sub
+    <Test>
+    Public Sub F07b_RegimenInformacion27260Anual_SinArchivosNoSeMandanLosDeLaExportacionAnterior()
+        DatosFGH2.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenInformacion27260AnualToolStripMenuItem10").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasRegimenInformacion27260Anio")
+        Dim carpeta = Path.Combine(Programa.Carpeta, "L27260_2038b")
+        Directory.CreateDirectory(carpeta)
+        Programa.Control(f, "txtPeriodo_desde").Text = "2038/03"
+        Programa.Control(f, "txtPeriodo_hasta").Text = "2038/03"
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, carpeta))
+        Programa.Control(f, "txtPeriodo_desde").Text = "2038/02"   ' February has no liquidation: this run writes no file
+        Programa.Control(f, "txtPeriodo_hasta").Text = "2038/02"
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, carpeta))
+        Dim mail = Programa.Item(f, "MailToolStripButton2").Enabled
+        f.Close()
+        Assert.IsFalse(mail, "Mail would attach 2038_03.TXT for 02/2038")
+    End Sub
     ''' <summary>Answers the send dialog (frmDialogoSendMail) with its proposed text (or other recipients), then the folder dialog with a folder.</summary>
     Private Shared Sub EnviarA(dialogo As Form, carpeta As String, Optional destinos As String = Nothing)
         If dialogo.Name = "frmDialogoSendMail" Then

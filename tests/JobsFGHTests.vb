@@ -337,6 +337,22 @@ Public Class JobsFGHTests
     End Sub
 
     <Test>
+    Public Sub F07b_RegimenInformacion27260Anual_HastaAnteriorAlDesdeSeRechaza()
+        DatosFGH.Preparar()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ListadosRegimenInformacion27260AnualToolStripMenuItem10").PerformClick())
+        Dim f = Programa.Hijo("frmListadosDeclaracionesJuradasRegimenInformacion27260Anio")
+        Programa.Control(f, "txtPeriodo_desde").Text = "2035/03"
+        Programa.Control(f, "txtPeriodo_hasta").Text = "2035/01"
+        Programa.Mensajes.Clear()
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "ExportarToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) DatosFGH.ElegirCarpeta(d, Programa.Carpeta))
+        Dim usable = Programa.Control(f, "txtPeriodo_hasta").Enabled AndAlso Programa.Item(f, "SalirToolStripButton1").Enabled AndAlso f.Cursor Is Cursors.Default
+        f.Close()
+        Assert.AreEqual({"Período inválido."}, Programa.Mensajes.ToArray())
+        Assert.IsTrue(usable)   ' the periods can be corrected and the screen left
+    End Sub
+
+    <Test>
     Public Sub F08_PadronRUL_MuestraYExportaAExcel()
         DatosFGH.Preparar()
         Dim m = Programa.AbrirMenu()

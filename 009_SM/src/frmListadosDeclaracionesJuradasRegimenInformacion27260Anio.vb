@@ -33,6 +33,13 @@ Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
             txtPeriodo_desde.Focus()
             Exit Sub
         End If
+        ' The end period must be valid and not earlier than the start; the "0000/00" mask makes
+        ' the texts compare as yyyy/MM.
+        If Not PeriodoOk(txtPeriodo_hasta.Text) OrElse txtPeriodo_hasta.Text < txtPeriodo_desde.Text Then
+            oMessageBox.MostrarError("Período inválido.", "LISTADOS > MOVIMIENTOS > REGIMEN INFORMACION LEY 27260", "", Nothing)
+            txtPeriodo_hasta.Focus()
+            Exit Sub
+        End If
 
         '1. Pedir Path destino
         FolderBrowserDlg.SelectedPath = CONFIG_PATH_DOCUMENTOS
@@ -117,9 +124,11 @@ Public Class frmListadosDeclaracionesJuradasRegimenInformacion27260Anio
         txtPeriodo_desde.Enabled = True
         txtPeriodo_hasta.Enabled = True
         SalirToolStripButton1.Enabled = True
-        ' Mail is enabled even when the export failed part way; arcs then holds only the files
-        ' written before the failure.
-        MailToolStripButton2.Enabled = True
+        ' Mail is enabled only when this run wrote a file, so a run that writes none leaves no
+        ' earlier run's files (nor the empty first entry of arcs) to be mailed. It is enabled
+        ' even when the export failed part way; arcs then holds only the files written before
+        ' the failure.
+        MailToolStripButton2.Enabled = narchivos > 0
     End Sub
 
     Private Sub MailToolStripButton2_Click(sender As Object, e As EventArgs) Handles MailToolStripButton2.Click

@@ -382,6 +382,25 @@ Public Class JobsFGH2Tests
         Assert.AreEqual("rendiciones.fgh2@tribunal.example", oPARAMETROS.SELECT_MAIL_RENDICIONES_HTC())   ' proposed next time
     End Sub
     <Test>
+    Public Sub G03b_RendicionTrimestral_MailConLosMesesDelTrimestre()
+        DatosFGH2.Preparar()
+        DatosFGH2.Correo()
+        Dim m = Programa.AbrirMenu()
+        Programa.Ejecutar(Sub() Programa.Item(m, "ContabilidadTrimestreDigitalToolStripMenuItem").PerformClick())
+        Dim f = Programa.Hijo("frmExportarTrimestre")
+        Dim carpeta = Path.Combine(Programa.Carpeta, "G03b_2038")
+        Directory.CreateDirectory(carpeta)
+        Programa.Ejecutar(Sub() CType(Programa.Item(f, "MailToolStripButton1"), ToolStripButton).PerformClick(), Sub(d) EnviarA(d, carpeta, "rendiciones.meses.fgh2@tribunal.example"))
+        f.Close()
+        StringAssert.Contains("filename=""Maestro de Sueldos Trimestre2038-01.zip""", DatosFGH2.Mensaje("To: rendiciones.meses.fgh2@tribunal.example"), String.Join(" | ", Programa.Mensajes))
+        ' the mailed ZIP holds the quarter's three months, as Exportar's does; March's sheet is made for month 3
+        Dim trimestre = Path.Combine(carpeta, "Trimestre012038")
+        Using z = IO.Compression.ZipFile.OpenRead(Path.Combine(trimestre, "Maestro de Sueldos Trimestre2038-01.zip"))
+            Assert.AreEqual({"Maestro de Sueldos Trimestre2038-01.XLSX", "Maestro de Sueldos Trimestre2038-02.XLSX", "Maestro de Sueldos Trimestre2038-03.XLSX"}, z.Entries.Select(Function(e) e.Name).ToArray())
+        End Using
+        StringAssert.Contains("MES = 3", File.ReadAllText(Path.Combine(trimestre, "Planilla Liquidacion Sueldos Mes 2038-03.PDF")))
+    End Sub
+    <Test>
     Public Sub G02_ExportarASistemaContable_SubeAlFTP()
         DatosFGH2.Preparar()
         Dim raiz = Path.Combine(Programa.Carpeta, "ftp")

@@ -291,6 +291,8 @@ Public Class frmExportarTrimestre
         Dim NOMBRE_ARCHIVO_XLSX_REGISTRO_HABERES As String = "Registro de Liquidación de Haberes Mensual Trmestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
         Dim NOMBRE_ARCHIVO_XLSX_MAESTRO_DE_SUELDOS As String = "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
         Dim NOMBRE_ARCHIVO_PDF_PLANILLA_LIQ_SUELDOS As String = "Planilla Liquidacion Sueldos Trimestre " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
+        Dim XLSXs_MAESTRO_DE_SUELDOS As New List(Of String)
+        Dim PDFs_PLANILLA_LIQ_SUELDOS As New List(Of String)
 
         Try
             ProcesoToolStripStatusLabel2.Text = "Generando los archivos: TXT Listas de actreditación ..."
@@ -300,12 +302,19 @@ Public Class frmExportarTrimestre
             oContabilidadTrimestre.RegistroRegistroHaberesTrimestreXLSX(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), directorio & "\" & NOMBRE_ARCHIVO_XLSX_REGISTRO_HABERES & ".XLSX")
 
             ProcesoToolStripStatusLabel2.Text = "Generando los archivos: XLSX Archivos maestros de sueldos ..."
-            ' Here the quarter number is passed, and each kind of file is zipped on its own below,
-            ' so up to four ZIPs are attached.
-            oContabilidadTrimestre.PlanillaMaestroSueldosTrimestreXLSX(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), directorio & "\" & NOMBRE_ARCHIVO_XLSX_MAESTRO_DE_SUELDOS & ".XLSX")
+            ' The master file and the PDF take a month, so one of each is made for every month of
+            ' the quarter (quarter 3 gives 7, 8 and 9) under the names Exportar gives them. Each
+            ' kind of file is zipped on its own below, so up to four ZIPs are attached.
+            For mes As Integer = (GetMesPeriodo(txtPeriodo.Text) - 1) * 3 + 1 To GetMesPeriodo(txtPeriodo.Text) * 3
+                XLSXs_MAESTRO_DE_SUELDOS.Add(IO.Path.Combine(directorio, "Maestro de Sueldos Trimestre" & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(mes, "00") & ".XLSX"))
+                oContabilidadTrimestre.PlanillaMaestroSueldosTrimestreXLSX(GetAnioPeriodo(txtPeriodo.Text), mes, XLSXs_MAESTRO_DE_SUELDOS.Last)
+            Next
 
             ProcesoToolStripStatusLabel2.Text = "Generando los archivos: PDFs Planilla de liquidación de haberes ..."
-            oContabilidadTrimestre.PlanillaLiquidacionSueldosTrimestrePDF(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), directorio & "\" & NOMBRE_ARCHIVO_PDF_PLANILLA_LIQ_SUELDOS & ".PDF")
+            For mes As Integer = (GetMesPeriodo(txtPeriodo.Text) - 1) * 3 + 1 To GetMesPeriodo(txtPeriodo.Text) * 3
+                PDFs_PLANILLA_LIQ_SUELDOS.Add(IO.Path.Combine(directorio, "Planilla Liquidacion Sueldos Mes " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(mes, "00") & ".PDF"))
+                oContabilidadTrimestre.PlanillaLiquidacionSueldosTrimestrePDF(GetAnioPeriodo(txtPeriodo.Text), mes, PDFs_PLANILLA_LIQ_SUELDOS.Last)
+            Next
 
             ProcesoToolStripStatusLabel2.Text = "Generando los archivos ZIP..."
 
@@ -317,8 +326,8 @@ Public Class frmExportarTrimestre
 
             Compresor.ComprimirArchivosZIP(lst, IO.Path.Combine(directorio, NOMBRE_ARCHIVO_ZIP_TXTs) & ".zip")
             Compresor.ComprimirArchivosZIP(New List(Of String) From {directorio & "\" & NOMBRE_ARCHIVO_XLSX_REGISTRO_HABERES & ".XLSX"}, IO.Path.Combine(directorio, NOMBRE_ARCHIVO_XLSX_REGISTRO_HABERES) & ".zip")
-            Compresor.ComprimirArchivosZIP(New List(Of String) From {directorio & "\" & NOMBRE_ARCHIVO_XLSX_MAESTRO_DE_SUELDOS & ".XLSX"}, IO.Path.Combine(directorio, NOMBRE_ARCHIVO_XLSX_MAESTRO_DE_SUELDOS) & ".zip")
-            Compresor.ComprimirArchivosZIP(New List(Of String) From {directorio & "\" & NOMBRE_ARCHIVO_PDF_PLANILLA_LIQ_SUELDOS & ".PDF"}, IO.Path.Combine(directorio, NOMBRE_ARCHIVO_PDF_PLANILLA_LIQ_SUELDOS) & ".zip")
+            Compresor.ComprimirArchivosZIP(XLSXs_MAESTRO_DE_SUELDOS, IO.Path.Combine(directorio, NOMBRE_ARCHIVO_XLSX_MAESTRO_DE_SUELDOS) & ".zip")
+            Compresor.ComprimirArchivosZIP(PDFs_PLANILLA_LIQ_SUELDOS, IO.Path.Combine(directorio, NOMBRE_ARCHIVO_PDF_PLANILLA_LIQ_SUELDOS) & ".zip")
 
         Catch ex As Exception
             error_detected = True

@@ -160,6 +160,26 @@ Public Class ListasAcreditacionTests
     End Sub
 
     <Test>
+    Public Sub A3_ListaMacro_FormatoViejoConOtraLiquidacionActiva_ArchivoDeLaListaMostrada()
+        oLIQUIDACIONES_CR_MACRO1.INSERT(ANIO, MES, liquidacion, 98, 204, "OTRA ACTIVA", New Date(ANIO, 4, 5), TiposPagoSueldoENUM.PAGO_A_CUENTA, "")
+        oLIQUIDACIONES_CR_MACRO2.INSERT(ANIO, MES, liquidacion, 98, 26003, "4026000000002", 1000D, "")
+        Dim f = Abrir("ListasDeAcreditaciónMacroSueldoToolStripMenuItem", "frmMovimientosAcreditacionesMacro")
+        lv(f).Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "98").Selected = True
+        ' Another liquidation is activated (Períodos) while the screen still shows this one.
+        LIQUIDACION_ACTIVADO = liquidacion + 1S
+        Dim formato = oPARAMETROS.SELECT_FORMATO_LISTA_ACREDITACION()
+        Try
+            oPARAMETROS.UPDATE_FORMATO_LISTA_ACREDITACION(TiposFormatoAcreditacionENUM.Viejo)
+            Clic(f, "cmdGenerar", Programa.ElegirArchivo(Path.Combine(carpeta, "viejo98.txt")))
+        Finally
+            oPARAMETROS.UPDATE_FORMATO_LISTA_ACREDITACION(formato)
+        End Try
+        f.Close()
+        Assert.AreEqual({"00204" & "40260003  " & "4026000000002" & "100000      "}, File.ReadAllLines(Path.Combine(carpeta, "viejo98.txt")), String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("1", Filas("SELECT RENGLON FROM LIQUIDACIONES_CR_MACRO2 WHERE ANIO = 2041 AND MES = 3 AND LIQUIDACION = " & liquidacion & " AND NUMERO = 98"))
+    End Sub
+
+    <Test>
     Public Sub B1_ListaPrestadores_RechazaElRepetidoQuitaYBorra()
         Dim f = Abrir("MovimientosListasAcreditacionPrestadoresToolStripMenuItem11", "frmMovimientosListasAcreditacionPrestadores")
         Clic(f, "cmdNuevo", Sub(d)

@@ -61,7 +61,7 @@ Public Class oMovimientos_listas_acreditacion
         Using DaLista As New SqlDataAdapter(sql, CADENA_CONEXION_SQLSERVER())
             DaLista.SelectCommand.Parameters.AddWithValue("@ANIO", anio)
             DaLista.SelectCommand.Parameters.AddWithValue("@MES", mes)
-            DaLista.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", LIQUIDACION_ACTIVADO)
+            DaLista.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
             DaLista.SelectCommand.Parameters.AddWithValue("@NUMERO", numero_lista)
             DaLista.Fill(DtLista)
         End Using

@@ -940,6 +940,18 @@ Public Class JobsETests
     End Sub
 
     <Test>
+    Public Sub E10c_ArchivosDeLiquidacion_CarpetaConOtrosArchivos_NoLosBorraSinPreguntar()
+        Activar(3, liqMarzo)
+        Dim guardado = Path.Combine(carpeta, "documentos", "guardado.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(guardado))
+        File.WriteAllText(guardado, "")
+        Dim f = Abrir("EnviarArchivosLiquidacionesToolStripMenuItem11", "frmListadosMovimientosArchivosLiquidacion")
+        Clic(f, "ExportarToolStripButton", CarpetaElegida("documentos"), {DialogResult.No})
+        f.Close()
+        Assert.IsTrue(File.Exists(guardado), String.Join(" | ", Programa.Mensajes))
+    End Sub
+
+    <Test>
     Public Sub Comparacion_ContraLaMismaLiquidacionActiva_SeRechaza()
         Activar(4, liqAbril)
         Dim f = Abrir("ComparaciónDePeríodosToolStripMenuItem", "frmListadosMovimientosComparacionLiquidacion")

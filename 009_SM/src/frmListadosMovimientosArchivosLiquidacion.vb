@@ -412,18 +412,20 @@ Public Class frmListadosMovimientosArchivosLiquidacion
 
   ''' <summary>
   ''' Generates every file for the period into the folder chosen in FolderBrowserDlg. Returns True
-  ''' when all steps finish and False after the first step that throws.
+  ''' when all steps finish, and False when the user keeps the files already in the folder or after
+  ''' the first step that throws.
   ''' </summary>
   Private Function Exportar() As Boolean
     Dim PathArchivos As String = FolderBrowserDlg.SelectedPath
+    If Directory.EnumerateFiles(PathArchivos).Any() AndAlso MessageBox.Show("Se borrarán los archivos de la carpeta " & PathArchivos & ". Desea continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Return False
     ProgresoStatusStrip1.Visible = True
     ProgresoToolStripProgressBar.Visible = True
     ProcesoToolStripStatusLabel2.Text = "Generando los archivos ..."
     Me.Cursor = Cursors.WaitCursor
     Try
-      ' Deletes every file in the chosen folder, not only earlier exports. Kill raises an error
-      ' when nothing matches, for example in an empty folder. That error and any other are ignored
-      ' so generation still goes ahead.
+      ' Deletes every file in the chosen folder, not only earlier exports, once the user has agreed
+      ' above. Kill raises an error when nothing matches, for example in an empty folder. That error
+      ' and any other are ignored so generation still goes ahead.
       Kill(PathArchivos & "\*.*")
     Catch ex As Exception
 

@@ -835,6 +835,15 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D23c_F649_ImporteEnLetrasFueraDeRango_SeInformaAQuienLiquida()
+        ' the F.649 balance in words (mMovimientosLiquidacionF649) for a thousand million or more:
+        ' the error goes to the screen's catch, which shows it, and the program stays open
+        Dim enLetras = Programa.SM.GetType("SM.Module2").GetMethod("MontoenLetras")
+        Dim ex = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Programa.Ejecutar(Sub() enLetras.Invoke(Nothing, {1000000000D})))
+        Assert.AreEqual("Error de conversión Monto en letras.", ex.InnerException.Message)
+    End Sub
+
+    <Test>
     Public Sub D20_F1357Anual_LiquidaUnLegajo()
         Junio()
         Ganancias2033()

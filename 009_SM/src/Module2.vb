@@ -116,11 +116,10 @@ Module Module2
                 If CLng(Right(Número, 6)) Then
                     Resultado = Resultado & " " & NATexto(Right(Número, 6))
                 End If
-            ' Only 0 to 999,999,999 is handled. Negative or larger values show an error, and End
-            ' then stops the whole application.
+            ' Only 0 to 999,999,999 is handled. Negative or larger values throw the error to the
+            ' caller, which shows it.
             Case Else
-                MessageBox.Show("Error de conversión Monto en letras.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                End
+                Throw New Exception("Error de conversión Monto en letras.")
         End Select
         NATexto = Resultado
     End Function

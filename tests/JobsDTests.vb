@@ -247,6 +247,30 @@ Public Class JobsDTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub D06b_LiquidacionGlobal_SinFechaDeLiquidacion_GrabaLosRecibos()
+        ' a March liquidation saved with its date left empty: its payslips are saved without a date
+        Maestros()
+        Dim liquidacion As Short
+        oLIQUIDACIONES.INSERT(2033, 3, liquidacion, "SIN FECHA", Nothing, TIPO, GRUPO, New Date(2033, 3, 31), "CAPITAL", "", False, 0, New Date(2033, 3, 1), New Date(2033, 3, 31), Nothing)
+        Activar(3, liquidacion)
+        Try
+            Dim f = Liquidar()
+            Dim recibo = Programa.Consultar("SELECT FECHA FROM LIQUIDACIONES_RECIBOS WHERE ANIO = 2033 AND MES = 3 AND LIQUIDACION = " & liquidacion & " AND LEGAJO = 8001")
+            Assert.AreEqual(1, recibo.Rows.Count, Errores(f))
+            Assert.IsTrue(IsDBNull(recibo.Rows(0)("FECHA")))
+        Finally
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                For Each tabla In {"LIQUIDACIONES_RECIBOS", "LIQUIDACIONES_RECIBOS_CONCEPTOS"}
+                    Using cm As New SqlCommand("DELETE FROM " & tabla & " WHERE ANIO = 2033 AND MES = 3 AND LIQUIDACION = " & liquidacion, cn)
+                        cm.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+        End Try
+    End Sub
+
     ''' <summary>The June liquidation, run once: SAC and the rounded amount come in.</summary>
     Private Shared Function Junio() As DataTable
         Maestros()

@@ -179,7 +179,7 @@ Public Class oLIQUIDACIONES_RECIBOS
         cmd.Parameters.AddWithValue("@LEGAJO", legajo_drw("legajo"))
 
         cmd.Parameters.AddWithValue("@NOMBRE", legajo_drw("nombre").ToString)
-        cmd.Parameters.AddWithValue("@FECHA", fecha)
+        cmd.Parameters.AddWithValue("@FECHA", If(fecha <> Nothing, CObj(fecha), DBNull.Value))
         cmd.Parameters.AddWithValue("@TIPO_DOCUMENTO", legajo_drw("tipo_documento").ToString)
         cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", legajo_drw("numero_documento").ToString)
         cmd.Parameters.AddWithValue("@SEXO", legajo_drw("sexo").ToString)

@@ -558,7 +558,7 @@ Public Class frmMovimientosLiquidacionGlobal
                                                                 MES_ACTIVADO, _
                                                                 LIQUIDACION_ACTIVADO, _
                                                                 legajo, _
-                                                                CDate(Me.txtFecha_liquidacion.Text), _
+                                                                If(Me.txtFecha_liquidacion.Text <> "__/__/____", CDate(Me.txtFecha_liquidacion.Text), Nothing), _
                                                                 M_LEGAJOS.DiasTrabajadosMes30(legajo, ANIO_ACTIVADO, MES_ACTIVADO), _
                                                                 M_CONCEPTOS.NETO(), _
                                                                 M_CONCEPTOS.COMPROMISO())

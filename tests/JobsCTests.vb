@@ -175,6 +175,31 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C01b_Legajos_NuevoTomaLaContratacionPorDefecto()
+        Programa.Hijo("frmArchivosParametros")?.Close()
+        Programa.Item(Menu(), "ArchivosParametrosToolStripMenuItem").PerformClick()
+        Dim p = Programa.Hijo("frmArchivosParametros")
+        Dim contratacion = Programa.Control(p, "txtDEFAULT_SICOSS_codigo_contratacion").Text
+        Dim condicion = Programa.Control(p, "txtDEFAULT_SICOSS_Codigo_condicion").Text
+        Programa.Control(p, "txtDEFAULT_SICOSS_codigo_contratacion").Text = "8"
+        Programa.Control(p, "txtDEFAULT_SICOSS_Codigo_condicion").Text = "1"
+        If Programa.Control(p, "txtNumero_municipio").Text = "" Then Programa.Control(p, "txtNumero_municipio").Text = "1"   ' asked for on saving
+        Ejecutar(Sub() Clic(p, "cmdAplicar"))
+        Try
+            Programa.Item(Menu(), "PersonalLegajosToolStripMenuItem").PerformClick()
+            Dim f = Programa.Hijo("frmPersonalLegajos")
+            Ejecutar(Sub() CType(Programa.Control(f, "cmdNuevo"), Button).PerformClick())
+            Assert.AreEqual("8|1", Programa.Control(f, "txtSICOSS_codigo_contratacion").Text & "|" & Programa.Control(f, "txtSICOSS_Codigo_condicion").Text, String.Join(" | ", Programa.Mensajes))
+            Ejecutar(Sub() Clic(f, "cmdCancelar"))
+        Finally
+            Programa.Control(p, "txtDEFAULT_SICOSS_codigo_contratacion").Text = contratacion
+            Programa.Control(p, "txtDEFAULT_SICOSS_Codigo_condicion").Text = condicion
+            Ejecutar(Sub() Clic(p, "cmdAplicar"))
+            p.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub C02_Legajos_AlHistorico()
         Dim f = AltaLegajo(5002, "GOMEZ, LUIS", 30111223, "30/06/2032")
         AlHistorico(f)

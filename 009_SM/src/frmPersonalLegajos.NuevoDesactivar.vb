@@ -87,7 +87,7 @@ Partial Public Class frmPersonalLegajos
         ' keeps the value Limpiar left.
         If mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL() <> Long.MinValue Then txtSICOSS_Codigo_os.Text = mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_OBRA_SOCIAL.ToString
         If mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_ACTIVIDAD() <> Short.MinValue Then txtSICOSS_Codigo_actividad.Text = mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_ACTIVIDAD.ToString
-        If mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_CONDICION() <> Short.MinValue Then txtSICOSS_codigo_contratacion.Text = mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_CONDICION.ToString
+        If mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_CONTRATACION() <> Short.MinValue Then txtSICOSS_codigo_contratacion.Text = mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_CONTRATACION.ToString
         txtSICOSS_Localidad.Text = mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_LOCALIDAD
 
         If mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_CONDICION() <> Short.MinValue Then txtSICOSS_Codigo_condicion.Text = mArchivosParametrosSICOSS.SELECT_PARAMETROS_DEFAULT_SICOSS_CODIGO_CONDICION.ToString

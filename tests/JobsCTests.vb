@@ -272,6 +272,39 @@ Public Class JobsCTests
     End Sub
 
     <Test>
+    Public Sub C04b_Legajos_FamiliarSinNacimientoSeGrabaYSeModifica()
+        Dim f = AltaLegajo(6704, "RUIZ, SIN FECHA", 30116704)
+        Programa.Mensajes.Clear()
+        Ejecutar(Sub() Programa.Item(f, "FamiliaresToolStripMenuItem").PerformClick(),
+                          Sub(d)
+                              If d.GetType().Name = "frmPersonalLegajosFamiliares1" Then
+                                  CType(Programa.Control(d, "cmdNuevoFamiliar"), Button).PerformClick()
+                                  Dim dg = CType(Programa.Control(d, "dg"), DataGridView)
+                                  If dg.Rows.Count > 0 Then
+                                      dg.CurrentCell = dg.Rows(0).Cells(1)
+                                      CType(Programa.Control(d, "cmdModificarFamiliar"), Button).PerformClick()
+                                  End If
+                                  CType(Programa.Control(d, "cmdSalir"), Button).PerformClick()
+                              ElseIf Programa.Control(d, "txtNombre").Text = "" Then
+                                  ' The birth date is left blank, and "Ignora este error?" answered Yes.
+                                  Programa.Control(d, "txtNombre").Text = "RUIZ, ANA"
+                                  CType(Programa.Control(d, "txtTipo_documento"), ComboBox).SelectedIndex = 0
+                                  Programa.Control(d, "txtNumero_documento").Text = "55116704"
+                                  CType(Programa.Control(d, "txtParentesco"), ComboBox).SelectedIndex = 1
+                                  CType(Programa.Control(d, "txtSalud"), ComboBox).SelectedIndex = 1
+                                  CType(Programa.Control(d, "txtTipo_constancia_escolar"), ComboBox).SelectedIndex = 0
+                                  CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              Else
+                                  CType(Programa.Control(d, "txtEstudio"), ComboBox).SelectedIndex = 2
+                                  CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick()
+                              End If
+                          End Sub)
+        Dim r = Programa.Consultar("SELECT ESTUDIO, NACIMIENTO FROM LEGAJOS_FAMILIARES WHERE LEGAJO = 6704 AND NUMERO_DOCUMENTO = 55116704").Rows
+        Assert.AreEqual(1, r.Count, String.Join(" | ", Programa.Mensajes))
+        Assert.AreEqual("PRIMARIA|True", r(0)(0) & "|" & IsDBNull(r(0)(1)), String.Join(" | ", Programa.Mensajes))
+    End Sub
+
+    <Test>
     Public Sub C05_Legajos_PrestamosMacro()
         Dim f = AltaLegajo(5005, "SOSA, RITA", 30111226)
         Ejecutar(Sub() Programa.Item(f, "PrestamosMacroToolStripMenuItem").PerformClick(),

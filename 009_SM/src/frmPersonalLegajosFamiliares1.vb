@@ -85,7 +85,7 @@ Public Class frmPersonalLegajosFamiliares1
                     ' The database is written first. The grid row is added only if this call
                     ' succeeds, and any parse error throws before either step and is shown by the
                     ' Catch.
-                    oLEGAJOS_FAMILIARES.INSERT(Me.legajo, .txtNombre.Text, .txtApellido_casado.Text, .txtTipo_documento.Text, Long.Parse(.txtNumero_documento.Text), Date.Parse(.txtNacimiento.Text), .txtSexo.Text, .txtNacionalidad.Text, .txtParentesco.Text, .txtEstudio.Text, Short.Parse(.txtAnio_lectivo.Text), CByte(.txtTipo_constancia_escolar.SelectedValue), .txtSalud.Text, Date.Parse(.txtAlta.Text), .chkAdherente_OS.Checked, .chkAdherente_SF.Checked, CShort(.txtGrupo_familiar.SelectedIndex), .chkActivo.Checked)
+                    oLEGAJOS_FAMILIARES.INSERT(Me.legajo, .txtNombre.Text, .txtApellido_casado.Text, .txtTipo_documento.Text, Long.Parse(.txtNumero_documento.Text), If(IsDate(.txtNacimiento.Text), Date.Parse(.txtNacimiento.Text), Date.MinValue), .txtSexo.Text, .txtNacionalidad.Text, .txtParentesco.Text, .txtEstudio.Text, Short.Parse(.txtAnio_lectivo.Text), CByte(.txtTipo_constancia_escolar.SelectedValue), .txtSalud.Text, Date.Parse(.txtAlta.Text), .chkAdherente_OS.Checked, .chkAdherente_SF.Checked, CShort(.txtGrupo_familiar.SelectedIndex), .chkActivo.Checked)
 
                     Dim Fila As DataRow = dt.NewRow()
 
@@ -177,7 +177,7 @@ Public Class frmPersonalLegajosFamiliares1
                 If Not .Cancelado Then
                     Try
 
-                        oLEGAJOS_FAMILIARES.UPDATE(Me.legajo, .txtNombre.Text, .txtApellido_casado.Text, .txtTipo_documento.Text, Long.Parse(.txtNumero_documento.Text), Date.Parse(.txtNacimiento.Text), .txtSexo.Text, .txtNacionalidad.Text, .txtParentesco.Text, .txtEstudio.Text, Short.Parse(.txtAnio_lectivo.Text), CByte(.txtTipo_constancia_escolar.SelectedValue), .txtSalud.Text, Date.Parse(.txtAlta.Text), .chkAdherente_OS.Checked, .chkAdherente_SF.Checked, CShort(.txtGrupo_familiar.SelectedIndex), .chkActivo.Checked)
+                        oLEGAJOS_FAMILIARES.UPDATE(Me.legajo, .txtNombre.Text, .txtApellido_casado.Text, .txtTipo_documento.Text, Long.Parse(.txtNumero_documento.Text), If(IsDate(.txtNacimiento.Text), Date.Parse(.txtNacimiento.Text), Date.MinValue), .txtSexo.Text, .txtNacionalidad.Text, .txtParentesco.Text, .txtEstudio.Text, Short.Parse(.txtAnio_lectivo.Text), CByte(.txtTipo_constancia_escolar.SelectedValue), .txtSalud.Text, Date.Parse(.txtAlta.Text), .chkAdherente_OS.Checked, .chkAdherente_SF.Checked, CShort(.txtGrupo_familiar.SelectedIndex), .chkActivo.Checked)
 
                         ' Returns Nothing if the number is not in the table, and the next line
                         ' then throws.

@@ -104,7 +104,7 @@ Public Class oUSERINFO
                 oCMD.Parameters.AddWithValue("@Name", Name)
                 oCMD.Parameters.AddWithValue("@Sex", Sex)
                 oCMD.Parameters.AddWithValue("@Pwd", Pwd)
-                oCMD.Parameters.AddWithValue("@Deptid", Deptid)
+                oCMD.Parameters.AddWithValue("@Deptid", If(Deptid <> Integer.MinValue, CObj(Deptid), DBNull.Value))
                 oCMD.Parameters.AddWithValue("@Nation", Nation)
                 ' Only the date part of Birthday is stored, so 1990-05-01 14:30 becomes 1990-05-01
                 ' 00:00. EmployDate keeps its time.

@@ -268,6 +268,31 @@ Public Class JobsFGH2Tests
         Assert.AreEqual("23001|23002|250000,50", Programa.Control(f, "txtCodigo_hs_sim").Text & "|" & Programa.Control(f, "txtCodigo_subrogancia").Text & "|" & Programa.Control(f, "txtSueldo_minimo_vital_movil").Text)
         f.Close()
     End Sub
+    <Test>
+    Public Sub H16b_AsistentesRetencion_ConSeguroDeVidaYSalarioMinimoNulos()
+        DatosFGH2.Preparar()
+        Programa.Consultar("UPDATE ORGANIZACION SET CODIGO_SEGURO_VIDA = NULL, SUELDO_MINIMO_VITAL_MOVIL = NULL")   ' as oORGANIZACION.INSERT leaves them
+        Try
+            Dim m = Programa.AbrirMenu()
+            Programa.Ejecutar(Sub() Programa.Item(m, "AsistenteConceptosRetenciónJudicialPorEmbargosNoAlimentosToolStripMenuItem").PerformClick())
+            Dim f = Programa.Hijo("frmHerramientasAsistentesRetencionOtrosServiciosExtraordinarios")
+            Assert.AreEqual(Format(0D, "0.00"), Programa.Control(f, "txtSueldo_minimo_vital_movil").Text)
+            f.Close()
+            Programa.Ejecutar(Sub() Programa.Item(m, "AsistenteConceptosRetenciónJudicialPorAlimentosToolStripMenuItem").PerformClick())
+            f = Programa.Hijo("frmHerramientasAsistentesRetencionAlimentos")
+            DatosFGH.Escribir(f, "txtLegajo", "23002")
+            DatosFGH.Escribir(f, "txtGrupo", "1")
+            Programa.Control(f, "txtPorcentaje").Text = "10"
+            Programa.Control(f, "txtCodigo").Text = "23041"
+            Programa.Control(f, "txtDescripcion_retencion").Text = "RET.DEP.JUD.EXPTE 231"
+            Programa.Mensajes.Clear()
+            DatosFGH.Clic(f, "cmdAyudaCodigo")
+            DatosFGH.Clic(f, "cmdGrabar")
+            StringAssert.StartsWith("Se guardó el concepto", Programa.Mensajes.LastOrDefault(), String.Join(" | ", Programa.Mensajes))
+        Finally
+            Programa.Consultar("UPDATE ORGANIZACION SET CODIGO_SEGURO_VIDA = 0, SUELDO_MINIMO_VITAL_MOVIL = 0")
+        End Try
+    End Sub
     ''' <summary>Answers the mail dialog (frmMail) with a recipient and sends.</summary>
     Private Shared Sub Enviar(dialogo As Form, destino As String)
         dialogo.BeginInvoke(Sub()

@@ -278,10 +278,9 @@ Public Class oORGANIZACION
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Using comando As New SqlCommand("SELECT CODIGO_SEGURO_VIDA FROM ORGANIZACION", cn)
-                ' Unlike the other code getters, a NULL here is not turned into Integer.MinValue,
-                ' and converting DBNull to Integer raises InvalidCastException. An empty table
-                ' still returns 0.
-                Return comando.ExecuteScalar()
+                Dim cod_seguro_vida = comando.ExecuteScalar()
+                If cod_seguro_vida Is DBNull.Value Then cod_seguro_vida = Integer.MinValue
+                Return cod_seguro_vida
             End Using
         End Using
     End Function
@@ -499,9 +498,10 @@ Public Class oORGANIZACION
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
             cn.Open()
             Using comando As New SqlCommand("SELECT SUELDO_MINIMO_VITAL_MOVIL FROM ORGANIZACION", cn)
-                ' There is no NULL handling here: a NULL wage raises InvalidCastException when
-                ' converted to Decimal, and an empty table returns 0.
-                Return comando.ExecuteScalar()
+                Dim sueldo_minimo_vital_movil = comando.ExecuteScalar()
+                ' The wage has no sentinel, so a NULL wage reads as 0, as an empty table does.
+                If sueldo_minimo_vital_movil Is DBNull.Value Then sueldo_minimo_vital_movil = 0D
+                Return sueldo_minimo_vital_movil
             End Using
         End Using
     End Function

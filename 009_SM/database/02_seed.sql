@@ -24,7 +24,7 @@ GO
 
 -- The one organization row, as oORGANIZACION.INSERT leaves it (no signature, MOSTRAR_DEJOS off, NUMERO_MUNICIPIO 0).
 -- The CODIGO_* concept codes stay NULL ("no code": the readers turn NULL into Integer.MinValue), except
--- CODIGO_SEGURO_VIDA and SUELDO_MINIMO_VITAL_MOVIL, whose readers convert the value without a NULL check.
+-- CODIGO_SEGURO_VIDA and SUELDO_MINIMO_VITAL_MOVIL, seeded 0 (for NULL their readers give Integer.MinValue and 0).
 INSERT INTO ORGANIZACION (NOMBRE, DIRECCION, LOCALIDAD, CP, PROVINCIA, FIRMA, MOSTRAR_DEJOS, NUMERO_MUNICIPIO, CUIT, SUELDO_MINIMO_VITAL_MOVIL, CODIGO_SEGURO_VIDA) VALUES ('', '', '', '', '', NULL, 0, 0, '', 0, 0)
 GO
 

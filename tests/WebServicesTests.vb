@@ -231,6 +231,42 @@ Public Class WebServicesTests
     End Sub
 
     <Test>
+    Public Sub W03d_WSSM_SubirRecibos_ServicioCaidoTrasElLogin_AvisaYDevuelveElCursor()
+        Liquidacion()
+        Dim f = Programa.Formulario("frmHerramientas_webservice_WSSM_liquidaciones")
+        f.MdiParent = Programa.AbrirMenu()
+        f.Show()
+        For Each r As DataGridViewRow In CType(Programa.Control(f, "dg"), DataGridView).Rows : r.Selected = True : Next
+        ' A service that answers the sign-in (LOGIN, a void operation) and then stops listening.
+        Dim escucha As New Net.HttpListener(), wssm = Ajustes("SM_WSSM_WSSM"), puerto = DatosFGH2.PuertoLibre()
+        escucha.Prefixes.Add("http://127.0.0.1:" & puerto & "/")
+        escucha.Start()
+        escucha.BeginGetContext(Sub(r)
+                                    If Not escucha.IsListening Then Return
+                                    Dim c = escucha.EndGetContext(r)
+                                    Dim b = Text.Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body><LOGINResponse xmlns=""http://tempuri.org/"" /></soap:Body></soap:Envelope>")
+                                    c.Response.ContentType = "text/xml; charset=utf-8"
+                                    c.Response.KeepAlive = False
+                                    c.Response.OutputStream.Write(b, 0, b.Length)
+                                    c.Response.Close()
+                                    escucha.Stop()
+                                End Sub, Nothing)
+        Ajustes("SM_WSSM_WSSM") = "http://127.0.0.1:" & puerto & "/WSSM.asmx"
+        Try
+            Programa.Mensajes.Clear()
+            Programa.Ejecutar(Sub() Programa.Item(f, "SubirRecibosToolStripButton1").PerformClick(), Nothing, {DialogResult.Yes})
+            StringAssert.StartsWith("Error al subir los datos del recibo.", Programa.Mensajes(1), String.Join(" | ", Programa.Mensajes))
+            Assert.AreEqual("0 de 0 registros han sido subidos.", Programa.Mensajes.Last())   ' signed in, then failed at the first existence check
+            Assert.AreSame(Cursors.Default, f.Cursor)
+            Assert.IsFalse(Programa.Item(f, "PBToolStripProgressBar1").Visible)
+        Finally
+            Ajustes("SM_WSSM_WSSM") = wssm
+            escucha.Close()
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub W04_WSSM_BorrarPeriodo_SoloSinRecibos()
         Liquidacion()
         Dim ws As Object = Activator.CreateInstance(Programa.SM.GetType("SM.WSSM.WSSM"))   ' the program's own proxy, on its setting

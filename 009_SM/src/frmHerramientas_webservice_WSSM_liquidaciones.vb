@@ -149,81 +149,85 @@ Public Class frmHerramientas_webservice_WSSM_liquidaciones
         PBToolStripProgressBar1.Minimum = 0
         PBToolStripProgressBar1.Maximum = dg.SelectedRows.Count
         PBToolStripProgressBar1.Visible = True
-        Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
-            cnn.Open()
+        Try
+            Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER(Integer.MinValue))
+                cnn.Open()
 
-            For Each drv As DataGridViewRow In dg.SelectedRows
-                Dim tmpAnio As Int16 = drv.Cells("dgcAnio").Value
-                Dim tmpMes As Int16 = drv.Cells("dgcMes").Value
-                Dim tmpLiquidacion As Int16 = drv.Cells("dgcLiquidacion").Value
-                Dim tmpLegajo As Int64 = drv.Cells("dgcLegajo").Value
-
-
-                If Not ws.RECIBOS_EXISTE(tmpAnio, tmpMes, tmpLiquidacion, tmpLegajo) Then
-
-                    Dim _tblconceptos As New DataTable("TABLA")
-                    Using adp As New SqlDataAdapter("SELECT * FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO", cnn)
-                        adp.SelectCommand.Parameters.AddWithValue("@ANIO", tmpAnio)
-                        adp.SelectCommand.Parameters.AddWithValue("@MES", tmpMes)
-                        adp.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", tmpLiquidacion)
-                        adp.SelectCommand.Parameters.AddWithValue("@LEGAJO", tmpLegajo)
-                        adp.Fill(_tblconceptos)
-                    End Using
-
-                    Using cmd As New SqlCommand("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO", cnn)
-
-                        cmd.Parameters.AddWithValue("@ANIO", tmpAnio)
-                        cmd.Parameters.AddWithValue("@MES", tmpMes)
-                        cmd.Parameters.AddWithValue("@LIQUIDACION", tmpLiquidacion)
-                        cmd.Parameters.AddWithValue("@LEGAJO", tmpLegajo)
-
-                        Dim rdr As SqlDataReader = cmd.ExecuteReader()
-                        rdr.Read()
+                For Each drv As DataGridViewRow In dg.SelectedRows
+                    Dim tmpAnio As Int16 = drv.Cells("dgcAnio").Value
+                    Dim tmpMes As Int16 = drv.Cells("dgcMes").Value
+                    Dim tmpLiquidacion As Int16 = drv.Cells("dgcLiquidacion").Value
+                    Dim tmpLegajo As Int64 = drv.Cells("dgcLegajo").Value
 
 
-                        Dim tmpFechaFin As Date
-                        If Not rdr("EGRESO") Is DBNull.Value Then
-                            tmpFechaFin = rdr("EGRESO")
-                        Else
-                            tmpFechaFin = Date.MinValue
-                        End If
+                    If Not ws.RECIBOS_EXISTE(tmpAnio, tmpMes, tmpLiquidacion, tmpLegajo) Then
+
+                        Dim _tblconceptos As New DataTable("TABLA")
+                        Using adp As New SqlDataAdapter("SELECT * FROM LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO", cnn)
+                            adp.SelectCommand.Parameters.AddWithValue("@ANIO", tmpAnio)
+                            adp.SelectCommand.Parameters.AddWithValue("@MES", tmpMes)
+                            adp.SelectCommand.Parameters.AddWithValue("@LIQUIDACION", tmpLiquidacion)
+                            adp.SelectCommand.Parameters.AddWithValue("@LEGAJO", tmpLegajo)
+                            adp.Fill(_tblconceptos)
+                        End Using
+
+                        Using cmd As New SqlCommand("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND LEGAJO = @LEGAJO", cnn)
+
+                            cmd.Parameters.AddWithValue("@ANIO", tmpAnio)
+                            cmd.Parameters.AddWithValue("@MES", tmpMes)
+                            cmd.Parameters.AddWithValue("@LIQUIDACION", tmpLiquidacion)
+                            cmd.Parameters.AddWithValue("@LEGAJO", tmpLegajo)
+
+                            Dim rdr As SqlDataReader = cmd.ExecuteReader()
+                            rdr.Read()
 
 
-                        Dim tmpCategoriaFecha As Date
-                        If Not rdr("FECHA_CATEGORIA") Is DBNull.Value Then
-                            tmpCategoriaFecha = rdr("FECHA_CATEGORIA")
-                        Else
-                            tmpCategoriaFecha = Date.MinValue
-                        End If
-
-                        Try
-                            ws.RECIBOS_INSERT(tmpAnio, tmpMes, tmpLiquidacion, tmpLegajo,
-                                          rdr("NOMBRE").ToString, rdr("FECHA"), rdr("TIPO_DOCUMENTO").ToString,
-                                          rdr("NUMERO_DOCUMENTO").ToString, rdr("CUIL").ToString, rdr("SEXO").ToString,
-                                          rdr("ESTADO_CIVIL").ToString, rdr("TITULO").ToString, rdr("INGRESO"), tmpFechaFin,
-                                          rdr("ANTIGUEDAD_ACUMULADA"), rdr("CONDICION"), rdr("CODIGO_SITUACION"),
-                                          rdr("DESCRIPCION_SITUACION").ToString, rdr("ANTIGUEDAD"), rdr("ADHERENTES_OS"),
-                                          rdr("ADHERENTES_SF"), rdr("DEJOS_REGJUB"), rdr("CODIGO_CATEGORIA"),
-                                          rdr("DESCRIPCION_CATEGORIA").ToString, tmpCategoriaFecha, rdr("CODIGO_CONVENIO"),
-                                          rdr("DESCRIPCION_CONVENIO").ToString, rdr("FUNCION").ToString, rdr("CODIGO_AREA"),
-                                          rdr("DESCRIPCION_AREA").ToString, rdr("CODIGO_PARTICION"), rdr("DESCRIPCION_PARTICION").ToString,
-                                          rdr("CORTE_CONTROL").ToString, rdr("NUMERO_PLANILLA"), rdr("NUMERO_RECIBO"),
-                                          rdr("BASICO"), rdr("NETO"), rdr("COMPROMISO"), rdr("TIPO_TABLA_DEDUCCION_GANANCIAS"), _tblconceptos)
-                        Catch ex As Exception
-                            oMessageBox.MostrarExepcion("Error al subir los datos del recibo.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Subir recibos.", ex, "")
-                            Exit For
-                        End Try
+                            Dim tmpFechaFin As Date
+                            If Not rdr("EGRESO") Is DBNull.Value Then
+                                tmpFechaFin = rdr("EGRESO")
+                            Else
+                                tmpFechaFin = Date.MinValue
+                            End If
 
 
-                        rdr.Close()
-                        tmpCuantosGrabados = tmpCuantosGrabados + 1
-                    End Using
-                End If
+                            Dim tmpCategoriaFecha As Date
+                            If Not rdr("FECHA_CATEGORIA") Is DBNull.Value Then
+                                tmpCategoriaFecha = rdr("FECHA_CATEGORIA")
+                            Else
+                                tmpCategoriaFecha = Date.MinValue
+                            End If
 
-                tmpContador = tmpContador + 1
-                PBToolStripProgressBar1.Value = tmpContador
-            Next
-        End Using
+                            Try
+                                ws.RECIBOS_INSERT(tmpAnio, tmpMes, tmpLiquidacion, tmpLegajo,
+                                              rdr("NOMBRE").ToString, rdr("FECHA"), rdr("TIPO_DOCUMENTO").ToString,
+                                              rdr("NUMERO_DOCUMENTO").ToString, rdr("CUIL").ToString, rdr("SEXO").ToString,
+                                              rdr("ESTADO_CIVIL").ToString, rdr("TITULO").ToString, rdr("INGRESO"), tmpFechaFin,
+                                              rdr("ANTIGUEDAD_ACUMULADA"), rdr("CONDICION"), rdr("CODIGO_SITUACION"),
+                                              rdr("DESCRIPCION_SITUACION").ToString, rdr("ANTIGUEDAD"), rdr("ADHERENTES_OS"),
+                                              rdr("ADHERENTES_SF"), rdr("DEJOS_REGJUB"), rdr("CODIGO_CATEGORIA"),
+                                              rdr("DESCRIPCION_CATEGORIA").ToString, tmpCategoriaFecha, rdr("CODIGO_CONVENIO"),
+                                              rdr("DESCRIPCION_CONVENIO").ToString, rdr("FUNCION").ToString, rdr("CODIGO_AREA"),
+                                              rdr("DESCRIPCION_AREA").ToString, rdr("CODIGO_PARTICION"), rdr("DESCRIPCION_PARTICION").ToString,
+                                              rdr("CORTE_CONTROL").ToString, rdr("NUMERO_PLANILLA"), rdr("NUMERO_RECIBO"),
+                                              rdr("BASICO"), rdr("NETO"), rdr("COMPROMISO"), rdr("TIPO_TABLA_DEDUCCION_GANANCIAS"), _tblconceptos)
+                            Catch ex As Exception
+                                oMessageBox.MostrarExepcion("Error al subir los datos del recibo.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Subir recibos.", ex, "")
+                                Exit For
+                            End Try
+
+
+                            rdr.Close()
+                            tmpCuantosGrabados = tmpCuantosGrabados + 1
+                        End Using
+                    End If
+
+                    tmpContador = tmpContador + 1
+                    PBToolStripProgressBar1.Value = tmpContador
+                Next
+            End Using
+        Catch ex As Exception
+            oMessageBox.MostrarExepcion("Error al subir los datos del recibo.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES > Subir recibos.", ex, "Revise las conexiones a Internet y reintente.")
+        End Try
         Me.Cursor = Cursors.Default
         PBToolStripProgressBar1.Visible = False
         oMessageBox.MostrarInformacion(tmpCuantosGrabados.ToString & " de " & tmpContador.ToString & " registros han sido subidos.", "HERRAMIENTAS > WEB SERVICE WSSM - LIQUIDACIONES")

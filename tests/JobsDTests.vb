@@ -935,6 +935,51 @@ Public Class JobsDTests
         Assert.AreEqual(New Date(2033, 6, 30), CDate(r.Rows(0)("FECHA_HASTA")))
     End Sub
 
+    ''' <summary>
+    ''' Legajo numero (group 82, out of the runs) leaving on the last day of mes 2033, with the stored payslip
+    ''' lines given (month, concept, TIPO, amount), and its F.1357 final settlement made through the screen.
+    ''' </summary>
+    Private Shared Function Final2033(numero As Long, mes As Integer, lineas As (Integer, Long, String, Decimal)()) As DataRow
+        If Programa.Consultar("SELECT * FROM LEGAJOS WHERE LEGAJO = " & numero).Rows.Count = 0 Then
+            If Programa.Consultar("SELECT * FROM GRUPOS_LIQUIDACION WHERE DESCRIPCION = 'GRUPO 82'").Rows.Count = 0 Then oGRUPOS_LIQUIDACION.INSERT("GRUPO 82")
+            Legajo(numero, "RUIZ " & numero, New Date(2023, 3, 1), DateSerial(2033, mes + 1, 0), 80, "GRUPO 82")
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                For Each l In lineas
+                    oLIQUIDACIONES_RECIBOS_CONCEPTOS.INSERT_LIQUIDACIONES_RECIBOS_CONCEPTOS(t, 2033, CShort(l.Item1), 9, numero, CInt(l.Item2), "GANANCIAS " & l.Item2, l.Item3, l.Item4, 0D, 0D, 0D, l.Item4, False, False, False, 0, False, 1, 1, 1, 1, 1, 1, 1)
+                Next
+                t.Commit()
+            End Using
+        End If
+        Dim f = Abrir("MovimientosF1357FToolStripMenuItem10", "frmMoimientosF1357F")
+        Programa.Control(f, "txtPeriodo").Text = "2033/" & Format(mes, "00")
+        Ejecutar(Sub() Programa.Item(f, "NuevoToolStripButton1").PerformClick(),
+                          Sub(d) CType(Programa.Control(d, "cmdAceptar"), Button).PerformClick())
+        Dim r = Programa.Consultar("SELECT * FROM F1357 WHERE ANIO = 2033 AND LEGAJO = " & numero)
+        Assert.AreEqual(1, r.Rows.Count, String.Join(" | ", Programa.Mensajes))
+        Return r.Rows(0)
+    End Function
+
+    <Test>
+    Public Sub D21b_F1357Final_ElPromedioDelSegundoSemestreEsDeSusMeses()
+        ' 2,100,000 of pay (income-tax kind 10) in July and in August, leaving in August: the
+        ' second-half average is 2,100,000, above the 1,980,000 limit, so the SAC provision of
+        ' both months (2,100,000 / 12 each) is taxed with the pay
+        Maestros()
+        Ganancias2033()
+        If Programa.Consultar("SELECT * FROM CONCEPTOS WHERE CODIGO = 8008").Rows.Count = 0 Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                Concepto(t, 8008, "SUELDO GANANCIAS", 1, "0", "0.00", "False", False, 10)
+                t.Commit()
+            End Using
+        End If
+        Dim r = Final2033(8003, 8, {(7, 8008L, "1", 2100000D), (8, 8008L, "1", 2100000D)})
+        Assert.AreEqual(4200000D + 350000D - CDec(r("TOTAL_DEDUCCIONES_PERSONALES")), CDec(r("IMPUESTO_REMUNERACION_NETA")))
+    End Sub
+
     <Test>
     Public Sub D28_LiquidacionWeb_MuestraLaDireccionDeLaAplicacion()
         Maestros()

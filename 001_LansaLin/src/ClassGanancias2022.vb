@@ -1272,10 +1272,10 @@ Public Class ClassGanancias2022
          remuneracion_promedio_primer_semestre += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / If(mes > 6, 6, mes)
       Next
       ' The loop is empty while mes is 6 or less, so the value stays 0. From July on the sum is
-      ' divided by mes - 5, and the result decides whether the second-semester SAC enters the
+      ' divided by mes - 6, and the result decides whether the second-semester SAC enters the
       ' taxable total.
       For i As Integer = 7 To mes
-         remuneracion_promedio_segundo_semestre += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
+         remuneracion_promedio_segundo_semestre += (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 7 + 1)
       Next
 
       ' This averages the months of the period that contains mes: January to May, June to October,

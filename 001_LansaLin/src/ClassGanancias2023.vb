@@ -1284,10 +1284,10 @@ Public Class ClassGanancias2023
          remuneracion_promedio_primer_semestre = remuneracion_promedio_primer_semestre + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / maximo_mes
       Next
       For i = 7 To mes
-         ' Months 7 to mes, each divided by mes − 5. Example for mes = 9: (m7 + m8 + m9) / 4. For
+         ' Months 7 to mes, each divided by mes − 6. Example for mes = 9: (m7 + m8 + m9) / 3. For
          ' mes up to 6 the loop does not run and the value stays 0. It is compared only for months
          ' after June.
-         remuneracion_promedio_segundo_semestre = remuneracion_promedio_segundo_semestre + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 6 + 1)
+         remuneracion_promedio_segundo_semestre = remuneracion_promedio_segundo_semestre + (remuneracion_con_descuento(i) + remuneracion_sin_descuento_computable_sac_si(i) + remuneracion_sin_descuento_computable_sac_no(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_sin_descuento_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2) / (mes - 7 + 1)
       Next
 
       Dim remuneracion_promedio_tramo As Decimal = 0.0

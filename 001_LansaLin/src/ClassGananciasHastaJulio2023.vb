@@ -950,7 +950,7 @@ Public Class ClassGananciasHastaJulio2023
 
       ' This stays 0 when mes <= 6, because the loop does not run.
       For n As Integer = 7 To mes
-         remuneracion_promedio_segundo_semestre += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 6 + 1))) 'PROYECTADA DEL MES
+         remuneracion_promedio_segundo_semestre += (((remuneracion_con_descuento(n) + remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_sin_descuento_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)) / (mes - 7 + 1))) 'PROYECTADA DEL MES
       Next
 
       Dim remuneracion_promedio_tramo As Decimal = 0

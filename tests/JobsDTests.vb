@@ -981,6 +981,26 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D21c_F1357Final_LoNoHabitualSinDescuentoCuentaSuParteProrrateada()
+        ' 1,000,000 of non-habitual pay without contributions (income-tax kind 11) in March,
+        ' leaving in May: it is spread over March to December, so March to May tax 3/10 of it,
+        ' as the form reports it as eventual pay
+        Maestros()
+        Ganancias2033()
+        If Programa.Consultar("SELECT * FROM CONCEPTOS WHERE CODIGO = 8009").Rows.Count = 0 Then
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER())
+                cn.Open()
+                Dim t = cn.BeginTransaction()
+                Concepto(t, 8009, "PREMIO GANANCIAS", 4, "0", "0.00", "False", False, 11)
+                t.Commit()
+            End Using
+        End If
+        Dim r = Final2033(8004, 5, {(3, 8009L, "4", 1000000D)})
+        Assert.AreEqual(300000D, CDec(r("REMUNERACION_BRUTA_EVENTUAL")))
+        Assert.AreEqual(300000D - CDec(r("TOTAL_DEDUCCIONES_PERSONALES")), CDec(r("IMPUESTO_REMUNERACION_NETA")))
+    End Sub
+
+    <Test>
     Public Sub D28_LiquidacionWeb_MuestraLaDireccionDeLaAplicacion()
         Maestros()
         Programa.Mensajes.Clear()

@@ -1032,7 +1032,7 @@ Public Class ClassGanancias
 
     For K = 1 To mes
       remuneracion_bruta = remuneracion_con_descuento(K) + remuneracion_con_descuento_prorrateo_no_habitual(K) + horas_extras_dias_habiles(K) + (horas_extras_dias_no_habiles(K) / 2) + remuneracion_con_descuento_empleadores(K) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(K) + horas_extras_dias_habiles_empleadores(K) + (horas_extras_dias_no_habiles_empleadores(K) / 2)
-      remuneracion_bruta_eventual = remuneracion_sin_descuento_computable_sac_si(K) + remuneracion_sin_descuento_computable_sac_no(K) + remuneracion_sin_descuento_no_habitual(K) + remuneracion_sin_descuento_empleadores(K) + remuneracion_sin_descuento_no_habitual_empleadores(K)
+      remuneracion_bruta_eventual = remuneracion_sin_descuento_computable_sac_si(K) + remuneracion_sin_descuento_computable_sac_no(K) + remuneracion_sin_descuento_prorrateo_no_habitual(K) + remuneracion_sin_descuento_empleadores(K) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(K)
       descuentos_mes = ju(K) + ju_prorrateo_no_habitual(K) + ju_empleadores(K) + ju_prorrateo_no_habitual_empleadores(K) + os(K) + os_prorrateo_no_habitual(K) + os_empleadores(K) + os_prorrateo_no_habitual_empleadores(K) + gr(K) + gr_prorrateo_no_habitual(K) + gr_empleadores(K) + gr_prorrateo_no_habitual_empleadores(K) + otros_descuentos(K) + otros_descuentos_empleadores(K)
 
       ' Months 6 and 12 carry the SAC actually paid, so no provision is computed for them. Their

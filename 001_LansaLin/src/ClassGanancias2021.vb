@@ -1145,7 +1145,7 @@ Public Class ClassGanancias2021
             For m As Integer = 1 To mes
                 If m <= 6 Then
                     remuneracion_con_descuento_mes = remuneracion_con_descuento(m) + remuneracion_con_descuento_prorrateo_no_habitual(m) + horas_extras_dias_habiles(m) + horas_extras_dias_no_habiles(m) / 2 + remuneracion_con_descuento_empleadores(m) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(m) + horas_extras_dias_habiles_empleadores(m) + horas_extras_dias_no_habiles_empleadores(m) / 2
-                    remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_no_habitual_empleadores(m)
+                    remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_prorrateo_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(m)
                     sac_con_descuento_mes = remuneracion_sac_con_descuento(m) + remuneracion_sac_mes_empleadores(m)
                     sac_sin_descuento_mes = remuneracion_sac_sin_descuento(m)
                     If remuneracion_con_descuento_mes + sac_con_descuento_mes > 0 Then
@@ -1178,7 +1178,7 @@ Public Class ClassGanancias2021
                     otros_descuentos_acumulados = otros_descuentos_acumulados + otros_descuentos_mes
                 Else
                     remuneracion_con_descuento_mes = remuneracion_con_descuento(m) + remuneracion_con_descuento_prorrateo_no_habitual(m) + horas_extras_dias_habiles(m) + horas_extras_dias_no_habiles(m) / 2 + remuneracion_con_descuento_empleadores(m) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(m) + horas_extras_dias_habiles_empleadores(m) + horas_extras_dias_no_habiles_empleadores(m) / 2
-                    remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_no_habitual_empleadores(m)
+                    remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_prorrateo_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(m)
                     sac_con_descuento_mes = remuneracion_sac_con_descuento(m) + remuneracion_sac_mes_empleadores(m)
                     sac_sin_descuento_mes = remuneracion_sac_sin_descuento(m)
                     If remuneracion_con_descuento_mes + sac_con_descuento_mes > 0 Then
@@ -1211,7 +1211,7 @@ Public Class ClassGanancias2021
                 For m As Integer = 1 To mes
                     If m <= 6 Then
                         remuneracion_con_descuento_mes = remuneracion_con_descuento(m) + remuneracion_con_descuento_prorrateo_no_habitual(m) + horas_extras_dias_habiles(m) + horas_extras_dias_no_habiles(m) / 2 + remuneracion_con_descuento_empleadores(m) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(m) + horas_extras_dias_habiles_empleadores(m) + horas_extras_dias_no_habiles_empleadores(m) / 2
-                        remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_no_habitual_empleadores(m)
+                        remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_prorrateo_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(m)
                         sac_con_descuento_mes = remuneracion_sac_con_descuento(m) + remuneracion_sac_mes_empleadores(m)
                         sac_sin_descuento_mes = remuneracion_sac_sin_descuento(m)
                         If remuneracion_con_descuento_mes + sac_con_descuento_mes > 0 Then
@@ -1240,7 +1240,7 @@ Public Class ClassGanancias2021
                     Else
                         ' Provisión del SAC del segundo semestre
                         remuneracion_con_descuento_mes = remuneracion_con_descuento(m) + remuneracion_con_descuento_prorrateo_no_habitual(m) + horas_extras_dias_habiles(m) + horas_extras_dias_no_habiles(m) / 2 + remuneracion_con_descuento_empleadores(m) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(m) + horas_extras_dias_habiles_empleadores(m) + horas_extras_dias_no_habiles_empleadores(m) / 2
-                        remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_no_habitual_empleadores(m)
+                        remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_prorrateo_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(m)
                         ' The provision is one twelfth of the month's pay with deductions. For
                         ' example, 120000 gives 10000 of provisional SAC for that month.
                         remuneracion_provision_sac_con_descuento(m) = remuneracion_con_descuento_mes / 12
@@ -1282,7 +1282,7 @@ Public Class ClassGanancias2021
                 ' Provisión del SAC del primer semestre
                 For m As Integer = 1 To mes
                     remuneracion_con_descuento_mes = remuneracion_con_descuento(m) + remuneracion_con_descuento_prorrateo_no_habitual(m) + horas_extras_dias_habiles(m) + horas_extras_dias_no_habiles(m) / 2 + remuneracion_con_descuento_empleadores(m) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(m) + horas_extras_dias_habiles_empleadores(m) + horas_extras_dias_no_habiles_empleadores(m) / 2
-                    remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_no_habitual_empleadores(m)
+                    remuneracion_sin_descuento_mes = remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_no_computable_sac(m) + remuneracion_sin_descuento_prorrateo_no_habitual(m) + remuneracion_sin_descuento_empleadores(m) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(m)
                     remuneracion_provision_sac_con_descuento(m) = remuneracion_con_descuento_mes / 12
                     remuneracion_provision_sac_sin_descuento(m) = (remuneracion_sin_descuento_computable_sac(m) + remuneracion_sin_descuento_empleadores(m)) / 12
                     sac_con_descuento_mes = remuneracion_provision_sac_con_descuento(m)

@@ -1319,7 +1319,7 @@ Public Class ClassGanancias2022
       For i As Integer = 1 To mes
 
          remuneracion_net_gravada_mensual_propios = remuneracion_con_descuento(i) + remuneracion_con_descuento_prorrateo_no_habitual(i) + horas_extras_dias_habiles(i) + horas_extras_dias_no_habiles(i) / 2 + remuneracion_con_descuento_empleadores(i) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(i) + horas_extras_dias_habiles_empleadores(i) + horas_extras_dias_no_habiles_empleadores(i) / 2
-         remuneracion_sin_descuento_mensual_propia = remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + remuneracion_sin_descuento_no_habitual(i) + remuneracion_sin_descuento_empleadores(i) + remuneracion_sin_descuento_no_habitual_empleadores(i)
+         remuneracion_sin_descuento_mensual_propia = remuneracion_sin_descuento_computable_sac(i) + remuneracion_sin_descuento_no_computable_sac(i) + remuneracion_sin_descuento_prorrateo_no_habitual(i) + remuneracion_sin_descuento_empleadores(i) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(i)
          deducciones_mensuales = ju(i) + ju_prorrateo_no_habitual(i) + ju_empleadores(i) + ju_prorrateo_no_habitual_empleadores(i) + os(i) + os_prorrateo_no_habitual(i) + os_empleadores(i) + os_prorrateo_no_habitual_empleadores(i) + gr(i) + gr_prorrateo_no_habitual(i) + gr_empleadores(i) + gr_prorrateo_no_habitual_empleadores(i) + otros_descuentos(i) + otros_descuentos_empleadores(i)
          ' June and December are skipped. Their provision entries keep the zero set in Calcular,
          ' and the SAC for those months comes from the amounts actually paid.

@@ -1333,7 +1333,7 @@ Public Class ClassGanancias2023
          ' overtime with non-working days at half, from this and other employers.
          remuneracion_conceptos_no_habituales_con_descuento = remuneracion_con_descuento(imes) + remuneracion_con_descuento_prorrateo_no_habitual(imes) + horas_extras_dias_habiles(imes) + horas_extras_dias_no_habiles(imes) / 2 + remuneracion_con_descuento_empleadores(imes) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(imes) + horas_extras_dias_habiles_empleadores(imes) + horas_extras_dias_no_habiles_empleadores(imes) / 2
 
-         remuneracion_conceptos_no_habituales_con_descuento_prorrateo = remuneracion_sin_descuento_computable_sac_si(imes) + remuneracion_sin_descuento_computable_sac_no(imes) + remuneracion_sin_descuento_no_habitual(imes) + remuneracion_sin_descuento_empleadores(imes) + remuneracion_sin_descuento_no_habitual_empleadores(imes)
+         remuneracion_conceptos_no_habituales_con_descuento_prorrateo = remuneracion_sin_descuento_computable_sac_si(imes) + remuneracion_sin_descuento_computable_sac_no(imes) + remuneracion_sin_descuento_prorrateo_no_habitual(imes) + remuneracion_sin_descuento_empleadores(imes) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(imes)
 
          ' Descuentos include only the spread share of flagged contributions, never the raw
          ' _no_habitual amounts, and add other employers' figures as declared.

@@ -1331,7 +1331,7 @@ Public Class ClassGananciasANTES
             If mes < 6 Then
                 For aux_mes = 1 To mes
                     ajuste_remuneracion_con_descuento = remuneracion_con_descuento(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual(aux_mes) + horas_extras_dias_habiles(aux_mes) + horas_extras_dias_no_habiles(aux_mes) / 2 + remuneracion_con_descuento_empleadores(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(aux_mes) + horas_extras_dias_habiles_empleadores(aux_mes) + horas_extras_dias_no_habiles_empleadores(aux_mes) / 2
-                    ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_no_habitual_empleadores(aux_mes)
+                    ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(aux_mes)
 
                     ' A month with any SAC paid, positive or negative net, uses the paid amounts
                     ' and skips the provision.
@@ -1393,7 +1393,7 @@ Public Class ClassGananciasANTES
                     ' employers' SAC, is always used. No provision is computed for these months.
                     If aux_mes <= 6 Then
                         ajuste_remuneracion_con_descuento = remuneracion_con_descuento(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual(aux_mes) + horas_extras_dias_habiles(aux_mes) + horas_extras_dias_no_habiles(aux_mes) / 2 + remuneracion_con_descuento_empleadores(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(aux_mes) + horas_extras_dias_habiles_empleadores(aux_mes) + horas_extras_dias_no_habiles_empleadores(aux_mes) / 2
-                        ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_no_habitual_empleadores(aux_mes)
+                        ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(aux_mes)
                         ajuste_remuneracion_sac_con_descuento_anual = remuneracion_sac_con_descuento(aux_mes) + remuneracion_sac_empleadores(aux_mes)
                         ajuste_remuneracion_sac_sin_descuento_anual = remuneracion_sac_sin_descuento(aux_mes)
                         ajuste_deduccion_jubilacion_prorrateo_no_habitual = ju(aux_mes) + ju_prorrateo_no_habitual(aux_mes) + ju_empleadores(aux_mes) + ju_prorrateo_no_habitual_empleadores(aux_mes)
@@ -1413,7 +1413,7 @@ Public Class ClassGananciasANTES
                         deduccion_otros_descuentos_acumulada = deduccion_otros_descuentos_acumulada + ajuste_otros_conceptos_remunerativos_y_no_habituales_conceptos
                     Else
                         ajuste_remuneracion_con_descuento = remuneracion_con_descuento(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual(aux_mes) + horas_extras_dias_habiles(aux_mes) + horas_extras_dias_no_habiles(aux_mes) / 2 + remuneracion_con_descuento_empleadores(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(aux_mes) + horas_extras_dias_habiles_empleadores(aux_mes) + horas_extras_dias_no_habiles_empleadores(aux_mes) / 2
-                        ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_no_habitual_empleadores(aux_mes)
+                        ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(aux_mes)
 
                         If remuneracion_sac_con_descuento(aux_mes) + remuneracion_sac_sin_descuento(aux_mes) <> 0 Then
                             ajuste_remuneracion_sac_con_descuento_anual = remuneracion_sac_con_descuento(aux_mes)
@@ -1462,7 +1462,7 @@ Public Class ClassGananciasANTES
 
                 If aux_mes <= 6 Then
                     ajuste_remuneracion_con_descuento = remuneracion_con_descuento(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual(aux_mes) + horas_extras_dias_habiles(aux_mes) + horas_extras_dias_no_habiles(aux_mes) / 2 + remuneracion_con_descuento_empleadores(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(aux_mes) + horas_extras_dias_habiles_empleadores(aux_mes) + horas_extras_dias_no_habiles_empleadores(aux_mes) / 2
-                    ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_no_habitual_empleadores(aux_mes)
+                    ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(aux_mes)
                     ajuste_remuneracion_sac_con_descuento_anual = remuneracion_sac_con_descuento(aux_mes) + remuneracion_sac_empleadores(aux_mes)
                     ajuste_remuneracion_sac_sin_descuento_anual = remuneracion_sac_sin_descuento(aux_mes)
                     ajuste_deduccion_jubilacion_prorrateo_no_habitual = ju(aux_mes) + ju_prorrateo_no_habitual(aux_mes) + ju_empleadores(aux_mes) + ju_prorrateo_no_habitual_empleadores(aux_mes)
@@ -1482,7 +1482,7 @@ Public Class ClassGananciasANTES
                     deduccion_otros_descuentos_acumulada = deduccion_otros_descuentos_acumulada + ajuste_otros_conceptos_remunerativos_y_no_habituales_conceptos
                 Else
                     ajuste_remuneracion_con_descuento = remuneracion_con_descuento(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual(aux_mes) + horas_extras_dias_habiles(aux_mes) + horas_extras_dias_no_habiles(aux_mes) / 2 + remuneracion_con_descuento_empleadores(aux_mes) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(aux_mes) + horas_extras_dias_habiles_empleadores(aux_mes) + horas_extras_dias_no_habiles_empleadores(aux_mes) / 2
-                    ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_no_habitual_empleadores(aux_mes)
+                    ajuste_remuneracion_sin_descuento = remuneracion_sin_descuento_computable_sac(aux_mes) + remuneracion_sin_descuento_no_computable_sac(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual(aux_mes) + remuneracion_sin_descuento_empleadores(aux_mes) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(aux_mes)
                     ajuste_remuneracion_sac_con_descuento_anual = remuneracion_sac_con_descuento(aux_mes) + remuneracion_sac_empleadores(aux_mes)
                     ajuste_remuneracion_sac_sin_descuento_anual = remuneracion_sac_sin_descuento(aux_mes)
                     ajuste_deduccion_jubilacion_prorrateo_no_habitual = ju(aux_mes) + ju_prorrateo_no_habitual(aux_mes) + ju_empleadores(aux_mes) + ju_prorrateo_no_habitual_empleadores(aux_mes)

@@ -996,7 +996,7 @@ Public Class ClassGananciasHastaJulio2023
       ' that.
       For n As Integer = 1 To mes
          base_con_descuento = remuneracion_con_descuento(n) + remuneracion_con_descuento_prorrateo_no_habitual(n) + horas_extras_dias_habiles(n) + (horas_extras_dias_no_habiles(n) / 2) + remuneracion_con_descuento_empleadores(n) + remuneracion_con_descuento_prorrateo_no_habitual_empleadores(n) + horas_extras_dias_habiles_empleadores(n) + (horas_extras_dias_no_habiles_empleadores(n) / 2)
-         base_sin_descuento_computable_sac = remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + remuneracion_sin_descuento_no_habitual(n) + remuneracion_sin_descuento_empleadores(n) + remuneracion_sin_descuento_no_habitual_empleadores(n)
+         base_sin_descuento_computable_sac = remuneracion_sin_descuento_computable_sac_si(n) + remuneracion_sin_descuento_computable_sac_no(n) + remuneracion_sin_descuento_prorrateo_no_habitual(n) + remuneracion_sin_descuento_empleadores(n) + remuneracion_sin_descuento_prorrateo_no_habitual_empleadores(n)
          base_descontable = ju(n) + ju_prorrateo_no_habitual(n) + ju_empleadores(n) + ju_prorrateo_no_habitual_empleadores(n) + os(n) + os_prorrateo_no_habitual(n) + os_empleadores(n) + os_prorrateo_no_habitual_empleadores(n) + gr(n) + gr_prorrateo_no_habitual(n) + gr_empleadores(n) + gr_prorrateo_no_habitual_empleadores(n) + otros_descuentos(n) + otros_descuentos_empleadores(n)
          ' Months 6 and 12 get no provision. Their entries keep the zero written by Calcular.
          If n <> 6 And n <> 12 Then

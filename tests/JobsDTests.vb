@@ -1001,6 +1001,19 @@ Public Class JobsDTests
     End Sub
 
     <Test>
+    Public Sub D21d_F1357Final_CuentaOtroEmpleadorCargadoPorElPrograma()
+        ' another employer's 500,000 of pay in April, entered through the program's own insert (which
+        ' leaves SAC and OTRAS_RETENCIONES out), leaving in May: the form counts it
+        Maestros()
+        Ganancias2033()
+        If Programa.Consultar("SELECT * FROM LEGAJOS_F572_OTROS_EMPLEADORES WHERE LEGAJO = 8005").Rows.Count = 0 Then
+            Programa.SM.GetType("SM.mMovimientosF572").GetMethod("INSERT_LEGAJOS_F572_OTROS_EMPLEADORES").Invoke(Nothing, New Object() {"2033", "2033/04", 8005L, New Date(2033, 4, 30), "OTRA SA", "30700000005", "", 500000D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, 0D, ""})
+        End If
+        Dim r = Final2033(8005, 5, {})
+        Assert.AreEqual(500000D, CDec(r("REMUNERACION_EMPLEADORES_BRUTA")))
+    End Sub
+
+    <Test>
     Public Sub D28_LiquidacionWeb_MuestraLaDireccionDeLaAplicacion()
         Maestros()
         Programa.Mensajes.Clear()
